@@ -1,0 +1,41 @@
+Partial Class F77RelJornada
+	Inherits VBLibrary.VB6Form
+	Public WithEvents Frame3 As VBLibrary.VB6Frame
+	Public WithEvents cmdPLst_000 As VBLibrary.VB6CommandButton
+	Public WithEvents txSubDvLot As VBLibrary.VB6TextBox
+	Public WithEvents chkSubDivisao As VBLibrary.VB6CheckBox
+	Public WithEvents PL1 As CRPLst80.PL
+	Public WithEvents Frame7 As VBLibrary.VB6Frame
+	Public WithEvents optAbrangencia_000 As VBLibrary.VB6OptionButton
+	Public WithEvents optAbrangencia_001 As VBLibrary.VB6OptionButton
+	Public WithEvents Frame6 As VBLibrary.VB6Frame
+	Public WithEvents mskCompet As VBLibrary.VB6MaskEdBox
+	Public WithEvents SSTab As VBLibrary.VB6SSTab
+	Public WithEvents SSTab_TabPage0 As System.Windows.Forms.TabPage
+	Public WithEvents Command4 As VBLibrary.VB6CommandButton
+	Public WithEvents Command3 As VBLibrary.VB6CommandButton
+	Public WithEvents lstFilial As VBLibrary.VB6ListBox
+	Public WithEvents SSTab_TabPage1 As System.Windows.Forms.TabPage
+	Public WithEvents lstLotacao As VBLibrary.VB6ListBox
+	Public WithEvents chkDesabilitadas As VBLibrary.VB6CheckBox
+	Public WithEvents cmdMarca As VBLibrary.VB6CommandButton
+	Public WithEvents cmdDesmarca As VBLibrary.VB6CommandButton
+	Public WithEvents SSTab_TabPage2 As System.Windows.Forms.TabPage
+	Public WithEvents Command2 As VBLibrary.VB6CommandButton
+	Public WithEvents Command1 As VBLibrary.VB6CommandButton
+	Public WithEvents LstCargo As VBLibrary.VB6ListBox
+	Public WithEvents Check1 As VBLibrary.VB6CheckBox
+	Public WithEvents CRMATR1 As CRSelMat80.CRMATR
+	Public WithEvents Frame1 As VBLibrary.VB6Frame
+	Public WithEvents chkPaginaNovaLotacao As VBLibrary.VB6CheckBox
+	Public WithEvents optQbr_000 As VBLibrary.VB6OptionButton
+	Public WithEvents optQbr_001 As VBLibrary.VB6OptionButton
+	Public WithEvents optQbr_003 As VBLibrary.VB6OptionButton
+	Public WithEvents optQbr_002 As VBLibrary.VB6OptionButton
+	Public WithEvents Picture1 As VBLibrary.VB6PictureBox
+	Public WithEvents Label8 As VBLibrary.VB6Label
+	Public WithEvents Label3 As VBLibrary.VB6Label
+	Public WithEvents CRTBAR1 As CRToolBar80.CRTBAR
+    Public WithEvents chkGeraXLS As VBLibrary.VB6CheckBox
+    Public WithEvents cmdDialog As VBLibrary.VB6CommonDialog
+End Class

@@ -1,0 +1,180 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class f76HorJornadaImp
+	Inherits VBLibrary.VB6Form
+#Region "Windows Form Designer generated code "
+	<System.Diagnostics.DebuggerNonUserCode()> _
+	Public Sub New()
+		MyBase.New()
+		'This call is required by the Windows Form Designer.
+		InitializeComponents()
+	End Sub
+	<System.Diagnostics.DebuggerNonUserCode()> _
+	Protected Overrides Sub InitializeComponents()
+		Me.ObjectIsInitializing = True
+		InitializeComponent()
+		optOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)(New VBLibrary.VB6OptionButton() {optOpc_000, optOpc_001})
+		Me.ObjectIsInitializing = False
+	End Sub
+	'Form overrides dispose to clean up the component list.
+	<System.Diagnostics.DebuggerNonUserCode()> _
+	Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		Try
+			If Disposing Then
+				If Not components Is Nothing Then
+					components.Dispose()
+				End If
+			End If
+		Finally
+			MyBase.Dispose(Disposing)
+		End Try
+	End Sub
+	'Required by the Windows Form Designer
+	Private components As System.ComponentModel.IContainer
+	Public optOpc As VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)
+	'NOTE: The following procedure is required by the Windows Form Designer
+	'It can be modified using the Windows Form Designer.
+	'Do not modify it using the code editor.
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+		Me.components = New System.ComponentModel.Container()
+		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(f76HorJornadaImp))
+		Me.Picture1 = New VBLibrary.VB6PictureBox
+		Me.lblTitulo = New VBLibrary.VB6Label
+		Me.Label1 = New VBLibrary.VB6Label
+		Me.Frame1 = New VBLibrary.VB6Frame
+		Me.optOpc_000 = New VBLibrary.VB6OptionButton
+		Me.optOpc_001 = New VBLibrary.VB6OptionButton
+		Me.CRTBAR1 = New CRToolBar80.CRTBAR
+		CType(Me.Picture1, System.ComponentModel.ISupportInitialize).BeginInit()
+		Me.Picture1.SuspendLayout()
+		Me.Frame1.SuspendLayout()
+		CType(Me.CRTBAR1, System.ComponentModel.ISupportInitialize).BeginInit()
+		Me.SuspendLayout()
+		'
+		'Picture1
+		'
+		Me.Picture1.AutoSize = True
+		Me.Picture1.BackColor = System.Drawing.SystemColors.Window
+		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.BorderFixedSingle
+		Me.Picture1.Controls.Add(Me.lblTitulo)
+		Me.Picture1.Controls.Add(Me.Label1)
+		Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
+		Me.Picture1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Picture1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Picture1.Location = New System.Drawing.Point(0, 0)
+		Me.Picture1.Name = "Picture1"
+		Me.Picture1.Size = New System.Drawing.Size(226, 49)
+		Me.Picture1.TabIndex = 4
+		'
+		'lblTitulo
+		'
+		Me.lblTitulo.AutoSize = True
+		Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
+		Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
+		Me.lblTitulo.Name = "lblTitulo"
+		Me.lblTitulo.Size = New System.Drawing.Size(64, 13)
+		Me.lblTitulo.TabIndex = 6
+		Me.lblTitulo.Text = "Impressão"
+		'
+		'Label1
+		'
+		Me.Label1.AutoSize = True
+		Me.Label1.BackColor = System.Drawing.SystemColors.Control
+		Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label1.Location = New System.Drawing.Point(24, 24)
+		Me.Label1.Name = "Label1"
+		Me.Label1.Size = New System.Drawing.Size(167, 13)
+		Me.Label1.TabIndex = 5
+		Me.Label1.Text = "Emissão das Jornadas do Horário."
+		'
+		'Frame1
+		'
+		Me.Frame1.BackColor = System.Drawing.SystemColors.Control
+		Me.Frame1.Controls.Add(Me.optOpc_000)
+		Me.Frame1.Controls.Add(Me.optOpc_001)
+		Me.Frame1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Frame1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Frame1.Location = New System.Drawing.Point(8, 92)
+		Me.Frame1.Name = "Frame1"
+		Me.Frame1.Size = New System.Drawing.Size(209, 77)
+		Me.Frame1.TabIndex = 0
+		Me.Frame1.TabStop = False
+		Me.Frame1.Text = "Opções de Quebra"
+		'
+		'optOpc_000
+		'
+		Me.optOpc_000.BackColor = System.Drawing.SystemColors.Control
+		Me.optOpc_000.Checked = True
+		Me.optOpc_000.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.optOpc_000.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.optOpc_000.Location = New System.Drawing.Point(24, 20)
+		Me.optOpc_000.Name = "optOpc_000"
+		Me.optOpc_000.Size = New System.Drawing.Size(109, 21)
+		Me.optOpc_000.TabIndex = 2
+		Me.optOpc_000.TabStop = True
+		Me.optOpc_000.Text = "&Todos"
+		Me.optOpc_000.UseVisualStyleBackColor = False
+		'
+		'optOpc_001
+		'
+		Me.optOpc_001.BackColor = System.Drawing.SystemColors.Control
+		Me.optOpc_001.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.optOpc_001.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.optOpc_001.Location = New System.Drawing.Point(24, 48)
+		Me.optOpc_001.Name = "optOpc_001"
+		Me.optOpc_001.Size = New System.Drawing.Size(139, 17)
+		Me.optOpc_001.TabIndex = 1
+		Me.optOpc_001.TabStop = True
+		Me.optOpc_001.Text = "&Seleção Corrente"
+		Me.optOpc_001.UseVisualStyleBackColor = False
+		'
+		'CRTBAR1
+		'
+		Me.CRTBAR1.Align = VBLibrary.VBRUN.AlignConstants.AlignTop
+		Me.CRTBAR1.BackColor = System.Drawing.SystemColors.Control
+		Me.CRTBAR1.Dock = System.Windows.Forms.DockStyle.Top
+		Me.CRTBAR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.CRTBAR1.Location = New System.Drawing.Point(0, 49)
+		Me.CRTBAR1.Name = "CRTBAR1"
+		Me.CRTBAR1.Size = New System.Drawing.Size(226, 39)
+		Me.CRTBAR1.TabIndex = 3
+		'
+		'f76HorJornadaImp
+		'
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+		Me.AutoSize = True
+		Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+		Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.FixedSingle
+		Me.ClientSize = New System.Drawing.Size(226, 178)
+		Me.Controls.Add(Me.CRTBAR1)
+		Me.Controls.Add(Me.Picture1)
+		Me.Controls.Add(Me.Frame1)
+		Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+		Me.Location = New System.Drawing.Point(152, 142)
+		Me.MDIChild = True
+		Me.Name = "f76HorJornadaImp"
+		Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+		Me.Text = "Jornadas do Horário"
+		CType(Me.Picture1, System.ComponentModel.ISupportInitialize).EndInit()
+		Me.Picture1.ResumeLayout(False)
+		Me.Picture1.PerformLayout()
+		Me.Frame1.ResumeLayout(False)
+		CType(Me.CRTBAR1, System.ComponentModel.ISupportInitialize).EndInit()
+		Me.ResumeLayout(False)
+		Me.PerformLayout()
+
+	End Sub
+	Public WithEvents Picture1 As VBLibrary.VB6PictureBox
+	Public WithEvents lblTitulo As VBLibrary.VB6Label
+	Public WithEvents Label1 As VBLibrary.VB6Label
+	Public WithEvents Frame1 As VBLibrary.VB6Frame
+	Public WithEvents optOpc_000 As VBLibrary.VB6OptionButton
+	Public WithEvents optOpc_001 As VBLibrary.VB6OptionButton
+	Public WithEvents CRTBAR1 As CRToolBar80.CRTBAR
+#End Region 
+End Class

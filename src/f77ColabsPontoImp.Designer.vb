@@ -1,0 +1,207 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Friend Class f77ColabsPontoImp
+    Inherits VBLibrary.VB6Form
+
+    Public optOpc As VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub InitializeComponents()
+        Me.ObjectIsInitializing = True
+        InitializeComponent()
+        optOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)(New VBLibrary.VB6OptionButton() {optOpc_000, optOpc_001, optOpc_002})
+        Me.ObjectIsInitializing = False
+    End Sub
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(f77ColabsPontoImp))
+        Me.Picture1 = New VBLibrary.VB6PictureBox()
+        Me.lblTitulo = New VBLibrary.VB6Label()
+        Me.Label12 = New VBLibrary.VB6Label()
+        Me.CRTBAR1 = New CRToolBar80.CRTBAR()
+        Me.Frame1 = New VBLibrary.VB6Frame()
+        Me.optOpc_002 = New VBLibrary.VB6OptionButton()
+        Me.chkDetalhado = New VBLibrary.VB6CheckBox()
+        Me.optOpc_001 = New VBLibrary.VB6OptionButton()
+        Me.optOpc_000 = New VBLibrary.VB6OptionButton()
+        CType(Me.Picture1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Picture1.SuspendLayout()
+        CType(Me.CRTBAR1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Frame1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Picture1
+        '
+        Me.Picture1.BackColor = System.Drawing.Color.White
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.Picture1.Controls.Add(Me.lblTitulo)
+        Me.Picture1.Controls.Add(Me.Label12)
+        Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Picture1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Picture1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Picture1.Location = New System.Drawing.Point(0, 0)
+        Me.Picture1.Name = "Picture1"
+        Me.Picture1.Size = New System.Drawing.Size(258, 45)
+        Me.Picture1.TabIndex = 3
+        '
+        'lblTitulo
+        '
+        Me.lblTitulo.AutoSize = True
+        Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
+        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblTitulo.Location = New System.Drawing.Point(12, 4)
+        Me.lblTitulo.Name = "lblTitulo"
+        Me.lblTitulo.Size = New System.Drawing.Size(88, 13)
+        Me.lblTitulo.TabIndex = 4
+        Me.lblTitulo.Text = "Colaboradores"
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = True
+        Me.Label12.BackColor = System.Drawing.SystemColors.Control
+        Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label12.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label12.Location = New System.Drawing.Point(16, 24)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(219, 13)
+        Me.Label12.TabIndex = 5
+        Me.Label12.Text = "Imprime relação de colaboradores existentes."
+        '
+        'CRTBAR1
+        '
+        Me.CRTBAR1.Align = VBLibrary.VBRUN.AlignConstants.vbAlignTop
+        Me.CRTBAR1.BackColor = System.Drawing.SystemColors.Control
+        Me.CRTBAR1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CRTBAR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CRTBAR1.Location = New System.Drawing.Point(0, 45)
+        Me.CRTBAR1.Name = "CRTBAR1"
+        Me.CRTBAR1.Size = New System.Drawing.Size(258, 39)
+        Me.CRTBAR1.TabIndex = 6
+        '
+        'Frame1
+        '
+        Me.Frame1.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame1.Controls.Add(Me.optOpc_002)
+        Me.Frame1.Controls.Add(Me.chkDetalhado)
+        Me.Frame1.Controls.Add(Me.optOpc_001)
+        Me.Frame1.Controls.Add(Me.optOpc_000)
+        Me.Frame1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame1.Location = New System.Drawing.Point(17, 98)
+        Me.Frame1.Name = "Frame1"
+        Me.Frame1.Size = New System.Drawing.Size(225, 129)
+        Me.Frame1.TabIndex = 7
+        Me.Frame1.TabStop = False
+        Me.Frame1.Text = "Opções"
+        '
+        'optOpc_002
+        '
+        Me.optOpc_002.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpc_002.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOpc_002.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpc_002.Location = New System.Drawing.Point(12, 24)
+        Me.optOpc_002.Name = "optOpc_002"
+        Me.optOpc_002.Size = New System.Drawing.Size(181, 17)
+        Me.optOpc_002.TabIndex = 8
+        Me.optOpc_002.TabStop = True
+        Me.optOpc_002.Text = "Colaboradores por horário"
+        Me.optOpc_002.UseVisualStyleBackColor = False
+        '
+        'chkDetalhado
+        '
+        Me.chkDetalhado.BackColor = System.Drawing.SystemColors.Control
+        Me.chkDetalhado.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkDetalhado.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.chkDetalhado.Location = New System.Drawing.Point(32, 96)
+        Me.chkDetalhado.Name = "chkDetalhado"
+        Me.chkDetalhado.Size = New System.Drawing.Size(98, 17)
+        Me.chkDetalhado.TabIndex = 7
+        Me.chkDetalhado.Text = "Detalhado"
+        Me.chkDetalhado.UseVisualStyleBackColor = False
+        '
+        'optOpc_001
+        '
+        Me.optOpc_001.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpc_001.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOpc_001.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpc_001.Location = New System.Drawing.Point(12, 72)
+        Me.optOpc_001.Name = "optOpc_001"
+        Me.optOpc_001.Size = New System.Drawing.Size(141, 17)
+        Me.optOpc_001.TabIndex = 2
+        Me.optOpc_001.TabStop = True
+        Me.optOpc_001.Text = "Seleção Corrente"
+        Me.optOpc_001.UseVisualStyleBackColor = False
+        '
+        'optOpc_000
+        '
+        Me.optOpc_000.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpc_000.Checked = True
+        Me.optOpc_000.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOpc_000.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpc_000.Location = New System.Drawing.Point(12, 48)
+        Me.optOpc_000.Name = "optOpc_000"
+        Me.optOpc_000.Size = New System.Drawing.Size(129, 17)
+        Me.optOpc_000.TabIndex = 1
+        Me.optOpc_000.TabStop = True
+        Me.optOpc_000.Text = "Todos"
+        Me.optOpc_000.UseVisualStyleBackColor = False
+        '
+        'f77ColabsPontoImp
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.AutoSize = True
+        Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
+        Me.ClientSize = New System.Drawing.Size(258, 244)
+        Me.Controls.Add(Me.Frame1)
+        Me.Controls.Add(Me.CRTBAR1)
+        Me.Controls.Add(Me.Picture1)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Location = New System.Drawing.Point(152, 142)
+        Me.MaxButton = False
+        Me.MDIChild = True
+        Me.MinButton = False
+        Me.MinimizeBox = False
+        Me.Name = "f77ColabsPontoImp"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "Relatórios"
+        CType(Me.Picture1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Picture1.ResumeLayout(False)
+        Me.Picture1.PerformLayout()
+        CType(Me.CRTBAR1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Frame1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Public WithEvents Picture1 As VBLibrary.VB6PictureBox
+    Public WithEvents Label12 As VBLibrary.VB6Label
+    Public WithEvents lblTitulo As VBLibrary.VB6Label
+    Public WithEvents CRTBAR1 As CRToolBar80.CRTBAR
+    Public WithEvents Frame1 As VBLibrary.VB6Frame
+    Public WithEvents optOpc_002 As VBLibrary.VB6OptionButton
+    Public WithEvents chkDetalhado As VBLibrary.VB6CheckBox
+    Public WithEvents optOpc_001 As VBLibrary.VB6OptionButton
+    Public WithEvents optOpc_000 As VBLibrary.VB6OptionButton
+End Class

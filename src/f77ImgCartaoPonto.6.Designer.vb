@@ -1,0 +1,57 @@
+Partial Class f77ImgCartaoPonto
+    Inherits VBLibrary.VB6Form
+
+    Public WithEvents cmdProcessa As VBLibrary.VB6CommandButton
+    Public WithEvents cmdJustifMarcacao As VBLibrary.VB6CommandButton
+    Public WithEvents cmdCancelaMarcacao As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSalvaMarcacao As VBLibrary.VB6CommandButton
+    Public WithEvents txcodJustMarcacao As VBLibrary.VB6TextBox
+    Public WithEvents cmdLotacao As VBLibrary.VB6CommandButton
+    Public WithEvents txCodLotacao As VBLibrary.VB6TextBox
+    Public WithEvents chkCompensado As VBLibrary.VB6CheckBox
+    Public WithEvents chkUtil As VBLibrary.VB6CheckBox
+    Public WithEvents lblJustifMarcacao As VBLibrary.VB6Label
+    Public WithEvents Label13 As VBLibrary.VB6Label
+    Public WithEvents lblHorarioRef As VBLibrary.VB6Label
+    Public WithEvents Label12 As VBLibrary.VB6Label
+    Public WithEvents lblLotacao As VBLibrary.VB6Label
+    Public WithEvents Label33 As VBLibrary.VB6Label
+    Public WithEvents SSTab1_TabPage3 As System.Windows.Forms.TabPage
+    Public WithEvents lblDiaConsiderado As VBLibrary.VB6Label
+    Public WithEvents Label26 As VBLibrary.VB6Label
+    Public WithEvents lblCH As VBLibrary.VB6Label
+    Public WithEvents Label25 As VBLibrary.VB6Label
+    Public WithEvents lblCiclo As VBLibrary.VB6Label
+    Public WithEvents lblFase As VBLibrary.VB6Label
+    Public WithEvents lblH4 As VBLibrary.VB6Label
+    Public WithEvents lblH3 As VBLibrary.VB6Label
+    Public WithEvents lblH2 As VBLibrary.VB6Label
+    Public WithEvents lblH1 As VBLibrary.VB6Label
+    Public WithEvents Label24 As VBLibrary.VB6Label
+    Public WithEvents Label23 As VBLibrary.VB6Label
+    Public WithEvents Label22 As VBLibrary.VB6Label
+    Public WithEvents Label21 As VBLibrary.VB6Label
+    Public WithEvents lstAvisos As VBLibrary.VB6ListBox
+    Public WithEvents grGrid As VBLibrary.VB6MSFlexGrid
+    Public WithEvents Label47 As VBLibrary.VB6Label
+    Public WithEvents lblCargo As VBLibrary.VB6Label
+    Public WithEvents Label34 As VBLibrary.VB6Label
+    Public WithEvents Label1 As VBLibrary.VB6Label
+    Public WithEvents Label2 As VBLibrary.VB6Label
+    Public WithEvents ImageList1_Control As System.Windows.Forms.ImageList
+    Public WithEvents SSTab2 As VBLibrary.VB6SSTab
+    Public WithEvents SSTab2_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents cmdSetaS3D As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaS6E As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaE6D As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaE6E As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaS5D As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaS5E As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaE5D As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaE5E As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaS4D As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaS4E As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaE4D As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaE4E As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaS3E As VBLibrary.VB6CommandButton
+End Class

@@ -1,0 +1,54 @@
+Partial Friend Class f77ImgCartaoPonto
+    Inherits VBLibrary.VB6Form
+
+    Public WithEvents cmdSetaE3E As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaE3D As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaS2E As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaS2D As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaE2E As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaE2D As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaS1E As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaS1D As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSetaE1D As VBLibrary.VB6CommandButton
+    Public WithEvents txE1 As VBLibrary.VB6MaskEdBox
+    Public WithEvents txS1 As VBLibrary.VB6MaskEdBox
+    Public WithEvents txE2 As VBLibrary.VB6MaskEdBox
+    Public WithEvents txS2 As VBLibrary.VB6MaskEdBox
+    Public WithEvents txE3 As VBLibrary.VB6MaskEdBox
+    Public WithEvents txS3 As VBLibrary.VB6MaskEdBox
+    Public WithEvents txE4 As VBLibrary.VB6MaskEdBox
+    Public WithEvents txS4 As VBLibrary.VB6MaskEdBox
+    Public WithEvents txE5 As VBLibrary.VB6MaskEdBox
+    Public WithEvents txS5 As VBLibrary.VB6MaskEdBox
+    Public WithEvents txE6 As VBLibrary.VB6MaskEdBox
+    Public WithEvents txS6 As VBLibrary.VB6MaskEdBox
+    Public WithEvents Label40 As VBLibrary.VB6Label
+    Public WithEvents Label39 As VBLibrary.VB6Label
+    Public WithEvents Label38 As VBLibrary.VB6Label
+    Public WithEvents Label37 As VBLibrary.VB6Label
+    Public WithEvents Label36 As VBLibrary.VB6Label
+    Public WithEvents Label35 As VBLibrary.VB6Label
+    Public WithEvents Label14 As VBLibrary.VB6Label
+    Public WithEvents Label15 As VBLibrary.VB6Label
+    Public WithEvents Label17 As VBLibrary.VB6Label
+    Public WithEvents Label18 As VBLibrary.VB6Label
+    Public WithEvents Label19 As VBLibrary.VB6Label
+    Public WithEvents Label20 As VBLibrary.VB6Label
+    Public WithEvents SSTab2_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents Label27 As VBLibrary.VB6Label
+    Public WithEvents Label28 As VBLibrary.VB6Label
+    Public WithEvents Label29 As VBLibrary.VB6Label
+    Public WithEvents Label30 As VBLibrary.VB6Label
+    Public WithEvents Label31 As VBLibrary.VB6Label
+    Public WithEvents Label32 As VBLibrary.VB6Label
+    Public WithEvents Label41 As VBLibrary.VB6Label
+    Public WithEvents Label42 As VBLibrary.VB6Label
+    Public WithEvents Label43 As VBLibrary.VB6Label
+    Public WithEvents Label44 As VBLibrary.VB6Label
+    Public WithEvents Label45 As VBLibrary.VB6Label
+    Public WithEvents Label46 As VBLibrary.VB6Label
+    Public WithEvents txHoraDesconsiderada_012 As VBLibrary.VB6MaskEdBox
+    Public WithEvents txHoraDesconsiderada_011 As VBLibrary.VB6MaskEdBox
+    Public WithEvents txHoraDesconsiderada_010 As VBLibrary.VB6MaskEdBox
+    Public WithEvents txHoraDesconsiderada_009 As VBLibrary.VB6MaskEdBox
+End Class
