@@ -1,0 +1,54 @@
+Option Strict Off
+Option Explicit On
+
+'=========================================================
+'== Leitura da Tabela CARGO (cargos), um registro por vez:
+'== MontaSet abre o conjunto e lê o primeiro, LeProximo lê
+'== o seguinte; Retorno 0 quer dizer registro lido, 1 fim
+'== do conjunto. Habilitado 0 traz também os desabilitados,
+'== outro valor só os habilitados. OrdemSet 2 ordena pela
+'== denominação, os demais pelo código. Sem TotalSet, só o
+'== cargo CodCargo.
+'=========================================================
+Friend Class o76CadCargos
+
+    Public BD As ADODB.Connection
+    Public TipoBanco As Short = -1
+    Public CodEmpresa As String = ""
+    Public TotalSet As Boolean
+    Public OrdemSet As Short
+    Public Habilitado As Short
+    Public Retorno As Short = 1
+    Public CodCargo As String = ""
+    Public Denominacao As String = ""
+
+    Private mRs As ADODB.Recordset
+
+    Public Sub MontaSet()
+        Dim sSQL As String = "SELECT carCodCargo, carDenominacao FROM CARGO WHERE carCodEmpresa = ?"
+        If Habilitado <> 0 Then sSQL = sSQL & " AND (carHabilitado = 0 OR carHabilitado IS NULL)"
+        If TotalSet Then
+            mRs = fAbre(BD, sSQL & If(OrdemSet = 2, " ORDER BY carDenominacao", " ORDER BY carCodCargo"), CodEmpresa)
+        Else
+            mRs = fAbre(BD, sSQL & " AND carCodCargo = ?", CodEmpresa, CodCargo)
+        End If
+        sLeRegistro()
+    End Sub
+
+    Public Sub LeProximo()
+        mRs.MoveNext()
+        sLeRegistro()
+    End Sub
+
+    Private Sub sLeRegistro()
+        If mRs.EOF Then
+            Retorno = 1
+            mRs.Close()
+            Exit Sub
+        End If
+        Retorno = 0
+        CodCargo = "" & mRs.Fields("carCodCargo").Value
+        Denominacao = "" & mRs.Fields("carDenominacao").Value
+    End Sub
+
+End Class

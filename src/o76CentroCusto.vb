@@ -1,0 +1,48 @@
+Option Strict Off
+Option Explicit On
+
+'=========================================================
+'== Leitura da Tabela CENTRO_CUSTO, um registro por vez:
+'== MontaSet abre o conjunto e lê o primeiro, LeProximo lê
+'== o seguinte; Retorno 0 quer dizer registro lido, 1 fim
+'== do conjunto. Sem TotalSet, só o centro CodCentroCusto.
+'=========================================================
+Friend Class o76CentroCusto
+
+    Public BD As ADODB.Connection
+    Public TipoBanco As Short = -1
+    Public CodEmpresa As String = ""
+    Public TotalSet As Boolean
+    Public Retorno As Short = 1
+    Public CodCentroCusto As String = ""
+    Public Denominacao As String = ""
+
+    Private mRs As ADODB.Recordset
+
+    Public Sub MontaSet()
+        Const ctSQL As String = "SELECT ccuCodCentroCusto, ccuDenominacao FROM CENTRO_CUSTO WHERE ccuCodEmpresa = ?"
+        If TotalSet Then
+            mRs = fAbre(BD, ctSQL & " ORDER BY ccuCodCentroCusto", CodEmpresa)
+        Else
+            mRs = fAbre(BD, ctSQL & " AND ccuCodCentroCusto = ?", CodEmpresa, CodCentroCusto)
+        End If
+        sLeRegistro()
+    End Sub
+
+    Public Sub LeProximo()
+        mRs.MoveNext()
+        sLeRegistro()
+    End Sub
+
+    Private Sub sLeRegistro()
+        If mRs.EOF Then
+            Retorno = 1
+            mRs.Close()
+            Exit Sub
+        End If
+        Retorno = 0
+        CodCentroCusto = "" & mRs.Fields("ccuCodCentroCusto").Value
+        Denominacao = "" & mRs.Fields("ccuDenominacao").Value
+    End Sub
+
+End Class
