@@ -196,7 +196,7 @@ Namespace ADODB
     ' A Field stays bound to its recordset: its Value is the one of the recordset's current row. In an expression
     ' it stands for its Value, as ADO's default member does.
     Public Class Field
-        Implements IConvertible
+        Implements IConvertible, IFormattable
         Private ReadOnly mRs As Recordset
         Private ReadOnly mIdx As Integer
 
@@ -421,6 +421,11 @@ Namespace ADODB
         End Function
         Public Function ToString1(p As IFormatProvider) As String Implements IConvertible.ToString
             Return C().ToString(p)
+        End Function
+        Public Function ToString2(sFormato As String, p As IFormatProvider) As String Implements IFormattable.ToString
+            Dim o As Object = Value
+            If TypeOf o Is IFormattable Then Return DirectCast(o, IFormattable).ToString(sFormato, p)
+            Return Convert.ToString(o, p)
         End Function
         Public Function ToType(t As Type, p As IFormatProvider) As Object Implements IConvertible.ToType
             Return C().ToType(t, p)
