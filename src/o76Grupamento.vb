@@ -7,7 +7,8 @@ Option Explicit On
 '== conjunto do grupo CodGrupo e lê o primeiro subgrupo,
 '== LeProximo lê o seguinte, por ordem de subgrupo; Retorno
 '== 0 quer dizer registro lido, 1 fim do conjunto. Sem
-'== TotalSet, só o subgrupo CodSubGrupo.
+'== TotalSet, só o subgrupo CodSubGrupo. Subgrupos sem
+'== empresa valem para todas.
 '=========================================================
 Friend Class o76Grupamento
 
@@ -22,7 +23,7 @@ Friend Class o76Grupamento
     Private mRs As ADODB.Recordset
 
     Public Sub MontaSet()
-        Const ctSQL As String = "SELECT gsgCodSubGrupo, gsgDenomGrupamento FROM GRUPAMENTO WHERE gsgCodEmpresa = ? AND gsgCodGrupo = ?"
+        Const ctSQL As String = "SELECT gsgCodSubGrupo, gsgDenomGrupamento FROM GRUPAMENTO WHERE (gsgCodEmpresa = ? OR gsgCodEmpresa IS NULL) AND gsgCodGrupo = ?"
         If TotalSet Then
             mRs = fAbre(BD, ctSQL & " ORDER BY gsgCodSubGrupo", CodEmpresa, CodGrupo)
         Else

@@ -109,9 +109,10 @@ Friend Class o77CadPessoa
         If BuscaMatricula Is Nothing Then BuscaMatricula = New o77PessoaPto
     End Function
 
-    ' Busca pelo PIS; Nothing quando nenhuma pessoa o tem.
+    ' Busca pelo PIS, comparado como número (zeros à esquerda não contam); Nothing quando nenhuma
+    ' pessoa o tem.
     Public Function BuscaPIS(ByVal pPIS As String) As o77PessoaPto
-        Return fLePessoa("BuscaPIS", "TRIM(PF.pfiPISNumeroDigito) = ?", Trim(pPIS))
+        Return fLePessoa("BuscaPIS", "PF.pfiPISNumeroDigito <> '' AND CAST(PF.pfiPISNumeroDigito AS DECIMAL(20,0)) = CAST(? AS DECIMAL(20,0))", Trim(pPIS))
     End Function
 
     ' Registro do Ponto da pessoa; Nothing quando ela ainda não está no Ponto.
