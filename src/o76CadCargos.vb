@@ -28,9 +28,9 @@ Friend Class o76CadCargos
         Dim sSQL As String = "SELECT carCodCargo, carDenominacao FROM CARGO WHERE carCodEmpresa = ?"
         If Habilitado <> 0 Then sSQL = sSQL & " AND (carHabilitado = 0 OR carHabilitado IS NULL)"
         If TotalSet Then
-            mRs = fAbre(BD, sSQL & If(OrdemSet = 2, " ORDER BY carDenominacao", " ORDER BY carCodCargo"), CodEmpresa)
+            mRs = fBDAbre(BD, sSQL & If(OrdemSet = 2, " ORDER BY carDenominacao", " ORDER BY carCodCargo"), CodEmpresa)
         Else
-            mRs = fAbre(BD, sSQL & " AND carCodCargo = ?", CodEmpresa, CodCargo)
+            mRs = fBDAbre(BD, sSQL & " AND carCodCargo = ?", CodEmpresa, CodCargo)
         End If
         sLeRegistro()
     End Sub

@@ -22,9 +22,9 @@ Friend Class o76CentroCusto
     Public Sub MontaSet()
         Const ctSQL As String = "SELECT ccuCodCentroCusto, ccuDenominacao FROM CENTRO_CUSTO WHERE ccuCodEmpresa = ?"
         If TotalSet Then
-            mRs = fAbre(BD, ctSQL & " ORDER BY ccuCodCentroCusto", CodEmpresa)
+            mRs = fBDAbre(BD, ctSQL & " ORDER BY ccuCodCentroCusto", CodEmpresa)
         Else
-            mRs = fAbre(BD, ctSQL & " AND ccuCodCentroCusto = ?", CodEmpresa, CodCentroCusto)
+            mRs = fBDAbre(BD, ctSQL & " AND ccuCodCentroCusto = ?", CodEmpresa, CodCentroCusto)
         End If
         sLeRegistro()
     End Sub

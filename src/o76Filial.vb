@@ -27,9 +27,9 @@ Friend Class o76Filial
         Dim sSQL As String = "SELECT filNroFilial, filNomeFilial, filCGCCompleto, filCEINumero FROM FILIAL WHERE filCodEmpresa = ?"
         If Habilitado <> 0 Then sSQL = sSQL & " AND (filHabilitado = 0 OR filHabilitado IS NULL)"
         If TotalSet Then
-            mRs = fAbre(BDConexao, sSQL & " ORDER BY filNroFilial", CodEmpresa)
+            mRs = fBDAbre(BDConexao, sSQL & " ORDER BY filNroFilial", CodEmpresa)
         Else
-            mRs = fAbre(BDConexao, sSQL & " AND filNroFilial = ?", CodEmpresa, NroFilial)
+            mRs = fBDAbre(BDConexao, sSQL & " AND filNroFilial = ?", CodEmpresa, NroFilial)
         End If
         sLeRegistro()
     End Sub

@@ -25,9 +25,9 @@ Friend Class o76Grupamento
     Public Sub MontaSet()
         Const ctSQL As String = "SELECT gsgCodSubGrupo, gsgDenomGrupamento FROM GRUPAMENTO WHERE (gsgCodEmpresa = ? OR gsgCodEmpresa IS NULL) AND gsgCodGrupo = ?"
         If TotalSet Then
-            mRs = fAbre(BD, ctSQL & " ORDER BY gsgCodSubGrupo", CodEmpresa, CodGrupo)
+            mRs = fBDAbre(BD, ctSQL & " ORDER BY gsgCodSubGrupo", CodEmpresa, CodGrupo)
         Else
-            mRs = fAbre(BD, ctSQL & " AND gsgCodSubGrupo = ?", CodEmpresa, CodGrupo, CodSubGrupo)
+            mRs = fBDAbre(BD, ctSQL & " AND gsgCodSubGrupo = ?", CodEmpresa, CodGrupo, CodSubGrupo)
         End If
         sLeRegistro()
     End Sub

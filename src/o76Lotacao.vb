@@ -26,9 +26,9 @@ Friend Class o76Lotacao
         Dim sSQL As String = "SELECT lotCodLotacao, lotDenominacao FROM LOTACAO WHERE lotCodEmpresa = ? AND (lotTipoLotacao = ? OR lotTipoLotacao IS NULL)"
         If LotAtiva = 1 Then sSQL = sSQL & " AND (lotHabilitado = 0 OR lotHabilitado IS NULL)"
         If TotalSet Then
-            mRs = fAbre(BD, sSQL & " ORDER BY lotCodLotacao", CodEmpresa, pSet)
+            mRs = fBDAbre(BD, sSQL & " ORDER BY lotCodLotacao", CodEmpresa, pSet)
         Else
-            mRs = fAbre(BD, sSQL & " AND lotCodLotacao = ?", CodEmpresa, pSet, CodLotacao)
+            mRs = fBDAbre(BD, sSQL & " AND lotCodLotacao = ?", CodEmpresa, pSet, CodLotacao)
         End If
         sLeRegistro()
     End Sub

@@ -17,7 +17,7 @@ Friend Class o77CadCadastroEmail
     Public Function CarregaHabilitado(ByVal pTipoEmail As Integer) As o77CadastroEmail
         Dim oRs As ADODB.Recordset
         CarregaHabilitado = Nothing
-        oRs = fAbre(mCnx, "SELECT cemCodEmailCorp FROM EML_CADASTRO_EMAIL WHERE cemTipoEmail = ? AND (cemHabilitado = 0 OR cemHabilitado IS NULL)", pTipoEmail)
+        oRs = fBDAbre(mCnx, "SELECT cemCodEmailCorp FROM EML_CADASTRO_EMAIL WHERE cemTipoEmail = ? AND (cemHabilitado = 0 OR cemHabilitado IS NULL)", pTipoEmail)
         If Not oRs.EOF Then
             CarregaHabilitado = New o77CadastroEmail
             CarregaHabilitado.CodEmailCorp = CInt(0 & oRs.Fields("cemCodEmailCorp").Value)

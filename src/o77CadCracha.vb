@@ -56,7 +56,7 @@ Friend Class o77CadCracha
         Dim oRs As ADODB.Recordset
         Dim oCracha As o77Cracha
         mCrachas = New Collection
-        oRs = fAbre(mCnx, pSQL, pValores)
+        oRs = fBDAbre(mCnx, pSQL, pValores)
         Do While Not oRs.EOF
             oCracha = New o77Cracha
             With oCracha
@@ -91,7 +91,7 @@ Friend Class o77CadCracha
 
     Public Function BuscaChave(ByVal pCodigo As String) As Boolean
         sChecaConexao("BuscaChave")
-        Return fValor(mCnx, "SELECT Codigo FROM CPA_CRACHA WHERE Codigo = ?", Trim(pCodigo)) IsNot Nothing
+        Return fBDValor(mCnx, "SELECT Codigo FROM CPA_CRACHA WHERE Codigo = ?", Trim(pCodigo)) IsNot Nothing
     End Function
 
     ' Verdadeiro quando um crachá do intervalo está em uso. O intervalo 0 a 0 é o cadastro todo.
@@ -99,9 +99,9 @@ Friend Class o77CadCracha
         Const ctEmUso As String = "SELECT C.Codigo FROM CPA_CRACHA C WHERE (C.EmUso = 1 OR EXISTS (SELECT 1 FROM CPA_PESSOA P WHERE P.Cracha = C.Codigo))"
         sChecaConexao("CrachaEmUso")
         If Val(pInicial) = 0 And Val(pFinal) = 0 Then
-            Return fValor(mCnx, ctEmUso & " LIMIT 1") IsNot Nothing
+            Return fBDValor(mCnx, ctEmUso & " LIMIT 1") IsNot Nothing
         End If
-        Return fValor(mCnx, ctEmUso & " AND CAST(C.Codigo AS DECIMAL(20,0)) BETWEEN ? AND ? LIMIT 1", CDbl(Val(pInicial)), CDbl(Val(pFinal))) IsNot Nothing
+        Return fBDValor(mCnx, ctEmUso & " AND CAST(C.Codigo AS DECIMAL(20,0)) BETWEEN ? AND ? LIMIT 1", CDbl(Val(pInicial)), CDbl(Val(pFinal))) IsNot Nothing
     End Function
 
     ' Matrículas globais: nenhum número de matrícula da empresa pertence a mais de uma pessoa,
@@ -109,7 +109,7 @@ Friend Class o77CadCracha
     Public ReadOnly Property MatriculaGlobal() As Boolean
         Get
             sChecaConexao("MatriculaGlobal")
-            Return fValor(mCnx, "SELECT mteNroMatrExterno FROM MATRICULA_EXTERNA WHERE mteCodEmpresa = ? GROUP BY mteNroMatrExterno HAVING COUNT(DISTINCT mteCodPessoa) > 1 LIMIT 1", _
+            Return fBDValor(mCnx, "SELECT mteNroMatrExterno FROM MATRICULA_EXTERNA WHERE mteCodEmpresa = ? GROUP BY mteNroMatrExterno HAVING COUNT(DISTINCT mteCodPessoa) > 1 LIMIT 1", _
                           CR77LibLogin.HSIS.CodEmpresa) Is Nothing
         End Get
     End Property
@@ -117,7 +117,7 @@ Friend Class o77CadCracha
     Public Sub Inclui(ByVal pCracha As o77Cracha)
         sChecaConexao("Inclui")
         With pCracha
-            sExecuta(mCnx, "INSERT INTO CPA_CRACHA (Codigo, Digito, Habilitado, Via, EmUso) VALUES (?, ?, ?, ?, ?)", Trim(.Codigo), .Digito, .Habilitado, .Via, .EmUso)
+            sBDExecuta(mCnx, "INSERT INTO CPA_CRACHA (Codigo, Digito, Habilitado, Via, EmUso) VALUES (?, ?, ?, ?, ?)", Trim(.Codigo), .Digito, .Habilitado, .Via, .EmUso)
         End With
     End Sub
 
@@ -125,22 +125,22 @@ Friend Class o77CadCracha
     Public Sub Edita(ByVal pCracha As o77Cracha)
         sChecaConexao("Edita")
         With pCracha
-            sExecuta(mCnx, "UPDATE CPA_CRACHA SET Digito = ?, Habilitado = ?, Via = ?, EmUso = ? WHERE Codigo = ?", .Digito, .Habilitado, .Via, .EmUso, Trim(.Codigo))
+            sBDExecuta(mCnx, "UPDATE CPA_CRACHA SET Digito = ?, Habilitado = ?, Via = ?, EmUso = ? WHERE Codigo = ?", .Digito, .Habilitado, .Via, .EmUso, Trim(.Codigo))
         End With
     End Sub
 
     Public Sub Exclui(ByVal pCracha As o77Cracha)
         sChecaConexao("Exclui")
-        sExecuta(mCnx, "DELETE FROM CPA_CRACHA WHERE Codigo = ?", Trim(pCracha.Codigo))
+        sBDExecuta(mCnx, "DELETE FROM CPA_CRACHA WHERE Codigo = ?", Trim(pCracha.Codigo))
     End Sub
 
     ' Apaga os crachás do intervalo (0 a 0: o cadastro todo).
     Public Sub LimpaCadastro(ByVal pInicial As Integer, ByVal pFinal As Integer)
         sChecaConexao("LimpaCadastro")
         If pInicial = 0 And pFinal = 0 Then
-            sExecuta(mCnx, "DELETE FROM CPA_CRACHA")
+            sBDExecuta(mCnx, "DELETE FROM CPA_CRACHA")
         Else
-            sExecuta(mCnx, "DELETE FROM CPA_CRACHA WHERE CAST(Codigo AS DECIMAL(20,0)) BETWEEN ? AND ?", pInicial, pFinal)
+            sBDExecuta(mCnx, "DELETE FROM CPA_CRACHA WHERE CAST(Codigo AS DECIMAL(20,0)) BETWEEN ? AND ?", pInicial, pFinal)
         End If
     End Sub
 

@@ -53,7 +53,7 @@ Friend Class o77CadDispMsg
         Dim oMsg As o77DispMsg
         sChecaConexao("Carrega")
         mMensagens = New Collection
-        oRs = fAbre(mCnx, "SELECT * FROM CPA_DISPOSITIVO_MSG WHERE CodDispositivo = ? AND (? = 0 OR (CodGrupoMensagem = ? AND TipoMensagem = ?))" & _
+        oRs = fBDAbre(mCnx, "SELECT * FROM CPA_DISPOSITIVO_MSG WHERE CodDispositivo = ? AND (? = 0 OR (CodGrupoMensagem = ? AND TipoMensagem = ?))" & _
                     " ORDER BY CodGrupoMensagem, TipoMensagem", pCodDispositivo, pCodGrupo, pCodGrupo, pTipoMensagem)
         Do While Not oRs.EOF
             oMsg = New o77DispMsg
@@ -77,7 +77,7 @@ Friend Class o77CadDispMsg
     Public Sub Inclui(ByVal pMsg As o77DispMsg)
         sChecaConexao("Inclui")
         With pMsg
-            sExecuta(mCnx, "INSERT INTO CPA_DISPOSITIVO_MSG (MsgLinha1, MsgLinha2, NroCaracteresUsados, Estilo, TempoExibicao, CodDispositivo, CodGrupoMensagem, TipoMensagem)" & _
+            sBDExecuta(mCnx, "INSERT INTO CPA_DISPOSITIVO_MSG (MsgLinha1, MsgLinha2, NroCaracteresUsados, Estilo, TempoExibicao, CodDispositivo, CodGrupoMensagem, TipoMensagem)" & _
                      " VALUES (?, ?, ?, ?, ?, ?, ?, ?)", .MsgLinha1, .MsgLinha2, .NroCaracteresUsados, .Estilo, .TempoExibicao, .CodDispositivo, .CodGrupoMensagem, .TipoMensagem)
         End With
     End Sub
@@ -85,7 +85,7 @@ Friend Class o77CadDispMsg
     Public Sub Edita(ByVal pMsg As o77DispMsg)
         sChecaConexao("Edita")
         With pMsg
-            sExecuta(mCnx, "UPDATE CPA_DISPOSITIVO_MSG SET MsgLinha1 = ?, MsgLinha2 = ?, NroCaracteresUsados = ?, Estilo = ?, TempoExibicao = ?" & _
+            sBDExecuta(mCnx, "UPDATE CPA_DISPOSITIVO_MSG SET MsgLinha1 = ?, MsgLinha2 = ?, NroCaracteresUsados = ?, Estilo = ?, TempoExibicao = ?" & _
                      " WHERE CodDispositivo = ? AND CodGrupoMensagem = ? AND TipoMensagem = ?", .MsgLinha1, .MsgLinha2, .NroCaracteresUsados, .Estilo, .TempoExibicao, .CodDispositivo, .CodGrupoMensagem, .TipoMensagem)
         End With
     End Sub

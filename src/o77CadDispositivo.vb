@@ -56,7 +56,7 @@ Friend Class o77CadDispositivo
         sChecaConexao("Carrega")
         If pSoHabilitados Then sSQL = sSQL & " AND (Situacao = 0 OR Situacao IS NULL)"
         mDispositivos = New Collection
-        oRs = fAbre(mCnx, sSQL & " ORDER BY Codigo", pCodigo, pCodigo)
+        oRs = fBDAbre(mCnx, sSQL & " ORDER BY Codigo", pCodigo, pCodigo)
         Do While Not oRs.EOF
             oDisp = New o77Dispositivo
             With oDisp
@@ -86,13 +86,13 @@ Friend Class o77CadDispositivo
     ' Inclui, Edita, Exclui e Proximo servem à gravação da tela f77CadDispositivo.
     Public Function Proximo() As Short
         sChecaConexao("Proximo")
-        Return CShort(0 & fValor(mCnx, "SELECT MAX(Codigo) FROM CPA_DISPOSITIVO")) + 1
+        Return CShort(0 & fBDValor(mCnx, "SELECT MAX(Codigo) FROM CPA_DISPOSITIVO")) + 1
     End Function
 
     Public Sub Inclui(ByVal pDisp As o77Dispositivo)
         sChecaConexao("Inclui")
         With pDisp
-            sExecuta(mCnx, "INSERT INTO CPA_DISPOSITIVO (Denominacao, TipoComunicacao, ModoComunicacao, Catraca, COMNroDispositivo, COMPorta, COMVelocidade, Situacao," & _
+            sBDExecuta(mCnx, "INSERT INTO CPA_DISPOSITIVO (Denominacao, TipoComunicacao, ModoComunicacao, Catraca, COMNroDispositivo, COMPorta, COMVelocidade, Situacao," & _
                      " CodLocal, EndIP, PortaTCP, NroFabricacaoREP, CodLotacao, CodFabricante, Codigo) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", _
                      .Denominacao, .TipoComunicacao, .ModoComunicacao, .Catraca, .COMNroDispositivo, .COMPorta, .COMVelocidade, .Situacao, _
                      .CodLocal, .EndIP, .PortaTCP, .NroFabREP, .CodLotacao, .CodFabricante, .Codigo)
@@ -102,7 +102,7 @@ Friend Class o77CadDispositivo
     Public Sub Edita(ByVal pDisp As o77Dispositivo)
         sChecaConexao("Edita")
         With pDisp
-            sExecuta(mCnx, "UPDATE CPA_DISPOSITIVO SET Denominacao = ?, TipoComunicacao = ?, ModoComunicacao = ?, Catraca = ?, COMNroDispositivo = ?, COMPorta = ?, COMVelocidade = ?, Situacao = ?," & _
+            sBDExecuta(mCnx, "UPDATE CPA_DISPOSITIVO SET Denominacao = ?, TipoComunicacao = ?, ModoComunicacao = ?, Catraca = ?, COMNroDispositivo = ?, COMPorta = ?, COMVelocidade = ?, Situacao = ?," & _
                      " CodLocal = ?, EndIP = ?, PortaTCP = ?, NroFabricacaoREP = ?, CodLotacao = ?, CodFabricante = ? WHERE Codigo = ?", _
                      .Denominacao, .TipoComunicacao, .ModoComunicacao, .Catraca, .COMNroDispositivo, .COMPorta, .COMVelocidade, .Situacao, _
                      .CodLocal, .EndIP, .PortaTCP, .NroFabREP, .CodLotacao, .CodFabricante, .Codigo)
@@ -112,8 +112,8 @@ Friend Class o77CadDispositivo
     ' As mensagens do dispositivo (CPA_DISPOSITIVO_MSG) saem com ele.
     Public Sub Exclui(ByVal pDisp As o77Dispositivo)
         sChecaConexao("Exclui")
-        sExecuta(mCnx, "DELETE FROM CPA_DISPOSITIVO_MSG WHERE CodDispositivo = ?", pDisp.Codigo)
-        sExecuta(mCnx, "DELETE FROM CPA_DISPOSITIVO WHERE Codigo = ?", pDisp.Codigo)
+        sBDExecuta(mCnx, "DELETE FROM CPA_DISPOSITIVO_MSG WHERE CodDispositivo = ?", pDisp.Codigo)
+        sBDExecuta(mCnx, "DELETE FROM CPA_DISPOSITIVO WHERE Codigo = ?", pDisp.Codigo)
     End Sub
 
 End Class

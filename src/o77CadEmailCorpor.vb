@@ -30,7 +30,7 @@ Friend Class o77CadEmailCorpor
     Public Sub Carrega(ByVal pCodigo As Integer)
         Dim oRs As ADODB.Recordset
         mEmails = New Collection
-        oRs = fAbre(mCnx, "SELECT ecoEmail FROM EML_EMAIL_CORPOR WHERE ecoCodigo = ?", pCodigo)
+        oRs = fBDAbre(mCnx, "SELECT ecoEmail FROM EML_EMAIL_CORPOR WHERE ecoCodigo = ?", pCodigo)
         Do While Not oRs.EOF
             mEmails.Add("" & oRs.Fields("ecoEmail").Value)
             oRs.MoveNext()

@@ -52,7 +52,7 @@ Friend Class o77CadFabricante
         Dim oFab As o77Fabricante
         sChecaConexao("Carrega")
         mFabricantes = New Collection
-        oRs = fAbre(mCnx, "SELECT * FROM CPA_FABRICANTE WHERE (? = 0 OR Codigo = ?) ORDER BY Codigo", pCodigo, pCodigo)
+        oRs = fBDAbre(mCnx, "SELECT * FROM CPA_FABRICANTE WHERE (? = 0 OR Codigo = ?) ORDER BY Codigo", pCodigo, pCodigo)
         Do While Not oRs.EOF
             oFab = New o77Fabricante
             With oFab
@@ -70,27 +70,27 @@ Friend Class o77CadFabricante
 
     Public Function Proximo() As Short
         sChecaConexao("Proximo")
-        Return CShort(0 & fValor(mCnx, "SELECT MAX(Codigo) FROM CPA_FABRICANTE")) + 1
+        Return CShort(0 & fBDValor(mCnx, "SELECT MAX(Codigo) FROM CPA_FABRICANTE")) + 1
     End Function
 
     Public Sub Inclui(ByVal pFab As o77Fabricante)
         sChecaConexao("Inclui")
         With pFab
-            sExecuta(mCnx, "INSERT INTO CPA_FABRICANTE (RazaoSocial, CNPJ, CodigoMTE, Codigo) VALUES (?, ?, ?, ?)", .RazaoSocial, .CNPJ, .CodigoMTE, .Codigo)
+            sBDExecuta(mCnx, "INSERT INTO CPA_FABRICANTE (RazaoSocial, CNPJ, CodigoMTE, Codigo) VALUES (?, ?, ?, ?)", .RazaoSocial, .CNPJ, .CodigoMTE, .Codigo)
         End With
     End Sub
 
     Public Sub Edita(ByVal pFab As o77Fabricante)
         sChecaConexao("Edita")
         With pFab
-            sExecuta(mCnx, "UPDATE CPA_FABRICANTE SET RazaoSocial = ?, CNPJ = ?, CodigoMTE = ? WHERE Codigo = ?", .RazaoSocial, .CNPJ, .CodigoMTE, .Codigo)
+            sBDExecuta(mCnx, "UPDATE CPA_FABRICANTE SET RazaoSocial = ?, CNPJ = ?, CodigoMTE = ? WHERE Codigo = ?", .RazaoSocial, .CNPJ, .CodigoMTE, .Codigo)
         End With
     End Sub
 
     ' A tela só exclui o fabricante que nenhum dispositivo usa.
     Public Sub Exclui(ByVal pFab As o77Fabricante)
         sChecaConexao("Exclui")
-        sExecuta(mCnx, "DELETE FROM CPA_FABRICANTE WHERE Codigo = ?", pFab.Codigo)
+        sBDExecuta(mCnx, "DELETE FROM CPA_FABRICANTE WHERE Codigo = ?", pFab.Codigo)
     End Sub
 
 End Class

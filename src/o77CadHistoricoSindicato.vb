@@ -50,12 +50,12 @@ Friend Class o77CadHistoricoSindicato
         Dim oRs As ADODB.Recordset
         Dim oHist As o77HistoricoSindicato
         fMontaColecao = New Collection
-        oRs = fAbre(mCnx, "SELECT * FROM RGL_HISTORICO_SINDICATO WHERE " & pSQL & " ORDER BY DataAlteracao", pValores)
+        oRs = fBDAbre(mCnx, "SELECT * FROM RGL_HISTORICO_SINDICATO WHERE " & pSQL & " ORDER BY DataAlteracao", pValores)
         Do While Not oRs.EOF
             oHist = New o77HistoricoSindicato
             With oHist
                 .CodPessoa = CInt(oRs.Fields("CodPessoa").Value)
-                .DataAlteracao = fTextoData(oRs.Fields("DataAlteracao").Value)
+                .DataAlteracao = fBDTextoData(oRs.Fields("DataAlteracao").Value)
                 .CodSindicato = "" & oRs.Fields("CodSindicato").Value
                 .Observacao = "" & oRs.Fields("Observacao").Value
             End With
@@ -72,34 +72,34 @@ Friend Class o77CadHistoricoSindicato
         If Trim(pDataAlteracao) = "" Or Trim(pCodSindicato) = "" Then
             mHistoricos = fMontaColecao("CodPessoa = ?", pCodPessoa)
         Else
-            mHistoricos = fMontaColecao("CodPessoa = ? AND DataAlteracao = ? AND CodSindicato = ?", pCodPessoa, fData(pDataAlteracao), pCodSindicato)
+            mHistoricos = fMontaColecao("CodPessoa = ? AND DataAlteracao = ? AND CodSindicato = ?", pCodPessoa, fBDData(pDataAlteracao), pCodSindicato)
         End If
     End Sub
 
     ' Entradas que já valem até a data de término, da mais antiga à mais nova.
     Public Function BuscaIntervalo(ByVal pCodPessoa As Integer, ByVal pDataTermino As Object) As Collection
         sChecaConexao("BuscaIntervalo")
-        Return fMontaColecao("CodPessoa = ? AND DataAlteracao <= ?", pCodPessoa, fData(pDataTermino))
+        Return fMontaColecao("CodPessoa = ? AND DataAlteracao <= ?", pCodPessoa, fBDData(pDataTermino))
     End Function
 
     Public Sub Inclui(ByVal pHist As o77HistoricoSindicato)
         sChecaConexao("Inclui")
         With pHist
-            sExecuta(mCnx, "INSERT INTO RGL_HISTORICO_SINDICATO (CodSindicato, Observacao, CodPessoa, DataAlteracao) VALUES (?, ?, ?, ?)", .CodSindicato, .Observacao, .CodPessoa, fData(.DataAlteracao))
+            sBDExecuta(mCnx, "INSERT INTO RGL_HISTORICO_SINDICATO (CodSindicato, Observacao, CodPessoa, DataAlteracao) VALUES (?, ?, ?, ?)", .CodSindicato, .Observacao, .CodPessoa, fBDData(.DataAlteracao))
         End With
     End Sub
 
     Public Sub Edita(ByVal pHist As o77HistoricoSindicato)
         sChecaConexao("Edita")
         With pHist
-            sExecuta(mCnx, "UPDATE RGL_HISTORICO_SINDICATO SET CodSindicato = ?, Observacao = ? WHERE CodPessoa = ? AND DataAlteracao = ?", .CodSindicato, .Observacao, .CodPessoa, fData(.DataAlteracao))
+            sBDExecuta(mCnx, "UPDATE RGL_HISTORICO_SINDICATO SET CodSindicato = ?, Observacao = ? WHERE CodPessoa = ? AND DataAlteracao = ?", .CodSindicato, .Observacao, .CodPessoa, fBDData(.DataAlteracao))
         End With
     End Sub
 
     Public Sub Exclui(ByVal pHist As o77HistoricoSindicato)
         sChecaConexao("Exclui")
         With pHist
-            sExecuta(mCnx, "DELETE FROM RGL_HISTORICO_SINDICATO WHERE CodPessoa = ? AND DataAlteracao = ? AND CodSindicato = ?", .CodPessoa, fData(.DataAlteracao), .CodSindicato)
+            sBDExecuta(mCnx, "DELETE FROM RGL_HISTORICO_SINDICATO WHERE CodPessoa = ? AND DataAlteracao = ? AND CodSindicato = ?", .CodPessoa, fBDData(.DataAlteracao), .CodSindicato)
         End With
     End Sub
 

@@ -53,7 +53,7 @@ Friend Class o77CadLocalAcesso
         Dim oLocal As o77LocalAcesso
         sChecaConexao("Carrega")
         mLocais = New Collection
-        oRs = fAbre(mCnx, "SELECT * FROM CPA_LOCAL WHERE CodEmpresa = ? AND (? = 0 OR Codigo = ?) ORDER BY Codigo", pCodEmpresa, pCodigo, pCodigo)
+        oRs = fBDAbre(mCnx, "SELECT * FROM CPA_LOCAL WHERE CodEmpresa = ? AND (? = 0 OR Codigo = ?) ORDER BY Codigo", pCodEmpresa, pCodigo, pCodigo)
         Do While Not oRs.EOF
             oLocal = New o77LocalAcesso
             With oLocal
@@ -72,27 +72,27 @@ Friend Class o77CadLocalAcesso
 
     Public Function Proximo(ByVal pCodEmpresa As String) As Short
         sChecaConexao("Proximo")
-        Return CShort(0 & fValor(mCnx, "SELECT MAX(Codigo) FROM CPA_LOCAL WHERE CodEmpresa = ?", pCodEmpresa)) + 1
+        Return CShort(0 & fBDValor(mCnx, "SELECT MAX(Codigo) FROM CPA_LOCAL WHERE CodEmpresa = ?", pCodEmpresa)) + 1
     End Function
 
     Public Sub Inclui(ByVal pLocal As o77LocalAcesso)
         sChecaConexao("Inclui")
         With pLocal
-            sExecuta(mCnx, "INSERT INTO CPA_LOCAL (Denominacao, TipoUso, TipoAcesso, CodEmpresa, Codigo) VALUES (?, ?, ?, ?, ?)", .Denominacao, .TipoUso, .TipoAcesso, .CodEmpresa, .Codigo)
+            sBDExecuta(mCnx, "INSERT INTO CPA_LOCAL (Denominacao, TipoUso, TipoAcesso, CodEmpresa, Codigo) VALUES (?, ?, ?, ?, ?)", .Denominacao, .TipoUso, .TipoAcesso, .CodEmpresa, .Codigo)
         End With
     End Sub
 
     Public Sub Edita(ByVal pLocal As o77LocalAcesso)
         sChecaConexao("Edita")
         With pLocal
-            sExecuta(mCnx, "UPDATE CPA_LOCAL SET Denominacao = ?, TipoUso = ?, TipoAcesso = ? WHERE CodEmpresa = ? AND Codigo = ?", .Denominacao, .TipoUso, .TipoAcesso, .CodEmpresa, .Codigo)
+            sBDExecuta(mCnx, "UPDATE CPA_LOCAL SET Denominacao = ?, TipoUso = ?, TipoAcesso = ? WHERE CodEmpresa = ? AND Codigo = ?", .Denominacao, .TipoUso, .TipoAcesso, .CodEmpresa, .Codigo)
         End With
     End Sub
 
     ' Serve à exclusão da tela f77CadLocalAcesso.
     Public Sub Exclui(ByVal pLocal As o77LocalAcesso)
         sChecaConexao("Exclui")
-        sExecuta(mCnx, "DELETE FROM CPA_LOCAL WHERE CodEmpresa = ? AND Codigo = ?", pLocal.CodEmpresa, pLocal.Codigo)
+        sBDExecuta(mCnx, "DELETE FROM CPA_LOCAL WHERE CodEmpresa = ? AND Codigo = ?", pLocal.CodEmpresa, pLocal.Codigo)
     End Sub
 
 End Class

@@ -53,7 +53,7 @@ Friend Class o77CadPessoa
         Dim oRs As ADODB.Recordset
         sChecaConexao(pMetodo)
         fLePessoa = Nothing
-        oRs = fAbre(mCnx, ctSelect & " WHERE " & pWhere & " ORDER BY P.CodPessoa", CR77LibLogin.HSIS.CodEmpresa, CR77Lib.P_EmpHorar, pValor)
+        oRs = fBDAbre(mCnx, ctSelect & " WHERE " & pWhere & " ORDER BY P.CodPessoa", CR77LibLogin.HSIS.CodEmpresa, CR77Lib.P_EmpHorar, pValor)
         If Not oRs.EOF Then
             fLePessoa = New o77PessoaPto
             With fLePessoa
@@ -123,7 +123,7 @@ Friend Class o77CadPessoa
     ' A pessoa só é devolvida se tem cartão (CPA_IMAGEM_PONTO) na competência; senão vem vazia.
     Public Function BuscaImagem(ByVal pCodPessoa As Integer, ByVal pCompetencia As String) As o77PessoaPto
         sChecaConexao("BuscaImagem")
-        If fValor(mCnx, "SELECT CodPessoa FROM CPA_IMAGEM_PONTO WHERE CodPessoa = ? AND Competencia = ? LIMIT 1", pCodPessoa, CInt(Val(pCompetencia))) Is Nothing Then
+        If fBDValor(mCnx, "SELECT CodPessoa FROM CPA_IMAGEM_PONTO WHERE CodPessoa = ? AND Competencia = ? LIMIT 1", pCodPessoa, CInt(Val(pCompetencia))) Is Nothing Then
             Return New o77PessoaPto
         End If
         Return BuscaPessoa(pCodPessoa)
@@ -134,42 +134,42 @@ Friend Class o77CadPessoa
         sChecaConexao("BuscaHorario")
         BuscaHorario = New o77HorarioPessoa
         BuscaHorario.CodHorario = pCodHorario
-        oRs = fAbre(mCnx, "SELECT Descricao, CodGrupo, CHMensal, CHSemanal FROM RGL_HORARIO H WHERE CodEmpresa = ? AND CodHorario = ?", CR77Lib.P_EmpHorar, pCodHorario)
+        oRs = fBDAbre(mCnx, "SELECT Descricao, CodGrupo, CHMensal, CHSemanal FROM RGL_HORARIO H WHERE CodEmpresa = ? AND CodHorario = ?", CR77Lib.P_EmpHorar, pCodHorario)
         If Not oRs.EOF Then sPreencheHorario(BuscaHorario, oRs)
         oRs.Close()
     End Function
 
     Public Function GetCracha(ByVal pCodPessoa As Integer) As String
         sChecaConexao("GetCracha")
-        Return "" & fValor(mCnx, "SELECT Cracha FROM CPA_PESSOA WHERE CodPessoa = ?", pCodPessoa)
+        Return "" & fBDValor(mCnx, "SELECT Cracha FROM CPA_PESSOA WHERE CodPessoa = ?", pCodPessoa)
     End Function
 
     Public Function GetNomePessoa(ByVal pCracha As String) As String
         sChecaConexao("GetNomePessoa")
-        Return "" & fValor(mCnx, "SELECT mteNomeExtenso FROM CPA_PESSOA P, MATRICULA_EXTERNA M WHERE M.mteCodPessoa = P.CodPessoa AND P.Cracha = ? ORDER BY (M.mteCodEmpresa = ?) DESC", pCracha, CR77LibLogin.HSIS.CodEmpresa)
+        Return "" & fBDValor(mCnx, "SELECT mteNomeExtenso FROM CPA_PESSOA P, MATRICULA_EXTERNA M WHERE M.mteCodPessoa = P.CodPessoa AND P.Cracha = ? ORDER BY (M.mteCodEmpresa = ?) DESC", pCracha, CR77LibLogin.HSIS.CodEmpresa)
     End Function
 
     ' Pessoas da empresa em uso que não estão desligadas (situação 3).
     Public Function GetNroPessoasAtivas() As Integer
         sChecaConexao("GetNroPessoasAtivas")
-        Return CInt(0 & fValor(mCnx, "SELECT COUNT(DISTINCT mteCodPessoa) FROM MATRICULA_EXTERNA WHERE mteCodEmpresa = ? AND mteUltSituacao <> '3'", CR77LibLogin.HSIS.CodEmpresa))
+        Return CInt(0 & fBDValor(mCnx, "SELECT COUNT(DISTINCT mteCodPessoa) FROM MATRICULA_EXTERNA WHERE mteCodEmpresa = ? AND mteUltSituacao <> '3'", CR77LibLogin.HSIS.CodEmpresa))
     End Function
 
     ' Verdadeiro quando algum colaborador já usa o crachá.
     Public Function CrachaEmUso(ByVal pCracha As String) As Boolean
         sChecaConexao("CrachaEmUso")
-        Return fValor(mCnx, "SELECT CodPessoa FROM CPA_PESSOA WHERE Cracha = ? LIMIT 1", pCracha) IsNot Nothing
+        Return fBDValor(mCnx, "SELECT CodPessoa FROM CPA_PESSOA WHERE Cracha = ? LIMIT 1", pCracha) IsNot Nothing
     End Function
 
     ' Grava o colaborador: inclui a linha de CPA_PESSOA ou atualiza a que já existe.
     Public Sub Salva(ByVal pPessoa As o77PessoaPto)
         sChecaConexao("Salva")
         With pPessoa
-            If fValor(mCnx, "SELECT CodPessoa FROM CPA_PESSOA WHERE CodPessoa = ?", .CodPessoa) Is Nothing Then
-                sExecuta(mCnx, "INSERT INTO CPA_PESSOA (Cracha, VIP, TipoMarcacao, MarcaIntervalo, TipoHorario, CodEscala, Geolocalizacao, CodPessoa) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", _
+            If fBDValor(mCnx, "SELECT CodPessoa FROM CPA_PESSOA WHERE CodPessoa = ?", .CodPessoa) Is Nothing Then
+                sBDExecuta(mCnx, "INSERT INTO CPA_PESSOA (Cracha, VIP, TipoMarcacao, MarcaIntervalo, TipoHorario, CodEscala, Geolocalizacao, CodPessoa) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", _
                          .Cracha, CShort(Val(.VIP)), CShort(Val(.TipoMarcacao)), CShort(Val(.MarcaIntervalo)), CShort(Val(.TipoHorario)), .CodEscala, .Geolocalizacao, .CodPessoa)
             Else
-                sExecuta(mCnx, "UPDATE CPA_PESSOA SET Cracha = ?, VIP = ?, TipoMarcacao = ?, MarcaIntervalo = ?, TipoHorario = ?, CodEscala = ?, Geolocalizacao = ? WHERE CodPessoa = ?", _
+                sBDExecuta(mCnx, "UPDATE CPA_PESSOA SET Cracha = ?, VIP = ?, TipoMarcacao = ?, MarcaIntervalo = ?, TipoHorario = ?, CodEscala = ?, Geolocalizacao = ? WHERE CodPessoa = ?", _
                          .Cracha, CShort(Val(.VIP)), CShort(Val(.TipoMarcacao)), CShort(Val(.MarcaIntervalo)), CShort(Val(.TipoHorario)), .CodEscala, .Geolocalizacao, .CodPessoa)
             End If
         End With
@@ -185,8 +185,8 @@ Friend Class o77CadPessoa
             .BDConexao = mCnx
             .Inclui(pHistorico)
         End With
-        If CDate(fData(pHistorico.DataAlteracao)) <= Today Then
-            sExecuta(mCnx, "UPDATE PESSOA_FIS_FUNC SET pffCodHorario = ? WHERE pffCodPessoa = ?", pHistorico.CodHorario, pHistorico.CodPessoa)
+        If CDate(fBDData(pHistorico.DataAlteracao)) <= Today Then
+            sBDExecuta(mCnx, "UPDATE PESSOA_FIS_FUNC SET pffCodHorario = ? WHERE pffCodPessoa = ?", pHistorico.CodHorario, pHistorico.CodPessoa)
         End If
     End Sub
 

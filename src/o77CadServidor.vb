@@ -16,7 +16,7 @@ Friend Class o77CadServidor
 
     Public Function CarregaHabilitado() As o77CadServidor
         CarregaHabilitado = Nothing
-        If fValor(mCnx, "SELECT esvCodigo FROM EML_SERVIDOR WHERE esvHabilitado = 0 OR esvHabilitado IS NULL ORDER BY esvCodigo LIMIT 1") IsNot Nothing Then
+        If fBDValor(mCnx, "SELECT esvCodigo FROM EML_SERVIDOR WHERE esvHabilitado = 0 OR esvHabilitado IS NULL ORDER BY esvCodigo LIMIT 1") IsNot Nothing Then
             CarregaHabilitado = New o77CadServidor(mCnx)
         End If
     End Function

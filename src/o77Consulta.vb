@@ -8,24 +8,24 @@ Option Explicit On
 '=========================================================
 Friend Module o77Consulta
 
-    Friend Function fAbre(ByVal pCnx As ADODB.Connection, ByVal pSQL As String, ByVal ParamArray pValores() As Object) As ADODB.Recordset
-        Return fComando(pCnx, pSQL, pValores).Execute()
+    Friend Function fBDAbre(ByVal pCnx As ADODB.Connection, ByVal pSQL As String, ByVal ParamArray pValores() As Object) As ADODB.Recordset
+        Return fBDComando(pCnx, pSQL, pValores).Execute()
     End Function
 
-    Friend Sub sExecuta(ByVal pCnx As ADODB.Connection, ByVal pSQL As String, ByVal ParamArray pValores() As Object)
-        fComando(pCnx, pSQL, pValores).Execute()
+    Friend Sub sBDExecuta(ByVal pCnx As ADODB.Connection, ByVal pSQL As String, ByVal ParamArray pValores() As Object)
+        fBDComando(pCnx, pSQL, pValores).Execute()
     End Sub
 
     ' Primeiro campo da primeira linha, ou Nothing quando não há linha.
-    Friend Function fValor(ByVal pCnx As ADODB.Connection, ByVal pSQL As String, ByVal ParamArray pValores() As Object) As Object
-        Dim oRs As ADODB.Recordset = fComando(pCnx, pSQL, pValores).Execute()
-        fValor = Nothing
-        If Not oRs.EOF Then fValor = oRs.Fields(0).Value
+    Friend Function fBDValor(ByVal pCnx As ADODB.Connection, ByVal pSQL As String, ByVal ParamArray pValores() As Object) As Object
+        Dim oRs As ADODB.Recordset = fBDComando(pCnx, pSQL, pValores).Execute()
+        fBDValor = Nothing
+        If Not oRs.EOF Then fBDValor = oRs.Fields(0).Value
         oRs.Close()
     End Function
 
     ' Datas chegam como texto dd/mm/aaaa; vazio grava NULL.
-    Friend Function fData(ByVal pData As Object) As Object
+    Friend Function fBDData(ByVal pData As Object) As Object
         Dim d As Date
         If pData Is Nothing OrElse IsDBNull(pData) OrElse Trim(CStr(pData)) = "" Then Return DBNull.Value
         If TypeOf pData Is Date Then Return pData
@@ -35,13 +35,13 @@ Friend Module o77Consulta
     End Function
 
     ' Data lida do banco, devolvida como dd/mm/aaaa.
-    Friend Function fTextoData(ByVal pValor As Object) As String
+    Friend Function fBDTextoData(ByVal pValor As Object) As String
         If pValor Is Nothing OrElse IsDBNull(pValor) Then Return ""
         If TypeOf pValor Is Date Then Return CDate(pValor).ToString("dd/MM/yyyy")
         Return CStr(pValor)
     End Function
 
-    Private Function fComando(ByVal pCnx As ADODB.Connection, ByVal pSQL As String, ByVal pValores() As Object) As ADODB.Command
+    Private Function fBDComando(ByVal pCnx As ADODB.Connection, ByVal pSQL As String, ByVal pValores() As Object) As ADODB.Command
         Dim oCmd As New ADODB.Command
         Dim i As Integer
         Dim v As Object

@@ -20,9 +20,9 @@ Friend Class o77TipoPessoa
 
     Public Sub MontaSet()
         If SetTotal Then
-            mRs = fAbre(BD, "SELECT tppCodTipoPessoa, tppDenominacao FROM TIPO_PESSOA ORDER BY tppCodTipoPessoa")
+            mRs = fBDAbre(BD, "SELECT tppCodTipoPessoa, tppDenominacao FROM TIPO_PESSOA ORDER BY tppCodTipoPessoa")
         Else
-            mRs = fAbre(BD, "SELECT tppCodTipoPessoa, tppDenominacao FROM TIPO_PESSOA WHERE tppCodTipoPessoa = ?", CodTipoPessoa)
+            mRs = fBDAbre(BD, "SELECT tppCodTipoPessoa, tppDenominacao FROM TIPO_PESSOA WHERE tppCodTipoPessoa = ?", CodTipoPessoa)
         End If
         sLeRegistro()
     End Sub
