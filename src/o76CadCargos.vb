@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 '=========================================================
-'== Leitura da Tabela CARGO (cargos), um registro por vez:
+'== Leitura da Tabela CES_CARGO (cargos), um registro por vez:
 '== MontaSet abre o conjunto e lê o primeiro, LeProximo lê
 '== o seguinte; Retorno 0 quer dizer registro lido, 1 fim
 '== do conjunto. Habilitado 0 traz também os desabilitados,
@@ -25,12 +25,12 @@ Friend Class o76CadCargos
     Private mRs As ADODB.Recordset
 
     Public Sub MontaSet()
-        Dim sSQL As String = "SELECT carCodCargo, carDenominacao FROM CARGO WHERE carCodEmpresa = ?"
-        If Habilitado <> 0 Then sSQL = sSQL & " AND (carHabilitado = 0 OR carHabilitado IS NULL)"
+        Dim sSQL As String = "SELECT CodCargo, Denominacao FROM CES_CARGO WHERE CodEmpresa = ?"
+        If Habilitado <> 0 Then sSQL = sSQL & " AND (Habilitado = 0 OR Habilitado IS NULL)"
         If TotalSet Then
-            mRs = fBDAbre(BD, sSQL & If(OrdemSet = 2, " ORDER BY carDenominacao", " ORDER BY carCodCargo"), CodEmpresa)
+            mRs = fBDAbre(BD, sSQL & If(OrdemSet = 2, " ORDER BY Denominacao", " ORDER BY CodCargo"), CodEmpresa)
         Else
-            mRs = fBDAbre(BD, sSQL & " AND carCodCargo = ?", CodEmpresa, CodCargo)
+            mRs = fBDAbre(BD, sSQL & " AND CodCargo = ?", CodEmpresa, CodCargo)
         End If
         sLeRegistro()
     End Sub
@@ -47,8 +47,8 @@ Friend Class o76CadCargos
             Exit Sub
         End If
         Retorno = 0
-        CodCargo = "" & mRs.Fields("carCodCargo").Value
-        Denominacao = "" & mRs.Fields("carDenominacao").Value
+        CodCargo = "" & mRs.Fields("CodCargo").Value
+        Denominacao = "" & mRs.Fields("Denominacao").Value
     End Sub
 
 End Class
