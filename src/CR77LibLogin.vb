@@ -72,7 +72,7 @@ Module CR77LibLogin
             .CustomID = My.Settings.CustomID
             'Cada instância do programa usa o seu número de estação nas tabelas temporárias
             .NroEstacao = CShort(Process.GetCurrentProcess().Id Mod 32000 + 1)
-            .DiretorioRoot = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\"
+            .DiretorioRoot = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & System.IO.Path.DirectorySeparatorChar
             .DiretorioTemp = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "CtrPto")
             If Not System.IO.Directory.Exists(.DiretorioTemp) Then System.IO.Directory.CreateDirectory(.DiretorioTemp)
             .DiretorioTemp = .DiretorioTemp & System.IO.Path.DirectorySeparatorChar
