@@ -70,8 +70,7 @@ Module CR77LibLogin
             .NroModulo = CT_MODULO
             .VERSAO = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor
             .CustomID = My.Settings.CustomID
-            'Cada instância do programa usa o seu número de estação nas tabelas temporárias
-            .NroEstacao = CShort(Process.GetCurrentProcess().Id Mod 32000 + 1)
+            .NroEstacao = fNroEstacao(Environment.MachineName)
             .DiretorioRoot = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & System.IO.Path.DirectorySeparatorChar
             .DiretorioTemp = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "CtrPto")
             If Not System.IO.Directory.Exists(.DiretorioTemp) Then System.IO.Directory.CreateDirectory(.DiretorioTemp)
@@ -114,6 +113,19 @@ Module CR77LibLogin
 Trata:
         MsgBox("Erro na entrada do sistema: " & Err.Description, MsgBoxStyle.Critical, "Login")
         CR_fLogin = False
+    End Function
+
+    ''' <summary>
+    ''' Número da estação: fixo para cada máquina (uma instância do módulo por estação), de 1 a
+    ''' 32000. As tabelas temporárias dos relatórios são separadas por ele.
+    ''' </summary>
+    Private Function fNroEstacao(ByVal pMaquina As String) As Short
+        Dim lSoma As Integer = 0
+        Dim i As Integer
+        For i = 1 To Len(pMaquina)
+            lSoma = (lSoma * 31 + AscW(Mid(UCase(pMaquina), i, 1))) Mod 32000
+        Next
+        Return CShort(lSoma + 1)
     End Function
 
 End Module
