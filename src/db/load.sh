@@ -3,6 +3,12 @@
 # in src/App.config name them), and loads the schema files of this folder in name order.
 set -euo pipefail
 cd "$(dirname "$0")"
+# The code names one table in several cases (Empresa, EMPRESA): table names are case-blind.
+cnf=/etc/mysql/mariadb.conf.d/99-ctrpto.cnf
+if [ ! -f $cnf ]; then
+  printf '[mysqld]\nlower_case_table_names=1\n' > $cnf
+  mysqladmin ping >/dev/null 2>&1 && { service mariadb restart >/dev/null 2>&1 || mysqladmin shutdown; }
+fi
 mysqladmin ping >/dev/null 2>&1 || { service mariadb start >/dev/null 2>&1 || (mysqld_safe >/dev/null 2>&1 &); }
 for i in $(seq 1 30); do mysqladmin ping >/dev/null 2>&1 && break; sleep 1; done
 mysql -e "DROP DATABASE IF EXISTS ctrpto; CREATE DATABASE ctrpto;
