@@ -250,3 +250,10 @@ CREATE TABLE CPA_VALORIZACAO_HORAS_COMP (
 CREATE TABLE CPA_VALORIZACAO_HORAS_SALDO (
   NroEstacao INT, CodPessoa INT, Origem INT, Saldo DOUBLE, SaldoIni DOUBLE, SaldoFim DOUBLE
 );
+
+-- Layouts of the clocks whose files are not AFD, and their fields
+CREATE TABLE CPA_LAYOUT (CodLayout SMALLINT NOT NULL PRIMARY KEY, NomeEquipamento VARCHAR(60));
+CREATE TABLE CPA_LAYOUT_DETALHE (
+  CodLayout SMALLINT NOT NULL, NroCampo SMALLINT NOT NULL, Descricao VARCHAR(60), PosicaoInicial SMALLINT,
+  NroPosicoes SMALLINT, Significado SMALLINT, PRIMARY KEY (CodLayout, NroCampo)
+);
