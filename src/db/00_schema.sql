@@ -88,7 +88,7 @@ CREATE TABLE CPA_HORARIO (
 );
 CREATE TABLE CPA_HORARIO_JORNADA (
   CodEmpHorario VARCHAR(10), CodHorario VARCHAR(10), Ciclo INT, DiaSemana INT,
-  Turno1Inicio INT, Turno1Fim INT, Turno2Inicio INT, Turno2Fim INT
+  Turno1Inicio INT, Turno1Fim INT, Turno2Inicio INT, Turno2Fim INT, Folga INT, DispensaCalendario INT
 );
 CREATE TABLE CPA_DIA_PONTE (CodPessoa INT, Inicio DATETIME, Fim DATETIME);
 CREATE TABLE CPA_ESCALA (CodEmpresa VARCHAR(10), Competencia INT, CodEscala VARCHAR(10), Descricao VARCHAR(255));
@@ -106,7 +106,7 @@ CREATE TABLE ADO_INT_TURNO_TRABALHO (
 );
 
 -- Time keeping
-CREATE TABLE CPA_COMPETENCIA (CodEmpresa VARCHAR(10), Competencia INT);
+CREATE TABLE CPA_COMPETENCIA (CodEmpresa VARCHAR(10), Competencia INT, Sit INT);
 CREATE TABLE CPA_PARAMETRO (Codigo INT, Valor VARCHAR(255));
 CREATE TABLE CPA_PARAMETRO_SIND (Codigo INT, Sindicato VARCHAR(10), Valor DOUBLE);
 CREATE TABLE CPA_LOTACAO (CodEmpLotac VARCHAR(10), CodLotacao VARCHAR(20), DePara VARCHAR(20));
@@ -115,7 +115,7 @@ CREATE TABLE CPA_DISPOSITIVO (
 );
 CREATE TABLE CPA_PESSOA (
   CodPessoa INT NOT NULL PRIMARY KEY, Cracha VARCHAR(20), CodEscala VARCHAR(20), VIP SMALLINT DEFAULT 0,
-  Geolocalizacao SMALLINT DEFAULT 0
+  Geolocalizacao SMALLINT DEFAULT 0, TipoHorario SMALLINT DEFAULT 0
 );
 CREATE TABLE CPA_OCORRENCIA (
   Codigo INT, Sindicato VARCHAR(10), TpPessoa VARCHAR(10), Descricao VARCHAR(255), Opcional INT, Duracao INT,
@@ -125,7 +125,9 @@ CREATE TABLE CPA_OCORRENCIA_TMP (
   NroEstacao INT, Codigo INT, Sindicato VARCHAR(10), TpPessoa VARCHAR(10), Descricao VARCHAR(255), Duracao INT,
   Opcional INT, CodRubrica INT, CausaExcecao INT
 );
-CREATE TABLE CPA_OCORRENCIA_BH (Sindicato VARCHAR(10), CodigoOcor INT, Pagamento INT, Desconto INT, Compensacao INT);
+CREATE TABLE CPA_OCORRENCIA_BH (
+  Sindicato VARCHAR(10), CodigoOcor INT, Pagamento INT, Desconto INT, Compensacao INT, Quantidade DOUBLE, Natureza INT
+);
 CREATE TABLE CPA_OCORRENCIA_DSR (CodigoOcor INT, Quantidade DOUBLE, Proporcional INT);
 CREATE TABLE CPA_OCORRENCIA_EMAIL (CodigoOcor INT, SindicatoOcor VARCHAR(10), TpPessoaOcor VARCHAR(10), Quantidade DOUBLE);
 CREATE TABLE CPA_IMAGEM_PONTO (
@@ -174,12 +176,12 @@ CREATE TABLE CPA_AFD_TR2 (
   NroCadRF VARCHAR(14), NroCEI VARCHAR(12), RazaoSocial VARCHAR(150), LocalPrestacao VARCHAR(100)
 );
 CREATE TABLE CPA_AFD_TR3 (
-  Competencia INT, NroPIS VARCHAR(12), DataMarcacao DATETIME, HoraMarcacao VARCHAR(4), Desconsidera INT,
+  Competencia INT, NroPIS VARCHAR(12), DataMarcacao DATETIME, HoraMarcacao VARCHAR(5), Desconsidera INT,
   NroFabricaREP VARCHAR(17), PontoWEB INT, CodPessoa INT,
   KEY (Competencia, NroPIS)
 );
 CREATE TABLE WEB_CPA_AFD_TR3 (
-  Competencia INT, NroPIS VARCHAR(12), DataMarcacao DATETIME, HoraMarcacao VARCHAR(4), Desconsidera INT,
+  Competencia INT, NroPIS VARCHAR(12), DataMarcacao DATETIME, HoraMarcacao VARCHAR(5), Desconsidera INT,
   NroFabricaREP VARCHAR(17), PontoWEB INT, Situacao INT, TipoOperacao INT, PendenteAprovGestor INT
 );
 CREATE TABLE CPA_AFD_TR4 (
@@ -194,7 +196,7 @@ CREATE TABLE CPA_AFD_TR9 (
   Competencia INT, Sequencia INT, QuantRegTipo2 INT, QuantRegTipo3 INT, QuantRegTipo4 INT, QuantRegTipo5 INT
 );
 CREATE TABLE CPA_AFDT_TR2 (
-  Competencia INT, DataMarcacao DATETIME, HoraMarcacao VARCHAR(4), NroPIS VARCHAR(12), NroFabREP VARCHAR(17),
+  Competencia INT, DataMarcacao DATETIME, HoraMarcacao VARCHAR(5), NroPIS VARCHAR(12), NroFabREP VARCHAR(17),
   TipoMarcacao VARCHAR(1), NroSeqEmpregado INT, TipoOperacao VARCHAR(1), Motivo VARCHAR(100), CodHorCJEF INT
 );
 CREATE TABLE CPA_AFDT_MOTIVO (Codigo INT PRIMARY KEY, Descricao VARCHAR(100));
@@ -220,7 +222,7 @@ CREATE TABLE CPA_REL_FICHAFREQ (
   CorR INT, CorG INT, CorB INT
 );
 CREATE TABLE CPA_REL_JORNADA (
-  NroEstacao INT, CodPessoa INT, Competencia INT, Indice INT, DataMarcada DATETIME,
+  NroEstacao INT, CodPessoa INT, Competencia INT, Indice INT, Data DATETIME,
   HoraInicio VARCHAR(10), HoraPonto VARCHAR(10), Excesso VARCHAR(10), Jornada VARCHAR(10), Aux1 VARCHAR(50)
 );
 CREATE TABLE CPA_REL_JORNADA_TRAB (NroEstacao INT, CodPessoa INT, Competencia INT, Indice INT, Data DATETIME, Trab VARCHAR(10));
