@@ -588,6 +588,13 @@ Namespace Global.VBLibrary
     ''' Click(PreviousTab) when the tab changes.
     Public Class VB6SSTabBase
         Inherits TabControl
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Private mPrevious As Integer
         Private ReadOnly mDisabled As New HashSet(Of TabPage)

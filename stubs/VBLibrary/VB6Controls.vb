@@ -9,6 +9,10 @@ Namespace Global.VBLibrary
     Public Class VB6Label
         Inherits Label
 
+        Public Sub SetFocus()
+            Focus()
+        End Sub
+
         Public Event Change()
         Private mBackStyle As VB6BackStyleConstants = VB6BackStyleConstants.Opaque
 
@@ -77,6 +81,10 @@ Namespace Global.VBLibrary
     Public Class VB6TextBox
         Inherits TextBox
 
+        Public Sub SetFocus()
+            Focus()
+        End Sub
+
         Public Event Change()
         Public Shadows Event KeyPress(ByRef KeyAscii As Short)
 
@@ -142,6 +150,10 @@ Namespace Global.VBLibrary
 
     Public Class VB6CommandButton
         Inherits Button
+
+        Public Sub SetFocus()
+            Focus()
+        End Sub
 
         Private mPicture As Image
         Private mDisabledPicture As Image
@@ -214,6 +226,10 @@ Namespace Global.VBLibrary
     Public Class VB6CheckBox
         Inherits CheckBox
 
+        Public Sub SetFocus()
+            Focus()
+        End Sub
+
         Public Shadows Event Click()
 
         Public Property Caption As String
@@ -261,6 +277,10 @@ Namespace Global.VBLibrary
     Public Class VB6OptionButton
         Inherits RadioButton
 
+        Public Sub SetFocus()
+            Focus()
+        End Sub
+
         Public Shadows Event Click()
 
         Public Property Caption As String
@@ -298,6 +318,10 @@ Namespace Global.VBLibrary
 
     Public Class VB6Frame
         Inherits GroupBox
+
+        Public Sub SetFocus()
+            Focus()
+        End Sub
 
         Public Property HelpContextID As Integer
 
@@ -395,6 +419,10 @@ Namespace Global.VBLibrary
 
     Public Class VB6ListBoxBase
         Inherits ListBox
+
+        Public Sub SetFocus()
+            Focus()
+        End Sub
 
         Friend ReadOnly mList As VB6ListData
         Public Shadows Event Click()
@@ -512,6 +540,10 @@ Namespace Global.VBLibrary
     Public Class VB6CheckedListBox
         Inherits CheckedListBox
 
+        Public Sub SetFocus()
+            Focus()
+        End Sub
+
         Private ReadOnly mList As VB6ListData
         Public Shadows Event Click()
         Public Shadows Event ItemCheck(ByRef Item As Short)
@@ -601,6 +633,10 @@ Namespace Global.VBLibrary
     ''' VB6 combo box: Style, List, ListIndex, ItemData; Click when the selection changes.
     Public Class VB6ComboBox
         Inherits ComboBox
+
+        Public Sub SetFocus()
+            Focus()
+        End Sub
 
         Private ReadOnly mList As VB6ListData
         Public Shadows Event Click()
@@ -710,6 +746,17 @@ Namespace Global.VBLibrary
 
     Public Class VB6PictureBox
         Inherits PictureBox
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+
+        Public Sub SetFocus()
+            Focus()
+        End Sub
 
         Public Property Appearance As VB6AppearanceConstants
         Public Property AutoRedraw As Boolean
@@ -746,6 +793,10 @@ Namespace Global.VBLibrary
     ''' VB6 masked edit box over MaskedTextBox; Mask is written in VB6's form ("##/##/####").
     Public Class VB6MaskEdBox
         Inherits MaskedTextBox
+
+        Public Sub SetFocus()
+            Focus()
+        End Sub
 
         Private mMask As String = ""
         Public Event Change()
@@ -944,6 +995,10 @@ Namespace Global.VBLibrary
     Public Class VB6DriveListBox
         Inherits ComboBox
 
+        Public Sub SetFocus()
+            Focus()
+        End Sub
+
         Public Event Change()
 
         Public Sub New()
@@ -974,6 +1029,10 @@ Namespace Global.VBLibrary
     ''' VB6 directory list: the folders under Path.
     Public Class VB6DirListBox
         Inherits ListBox
+
+        Public Sub SetFocus()
+            Focus()
+        End Sub
 
         Private mPath As String = Directory.GetCurrentDirectory()
         Public Shadows Event Click()

@@ -110,10 +110,29 @@ Namespace Global.VBLibrary
             End Get
         End Property
 
-        ''' A control of the form by its name, searched through the containers.
-        Public Function Controls6(ByVal name As String) As Object
-            Return VB6Support.FindMember(Me, name)
-        End Function
+        ''' VB6's Controls collection: every control of the form; a control by its name.
+        Public ReadOnly Property Controls6 As VB6Controls
+            Get
+                Return New VB6Controls(Me)
+            End Get
+        End Property
+
+        ''' VB6's Forms collection: the program's open forms.
+        Public ReadOnly Property Forms6 As IEnumerable
+            Get
+                Return VisualBasic6_Support.VB6Globals.Forms6
+            End Get
+        End Property
+
+        Private mToolTip As ToolTip
+
+        ''' The form's tool tips (the controls' ToolTipText).
+        Public ReadOnly Property ToolTip1 As ToolTip
+            Get
+                If mToolTip Is Nothing Then mToolTip = New ToolTip()
+                Return mToolTip
+            End Get
+        End Property
 
         ''' VB6 Show: 1 is modal; an MDI child goes into the program's MDI form.
         Public Overloads Sub Show(ByVal Modal As Integer, Optional ByVal OwnerForm As Object = Nothing)
@@ -222,9 +241,66 @@ Namespace Global.VBLibrary
         End Property
     End Class
 
+    Public Class VB6Controls
+        Implements IEnumerable
+
+        Private ReadOnly mForm As Form
+
+        Friend Sub New(ByVal form As Form)
+            mForm = form
+        End Sub
+
+        Default Public ReadOnly Property Item(ByVal Name As String) As Object
+            Get
+                Return VB6Support.FindMember(mForm, Name)
+            End Get
+        End Property
+
+        Private Shared Sub Collect(ByVal c As Control, ByVal all As List(Of Control))
+            For Each child As Control In c.Controls
+                all.Add(child)
+                Collect(child, all)
+            Next
+        End Sub
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Dim all As New List(Of Control)
+                Collect(mForm, all)
+                Return all.Count
+            End Get
+        End Property
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Dim all As New List(Of Control)
+            Collect(mForm, all)
+            Return all.GetEnumerator()
+        End Function
+    End Class
+
     ''' The base of the user controls (the maker's controls).
     Public Class VB6UserControl
         Inherits UserControl
+        Implements ISupportInitialize
+
+        Public Property ScaleMode As VBRUN.ScaleModeConstants = VBRUN.ScaleModeConstants.vbTwips
+        Private mBackStyle As VB6BackStyleConstants = VB6BackStyleConstants.Opaque
+
+        Public Property BackStyle As VB6BackStyleConstants
+            Get
+                Return mBackStyle
+            End Get
+            Set(ByVal value As VB6BackStyleConstants)
+                mBackStyle = value
+                If value = VB6BackStyleConstants.Transparent Then BackColor = Color.Transparent
+            End Set
+        End Property
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Public Property AutoRedraw As Boolean
         Public Property Name6 As String
@@ -382,6 +458,19 @@ Namespace Global.VBLibrary
 End Namespace
 
 Namespace Global.VisualBasic6_Support
+
+    ''' VB6's Forms collection.
+    Public Module VB6Globals
+        Public ReadOnly Property Forms6 As IEnumerable
+            Get
+                Dim open As New List(Of Form)
+                For Each f As Form In Windows.Forms.Application.OpenForms
+                    open.Add(f)
+                Next
+                Return open
+            End Get
+        End Property
+    End Module
 
     ''' VB6's App object.
     Public NotInheritable Class App6

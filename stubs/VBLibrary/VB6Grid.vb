@@ -9,6 +9,18 @@ Namespace Global.VBLibrary
         Inherits DataGridView
         Implements VB6Control
 
+        Public Sub SetFocus()
+            Focus()
+        End Sub
+
+        Public Sub BeginInit()
+            DirectCast(Me, ISupportInitialize).BeginInit()
+        End Sub
+
+        Public Sub EndInit()
+            DirectCast(Me, ISupportInitialize).EndInit()
+        End Sub
+
         Private mRow, mCol As Integer
         Private mRowSel, mColSel As Integer
         Private mFixedRows As Integer = 1
@@ -196,6 +208,35 @@ Namespace Global.VBLibrary
                 Current.Style.ForeColor = value
             End Set
         End Property
+
+        Public Property CellFontBold As Boolean
+            Get
+                Return If(Current.Style.Font, Font).Bold
+            End Get
+            Set(ByVal value As Boolean)
+                Current.Style.Font = New Font(If(Current.Style.Font, Font), If(value, FontStyle.Bold, FontStyle.Regular))
+            End Set
+        End Property
+
+        Public Property CellAlignment As MSFlexGridLib.AlignmentSettings
+            Get
+                Return ToFlex(Current.Style.Alignment)
+            End Get
+            Set(ByVal value As MSFlexGridLib.AlignmentSettings)
+                Current.Style.Alignment = ToNet(value)
+            End Set
+        End Property
+
+        ''' Merging is not drawn; the setting is kept.
+        Public Property MergeCol(ByVal Index As Integer) As Boolean
+            Get
+                Return mMergeCols.Contains(Index)
+            End Get
+            Set(ByVal value As Boolean)
+                If value Then mMergeCols.Add(Index) Else mMergeCols.Remove(Index)
+            End Set
+        End Property
+        Private ReadOnly mMergeCols As New HashSet(Of Integer)
 
         ''' A picture shown in the current cell; the same object is given back.
         Public Property CellPicture As Image

@@ -302,7 +302,7 @@ Namespace Global.VBLibrary
 
     Public Module VB6FileMethods
 
-        Public Function FreeFile6() As Integer
+        Public Function FreeFile6(Optional ByVal RangeNumber As Integer = 0) As Integer
             Return FileSystem.FreeFile()
         End Function
 
