@@ -674,7 +674,7 @@ Namespace Global.VBLibrary
             MyBase.OnSelectedIndexChanged(e)
             Dim prev As Short = CShort(mPrevious)
             mPrevious = Tab
-            RaiseEvent Click(prev)
+            If prev <> mPrevious Then RaiseEvent Click(prev)
         End Sub
     End Class
 

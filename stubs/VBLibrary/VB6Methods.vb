@@ -43,6 +43,7 @@ Namespace Global.VBLibrary
                 Case "" : Return Convert.ToString(value, CultureInfo.CurrentCulture)
                 Case "fixed" : Return CDbl(value).ToString("0.00", CultureInfo.CurrentCulture)
                 Case "standard" : Return CDbl(value).ToString("#,##0.00", CultureInfo.CurrentCulture)
+                Case "currency" : Return CDbl(value).ToString("C", CultureInfo.CurrentCulture)
                 Case "general number" : Return CDbl(value).ToString(CultureInfo.CurrentCulture)
                 Case "percent" : Return (CDbl(value) * 100).ToString("0.00", CultureInfo.CurrentCulture) & "%"
             End Select
@@ -73,6 +74,9 @@ Namespace Global.VBLibrary
         End Function
 
         Private Function IsDateMask(ByVal style As String) As Boolean
+            Select Case style.ToLowerInvariant()
+                Case "fixed", "standard", "currency", "general number", "percent" : Return False
+            End Select
             Dim plain As String = Text.RegularExpressions.Regex.Replace(style, "\\.|""[^""]*""", "")
             Select Case plain.ToLowerInvariant()
                 Case "general date", "long date", "medium date", "short date", "long time", "medium time", "short time" : Return True
