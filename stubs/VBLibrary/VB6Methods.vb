@@ -151,6 +151,11 @@ Namespace Global.VBLibrary
 
         Public Function Len6(ByVal Expression As Object) As Integer
             If Expression Is Nothing OrElse IsDBNull(Expression) Then Return 0
+            ' VB6 Len of a user-defined type is its size in bytes.
+            Dim t As Type = Expression.GetType()
+            If t.IsValueType AndAlso Not t.IsPrimitive AndAlso Not t.IsEnum AndAlso t IsNot GetType(Decimal) AndAlso t IsNot GetType(DateTime) Then
+                Return Runtime.InteropServices.Marshal.SizeOf(Expression)
+            End If
             Return CStr(Expression).Length
         End Function
 
@@ -295,10 +300,6 @@ Namespace Global.VBLibrary
 
         ''' VB6 Erase: a fixed array keeps its size with empty elements; here the array is freed.
         Public Sub Erase6(ByRef Array As Object)
-            Array = Nothing
-        End Sub
-
-        Public Sub Erase6(Of T)(ByRef Array As T())
             Array = Nothing
         End Sub
 
