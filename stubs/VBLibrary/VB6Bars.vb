@@ -588,6 +588,13 @@ Namespace Global.VBLibrary
     ''' Click(PreviousTab) when the tab changes.
     Public Class VB6SSTabBase
         Inherits TabControl
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Private mPrevious As Integer
         Private ReadOnly mDisabled As New HashSet(Of TabPage)
@@ -667,7 +674,7 @@ Namespace Global.VBLibrary
             MyBase.OnSelectedIndexChanged(e)
             Dim prev As Short = CShort(mPrevious)
             mPrevious = Tab
-            RaiseEvent Click(prev)
+            If prev <> mPrevious Then RaiseEvent Click(prev)
         End Sub
     End Class
 

@@ -43,6 +43,7 @@ Namespace Global.VBLibrary
                 Case "" : Return Convert.ToString(value, CultureInfo.CurrentCulture)
                 Case "fixed" : Return CDbl(value).ToString("0.00", CultureInfo.CurrentCulture)
                 Case "standard" : Return CDbl(value).ToString("#,##0.00", CultureInfo.CurrentCulture)
+                Case "currency" : Return CDbl(value).ToString("C", CultureInfo.CurrentCulture)
                 Case "general number" : Return CDbl(value).ToString(CultureInfo.CurrentCulture)
                 Case "percent" : Return (CDbl(value) * 100).ToString("0.00", CultureInfo.CurrentCulture) & "%"
             End Select
@@ -73,6 +74,9 @@ Namespace Global.VBLibrary
         End Function
 
         Private Function IsDateMask(ByVal style As String) As Boolean
+            Select Case style.ToLowerInvariant()
+                Case "fixed", "standard", "currency", "general number", "percent" : Return False
+            End Select
             Dim plain As String = Text.RegularExpressions.Regex.Replace(style, "\\.|""[^""]*""", "")
             Select Case plain.ToLowerInvariant()
                 Case "general date", "long date", "medium date", "short date", "long time", "medium time", "short time" : Return True
@@ -147,6 +151,11 @@ Namespace Global.VBLibrary
 
         Public Function Len6(ByVal Expression As Object) As Integer
             If Expression Is Nothing OrElse IsDBNull(Expression) Then Return 0
+            ' VB6 Len of a user-defined type is its size in bytes.
+            Dim t As Type = Expression.GetType()
+            If t.IsValueType AndAlso Not t.IsPrimitive AndAlso Not t.IsEnum AndAlso t IsNot GetType(Decimal) AndAlso t IsNot GetType(DateTime) Then
+                Return Runtime.InteropServices.Marshal.SizeOf(Expression)
+            End If
             Return CStr(Expression).Length
         End Function
 
@@ -294,15 +303,11 @@ Namespace Global.VBLibrary
             Array = Nothing
         End Sub
 
-        Public Sub Erase6(Of T)(ByRef Array As T())
-            Array = Nothing
-        End Sub
-
     End Module
 
     Public Module VB6FileMethods
 
-        Public Function FreeFile6() As Integer
+        Public Function FreeFile6(Optional ByVal RangeNumber As Integer = 0) As Integer
             Return FileSystem.FreeFile()
         End Function
 
