@@ -79,7 +79,7 @@ Namespace CRSelMat80
     End Module
 
     Public Class CRMATR
-        Inherits UserControl
+        Inherits VBLibrary.VB6UserControl
         Implements ISupportInitialize
 
         Public Event Resposta(ByVal Status As Boolean)
@@ -96,7 +96,6 @@ Namespace CRSelMat80
         Public PermiteSelecao As Boolean
         Public CR_CodAgrupMatr As String = ""
 
-        Public Property AutoRedraw As Boolean
         Public Property BackStyle As Integer
         Public Property ScaleMode As Integer
 

@@ -89,32 +89,11 @@ Namespace CRToolBar80
         TBDESATIVADO = 2
     End Enum
 
-    ' The button handed to Clicado.
-    Public Class CRTBButton
-        Public Property Key As String
-        Public Property Caption As String
-        Public Property Index As Integer
-        Public Property Tag As String = ""
-        Friend Item As ToolStripButton
-
-        Public ReadOnly Property Enabled As Boolean
-            Get
-                Return Item.Enabled
-            End Get
-        End Property
-
-        Public ReadOnly Property Visible As Boolean
-            Get
-                Return Item.Available
-            End Get
-        End Property
-    End Class
-
     Public Class CRTBAR
-        Inherits UserControl
+        Inherits VBLibrary.VB6UserControl
         Implements ISupportInitialize
 
-        Public Event Clicado(ByVal Button As Object)
+        Public Event Clicado(ByVal Button As VBLibrary.VB6Button)
 
         ' Button number, key and caption; the first seven follow the digits of CR_SetBarra.
         Private Shared ReadOnly Defs As Object(,) = {
@@ -128,19 +107,25 @@ Namespace CRToolBar80
             {crEnumTBBotoes.crTBSai, "SAI", "Sair"}}
 
         Private ReadOnly mBar As New ToolStrip
-        Private ReadOnly mBotoes As New List(Of CRTBButton)
+        Private ReadOnly mBotoes As New List(Of BotaoBar)
         Private ReadOnly mStatus As New Dictionary(Of Integer, crEnumTBBotaoStatus)
         Private mPermiteSelecao As Boolean
         Private mMostraTitulo As Boolean = True
 
-        Public Property AutoRedraw As Boolean
+        ' A button of the bar: its number, key and item.
+        Private Class BotaoBar
+            Public Index As Integer
+            Public Key As String
+            Public Caption As String
+            Public Item As ToolStripButton
+        End Class
 
         Public Sub New()
             mBar.GripStyle = ToolStripGripStyle.Hidden
             mBar.Dock = DockStyle.Fill
             mBar.ImageScalingSize = New Size(16, 16)
             For i As Integer = 0 To Defs.GetUpperBound(0)
-                Dim b As New CRTBButton With {.Index = CInt(Defs(i, 0)), .Key = CStr(Defs(i, 1)), .Caption = CStr(Defs(i, 2))}
+                Dim b As New BotaoBar With {.Index = CInt(Defs(i, 0)), .Key = CStr(Defs(i, 1)), .Caption = CStr(Defs(i, 2))}
                 b.Item = New ToolStripButton(b.Caption, Glifo(b.Caption)) With {.Tag = b, .ToolTipText = b.Caption,
                     .TextImageRelation = TextImageRelation.ImageAboveText}
                 AddHandler b.Item.Click, AddressOf Botao_Click
@@ -165,22 +150,6 @@ Namespace CRToolBar80
             End Using
             Return bmp
         End Function
-
-        ' VB6 alignment: 1 top, 2 bottom, 3 left, 4 right, 0 none.
-        Public Property Align As Integer
-            Get
-                Select Case Dock
-                    Case DockStyle.Top : Return 1
-                    Case DockStyle.Bottom : Return 2
-                    Case DockStyle.Left : Return 3
-                    Case DockStyle.Right : Return 4
-                    Case Else : Return 0
-                End Select
-            End Get
-            Set(ByVal value As Integer)
-                Dock = Choose(value + 1, DockStyle.None, DockStyle.Top, DockStyle.Bottom, DockStyle.Left, DockStyle.Right)
-            End Set
-        End Property
 
         ' Shows the Selecionar button (screens opened to pick a record).
         Public Property CR_PermiteSelecao As Boolean
@@ -215,27 +184,27 @@ Namespace CRToolBar80
         End Sub
 
         Public Function CR_BotaoAtivo(ByVal Botao As crEnumTBBotoes) As Boolean
-            Dim b As CRTBButton = Acha(Botao)
+            Dim b As BotaoBar = Acha(Botao)
             Return b IsNot Nothing AndAlso b.Item.Available AndAlso b.Item.Enabled
         End Function
 
         ' Presses a button from code: Clicado is raised whatever the button's state.
         Public Sub CR_ClicaBotao(ByVal Botao As crEnumTBBotoes)
-            Dim b As CRTBButton = Acha(Botao)
-            If b IsNot Nothing Then RaiseEvent Clicado(b)
+            Dim b As BotaoBar = Acha(Botao)
+            If b IsNot Nothing Then RaiseEvent Clicado(New VBLibrary.VB6Button(b.Key, b.Index))
         End Sub
 
-        Private Function Acha(ByVal Botao As crEnumTBBotoes) As CRTBButton
+        Private Function Acha(ByVal Botao As crEnumTBBotoes) As BotaoBar
             Return mBotoes.Find(Function(b) b.Index = Botao)
         End Function
 
         Private Sub Botao_Click(ByVal sender As Object, ByVal e As EventArgs)
-            Dim b As CRTBButton = DirectCast(DirectCast(sender, ToolStripItem).Tag, CRTBButton)
-            If b.Item.Enabled Then RaiseEvent Clicado(b)
+            Dim b As BotaoBar = DirectCast(DirectCast(sender, ToolStripItem).Tag, BotaoBar)
+            If b.Item.Enabled Then RaiseEvent Clicado(New VBLibrary.VB6Button(b.Key, b.Index))
         End Sub
 
         Private Sub Aplica()
-            For Each b As CRTBButton In mBotoes
+            For Each b As BotaoBar In mBotoes
                 Dim st As crEnumTBBotaoStatus = mStatus(b.Index)
                 If b.Key = "SELECT" AndAlso Not mPermiteSelecao Then st = crEnumTBBotaoStatus.crTBBotaoInvisivel
                 b.Item.Available = (st <> crEnumTBBotaoStatus.crTBBotaoInvisivel)
