@@ -1,0 +1,51 @@
+-- Tables of the maker's service libraries (stubs/CRAudit80, CRLibFAD80, CRSegMgr80, CRLgnMgr80,
+-- CREmpMgr80, CRObsoletas) and the columns they read in tables other parts hold.
+
+-- CRAudit80: one row for each event the program reports.
+CREATE TABLE IF NOT EXISTS SIS_TRILHA_AUDITORIA (
+  Sequencia BIGINT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  CodEmpresa VARCHAR(4),
+  CodUsuario VARCHAR(30),
+  Estacao VARCHAR(60),
+  DataHora DATETIME,
+  Evento VARCHAR(1000)
+);
+
+-- CRLibFAD80: options of the modules and system parameters by company and branch (0: the whole company).
+CREATE TABLE IF NOT EXISTS SIS_OPCAO_MODULO (
+  NroModulo SMALLINT NOT NULL,
+  NroOpcao SMALLINT NOT NULL,
+  Valor VARCHAR(255),
+  PRIMARY KEY (NroModulo, NroOpcao)
+);
+
+CREATE TABLE IF NOT EXISTS SIS_PARAMETRO_SISTEMA (
+  TipoGEF SMALLINT NOT NULL,
+  CodEmpresa VARCHAR(4) NOT NULL,
+  NroFilial INT NOT NULL DEFAULT 0,
+  NroParametro INT NOT NULL,
+  Valor VARCHAR(255),
+  PRIMARY KEY (TipoGEF, CodEmpresa, NroFilial, NroParametro)
+);
+
+-- Columns read in tables of other parts.
+CREATE TABLE IF NOT EXISTS SIS_USUARIO (Codigo VARCHAR(30) NOT NULL PRIMARY KEY);
+ALTER TABLE SIS_USUARIO ADD COLUMN IF NOT EXISTS Nome VARCHAR(60);
+ALTER TABLE SIS_USUARIO ADD COLUMN IF NOT EXISTS Senha VARCHAR(30);
+ALTER TABLE SIS_USUARIO ADD COLUMN IF NOT EXISTS Nivel SMALLINT;
+ALTER TABLE SIS_USUARIO ADD COLUMN IF NOT EXISTS Situacao SMALLINT;
+
+CREATE TABLE IF NOT EXISTS SIS_USUARIO_PERFIL (CodUsuario VARCHAR(30) NOT NULL, CodPerfil VARCHAR(20) NOT NULL);
+
+-- CodRecurso holds the resource codes of L_LIB.L_fVerificaAcesso ('CADASTRO', 'RELOCOR', ...);
+-- Privilegios one character a privilege ('1' granted), positions as CRSegMgr80.crEnumPrivilegios.
+CREATE TABLE IF NOT EXISTS SIS_PERFIL_PRIVILEGIO (CodPerfil VARCHAR(20) NOT NULL, CodRecurso VARCHAR(20) NOT NULL);
+ALTER TABLE SIS_PERFIL_PRIVILEGIO ADD COLUMN IF NOT EXISTS Privilegios VARCHAR(20);
+
+CREATE TABLE IF NOT EXISTS SIS_PERFIL_FILIAL (CodPerfil VARCHAR(20) NOT NULL, CodEmpresa VARCHAR(4) NOT NULL, NroFilial INT NOT NULL);
+CREATE TABLE IF NOT EXISTS SIS_PERFIL_LOTACAO (CodPerfil VARCHAR(20) NOT NULL, CodEmpresa VARCHAR(4) NOT NULL, NroFilial INT, CodLotacao VARCHAR(17));
+
+CREATE TABLE IF NOT EXISTS EMPRESA (empCodEmpresa VARCHAR(4) NOT NULL PRIMARY KEY);
+ALTER TABLE EMPRESA ADD COLUMN IF NOT EXISTS empNomeFantasia VARCHAR(60);
+
+CREATE TABLE IF NOT EXISTS TIPOFOLHA_RUBRICA (ttrTipoFolha VARCHAR(4) NOT NULL, ttrCodigoRubrica INT NOT NULL);
