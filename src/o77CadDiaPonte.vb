@@ -15,6 +15,7 @@ Friend Class o77CadDiaPonte
     Private mCnx As Connection = Nothing
     Private mTipoBanco As Short = -1
     Private mDiasPonte As New Collection
+    Private Const ctSel As String = "SELECT D.*, M.mteNroMatrExterno, M.mteNomeExtenso FROM CPA_DIA_PONTE D LEFT JOIN MATRICULA_EXTERNA M ON M.mteCodPessoa = D.CodPessoa"
 
     Public Property BDConexao() As Connection
         Get
@@ -39,19 +40,18 @@ Friend Class o77CadDiaPonte
 
     ''' <summary>The people let off on a bridge day (one person when pCodPessoa is not 0).</summary>
     Public Sub Carrega(ByVal pDataPte As String, ByVal pCodPessoa As Integer)
-        Dim sSQL As String = "SELECT D.*, M.mteNroMatrExterno, M.mteNomeExtenso FROM CPA_DIA_PONTE D LEFT JOIN MATRICULA_EXTERNA M ON M.mteCodPessoa = D.CodPessoa WHERE D.DataPte = ?"
         sChecaConexao("Carrega")
         If pCodPessoa <> 0 Then
-            mDiasPonte = fLista(sSQL & " AND D.CodPessoa = ? ORDER BY M.mteNomeExtenso", o77CadHorario.fData(pDataPte), pCodPessoa)
+            mDiasPonte = fLista(ctSel & " WHERE D.DataPte = ? AND D.CodPessoa = ? ORDER BY M.mteNomeExtenso", False, o77CadHorario.fData(pDataPte), pCodPessoa)
         Else
-            mDiasPonte = fLista(sSQL & " ORDER BY M.mteNomeExtenso", o77CadHorario.fData(pDataPte))
+            mDiasPonte = fLista(ctSel & " WHERE D.DataPte = ? ORDER BY M.mteNomeExtenso", False, o77CadHorario.fData(pDataPte))
         End If
     End Sub
 
     ''' <summary>The bridge days registered, one entry a day with its range and hours.</summary>
     Public Sub CarregaDatas()
         sChecaConexao("CarregaDatas")
-        mDiasPonte = fLista("SELECT DataPte, MIN(Inicio) AS Inicio, MAX(Fim) AS Fim, MAX(Horas) AS Horas FROM CPA_DIA_PONTE GROUP BY DataPte ORDER BY DataPte")
+        mDiasPonte = fLista("SELECT DataPte, MIN(Inicio) AS Inicio, MAX(Fim) AS Fim, MAX(Horas) AS Horas FROM CPA_DIA_PONTE GROUP BY DataPte ORDER BY DataPte", True)
     End Sub
 
     ''' <summary>
@@ -63,12 +63,12 @@ Friend Class o77CadDiaPonte
         sChecaConexao("BuscaDiaPonte")
         Select Case pTipo
             Case 0
-                mDiasPonte = fLista("SELECT * FROM CPA_DIA_PONTE WHERE CodPessoa = ? AND Inicio <= ? AND Fim >= ? ORDER BY DataPte",
+                mDiasPonte = fLista(ctSel & " WHERE D.CodPessoa = ? AND D.Inicio <= ? AND D.Fim >= ? ORDER BY D.DataPte", False,
                                     pCodPessoa, o77CadHorario.fData(pValor), o77CadHorario.fData(pValor))
             Case 1
-                mDiasPonte = fLista("SELECT * FROM CPA_DIA_PONTE WHERE CodPessoa = ? AND CompetInicio = ? ORDER BY DataPte", pCodPessoa, CInt(Val(pValor)))
+                mDiasPonte = fLista(ctSel & " WHERE D.CodPessoa = ? AND D.CompetInicio = ? ORDER BY D.DataPte", False, pCodPessoa, CInt(Val(pValor)))
             Case Else
-                mDiasPonte = fLista("SELECT * FROM CPA_DIA_PONTE WHERE CodPessoa = ? AND CompetFim = ? ORDER BY DataPte", pCodPessoa, CInt(Val(pValor)))
+                mDiasPonte = fLista(ctSel & " WHERE D.CodPessoa = ? AND D.CompetFim = ? ORDER BY D.DataPte", False, pCodPessoa, CInt(Val(pValor)))
         End Select
         Return mDiasPonte.Count() > 0
     End Function
@@ -109,35 +109,31 @@ Friend Class o77CadDiaPonte
         TRs.Close()
     End Function
 
-    Private Function fLista(ByVal pSQL As String, ByVal ParamArray pValores() As Object) As Collection
+    ''' <summary>Reads the rows of pSQL; all columns of CPA_DIA_PONTE and the person's matricula and
+    ''' name unless pSoDatas (then only DataPte, Inicio, Fim and Horas).</summary>
+    Private Function fLista(ByVal pSQL As String, ByVal pSoDatas As Boolean, ByVal ParamArray pValores() As Object) As Collection
         Dim TRs As Recordset
         Dim TObj As o77DiaPonte
-        Dim i As Integer
-        Dim sCampo As String
         fLista = New Collection
         TRs = o77CadHorario.fAbre(mCnx, pSQL, pValores)
         Do While Not TRs.EOF
             TObj = New o77DiaPonte
             With TObj
-                ' Only the columns the query brings are read.
-                For i = 0 To TRs.Fields.Count - 1
-                    sCampo = UCase(TRs.Fields(i).Name)
-                    Select Case sCampo
-                        Case "CODPESSOA" : .CodPessoa = CInt(o77CadHorario.fNum(TRs.Fields(i).Value))
-                        Case "DATAPTE" : .DataPte = o77CadHorario.fTxtData(TRs.Fields(i).Value)
-                        Case "INICIO" : .Inicio = o77CadHorario.fTxtData(TRs.Fields(i).Value)
-                        Case "FIM" : .Fim = o77CadHorario.fTxtData(TRs.Fields(i).Value)
-                        Case "HORAS" : .Horas = CShort(o77CadHorario.fNum(TRs.Fields(i).Value))
-                        Case "HORASDEBITO" : .HorasDebito = CShort(o77CadHorario.fNum(TRs.Fields(i).Value))
-                        Case "SALDOPAGO" : .SaldoPago = CShort(o77CadHorario.fNum(TRs.Fields(i).Value))
-                        Case "COMPETINICIO" : .CompetInicio = "" & TRs.Fields(i).Value
-                        Case "COMPETFIM" : .CompetFim = "" & TRs.Fields(i).Value
-                        Case "INDICEINICIO" : .IndiceInicio = CShort(o77CadHorario.fNum(TRs.Fields(i).Value))
-                        Case "INDICEFIM" : .IndiceFim = CShort(o77CadHorario.fNum(TRs.Fields(i).Value))
-                        Case "MTENROMATREXTERNO" : .Matricula = "" & TRs.Fields(i).Value
-                        Case "MTENOMEEXTENSO" : .Nome = "" & TRs.Fields(i).Value
-                    End Select
-                Next
+                .DataPte = o77CadHorario.fTxtData(TRs.Fields("DataPte").Value)
+                .Inicio = o77CadHorario.fTxtData(TRs.Fields("Inicio").Value)
+                .Fim = o77CadHorario.fTxtData(TRs.Fields("Fim").Value)
+                .Horas = CShort(o77CadHorario.fNum(TRs.Fields("Horas").Value))
+                If Not pSoDatas Then
+                    .CodPessoa = CInt(o77CadHorario.fNum(TRs.Fields("CodPessoa").Value))
+                    .HorasDebito = CShort(o77CadHorario.fNum(TRs.Fields("HorasDebito").Value))
+                    .SaldoPago = CShort(o77CadHorario.fNum(TRs.Fields("SaldoPago").Value))
+                    .CompetInicio = "" & TRs.Fields("CompetInicio").Value
+                    .CompetFim = "" & TRs.Fields("CompetFim").Value
+                    .IndiceInicio = CShort(o77CadHorario.fNum(TRs.Fields("IndiceInicio").Value))
+                    .IndiceFim = CShort(o77CadHorario.fNum(TRs.Fields("IndiceFim").Value))
+                    .Matricula = "" & TRs.Fields("mteNroMatrExterno").Value
+                    .Nome = "" & TRs.Fields("mteNomeExtenso").Value
+                End If
             End With
             fLista.Add(TObj)
             TRs.MoveNext()
