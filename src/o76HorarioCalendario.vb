@@ -5,8 +5,8 @@ Option Explicit On
 ''' Stands in for the missing calendar of a schedule group (RGL_HORARIO_CALENDARIO): the days
 ''' (Data, dd/mm/yyyy) of a group with their TipoOcorrencia, 1 rest (DSR), 2 holiday, 3
 ''' compensation, 4 no work, 5 void. The screens paint each type in a colour of their own, kept
-''' in RGL_HORARIO_CALENDARIO_COR (index 0 rest, 1 holiday, 2 plain day, 3 compensation, 4 no
-''' work, 5 void).
+''' in RGL_CALENDARIO_CORES (TipoDaCor 0 rest, 1 holiday, 2 plain day, 3 compensation, 4 no
+''' work, 5 void), as F77RelFreq reads it.
 ''' </summary>
 Friend Class o76HorarioCalendario
     Inherits o76Conjunto
@@ -54,14 +54,14 @@ Friend Class o76HorarioCalendario
         Dim TRs As ADODB.Recordset
         GetCorDia = If(pTipoDia >= 0 And pTipoDia <= UBound(mCorPadrao), mCorPadrao(Math.Max(pTipoDia, CShort(0))), &HFFFFFF)
         If BDConexao Is Nothing Then Exit Function
-        TRs = o77CadHorario.fAbre(BDConexao, "SELECT Cor FROM RGL_HORARIO_CALENDARIO_COR WHERE TipoDia = ?", pTipoDia)
-        If Not TRs.EOF Then GetCorDia = CInt(o77CadHorario.fNum(TRs.Fields("Cor").Value))
+        TRs = o77CadHorario.fAbre(BDConexao, "SELECT CodigoDaCor FROM RGL_CALENDARIO_CORES WHERE TipoDaCor = ?", pTipoDia)
+        If Not TRs.EOF Then GetCorDia = CInt(o77CadHorario.fNum(TRs.Fields("CodigoDaCor").Value))
         TRs.Close()
     End Function
 
     Public Sub SetCorDia(ByVal pTipoDia As Short, ByVal pCor As Integer)
         sChecaConexao("SetCorDia")
-        o77CadHorario.sExecuta(BDConexao, "DELETE FROM RGL_HORARIO_CALENDARIO_COR WHERE TipoDia = ?", pTipoDia)
-        o77CadHorario.sExecuta(BDConexao, "INSERT INTO RGL_HORARIO_CALENDARIO_COR (TipoDia, Cor) VALUES (?, ?)", pTipoDia, pCor)
+        o77CadHorario.sExecuta(BDConexao, "DELETE FROM RGL_CALENDARIO_CORES WHERE TipoDaCor = ?", pTipoDia)
+        o77CadHorario.sExecuta(BDConexao, "INSERT INTO RGL_CALENDARIO_CORES (TipoDaCor, CodigoDaCor) VALUES (?, ?)", pTipoDia, pCor)
     End Sub
 End Class

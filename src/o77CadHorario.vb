@@ -82,16 +82,16 @@ Friend Class o77CadHorario
     End Sub
 
     ''' <summary>
-    ''' The ponto schedule of a code. pCodEmpresa may be the person's company (its schedule
-    ''' company is read from EMPRESA_DESCRITOR) or the schedule company itself. When the code is
-    ''' not in CPA_HORARIO the result has an empty CodHorario.
+    ''' The ponto schedule of a code, of the schedule company P_EmpHorar or else of pCodEmpresa
+    ''' (callers pass the person's company). When the code is not in CPA_HORARIO the result has an
+    ''' empty CodHorario.
     ''' </summary>
     Public Function BuscaHorario(ByVal pCodEmpresa As String, ByVal pCodHorario As String) As o77Horario
         Dim TRs As Recordset
         sChecaConexao("BuscaHorario")
         BuscaHorario = New o77Horario
-        TRs = fAbre(mCnx, ctSelHorario & " WHERE C.CodHorario = ? AND C.CodEmpHorario = COALESCE((SELECT MAX(dcrCodEmpHorar) FROM EMPRESA_DESCRITOR WHERE dcrCodEmpresa = ?), ?)",
-                    pCodHorario, pCodEmpresa, pCodEmpresa)
+        TRs = fAbre(mCnx, ctSelHorario & " WHERE C.CodHorario = ? AND C.CodEmpHorario IN (?, ?) ORDER BY C.CodEmpHorario = ? DESC",
+                    pCodHorario, CR77Lib.P_EmpHorar, pCodEmpresa, CR77Lib.P_EmpHorar)
         If Not TRs.EOF Then BuscaHorario = fLeHorario(TRs)
         TRs.Close()
     End Function
