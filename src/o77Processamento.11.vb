@@ -13,7 +13,7 @@ Partial Friend Class o77Processamento
 	''' <summary>
 	''' Holds one edited day: its Indice, its edit type (1 or 2) and six entry/exit pairs as text.
 	''' </summary>
-	Private Structure TD_DiaEditado
+	Friend Structure TD_DiaEditado
 		Public Property Indice As Short
 		Public Property Tipo As Short
 		Public Property E1 As String
