@@ -92,7 +92,7 @@ Friend Class o76HorarioDia
     ''' Writes the day (pModo, 1 new or 0/2 edit, makes no difference: the row of the key is
     ''' updated or inserted). pReplica 1 writes the same journey on Monday to Friday (2 to 6) too.
     ''' </summary>
-    Public Sub Salva(ByVal pModo As Short, ByVal pReplica As Short)
+    Public Sub Salva(ByVal pModo As Short, Optional ByVal pReplica As Short = 0)
         Dim vDia As Short = DiaSemana
         sGrava()
         If pReplica = 1 Then
