@@ -1,15 +1,13 @@
+' Stands in for the record-set behaviour the missing o76* schedule classes share: the filter is
+' set through the properties, MontaSet reads the rows, the current row is copied into the same
+' properties (Retorno 0) and LeProximo moves on (Retorno 1 past the last). Salva writes the
+' properties, updating the row of the same key or inserting one. The rows are read at once, so
+' the object may write while it walks its set.
 Option Strict Off
 Option Explicit On
 
 Imports ADODB
 
-''' <summary>
-''' Stands in for the record-set behaviour the missing o76* schedule classes share: the filter is
-''' set through the properties, MontaSet reads the rows, the current row is copied into the same
-''' properties (Retorno 0) and LeProximo moves on (Retorno 1 past the last). Salva writes the
-''' properties, updating the row of the same key or inserting one. The rows are read at once, so
-''' the object may write while it walks its set.
-''' </summary>
 Friend MustInherit Class o76Conjunto
     Implements System.IDisposable
 
@@ -38,10 +36,8 @@ Friend MustInherit Class o76Conjunto
     End Property
 
     Protected MustOverride ReadOnly Property Tabela() As String
-    ''' <summary>
-    ''' "Coluna" or "Coluna:Propriedade", keys first. "@" marks a date column (its property holds
-    ''' dd/mm/yyyy); "!" a column read from Juncao and never written.
-    ''' </summary>
+    ' "Coluna" or "Coluna:Propriedade", keys first. "@" marks a date column (its property holds
+    ' dd/mm/yyyy); "!" a column read from Juncao and never written.
     Protected MustOverride ReadOnly Property Colunas() As String()
     Protected MustOverride ReadOnly Property NroChaves() As Short
     Protected Overridable ReadOnly Property Juncao() As String
@@ -50,7 +46,7 @@ Friend MustInherit Class o76Conjunto
         End Get
     End Property
 
-    ''' <summary>Reads the rows of Tabela that pass pFiltro ("Col = ? AND ...") in pOrdem.</summary>
+    ' Reads the rows of Tabela that pass pFiltro ("Col = ? AND ...") in pOrdem.
     Protected Sub sMonta(ByVal pFiltro As String, ByVal pOrdem As String, ByVal ParamArray pValores() As Object)
         Dim TRs As Recordset
         Dim sSel As String = ""
@@ -102,7 +98,7 @@ Friend MustInherit Class o76Conjunto
         Retorno = 0
     End Sub
 
-    ''' <summary>True when the row of the current key exists.</summary>
+    ' True when the row of the current key exists.
     Protected Function fExisteChave() As Boolean
         Dim TRs As Recordset
         sChecaConexao("BuscaChave")
@@ -111,7 +107,7 @@ Friend MustInherit Class o76Conjunto
         TRs.Close()
     End Function
 
-    ''' <summary>Writes the properties: an update of the row of the same key, or an insert.</summary>
+    ' Writes the properties: an update of the row of the same key, or an insert.
     Protected Sub sGrava()
         Dim sCampos As String = ""
         Dim sMarcas As String = ""
@@ -146,7 +142,7 @@ Friend MustInherit Class o76Conjunto
         Retorno = 0
     End Sub
 
-    ''' <summary>"Chave1 = ? AND Chave2 = ? ..." with the first n keys.</summary>
+    ' "Chave1 = ? AND Chave2 = ? ..." with the first n keys.
     Protected Function fFiltroChave(Optional ByVal pNro As Short = -1) As String
         Dim s As String = ""
         If pNro < 0 Then pNro = NroChaves
@@ -156,7 +152,7 @@ Friend MustInherit Class o76Conjunto
         Return s
     End Function
 
-    ''' <summary>The values of the columns pDe to pAte, dates as dates.</summary>
+    ' The values of the columns pDe to pAte, dates as dates.
     Protected Function fValores(ByVal pDe As Integer, ByVal pAte As Integer) As Object()
         Dim v As New List(Of Object)
         For i As Integer = pDe To pAte

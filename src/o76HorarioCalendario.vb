@@ -1,13 +1,11 @@
+' Stands in for the missing calendar of a schedule group (RGL_HORARIO_CALENDARIO): the days
+' (Data, dd/mm/yyyy) of a group with their TipoOcorrencia, 1 rest (DSR), 2 holiday, 3
+' compensation, 4 no work, 5 void. The screens paint each type in a colour of their own, kept
+' in RGL_CALENDARIO_CORES (TipoDaCor 0 rest, 1 holiday, 2 plain day, 3 compensation, 4 no
+' work, 5 void), as F77RelFreq reads it.
 Option Strict Off
 Option Explicit On
 
-''' <summary>
-''' Stands in for the missing calendar of a schedule group (RGL_HORARIO_CALENDARIO): the days
-''' (Data, dd/mm/yyyy) of a group with their TipoOcorrencia, 1 rest (DSR), 2 holiday, 3
-''' compensation, 4 no work, 5 void. The screens paint each type in a colour of their own, kept
-''' in RGL_CALENDARIO_CORES (TipoDaCor 0 rest, 1 holiday, 2 plain day, 3 compensation, 4 no
-''' work, 5 void), as F77RelFreq reads it.
-''' </summary>
 Friend Class o76HorarioCalendario
     Inherits o76Conjunto
 
@@ -35,17 +33,17 @@ Friend Class o76HorarioCalendario
         End Get
     End Property
 
-    ''' <summary>The days of the group from pDataI to pDataF.</summary>
+    ' The days of the group from pDataI to pDataF.
     Public Sub MontaSet(ByVal pDataI As String, ByVal pDataF As String)
         sMonta(fFiltroChave(2) & " AND Dia >= ? AND Dia <= ?", "Dia", CodEmpresa, CodGrupo, o77CadHorario.fData(pDataI), o77CadHorario.fData(pDataF))
     End Sub
 
-    ''' <summary>Clears the group's days from pDataI to pDataF.</summary>
+    ' Clears the group's days from pDataI to pDataF.
     Public Sub Exclui(ByVal pDataI As String, ByVal pDataF As String)
         sApaga("CodEmpresa = ? AND CodGrupo = ? AND Dia >= ? AND Dia <= ?", CodEmpresa, CodGrupo, o77CadHorario.fData(pDataI), o77CadHorario.fData(pDataF))
     End Sub
 
-    ''' <summary>Marks the day Data of the group with TipoOcorrencia.</summary>
+    ' Marks the day Data of the group with TipoOcorrencia.
     Public Sub Salva()
         sGrava()
     End Sub

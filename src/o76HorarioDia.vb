@@ -1,12 +1,10 @@
+' Stands in for the missing HR day schedule (RGL_HORARIO_DIA): per schedule and weekday
+' (1 Sunday .. 7 Saturday) the two shifts as hhmm numbers, the rest flag, the hours of the day
+' and the additional breaks (ESTipoIntervalo? 0 none, 1 fixed ESTpIntervFx?Ini..Fim, 2 variable
+' ESdurInterv? minutes).
 Option Strict Off
 Option Explicit On
 
-''' <summary>
-''' Stands in for the missing HR day schedule (RGL_HORARIO_DIA): per schedule and weekday
-''' (1 Sunday .. 7 Saturday) the two shifts as hhmm numbers, the rest flag, the hours of the day
-''' and the additional breaks (ESTipoIntervalo? 0 none, 1 fixed ESTpIntervFx?Ini..Fim, 2 variable
-''' ESdurInterv? minutes).
-''' </summary>
 Friend Class o76HorarioDia
     Inherits o76Conjunto
 
@@ -79,7 +77,7 @@ Friend Class o76HorarioDia
         End Get
     End Property
 
-    ''' <summary>The days of the schedule (TotalSet) or the day DiaSemana.</summary>
+    ' The days of the schedule (TotalSet) or the day DiaSemana.
     Public Sub MontaSet()
         sMonta(fFiltroChave(If(TotalSet, 2, 3)), "DiaSemana", fValores(0, If(TotalSet, 1, 2)))
     End Sub
@@ -88,10 +86,8 @@ Friend Class o76HorarioDia
         Return fExisteChave()
     End Function
 
-    ''' <summary>
-    ''' Writes the day (pModo, 1 new or 0/2 edit, makes no difference: the row of the key is
-    ''' updated or inserted). pReplica 1 writes the same journey on Monday to Friday (2 to 6) too.
-    ''' </summary>
+    ' Writes the day (pModo, 1 new or 0/2 edit, makes no difference: the row of the key is
+    ' updated or inserted). pReplica 1 writes the same journey on Monday to Friday (2 to 6) too.
     Public Sub Salva(ByVal pModo As Short, Optional ByVal pReplica As Short = 0)
         Dim vDia As Short = DiaSemana
         sGrava()

@@ -1,10 +1,8 @@
+' Stands in for the missing set of schedule groups (RGL_GRUPO_HORARIO) of a company; a group may
+' be linked to a principal group (CodGrpHorPrincipal) whose calendar it copies.
 Option Strict Off
 Option Explicit On
 
-''' <summary>
-''' Stands in for the missing set of schedule groups (RGL_GRUPO_HORARIO) of a company; a group may
-''' be linked to a principal group (CodGrpHorPrincipal) whose calendar it copies.
-''' </summary>
 Friend Class o76HorarioGrupo
     Inherits o76Conjunto
 
@@ -29,7 +27,7 @@ Friend Class o76HorarioGrupo
         End Get
     End Property
 
-    ''' <summary>The company's groups (TotalSet) or the group CodGrupo.</summary>
+    ' The company's groups (TotalSet) or the group CodGrupo.
     Public Sub MontaSet()
         sMonta(fFiltroChave(If(TotalSet, 1, 2)), "CodGrupo", fValores(0, If(TotalSet, 0, 1)))
     End Sub

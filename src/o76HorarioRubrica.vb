@@ -1,10 +1,8 @@
+' Stands in for the missing composition of a schedule (RGL_HORARIO_RUBRICA): the payroll items
+' (rubricas of RUBRICA) a schedule of a group brings in a payroll type, with reference and value.
 Option Strict Off
 Option Explicit On
 
-''' <summary>
-''' Stands in for the missing composition of a schedule (RGL_HORARIO_RUBRICA): the payroll items
-''' (rubricas of RUBRICA) a schedule of a group brings in a payroll type, with reference and value.
-''' </summary>
 Friend Class o76HorarioRubrica
     Inherits o76Conjunto
 
@@ -40,7 +38,7 @@ Friend Class o76HorarioRubrica
         End Get
     End Property
 
-    ''' <summary>The items of the schedule in the payroll type (TotalSet) or the item CodRubrica.</summary>
+    ' The items of the schedule in the payroll type (TotalSet) or the item CodRubrica.
     Public Sub MontaSet()
         sMonta(fFiltroChave(If(TotalSet, 4, 6)), "RGL_HORARIO_RUBRICA.CodRubrica", fValores(0, If(TotalSet, 3, 5)))
     End Sub
@@ -49,7 +47,7 @@ Friend Class o76HorarioRubrica
         Return fExisteChave()
     End Function
 
-    ''' <summary>Writes the item (pModo 1 new, 0 edit: the row of the key is updated or inserted).</summary>
+    ' Writes the item (pModo 1 new, 0 edit: the row of the key is updated or inserted).
     Public Sub Salva(ByVal pModo As Short)
         sGrava()
     End Sub

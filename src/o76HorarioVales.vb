@@ -1,10 +1,8 @@
+' Stands in for the missing meal and transport vouchers of a schedule group per month
+' (RGL_HORARIO_VALES): NroMes 1 to 12 with up to three values.
 Option Strict Off
 Option Explicit On
 
-''' <summary>
-''' Stands in for the missing meal and transport vouchers of a schedule group per month
-''' (RGL_HORARIO_VALES): NroMes 1 to 12 with up to three values.
-''' </summary>
 Friend Class o76HorarioVales
     Inherits o76Conjunto
 
@@ -31,7 +29,7 @@ Friend Class o76HorarioVales
         End Get
     End Property
 
-    ''' <summary>The months of the group (TotalSet) or the month NroMes.</summary>
+    ' The months of the group (TotalSet) or the month NroMes.
     Public Sub MontaSet()
         sMonta(fFiltroChave(If(TotalSet, 2, 3)), "NroMes", fValores(0, If(TotalSet, 1, 2)))
     End Sub

@@ -1,12 +1,10 @@
+' Stands in for the missing set of HR schedules (RGL_HORARIO) that the pick lists walk. Filter:
+' CodEmpresa, CodGrupo (when not empty), CodHorario (when not TotalSet) and Habilitado (0 lists
+' the disabled schedules too, anything else only the enabled ones: Habilitado 0 or Null).
+' OrdemSet 2 orders by description, otherwise by code.
 Option Strict Off
 Option Explicit On
 
-''' <summary>
-''' Stands in for the missing set of HR schedules (RGL_HORARIO) that the pick lists walk. Filter:
-''' CodEmpresa, CodGrupo (when not empty), CodHorario (when not TotalSet) and Habilitado (0 lists
-''' the disabled schedules too, anything else only the enabled ones: Habilitado 0 or Null).
-''' OrdemSet 2 orders by description, otherwise by code.
-''' </summary>
 Friend Class o76Horarios
     Inherits o76Conjunto
 

@@ -1,12 +1,10 @@
+' Stands in for the missing set of o77DiaPonte (CPA_DIA_PONTE): one row per person and bridge
+' day, whose compensation ranges of one person may not overlap.
 Option Strict Off
 Option Explicit On
 
 Imports ADODB
 
-''' <summary>
-''' Stands in for the missing set of o77DiaPonte (CPA_DIA_PONTE): one row per person and bridge
-''' day, whose compensation ranges of one person may not overlap.
-''' </summary>
 Friend Class o77CadDiaPonte
     Implements System.IDisposable
 
@@ -38,7 +36,7 @@ Friend Class o77CadDiaPonte
         End Get
     End Property
 
-    ''' <summary>The people let off on a bridge day (one person when pCodPessoa is not 0).</summary>
+    ' The people let off on a bridge day (one person when pCodPessoa is not 0).
     Public Sub Carrega(ByVal pDataPte As String, ByVal pCodPessoa As Integer)
         sChecaConexao("Carrega")
         If pCodPessoa <> 0 Then
@@ -48,17 +46,15 @@ Friend Class o77CadDiaPonte
         End If
     End Sub
 
-    ''' <summary>The bridge days registered, one entry a day with its range and hours.</summary>
+    ' The bridge days registered, one entry a day with its range and hours.
     Public Sub CarregaDatas()
         sChecaConexao("CarregaDatas")
         mDiasPonte = fLista("SELECT DataPte, MIN(Inicio) AS Inicio, MAX(Fim) AS Fim, MAX(Horas) AS Horas FROM CPA_DIA_PONTE GROUP BY DataPte ORDER BY DataPte", True)
     End Sub
 
-    ''' <summary>
-    ''' Loads the person's bridge days into DiasPonte and tells whether there is any: pTipo 0 those
-    ''' whose compensation range holds the date pValor, 1 those whose range starts in the
-    ''' competence pValor, 2 those whose range ends in it (where the hours still owed are posted).
-    ''' </summary>
+    ' Loads the person's bridge days into DiasPonte and tells whether there is any: pTipo 0 those
+    ' whose compensation range holds the date pValor, 1 those whose range starts in the
+    ' competence pValor, 2 those whose range ends in it (where the hours still owed are posted).
     Public Function BuscaDiaPonte(ByVal pCodPessoa As Integer, ByVal pValor As Object, ByVal pTipo As Short) As Boolean
         sChecaConexao("BuscaDiaPonte")
         Select Case pTipo
@@ -73,14 +69,14 @@ Friend Class o77CadDiaPonte
         Return mDiasPonte.Count() > 0
     End Function
 
-    ''' <summary>True when a bridge day of the person falls from pObjeto.Inicio to pObjeto.Fim.</summary>
+    ' True when a bridge day of the person falls from pObjeto.Inicio to pObjeto.Fim.
     Public Function ExisteDiaPonte(ByVal pObjeto As o77DiaPonte) As Boolean
         sChecaConexao("ExisteDiaPonte")
         Return fConta("SELECT COUNT(*) AS Tot FROM CPA_DIA_PONTE WHERE CodPessoa = ? AND DataPte >= ? AND DataPte <= ?",
                       pObjeto.CodPessoa, o77CadHorario.fData(pObjeto.Inicio), o77CadHorario.fData(pObjeto.Fim)) > 0
     End Function
 
-    ''' <summary>False when the range overlaps the range of another bridge day of the person.</summary>
+    ' False when the range overlaps the range of another bridge day of the person.
     Public Function ValidaPeriodo(ByVal pObjeto As o77DiaPonte) As Boolean
         sChecaConexao("ValidaPeriodo")
         With pObjeto
@@ -109,8 +105,8 @@ Friend Class o77CadDiaPonte
         TRs.Close()
     End Function
 
-    ''' <summary>Reads the rows of pSQL; all columns of CPA_DIA_PONTE and the person's matricula and
-    ''' name unless pSoDatas (then only DataPte, Inicio, Fim and Horas).</summary>
+    ' Reads the rows of pSQL: all columns of CPA_DIA_PONTE and the person's matricula and name,
+    ' or with pSoDatas only DataPte, Inicio, Fim and Horas.
     Private Function fLista(ByVal pSQL As String, ByVal pSoDatas As Boolean, ByVal ParamArray pValores() As Object) As Collection
         Dim TRs As Recordset
         Dim TObj As o77DiaPonte

@@ -1,12 +1,10 @@
+' Stands in for the missing set of o77EscalaNew (CPA_ESCALA). The roster days themselves are
+' CPA_ESCALA_PADRAO and CPA_ESCALA_DETALHE, which the screens and o77CadEscDetalheNew write.
 Option Strict Off
 Option Explicit On
 
 Imports ADODB
 
-''' <summary>
-''' Stands in for the missing set of o77EscalaNew (CPA_ESCALA). The roster days themselves are
-''' CPA_ESCALA_PADRAO and CPA_ESCALA_DETALHE, which the screens and o77CadEscDetalheNew write.
-''' </summary>
 Friend Class o77CadEscalaNew
     Implements System.IDisposable
 
@@ -33,7 +31,7 @@ Friend Class o77CadEscalaNew
 
     Public Property CodEmpresa As String = ""
 
-    ''' <summary>Nothing when the last Carrega found no roster.</summary>
+    ' Nothing when the last Carrega found no roster.
     Public ReadOnly Property Escalas() As Collection
         Get
             Escalas = mEscalas
@@ -46,7 +44,7 @@ Friend Class o77CadEscalaNew
         End Get
     End Property
 
-    ''' <summary>The company's rosters of a competence (0: every competence), one code or all.</summary>
+    ' The company's rosters of a competence (0: every competence), one code or all.
     Public Sub Carrega(ByVal pCompetencia As Integer, ByVal pCodEscala As String)
         Dim TRs As Recordset
         Dim TObj As o77EscalaNew
@@ -80,7 +78,7 @@ Friend Class o77CadEscalaNew
         If mEscalas.Count() = 0 Then mEscalas = Nothing
     End Sub
 
-    ''' <summary>Renames the roster: the description of the code in every competence.</summary>
+    ' Renames the roster: the description of the code in every competence.
     Public Sub Edita(ByVal pObjeto As o77EscalaNew)
         If mCnx Is Nothing Then Err.Raise(1002, ctObj & "Edita", Nothing, ctErr)
         If mTipoBanco = -1 Then Err.Raise(1020, ctObj & "Edita", Nothing, ctErr)

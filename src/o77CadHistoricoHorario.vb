@@ -1,12 +1,10 @@
+' Stands in for the missing set of o77HistoricoHorario (RGL_HISTORICO_HORARIO). A person has
+' one entry a day; the entry in force on a day is the latest one dated on or before it.
 Option Strict Off
 Option Explicit On
 
 Imports ADODB
 
-''' <summary>
-''' Stands in for the missing set of o77HistoricoHorario (RGL_HISTORICO_HORARIO). A person has
-''' one entry a day; the entry in force on a day is the latest one dated on or before it.
-''' </summary>
 Friend Class o77CadHistoricoHorario
     Implements System.IDisposable
 
@@ -43,7 +41,7 @@ Friend Class o77CadHistoricoHorario
         End Get
     End Property
 
-    ''' <summary>The person's entries, narrowed to a date and a code when they are given.</summary>
+    ' The person's entries, narrowed to a date and a code when they are given.
     Public Sub Carrega(ByVal pCodPessoa As Integer, ByVal pDataAlteracao As String, ByVal pCodHorario As String)
         Dim sSQL As String = "SELECT * FROM RGL_HISTORICO_HORARIO WHERE CodPessoa = ?"
         Dim vPar As New List(Of Object) From {pCodPessoa}
@@ -61,18 +59,16 @@ Friend Class o77CadHistoricoHorario
         mHistHorarios = fLista(sSQL & " ORDER BY DataAlteracao", vPar.ToArray)
     End Sub
 
-    ''' <summary>
-    ''' Every entry of the person dated up to pDataFim, oldest first. Applied in this order, each
-    ''' entry holds from its date until the next one; the last one before the period holds at
-    ''' its start.
-    ''' </summary>
+    ' Every entry of the person dated up to pDataFim, oldest first. Applied in this order, each
+    ' entry holds from its date until the next one; the last one before the period holds at
+    ' its start.
     Public Function BuscaIntervalo(ByVal pCodPessoa As Integer, ByVal pDataFim As Object) As Collection
         sChecaConexao("BuscaIntervalo")
         Return fLista("SELECT * FROM RGL_HISTORICO_HORARIO WHERE CodPessoa = ? AND DataAlteracao <= ? ORDER BY DataAlteracao",
                       New Object() {pCodPessoa, o77CadHorario.fData(pDataFim)})
     End Function
 
-    ''' <summary>True when the person has an entry dated after pData.</summary>
+    ' True when the person has an entry dated after pData.
     Public Function PesquisaFutura(ByVal pCodPessoa As Integer, ByVal pData As String) As Boolean
         Dim TRs As Recordset
         sChecaConexao("PesquisaFutura")
@@ -82,7 +78,7 @@ Friend Class o77CadHistoricoHorario
         TRs.Close()
     End Function
 
-    ''' <summary>Writes the entry, replacing the person's entry of the same day.</summary>
+    ' Writes the entry, replacing the person's entry of the same day.
     Public Sub Inclui(ByVal pObjeto As o77HistoricoHorario)
         sChecaConexao("Inclui")
         With pObjeto

@@ -1,15 +1,13 @@
+' Stands in for the missing set of o77Horario: the ponto schedules (CPA_HORARIO with the
+' description and group of RGL_HORARIO), their journeys (CPA_HORARIO_JORNADA), the group
+' calendars (RGL_HORARIO_CALENDARIO, FILIAL_CALENDARIO) and the conversions of times to minutes
+' that the screens and the processing share. The Friend Shared helpers run parameterised SQL
+' for the other schedule classes too.
 Option Strict Off
 Option Explicit On
 
 Imports ADODB
 
-''' <summary>
-''' Stands in for the missing set of o77Horario: the ponto schedules (CPA_HORARIO with the
-''' description and group of RGL_HORARIO), their journeys (CPA_HORARIO_JORNADA), the group
-''' calendars (RGL_HORARIO_CALENDARIO, FILIAL_CALENDARIO) and the conversions of times to minutes
-''' that the screens and the processing share. The Friend Shared helpers run parameterised SQL
-''' for the other schedule classes too.
-''' </summary>
 Friend Class o77CadHorario
     Implements System.IDisposable
 
@@ -38,7 +36,7 @@ Friend Class o77CadHorario
         End Set
     End Property
 
-    ''' <summary>Nothing when the last Carrega found no schedule.</summary>
+    ' Nothing when the last Carrega found no schedule.
     Public ReadOnly Property Horarios() As Collection
         Get
             Horarios = mHorarios
@@ -51,10 +49,8 @@ Friend Class o77CadHorario
         End Get
     End Property
 
-    ''' <summary>
-    ''' Loads the schedules of the company: one code, or all when pCodHorario is empty. pTipoCiclo
-    ''' 0 to 5 keeps that cycle type only; empty or 6 (Todos) keeps every type.
-    ''' </summary>
+    ' Loads the schedules of the company: one code, or all when pCodHorario is empty. pTipoCiclo
+    ' 0 to 5 keeps that cycle type only; empty or 6 (Todos) keeps every type.
     Public Sub Carrega(ByVal pCodEmpHorario As String, ByVal pCodHorario As String, ByVal pTipoCiclo As String)
         Dim TRs As Recordset
         Dim sSQL As String = ctSelHorario & " WHERE C.CodEmpHorario = ?"
@@ -81,11 +77,9 @@ Friend Class o77CadHorario
         If mHorarios.Count() = 0 Then mHorarios = Nothing
     End Sub
 
-    ''' <summary>
-    ''' The ponto schedule of a code, of the schedule company P_EmpHorar or else of pCodEmpresa
-    ''' (callers pass the person's company). When the code is not in CPA_HORARIO the result has an
-    ''' empty CodHorario.
-    ''' </summary>
+    ' The ponto schedule of a code, of the schedule company P_EmpHorar or else of pCodEmpresa
+    ' (callers pass the person's company). When the code is not in CPA_HORARIO the result has an
+    ' empty CodHorario.
     Public Function BuscaHorario(ByVal pCodEmpresa As String, ByVal pCodHorario As String) As o77Horario
         Dim TRs As Recordset
         sChecaConexao("BuscaHorario")
@@ -96,7 +90,7 @@ Friend Class o77CadHorario
         TRs.Close()
     End Function
 
-    ''' <summary>The group of the HR schedule (RGL_HORARIO) with its daily load in hours.</summary>
+    ' The group of the HR schedule (RGL_HORARIO) with its daily load in hours.
     Public Function BuscaHorarioBase(ByVal pCodEmpHorario As String, ByVal pCodHorario As String) As o77GrupoHorario
         Dim TRs As Recordset
         sChecaConexao("BuscaHorarioBase")
@@ -114,10 +108,8 @@ Friend Class o77CadHorario
         TRs.Close()
     End Function
 
-    ''' <summary>
-    ''' The journey of a schedule on one day of its cycle (normal schedules: cycle 1, weekday 0).
-    ''' With no row the result has Ciclo 0 and no times.
-    ''' </summary>
+    ' The journey of a schedule on one day of its cycle (normal schedules: cycle 1, weekday 0).
+    ' With no row the result has Ciclo 0 and no times.
     Public Function GetJornadaDia(ByVal pCodEmpHorario As String, ByVal pCodHorario As String, ByVal pCiclo As Short, ByVal pDiaSemana As Short) As o77HorarioJornada
         Dim TRs As Recordset
         sChecaConexao("GetJornadaDia")
@@ -128,7 +120,7 @@ Friend Class o77CadHorario
         TRs.Close()
     End Function
 
-    ''' <summary>Every journey of every schedule of the company.</summary>
+    ' Every journey of every schedule of the company.
     Public Function GetListaJornadas(ByVal pCodEmpHorario As String) As List(Of o77HorarioJornada)
         Dim TRs As Recordset
         sChecaConexao("GetListaJornadas")
@@ -141,10 +133,8 @@ Friend Class o77CadHorario
         TRs.Close()
     End Function
 
-    ''' <summary>
-    ''' The calendar type of a day for a schedule group: 0 a plain day, 1 rest, 2 holiday, 3 and up
-    ''' compensation and the like (any non-zero value is a day off).
-    ''' </summary>
+    ' The calendar type of a day for a schedule group: 0 a plain day, 1 rest, 2 holiday, 3 and up
+    ' compensation and the like (any non-zero value is a day off).
     Public Function DiaCalendario(ByVal pCodEmpresa As String, ByVal pCodGrupo As String, ByVal pData As String) As Short
         Dim TRs As Recordset
         sChecaConexao("DiaCalendario")
@@ -154,7 +144,7 @@ Friend Class o77CadHorario
         TRs.Close()
     End Function
 
-    ''' <summary>The same for the calendar of a branch (FILIAL_CALENDARIO).</summary>
+    ' The same for the calendar of a branch (FILIAL_CALENDARIO).
     Public Function DiaCalendarioFilial(ByVal pCodEmpresa As String, ByVal pNroFilial As Integer, ByVal pData As String) As Short
         Dim TRs As Recordset
         sChecaConexao("DiaCalendarioFilial")
@@ -164,7 +154,7 @@ Friend Class o77CadHorario
         TRs.Close()
     End Function
 
-    ''' <summary>The days of a group's calendar in a range, as o77DiaCalendario.</summary>
+    ' The days of a group's calendar in a range, as o77DiaCalendario.
     Public Function BuscaCalendario(ByVal pCodEmpresa As String, ByVal pCodGrupo As String, ByVal pDataI As String, ByVal pDataF As String) As Collection
         Dim TRs As Recordset
         Dim TDia As o77DiaCalendario
@@ -182,7 +172,7 @@ Friend Class o77CadHorario
         TRs.Close()
     End Function
 
-    ''' <summary>The next free ACJEF schedule code of the company.</summary>
+    ' The next free ACJEF schedule code of the company.
     Public Function ProximoCJEF() As Integer
         Dim TRs As Recordset
         sChecaConexao("ProximoCJEF")
@@ -192,13 +182,13 @@ Friend Class o77CadHorario
         ProximoCJEF += 1
     End Function
 
-    ''' <summary>The caption of a cycle type, in the order of the screens' lists.</summary>
+    ' The caption of a cycle type, in the order of the screens' lists.
     Public Function GetTipoCiclo(ByVal pTipoCiclo As Short) As String
         If pTipoCiclo <= 0 Or pTipoCiclo > 5 Then Return "Normal"
         Return CStr(pTipoCiclo * 7) & " dias"
     End Function
 
-    ''' <summary>"hh:mm", "hhmm", a time or a date-time value to minutes from midnight.</summary>
+    ' "hh:mm", "hhmm", a time or a date-time value to minutes from midnight.
     Public Function ConvHora2Inteiro(ByVal pHora As Object) As Short
         Dim s As String
         Dim vPartes() As String
@@ -215,7 +205,7 @@ Friend Class o77CadHorario
         Return CShort(Val(Left(s, Len(s) - 2)) * 60 + Val(Right(s, 2)))
     End Function
 
-    ''' <summary>Minutes to "hh" & pSeparador & "mm" (510, ":" gives "08:30"; 510, "" gives "0830").</summary>
+    ' Minutes to "hh" & pSeparador & "mm" (510, ":" gives "08:30"; 510, "" gives "0830").
     Public Function ConvInt2Hora(ByVal pMinutos As Object, ByVal pSeparador As String) As String
         Dim m As Integer
         If pMinutos Is Nothing OrElse IsDBNull(pMinutos) OrElse Trim(CStr(pMinutos)) = "" Then pMinutos = 0
@@ -223,7 +213,7 @@ Friend Class o77CadHorario
         ConvInt2Hora = If(m < 0, "-", "") & Format(Math.Abs(m) \ 60, "00") & pSeparador & Format(Math.Abs(m) Mod 60, "00")
     End Function
 
-    ''' <summary>Minutes to hours written as h.mm (510 gives 8.30).</summary>
+    ' Minutes to hours written as h.mm (510 gives 8.30).
     Public Function ConvInt2QH(ByVal pMinutos As Object) As Double
         Dim m As Integer
         If pMinutos Is Nothing OrElse IsDBNull(pMinutos) Then Return 0
@@ -235,16 +225,14 @@ Friend Class o77CadHorario
         Return ConvInt2QH(pMinutos)
     End Function
 
-    ''' <summary>
-    ''' Hours to minutes: h.mm (8.30 gives 510), or decimal hours (8.5 gives 510) when pDecimal.
-    ''' </summary>
+    ' Hours to minutes: h.mm (8.30 gives 510), or decimal hours (8.5 gives 510) when pDecimal.
     Public Function ConvQH2Inteiro(ByVal pHoras As Double, ByVal pDecimal As Boolean) As Integer
         Dim h As Integer = CInt(Fix(pHoras))
         If pDecimal Then Return CInt(Math.Round(pHoras * 60))
         Return h * 60 + CInt(Math.Round((pHoras - h) * 100))
     End Function
 
-    ''' <summary>True for "hh:mm" or "hhmm" with hours 0 to 23 and minutes 0 to 59.</summary>
+    ' True for "hh:mm" or "hhmm" with hours 0 to 23 and minutes 0 to 59.
     Public Function ValidaHora(ByVal pHora As String) As Boolean
         Dim s As String = Replace(Trim("" & pHora), ":", "")
         If Len(s) <> 4 OrElse Not IsNumeric(s) OrElse InStr(s, "-") > 0 OrElse InStr(s, ".") > 0 OrElse InStr(s, ",") > 0 Then Return False
@@ -308,10 +296,8 @@ Friend Class o77CadHorario
     End Sub
 
 #Region "SQL com parâmetros, usado pelas classes de horário"
-    ''' <summary>
-    ''' A command whose "?" marks take pValores in order: dates as dates, whole numbers as
-    ''' integers, other numbers as doubles, Nothing/DBNull as NULL, the rest as text.
-    ''' </summary>
+    ' A command whose "?" marks take pValores in order: dates as dates, whole numbers as
+    ' integers, other numbers as doubles, Nothing/DBNull as NULL, the rest as text.
     Friend Shared Function fComando(ByVal pCnx As Connection, ByVal pSQL As String, ByVal ParamArray pValores() As Object) As Command
         Dim TCmd As New Command
         Dim TTipo As DataTypeEnum
@@ -351,7 +337,7 @@ Friend Class o77CadHorario
         fComando(pCnx, pSQL, pValores).Execute()
     End Sub
 
-    ''' <summary>A date written dd/mm/yyyy (or a Date) as a Date; blank as DBNull.</summary>
+    ' A date written dd/mm/yyyy (or a Date) as a Date; blank as DBNull.
     Friend Shared Function fData(ByVal pData As Object) As Object
         Dim d As Date
         If pData Is Nothing OrElse IsDBNull(pData) Then Return DBNull.Value
@@ -362,7 +348,7 @@ Friend Class o77CadHorario
         Return CDate(pData)
     End Function
 
-    ''' <summary>A date read from the database as dd/mm/yyyy; Null as "".</summary>
+    ' A date read from the database as dd/mm/yyyy; Null as "".
     Friend Shared Function fTxtData(ByVal pValor As Object) As String
         If pValor Is Nothing OrElse IsDBNull(pValor) Then Return ""
         Return CDate(fData(pValor)).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)

@@ -1,12 +1,10 @@
+' Stands in for the missing set of o77HorarioNucleo (CPA_HORARIO_NUCLEO, one row a schedule of
+' the company P_EmpHorar), with the time conversions of o77CadHorario for its screen.
 Option Strict Off
 Option Explicit On
 
 Imports ADODB
 
-''' <summary>
-''' Stands in for the missing set of o77HorarioNucleo (CPA_HORARIO_NUCLEO, one row a schedule of
-''' the company P_EmpHorar), with the time conversions of o77CadHorario for its screen.
-''' </summary>
 Friend Class o77CadHorarioNucleo
     Implements System.IDisposable
 
@@ -32,7 +30,7 @@ Friend Class o77CadHorarioNucleo
         End Set
     End Property
 
-    ''' <summary>Nothing when the last Carrega found no row.</summary>
+    ' Nothing when the last Carrega found no row.
     Public ReadOnly Property HorariosNucleo() As Collection
         Get
             HorariosNucleo = mHorariosNucleo
@@ -65,7 +63,7 @@ Friend Class o77CadHorarioNucleo
         If mHorariosNucleo.Count() = 0 Then mHorariosNucleo = Nothing
     End Sub
 
-    ''' <summary>Writes the core times of the schedule, replacing the ones it had.</summary>
+    ' Writes the core times of the schedule, replacing the ones it had.
     Public Sub Inclui(ByVal pObjeto As o77HorarioNucleo)
         Exclui(pObjeto)
         With pObjeto

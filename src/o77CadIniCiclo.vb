@@ -1,12 +1,10 @@
+' Stands in for the missing set of o77IniCiclo, kept in CPA_HORARIO_INICIO_CICLO (one row per
+' schedule and competence).
 Option Strict Off
 Option Explicit On
 
 Imports ADODB
 
-''' <summary>
-''' Stands in for the missing set of o77IniCiclo, kept in CPA_HORARIO_INICIO_CICLO (one row per
-''' schedule and competence).
-''' </summary>
 Friend Class o77CadIniCiclo
     Implements System.IDisposable
 
@@ -31,7 +29,7 @@ Friend Class o77CadIniCiclo
         End Set
     End Property
 
-    ''' <summary>Nothing when the last Carrega found no entry.</summary>
+    ' Nothing when the last Carrega found no entry.
     Public ReadOnly Property InicCiclos() As Collection
         Get
             InicCiclos = mInicCiclos
@@ -44,7 +42,7 @@ Friend Class o77CadIniCiclo
         End Get
     End Property
 
-    ''' <summary>The entries of a schedule: of one competence, or of all when pCompet is 0.</summary>
+    ' The entries of a schedule: of one competence, or of all when pCompet is 0.
     Public Sub Carrega(ByVal pCodEmpHorario As String, ByVal pCodHorario As String, ByVal pCompet As Integer)
         Dim TRs As Recordset
         Dim TObj As o77IniCiclo

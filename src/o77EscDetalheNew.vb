@@ -1,11 +1,9 @@
+' Stands in for the missing roster-day entity: one row of CPA_ESCALA_DETALHE, the schedule a
+' badge works on one day (DataEscalada, dd/mm/yyyy) of a competence (yyyymm). o77CadEscDetalheNew
+' reads and writes it.
 Option Strict Off
 Option Explicit On
 
-''' <summary>
-''' Stands in for the missing roster-day entity: one row of CPA_ESCALA_DETALHE, the schedule a
-''' badge works on one day (DataEscalada, dd/mm/yyyy) of a competence (yyyymm). o77CadEscDetalheNew
-''' reads and writes it.
-''' </summary>
 Friend Class o77EscDetalheNew
     Public Property CodEmpresa As String = ""
     Public Property Competencia As Integer
@@ -13,7 +11,7 @@ Friend Class o77EscDetalheNew
     Public Property Cracha As String = ""
     Public Property DataEscalada As String = ""
     Public Property Cumprida As Short
-    ''' <summary>Filled by the loads that join RGL_HORARIO and the person.</summary>
+    ' Filled by the loads that join RGL_HORARIO and the person.
     Public Property DescrHorario As String = ""
     Public Property NomeColaborador As String = ""
 End Class

@@ -1,10 +1,8 @@
+' Stands in for the missing roster entity: one row of CPA_ESCALA, a roster code of a company in
+' a competence (yyyymm).
 Option Strict Off
 Option Explicit On
 
-''' <summary>
-''' Stands in for the missing roster entity: one row of CPA_ESCALA, a roster code of a company in
-''' a competence (yyyymm).
-''' </summary>
 Friend Class o77EscalaNew
     Public Property CodEmpresa As String = ""
     Public Property Competencia As Integer

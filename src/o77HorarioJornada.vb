@@ -1,12 +1,10 @@
+' Stands in for the missing journey entity: one row of CPA_HORARIO_JORNADA, the shifts of a
+' schedule on one day of its cycle. Times are minutes from midnight. A normal schedule keeps
+' its journey at Ciclo 1, DiaSemana 0; a cyclic one at Ciclo 1..n and DiaSemana 1 (Sunday) to 7.
+' Ciclo 0 means no journey was found.
 Option Strict Off
 Option Explicit On
 
-''' <summary>
-''' Stands in for the missing journey entity: one row of CPA_HORARIO_JORNADA, the shifts of a
-''' schedule on one day of its cycle. Times are minutes from midnight. A normal schedule keeps
-''' its journey at Ciclo 1, DiaSemana 0; a cyclic one at Ciclo 1..n and DiaSemana 1 (Sunday) to 7.
-''' Ciclo 0 means no journey was found.
-''' </summary>
 Friend Class o77HorarioJornada
     Public Property CodEmpHorario As String = ""
     Public Property CodHorario As String = ""
@@ -16,10 +14,10 @@ Friend Class o77HorarioJornada
     Public Property T1Fim As Short
     Public Property T2Inicio As Short
     Public Property T2Fim As Short
-    ''' <summary>0 working day, 1 rest, 2 rest and compensated.</summary>
+    ' 0 working day, 1 rest, 2 rest and compensated.
     Public Property Folga As Short
     Public Property DispensaCalendario As Short
-    ''' <summary>Additional breaks: 0 none, 1 fixed (Interv?Ini..Interv?fim), 2 variable (DurInterv?).</summary>
+    ' Additional breaks: 0 none, 1 fixed (Interv?Ini..Interv?fim), 2 variable (DurInterv?).
     Public Property TipoIntervalo1 As Short
     Public Property TipoIntervalo2 As Short
     Public Property Interv1Ini As Short
@@ -28,7 +26,7 @@ Friend Class o77HorarioJornada
     Public Property Interv2fim As Short
     Public Property DurInterv1 As Short
     Public Property DurInterv2 As Short
-    ''' <summary>Single shift: hours worked after which the break TUInterv is discounted.</summary>
+    ' Single shift: hours worked after which the break TUInterv is discounted.
     Public Property TUHorasTrab As Short
     Public Property TUInterv As Short
 
@@ -59,10 +57,8 @@ Friend Class o77HorarioJornada
         End Get
     End Property
 
-    ''' <summary>
-    ''' True when the journey runs past midnight: a shift ends before it starts, the second shift
-    ''' ends at 1440, or the second shift ends before the first begins.
-    ''' </summary>
+    ' True when the journey runs past midnight: a shift ends before it starts, the second shift
+    ' ends at 1440, or the second shift ends before the first begins.
     Public ReadOnly Property isCruzada() As Boolean
         Get
             If T1Fim < T1Inicio Then Return True
@@ -74,10 +70,8 @@ Friend Class o77HorarioJornada
         End Get
     End Property
 
-    ''' <summary>
-    ''' Minutes of work: pTurno 1 the first shift, 2 the second, anything else both. A shift with
-    ''' no end (or a second shift with no start) counts 0; one that crosses midnight wraps by 1440.
-    ''' </summary>
+    ' Minutes of work: pTurno 1 the first shift, 2 the second, anything else both. A shift with
+    ' no end (or a second shift with no start) counts 0; one that crosses midnight wraps by 1440.
     Public Function CalculaCHTurno(ByVal pTurno As Short) As Short
         Dim T1, T2 As Integer
         If T1Fim <> 0 Then T1 = T1Fim - T1Inicio
@@ -94,7 +88,7 @@ Friend Class o77HorarioJornada
         End Select
     End Function
 
-    ''' <summary>"08:00-12:00 13:00-17:00"; the second shift only when it has times.</summary>
+    ' "08:00-12:00 13:00-17:00"; the second shift only when it has times.
     Public Function GetDescricaoJornada() As String
         Dim s As String = fHora(T1Inicio) & "-" & fHora(T1Fim)
         If T2Inicio <> 0 Or T2Fim <> 0 Then s = s & " " & fHora(T2Inicio) & "-" & fHora(T2Fim)

@@ -1,11 +1,9 @@
+' Stands in for the missing core-time entity of a flexible schedule (CPA_HORARIO_NUCLEO): the
+' windows in which the entry, the break and the exit may fall, and the shortest and longest
+' break, in minutes from midnight.
 Option Strict Off
 Option Explicit On
 
-''' <summary>
-''' Stands in for the missing core-time entity of a flexible schedule (CPA_HORARIO_NUCLEO): the
-''' windows in which the entry, the break and the exit may fall, and the shortest and longest
-''' break, in minutes from midnight.
-''' </summary>
 Friend Class o77HorarioNucleo
     Public Property CodHorario As String = ""
     Public Property EntInicio As Short
