@@ -1,0 +1,101 @@
+Option Strict Off
+Option Explicit On
+
+Imports System.Threading
+Imports System.Windows.Forms
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The program as a user starts it, shared by every test: one UI thread, the program's own sign-in
+''' (CR77LibLogin.CR_fLogin, as Sub Main), MDIPonto created and shown through My.Forms, the company
+''' chosen in its picker. Message boxes are answered and their texts kept in Mensagens.
+''' </summary>
+Public Module Programa
+
+    Private ReadOnly fila As New System.Collections.Concurrent.BlockingCollection(Of Action)
+    Private uiThread As Thread
+    Private iniciado As Boolean
+    Public ReadOnly Mensagens As New List(Of String)
+    ''' <summary>The button the next message boxes answer with (OK, Yes, No ...).</summary>
+    Public Resposta As DialogResult = DialogResult.OK
+
+    ''' <summary>Runs acao on the UI thread and waits; an exception there is thrown here.</summary>
+    Public Sub Ui(acao As Action)
+        If uiThread Is Nothing Then
+            uiThread = New Thread(AddressOf Laco) With {.IsBackground = True}
+            uiThread.SetApartmentState(ApartmentState.STA)
+            uiThread.Start()
+        End If
+        Dim erro As Exception = Nothing
+        Using feito As New ManualResetEventSlim()
+            fila.Add(Sub()
+                         Try
+                             acao()
+                         Catch ex As Exception
+                             erro = ex
+                         Finally
+                             feito.Set()
+                         End Try
+                     End Sub)
+            feito.Wait()
+        End Using
+        If erro IsNot Nothing Then Throw New Exception(erro.Message, erro)
+    End Sub
+
+    Private Sub Laco()
+        Dim relogio As New System.Windows.Forms.Timer With {.Interval = 30}
+        AddHandler relogio.Tick, AddressOf FechaMensagens
+        relogio.Start()
+        For Each acao In fila.GetConsumingEnumerable()
+            acao()
+        Next
+    End Sub
+
+    Private Sub FechaMensagens(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms
+            If f.GetType().Name = "MessageBoxForm" Then
+                Dim campo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Mensagens.Add(If(campo Is Nothing, f.Text, CStr(campo.GetValue(f))))
+                f.DialogResult = Resposta
+                f.Close()
+                Exit For
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Lets the UI thread run what is queued (timers, closing boxes).</summary>
+    Public Sub Espera(Optional milissegundos As Integer = 100)
+        Ui(Sub()
+               Dim fim = Date.Now.AddMilliseconds(milissegundos)
+               Do While Date.Now < fim
+                   Application.DoEvents()
+                   Thread.Sleep(5)
+               Loop
+           End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Signs in and opens the main window with the company chosen, once for the whole run.
+    ''' </summary>
+    Public Function Principal() As CtrPto.MDIPonto
+        If Not iniciado Then
+            Ui(Sub()
+                   Assert.True(CtrPto.CR77LibLogin.CR_fLogin(), "sign-in failed")
+                   CtrPto.My.MyProject.Forms.MDIPonto.Show()
+               End Sub)
+            iniciado = True
+        End If
+        Return CtrPto.My.MyProject.Forms.MDIPonto
+    End Function
+
+    ''' <summary>Runs a SQL statement on the program's own connection (HSIS.BDConexao).</summary>
+    Public Function Sql(comando As String) As ADODB.Recordset
+        Principal()
+        Dim rs As ADODB.Recordset = Nothing
+        Ui(Sub() rs = CtrPto.CR77LibLogin.HSIS.BDConexao.Execute(comando))
+        Return rs
+    End Function
+
+End Module
