@@ -60,6 +60,7 @@ Namespace Global.VBLibrary
 
         Public Property Key As String
             Get
+                If mKey = "" AndAlso mItem IsNot Nothing Then mKey = VB6Support.TagValue(mItem.Tag, "Key")
                 Return mKey
             End Get
             Set(ByVal value As String)

@@ -31,7 +31,6 @@ Namespace Global.VBLibrary
 
         Public Sub New()
             MyBase.New()
-            KeyPreview = KeyPreview
         End Sub
 
         Protected Overridable Sub InitializeComponents()
@@ -479,20 +478,37 @@ Namespace Global.VisualBasic6_Support
 
         Public Shared Property HelpFile As String = ""
 
+        ''' Another process runs the same program: the same runner (mono, or the program itself)
+        ''' with the same program file, read from the command lines in /proc; elsewhere the
+        ''' processes' own files.
         Public Shared ReadOnly Property PrevInstance As Boolean
             Get
-                Dim me6 As Process = Process.GetCurrentProcess()
-                For Each p As Process In Process.GetProcessesByName(me6.ProcessName)
-                    If p.Id <> me6.Id Then
-                        Try
-                            If String.Equals(p.MainModule.FileName, me6.MainModule.FileName, StringComparison.OrdinalIgnoreCase) Then Return True
-                        Catch
-                        End Try
-                    End If
+                Dim entry As Reflection.Assembly = Reflection.Assembly.GetEntryAssembly()
+                If entry Is Nothing Then Return False
+                Dim exe As String = IO.Path.GetFileName(entry.Location)
+                Dim self As Process = Process.GetCurrentProcess()
+                Dim ownArgs As String() = CommandLineOf(self)
+                For Each p As Process In Process.GetProcesses()
+                    If p.Id = self.Id Then Continue For
+                    Try
+                        Dim args As String() = CommandLineOf(p)
+                        If args.Length = 0 OrElse Not String.Equals(IO.Path.GetFileName(args(0)), IO.Path.GetFileName(ownArgs(0)), StringComparison.OrdinalIgnoreCase) Then Continue For
+                        For Each a As String In args
+                            If a <> "" AndAlso String.Equals(IO.Path.GetFileName(a), exe, StringComparison.OrdinalIgnoreCase) Then Return True
+                        Next
+                    Catch ex As Exception
+                        ' a process that ended or can't be read is not the program
+                    End Try
                 Next
                 Return False
             End Get
         End Property
+
+        Private Shared Function CommandLineOf(ByVal p As Process) As String()
+            Dim procFile As String = "/proc/" & p.Id & "/cmdline"
+            If IO.File.Exists(procFile) Then Return IO.File.ReadAllText(procFile).Split(New Char() {ChrW(0)}, StringSplitOptions.RemoveEmptyEntries)
+            Return New String() {p.MainModule.FileName}
+        End Function
 
         Public Shared ReadOnly Property Path As String
             Get

@@ -60,9 +60,10 @@ Namespace Global.VBLibrary
                 While MyBase.Rows.Count > value
                     MyBase.Rows.RemoveAt(MyBase.Rows.Count - 1)
                 End While
-                If MyBase.Rows.Count < value AndAlso ColumnCount > 0 Then MyBase.Rows.Add(value - MyBase.Rows.Count)
+                Dim first As Integer = MyBase.Rows.Count
+                If first < value AndAlso ColumnCount > 0 Then MyBase.Rows.Add(value - first)
                 If mRow >= value Then mRow = Math.Max(value - 1, 0)
-                StyleFixed()
+                StyleFixed(If(first > mFixedRows, first, 0))
             End Set
         End Property
 
@@ -76,12 +77,12 @@ Namespace Global.VBLibrary
                     Columns.RemoveAt(ColumnCount - 1)
                 End While
                 While ColumnCount < value
-                    Dim c As New DataGridViewTextBoxColumn With {.SortMode = DataGridViewColumnSortMode.NotSortable, .Width = 64}
+                    Dim c As New DataGridViewTextBoxColumn With {.SortMode = DataGridViewColumnSortMode.NotSortable, .MinimumWidth = 2, .Width = 64}
                     Columns.Add(c)
                 End While
                 If MyBase.Rows.Count < rowsWanted AndAlso ColumnCount > 0 Then MyBase.Rows.Add(rowsWanted - MyBase.Rows.Count)
                 If mCol >= value Then mCol = Math.Max(value - 1, 0)
-                StyleFixed()
+                StyleFixed(0)
             End Set
         End Property
 
@@ -91,7 +92,7 @@ Namespace Global.VBLibrary
             End Get
             Set(ByVal value As Integer)
                 mFixedRows = value
-                StyleFixed()
+                StyleFixed(0)
             End Set
         End Property
 
@@ -101,14 +102,16 @@ Namespace Global.VBLibrary
             End Get
             Set(ByVal value As Integer)
                 mFixedCols = value
-                StyleFixed()
+                StyleFixed(0)
             End Set
         End Property
 
-        Private Sub StyleFixed()
-            For r As Integer = 0 To MyBase.Rows.Count - 1
+        ''' Draws the fixed rows and columns (from row firstRow on) as VB6's grey headers.
+        Private Sub StyleFixed(ByVal firstRow As Integer)
+            For r As Integer = firstRow To MyBase.Rows.Count - 1
                 Dim fixedRow As Boolean = r < mFixedRows
                 MyBase.Rows(r).Frozen = fixedRow AndAlso r < MyBase.Rows.Count - 1
+                If Not fixedRow AndAlso mFixedCols = 0 Then Continue For
                 For c As Integer = 0 To ColumnCount - 1
                     Dim cell As DataGridViewCell = MyBase.Rows(r).Cells(c)
                     If fixedRow OrElse c < mFixedCols Then
@@ -269,7 +272,7 @@ Namespace Global.VBLibrary
                 Return MyBase.Rows(Index).Height * VB6Twips.TwipsPerPixel
             End Get
             Set(ByVal value As Integer)
-                MyBase.Rows(Index).Height = Math.Max(value \ VB6Twips.TwipsPerPixel, 2)
+                MyBase.Rows(Index).Height = Math.Max(value \ VB6Twips.TwipsPerPixel, 3)
             End Set
         End Property
 
@@ -373,7 +376,7 @@ Namespace Global.VBLibrary
             Set(ByVal value As Color)
                 If value.IsEmpty Then Return
                 mBackColorFixed = value
-                StyleFixed()
+                StyleFixed(0)
             End Set
         End Property
 
@@ -384,7 +387,7 @@ Namespace Global.VBLibrary
             Set(ByVal value As Color)
                 If value.IsEmpty Then Return
                 mForeColorFixed = value
-                StyleFixed()
+                StyleFixed(0)
             End Set
         End Property
 
