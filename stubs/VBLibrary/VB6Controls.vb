@@ -9,6 +9,40 @@ Namespace Global.VBLibrary
     Public Class VB6Label
         Inherits Label
 
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+
         Public Sub SetFocus()
             Focus()
         End Sub
@@ -81,6 +115,40 @@ Namespace Global.VBLibrary
     Public Class VB6TextBox
         Inherits TextBox
 
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+
         Public Sub SetFocus()
             Focus()
         End Sub
@@ -150,6 +218,40 @@ Namespace Global.VBLibrary
 
     Public Class VB6CommandButton
         Inherits Button
+
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Public Sub SetFocus()
             Focus()
@@ -226,6 +328,40 @@ Namespace Global.VBLibrary
     Public Class VB6CheckBox
         Inherits CheckBox
 
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+
         Public Sub SetFocus()
             Focus()
         End Sub
@@ -277,6 +413,40 @@ Namespace Global.VBLibrary
     Public Class VB6OptionButton
         Inherits RadioButton
 
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+
         Public Sub SetFocus()
             Focus()
         End Sub
@@ -318,6 +488,40 @@ Namespace Global.VBLibrary
 
     Public Class VB6Frame
         Inherits GroupBox
+
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Public Sub SetFocus()
             Focus()
@@ -419,6 +623,40 @@ Namespace Global.VBLibrary
 
     Public Class VB6ListBoxBase
         Inherits ListBox
+
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Public Sub SetFocus()
             Focus()
@@ -540,6 +778,40 @@ Namespace Global.VBLibrary
     Public Class VB6CheckedListBox
         Inherits CheckedListBox
 
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+
         Public Sub SetFocus()
             Focus()
         End Sub
@@ -633,6 +905,40 @@ Namespace Global.VBLibrary
     ''' VB6 combo box: Style, List, ListIndex, ItemData; Click when the selection changes.
     Public Class VB6ComboBox
         Inherits ComboBox
+
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Public Sub SetFocus()
             Focus()
@@ -748,6 +1054,40 @@ Namespace Global.VBLibrary
         Inherits PictureBox
         Implements ISupportInitialize
 
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
@@ -793,6 +1133,40 @@ Namespace Global.VBLibrary
     ''' VB6 masked edit box over MaskedTextBox; Mask is written in VB6's form ("##/##/####").
     Public Class VB6MaskEdBox
         Inherits MaskedTextBox
+
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Public Sub SetFocus()
             Focus()
@@ -903,6 +1277,40 @@ Namespace Global.VBLibrary
     Public Class VB6Shape
         Inherits Control
 
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+
         Public Property Name6 As String
         Public Property ParentForm As Form
         Public Property BorderColor As Color = Color.Black
@@ -919,12 +1327,12 @@ Namespace Global.VBLibrary
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
             Using p As New Pen(BorderColor)
-                e.Graphics.DrawRectangle(p, 0, 0, Width - 1, Height - 1)
+                e.Graphics.DrawRectangle(p, 0, 0, ClientSize.Width - 1, ClientSize.Height - 1)
             End Using
         End Sub
     End Class
 
-    ''' VB6 line: from (X1, Y1) to (X2, Y2) in the container's pixels.
+    ''' VB6 line: from (X1, Y1) to (X2, Y2) in the container's twips.
     Public Class VB6Line
         Inherits Control
 
@@ -942,51 +1350,54 @@ Namespace Global.VBLibrary
             End Set
         End Property
 
-        Public Property X1 As Integer
+        Public Property X1 As Single
             Get
                 Return mX1
             End Get
-            Set(ByVal value As Integer)
-                mX1 = value : Place()
+            Set(ByVal value As Single)
+                mX1 = CInt(value) : Place()
             End Set
         End Property
 
-        Public Property Y1 As Integer
+        Public Property Y1 As Single
             Get
                 Return mY1
             End Get
-            Set(ByVal value As Integer)
-                mY1 = value : Place()
+            Set(ByVal value As Single)
+                mY1 = CInt(value) : Place()
             End Set
         End Property
 
-        Public Property X2 As Integer
+        Public Property X2 As Single
             Get
                 Return mX2
             End Get
-            Set(ByVal value As Integer)
-                mX2 = value : Place()
+            Set(ByVal value As Single)
+                mX2 = CInt(value) : Place()
             End Set
         End Property
 
-        Public Property Y2 As Integer
+        Public Property Y2 As Single
             Get
                 Return mY2
             End Get
-            Set(ByVal value As Integer)
-                mY2 = value : Place()
+            Set(ByVal value As Single)
+                mY2 = CInt(value) : Place()
             End Set
         End Property
 
         Private Sub Place()
-            SetBounds(Math.Min(mX1, mX2), Math.Min(mY1, mY2), Math.Abs(mX2 - mX1) + 1, Math.Abs(mY2 - mY1) + 1)
+            Dim t As Integer = VB6Twips.TwipsPerPixel
+            SetBounds(Math.Min(mX1, mX2) \ t, Math.Min(mY1, mY2) \ t, Math.Abs(mX2 - mX1) \ t + 1, Math.Abs(mY2 - mY1) \ t + 1)
             Invalidate()
         End Sub
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
+            Dim t As Integer = VB6Twips.TwipsPerPixel
+            Dim x0 As Integer = Math.Min(mX1, mX2), y0 As Integer = Math.Min(mY1, mY2)
             Using p As New Pen(BorderColor)
-                e.Graphics.DrawLine(p, mX1 - Left, mY1 - Top, mX2 - Left, mY2 - Top)
+                e.Graphics.DrawLine(p, (mX1 - x0) \ t, (mY1 - y0) \ t, (mX2 - x0) \ t, (mY2 - y0) \ t)
             End Using
         End Sub
     End Class
@@ -994,6 +1405,40 @@ Namespace Global.VBLibrary
     ''' VB6 drive list: the machine's drives; Change when another is chosen.
     Public Class VB6DriveListBox
         Inherits ComboBox
+
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Public Sub SetFocus()
             Focus()
@@ -1029,6 +1474,40 @@ Namespace Global.VBLibrary
     ''' VB6 directory list: the folders under Path.
     Public Class VB6DirListBox
         Inherits ListBox
+
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Public Sub SetFocus()
             Focus()
@@ -1078,6 +1557,40 @@ Namespace Global.VBLibrary
 
     Public Class VB6ProgressBar
         Inherits ProgressBar
+
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Public Property Align As VBRUN.AlignConstants
             Get

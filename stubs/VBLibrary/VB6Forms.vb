@@ -21,6 +21,40 @@ Namespace Global.VBLibrary
     Public Class VB6Form
         Inherits Form
 
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+
         Private mLoaded As Boolean
         Private mUnloadMode As Short = -1
         Private mMousePointer As VBRUN.MousePointerConstants
@@ -517,7 +551,7 @@ Namespace Global.VisualBasic6_Support
         End Property
     End Class
 
-    ''' VB6's Screen object: sizes in pixels as the forms' Left/Width are, MousePointer for the whole program.
+    ''' VB6's Screen object: sizes in twips as the forms' Left/Width are, MousePointer for the whole program.
     Public NotInheritable Class Screen6
         Private Sub New()
         End Sub
@@ -538,13 +572,13 @@ Namespace Global.VisualBasic6_Support
 
         Public Shared ReadOnly Property Width As Integer
             Get
-                Return Windows.Forms.Screen.PrimaryScreen.Bounds.Width
+                Return Windows.Forms.Screen.PrimaryScreen.Bounds.Width * 15
             End Get
         End Property
 
         Public Shared ReadOnly Property Height As Integer
             Get
-                Return Windows.Forms.Screen.PrimaryScreen.Bounds.Height
+                Return Windows.Forms.Screen.PrimaryScreen.Bounds.Height * 15
             End Get
         End Property
 

@@ -9,6 +9,40 @@ Namespace Global.VBLibrary
         Inherits DataGridView
         Implements VB6Control
 
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+
         Public Sub SetFocus()
             Focus()
         End Sub
@@ -498,19 +532,19 @@ Namespace Global.VBLibrary
         ' ---- VB6Control: measures in twips ----
         Private Property TwipsWidth As Integer Implements VB6Control.Width
             Get
-                Return Width * VB6Twips.TwipsPerPixel
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
             End Get
             Set(ByVal value As Integer)
-                Width = value \ VB6Twips.TwipsPerPixel
+                MyBase.Width = value \ VB6Twips.TwipsPerPixel
             End Set
         End Property
 
         Private Property TwipsHeight As Integer Implements VB6Control.Height
             Get
-                Return Height * VB6Twips.TwipsPerPixel
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
             End Get
             Set(ByVal value As Integer)
-                Height = value \ VB6Twips.TwipsPerPixel
+                MyBase.Height = value \ VB6Twips.TwipsPerPixel
             End Set
         End Property
 
