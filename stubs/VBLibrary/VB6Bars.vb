@@ -743,7 +743,7 @@ Namespace Global.VBLibrary
             MyBase.OnSelectedIndexChanged(e)
             Dim prev As Short = CShort(mPrevious)
             mPrevious = Tab
-            If prev <> mPrevious Then RaiseEvent Click(prev)
+            If prev <> mPrevious AndAlso VB6Support.EventsOn Then RaiseEvent Click(prev)
         End Sub
     End Class
 

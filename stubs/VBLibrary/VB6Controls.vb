@@ -61,7 +61,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             MyBase.OnTextChanged(e)
-            RaiseEvent Change()
+            If VB6Support.EventsOn Then RaiseEvent Change()
         End Sub
 
         Public Property BackStyle As VB6BackStyleConstants
@@ -160,7 +160,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             MyBase.OnTextChanged(e)
-            RaiseEvent Change()
+            If VB6Support.EventsOn Then RaiseEvent Change()
         End Sub
 
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
@@ -396,7 +396,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnCheckStateChanged(ByVal e As EventArgs)
             MyBase.OnCheckStateChanged(e)
-            RaiseEvent Click()
+            If VB6Support.EventsOn Then RaiseEvent Click()
         End Sub
 
         Public Property ToolTipText As String
@@ -473,7 +473,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
             MyBase.OnCheckedChanged(e)
-            If Checked Then RaiseEvent Click()
+            If Checked AndAlso VB6Support.EventsOn Then RaiseEvent Click()
         End Sub
 
         Public Property ToolTipText As String
@@ -753,7 +753,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            RaiseEvent Click()
+            If VB6Support.EventsOn Then RaiseEvent Click()
         End Sub
 
         Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
@@ -887,7 +887,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            RaiseEvent Click()
+            If VB6Support.EventsOn Then RaiseEvent Click()
         End Sub
 
         Protected Overrides Sub OnItemCheck(ByVal ice As ItemCheckEventArgs)
@@ -1041,12 +1041,12 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            RaiseEvent Click()
+            If VB6Support.EventsOn Then RaiseEvent Click()
         End Sub
 
         Protected Overrides Sub OnTextUpdate(ByVal e As EventArgs)
             MyBase.OnTextUpdate(e)
-            RaiseEvent Change()
+            If VB6Support.EventsOn Then RaiseEvent Change()
         End Sub
     End Class
 
@@ -1246,7 +1246,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             MyBase.OnTextChanged(e)
-            RaiseEvent Change()
+            If VB6Support.EventsOn Then RaiseEvent Change()
         End Sub
 
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
@@ -1467,7 +1467,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            RaiseEvent Change()
+            If VB6Support.EventsOn Then RaiseEvent Change()
         End Sub
     End Class
 
@@ -1551,7 +1551,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            RaiseEvent Click()
+            If VB6Support.EventsOn Then RaiseEvent Click()
         End Sub
     End Class
 

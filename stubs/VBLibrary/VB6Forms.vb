@@ -70,8 +70,19 @@ Namespace Global.VBLibrary
         Protected Overridable Sub InitializeComponents()
         End Sub
 
+        Private mInitializing As Boolean
+
         <Browsable(False)>
         Public Property ObjectIsInitializing As Boolean
+            Get
+                Return mInitializing
+            End Get
+            Set(ByVal value As Boolean)
+                If value = mInitializing Then Return
+                mInitializing = value
+                VB6Support.InitializingForms += If(value, 1, -1)
+            End Set
+        End Property
 
         Public Property MDIChild As Boolean
         Public Property HelpContextID As Integer
@@ -202,6 +213,8 @@ Namespace Global.VBLibrary
         Protected Overrides Sub OnLoad(ByVal e As EventArgs)
             If mLoaded Then Return
             mLoaded = True
+            ' A form that failed while being built leaves no events switched off.
+            If Not mInitializing Then VB6Support.InitializingForms = 0
             MyBase.OnLoad(e)
         End Sub
 
@@ -460,6 +473,7 @@ Namespace Global.VBLibrary
 
         ''' Calls the owner's <array>_<Event>(Index, args...) when it has one; ByRef arguments come back.
         Private Sub Fire(ByVal sender As Object, ByVal eventName As String, ByVal ParamArray args As Object())
+            If Not VB6Support.EventsOn Then Return
             Dim owner As Object = VB6Support.OwnerOf(sender)
             If owner Is Nothing Then Return
             Dim m As MethodInfo = owner.GetType().GetMethod(mArrayName & "_" & eventName, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase)

@@ -389,6 +389,16 @@ Namespace Global.VBLibrary
 
         ' ---- helpers of the library itself ----
 
+        ''' Forms whose InitializeComponents is running (ObjectIsInitializing): VB6 raises no
+        ''' control events while a form is being built from its design.
+        Friend InitializingForms As Integer
+
+        Friend ReadOnly Property EventsOn As Boolean
+            Get
+                Return InitializingForms = 0
+            End Get
+        End Property
+
         Friend Function CursorOf(ByVal p As VBRUN.MousePointerConstants) As Cursor
             Select Case p
                 Case VBRUN.MousePointerConstants.vbHourglass : Return Cursors.WaitCursor
