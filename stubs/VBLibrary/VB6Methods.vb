@@ -23,7 +23,7 @@ Namespace Global.VBLibrary
                 Dim s As String = CStr(value)
                 If Style = "" Then Return s
                 If isDateStyle AndAlso Information.IsDate(s) Then
-                    value = DateTime.Parse(s, CultureInfo.CurrentCulture)
+                    value = CDate(s)
                 ElseIf Information.IsNumeric(s) Then
                     value = Double.Parse(s, CultureInfo.CurrentCulture)
                 Else
