@@ -40,11 +40,9 @@ Namespace CRDater80
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
-            If BackgroundImage Is Nothing Then
-                ' No picture: a small calendar sheet.
-                e.Graphics.DrawRectangle(Pens.DimGray, 3, 4, Width - 8, Height - 9)
-                e.Graphics.FillRectangle(Brushes.Firebrick, 3, 4, Width - 8, 3)
-            End If
+            ' A small calendar sheet over the (blank) picture.
+            e.Graphics.DrawRectangle(Pens.DimGray, 3, 4, Width - 8, Height - 9)
+            e.Graphics.FillRectangle(Brushes.Firebrick, 3, 4, Width - 8, 3)
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit

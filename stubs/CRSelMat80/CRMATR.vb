@@ -96,8 +96,8 @@ Namespace CRSelMat80
         Public PermiteSelecao As Boolean
         Public CR_CodAgrupMatr As String = ""
 
-        Public Property BackStyle As Integer
-        Public Property ScaleMode As Integer
+        Public Shadows Property BackStyle As Integer
+        Public Shadows Property ScaleMode As Integer
 
         Private mCodPessoa As Integer
         Private mMatricula As Integer
@@ -107,6 +107,7 @@ Namespace CRSelMat80
 
         Private ReadOnly txFilial As New TextBox With {.Location = New Point(4, 20), .Width = 50, .MaxLength = 4}
         Private ReadOnly txMatricula As New TextBox With {.Location = New Point(60, 20), .Width = 90, .MaxLength = 10}
+        Private ReadOnly cmdLista As New Button With {.Location = New Point(156, 19), .Size = New Size(26, 23), .Text = "..."}
         Private ReadOnly lblNome As New Label With {.Location = New Point(4, 48), .AutoSize = False, .Height = 20,
             .BorderStyle = BorderStyle.Fixed3D, .TextAlign = ContentAlignment.MiddleLeft}
 
@@ -116,10 +117,12 @@ Namespace CRSelMat80
             Controls.Add(txFilial)
             Controls.Add(txMatricula)
             Controls.Add(lblNome)
+            Controls.Add(cmdLista)
             Size = New Size(414, 76)
             AddHandler txMatricula.KeyDown, AddressOf Campo_KeyDown
             AddHandler txFilial.KeyDown, AddressOf Campo_KeyDown
             AddHandler txMatricula.Validated, AddressOf Matricula_Validated
+            AddHandler cmdLista.Click, AddressOf Lista_Click
         End Sub
 
         Protected Overrides Sub OnResize(ByVal e As EventArgs)
@@ -160,12 +163,13 @@ Namespace CRSelMat80
                 mBloqueado = value
                 txFilial.ReadOnly = value
                 txMatricula.ReadOnly = value
+                cmdLista.Enabled = Not value
             End Set
         End Property
 
         ' Shows the person of that code; Resposta follows when the selection changes.
         Public Function CR_SetPessoa(ByVal CodPessoa As Integer) As Boolean
-            If Busca("mteCodPessoa = ?", CodPessoa, 0) Then Return True
+            If Busca("mteCodPessoa = ?", CodPessoa, 0, False) Then Return True
             CR_Reset()
             Return False
         End Function
@@ -207,27 +211,65 @@ Namespace CRSelMat80
             End If
         End Sub
 
-        ' Reads the person by the condition given; on success fills the fields and, when the person
-        ' differs from the one shown, raises Resposta(True).
-        Private Function Busca(ByVal sCondicao As String, ByVal lValor As Integer, ByVal iFilial As Integer) As Boolean
+        ' The people this selector accepts: the company and, unless the screen names the person itself,
+        ' the branch typed, the grouping and the situation.
+        Private Function Filtro(ByVal cmd As ADODB.Command, ByVal iFilial As Integer, Optional ByVal fRestringe As Boolean = True) As String
+            Dim sSql As String = " WHERE mteCodEmpresa = ?"
+            cmd.ActiveConnection = BD
+            cmd.Parameters.Append(cmd.CreateParameter("emp", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 4, CodEmpresa))
+            If Not fRestringe Then Return sSql
+            If iFilial > 0 Then
+                sSql &= " AND mteNroFilial = ?"
+                cmd.Parameters.Append(cmd.CreateParameter("fil", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, 0, iFilial))
+            End If
+            If Trim(CR_CodAgrupMatr) <> "" Then
+                sSql &= " AND mteCodAgrupMatr = ?"
+                cmd.Parameters.Append(cmd.CreateParameter("agr", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 10, Trim(CR_CodAgrupMatr)))
+            End If
+            If Situacao = crEnumUltimaSituacao.crSomenteAtivos Then sSql &= " AND (mteUltSituacao <> '3' OR mteUltSituacao IS NULL)"
+            Return sSql
+        End Function
+
+        ' Lists the people accepted; the one chosen becomes the selection.
+        Private Sub Lista_Click(ByVal sender As Object, ByVal e As EventArgs)
             Dim cmd As New ADODB.Command
             Dim rs As ADODB.Recordset
-            Dim sSql As String = "SELECT mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteNroFilial FROM MATRICULA_EXTERNA" &
-                " WHERE mteCodEmpresa = ? AND " & sCondicao
+            Dim lv As New ListView With {.View = View.Details, .FullRowSelect = True, .MultiSelect = False, .Dock = DockStyle.Fill}
+            lv.Columns.Add("Matrícula", 90) : lv.Columns.Add("Nome", 300) : lv.Columns.Add("Filial", 60)
             Try
-                cmd.ActiveConnection = BD
-                cmd.Parameters.Append(cmd.CreateParameter("emp", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 4, CodEmpresa))
+                cmd.CommandText = "SELECT mteNroMatrExterno, mteNomeExtenso, mteNroFilial, mteCodPessoa FROM MATRICULA_EXTERNA" &
+                    Filtro(cmd, CInt(Val(txFilial.Text))) & " ORDER BY mteNomeExtenso"
+                rs = cmd.Execute()
+                Do While Not rs.EOF
+                    Dim it As New ListViewItem(CStr(rs.Fields(0).Value & ""))
+                    it.SubItems.Add(rs.Fields(1).Value & "")
+                    it.SubItems.Add(rs.Fields(2).Value & "")
+                    it.Tag = CInt(rs.Fields(3).Value)
+                    lv.Items.Add(it)
+                    rs.MoveNext()
+                Loop
+                rs.Close()
+            Catch ex As Exception
+                RaiseEvent Erro(Err.Number, ex.Message, "Seleção de Matrícula", 1)
+                Exit Sub
+            End Try
+            Using f As New Form With {.Text = "Matrículas", .Size = New Size(500, 400), .StartPosition = FormStartPosition.CenterParent,
+                    .ShowInTaskbar = False, .MinimizeBox = False, .MaximizeBox = False}
+                f.Controls.Add(lv)
+                AddHandler lv.DoubleClick, Sub() If lv.SelectedItems.Count > 0 Then f.DialogResult = DialogResult.OK
+                If f.ShowDialog(FindForm()) = DialogResult.OK Then Busca("mteCodPessoa = ?", CInt(lv.SelectedItems(0).Tag), 0, False)
+            End Using
+        End Sub
+
+        ' Reads the person by the condition given; on success fills the fields and, when the person
+        ' differs from the one shown, raises Resposta(True).
+        Private Function Busca(ByVal sCondicao As String, ByVal lValor As Integer, ByVal iFilial As Integer, Optional ByVal fRestringe As Boolean = True) As Boolean
+            Dim cmd As New ADODB.Command
+            Dim rs As ADODB.Recordset
+            Try
+                cmd.CommandText = "SELECT mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteNroFilial FROM MATRICULA_EXTERNA" &
+                    Filtro(cmd, iFilial, fRestringe) & " AND " & sCondicao & " ORDER BY mteNroFilial"
                 cmd.Parameters.Append(cmd.CreateParameter("val", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, 0, lValor))
-                If iFilial > 0 Then
-                    sSql &= " AND mteNroFilial = ?"
-                    cmd.Parameters.Append(cmd.CreateParameter("fil", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, 0, iFilial))
-                End If
-                If Trim(CR_CodAgrupMatr) <> "" Then
-                    sSql &= " AND mteCodAgrupMatr = ?"
-                    cmd.Parameters.Append(cmd.CreateParameter("agr", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 10, Trim(CR_CodAgrupMatr)))
-                End If
-                If Situacao = crEnumUltimaSituacao.crSomenteAtivos Then sSql &= " AND (mteUltSituacao <> '3' OR mteUltSituacao IS NULL)"
-                cmd.CommandText = sSql & " ORDER BY mteNroFilial"
                 rs = cmd.Execute()
                 If rs.EOF Then
                     rs.Close()
