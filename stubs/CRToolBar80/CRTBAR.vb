@@ -95,16 +95,16 @@ Namespace CRToolBar80
 
         Public Event Clicado(ByVal Button As VBLibrary.VB6Button)
 
-        ' Button number, key and caption; the first seven follow the digits of CR_SetBarra.
+        ' Button number, key, caption and picture letter; the first seven follow the digits of CR_SetBarra.
         Private Shared ReadOnly Defs As Object(,) = {
-            {crEnumTBBotoes.crTBInclui, "INCLUI", "Incluir"},
-            {crEnumTBBotoes.crTBEdita, "EDITA", "Editar"},
-            {crEnumTBBotoes.crTBExclui, "EXCLUI", "Excluir"},
-            {crEnumTBBotoes.crTBSalvar, "SALVA", "Salvar"},
-            {crEnumTBBotoes.crTBCancela, "CANCELA", "Cancelar"},
-            {crEnumTBBotoes.crTBSeleciona, "SELECT", "Selecionar"},
-            {crEnumTBBotoes.crTBImprime, "IMPRIME", "Imprimir"},
-            {crEnumTBBotoes.crTBSai, "SAI", "Sair"}}
+            {crEnumTBBotoes.crTBInclui, "INCLUI", "Incluir", "+"},
+            {crEnumTBBotoes.crTBEdita, "EDITA", "Editar", "E"},
+            {crEnumTBBotoes.crTBExclui, "EXCLUI", "Excluir", "X"},
+            {crEnumTBBotoes.crTBSalvar, "SALVA", "Salvar", "S"},
+            {crEnumTBBotoes.crTBCancela, "CANCELA", "Cancelar", "C"},
+            {crEnumTBBotoes.crTBSeleciona, "SELECT", "Selecionar", "V"},
+            {crEnumTBBotoes.crTBImprime, "IMPRIME", "Imprimir", "P"},
+            {crEnumTBBotoes.crTBSai, "SAI", "Sair", "<"}}
 
         Private ReadOnly mBar As New ToolStrip
         Private ReadOnly mBotoes As New List(Of BotaoBar)
@@ -126,7 +126,7 @@ Namespace CRToolBar80
             mBar.ImageScalingSize = New Size(16, 16)
             For i As Integer = 0 To Defs.GetUpperBound(0)
                 Dim b As New BotaoBar With {.Index = CInt(Defs(i, 0)), .Key = CStr(Defs(i, 1)), .Caption = CStr(Defs(i, 2))}
-                b.Item = New ToolStripButton(b.Caption, Glifo(b.Caption)) With {.Tag = b, .ToolTipText = b.Caption,
+                b.Item = New ToolStripButton(b.Caption, Glifo(CStr(Defs(i, 3)))) With {.Tag = b, .ToolTipText = b.Caption,
                     .TextImageRelation = TextImageRelation.ImageAboveText}
                 AddHandler b.Item.Click, AddressOf Botao_Click
                 If b.Key = "SAI" Then mBar.Items.Add(New ToolStripSeparator)
@@ -139,13 +139,13 @@ Namespace CRToolBar80
             Aplica()
         End Sub
 
-        ' Small picture for a button: its initial letter in a box.
-        Private Shared Function Glifo(ByVal sTexto As String) As Image
+        ' Small picture for a button: a letter in a box.
+        Private Shared Function Glifo(ByVal sLetra As String) As Image
             Dim bmp As New Bitmap(16, 16)
             Using g As Graphics = Graphics.FromImage(bmp), f As New Font("Microsoft Sans Serif", 8.0!, FontStyle.Bold)
                 g.Clear(Color.Transparent)
                 g.DrawRectangle(Pens.SteelBlue, 0, 0, 15, 15)
-                TextRenderer.DrawText(g, sTexto.Substring(0, 1), f, New Rectangle(0, 0, 16, 16), Color.Navy,
+                TextRenderer.DrawText(g, sLetra, f, New Rectangle(0, 0, 16, 16), Color.Navy,
                                       TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
             End Using
             Return bmp
