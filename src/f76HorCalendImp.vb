@@ -24,7 +24,7 @@ On Error GoTo Erro_Impressao
         StringSelecao = StringSelecao & " AND {RGL_GRUPO_HORARIO.CodGrupo} = '" & Replace(P_horCodGrupo, "'", "''") & "'"
         ' Dates are rebuilt as Date(year, month, day) from the text fields, so the formula does
         ' not depend on how the date text is formatted.
-        StringSelecao = StringSelecao & " AND {RGL_HORARIO_CALENDARIO.Dia} in Date(" & Year(DataIni) & "," & Month(DataIni) & "," & Day(DataIni) & ") to  Date(" & Year(DataFin) & "," & Month(DataFin) & "," & Day(DataFin) & ")"
+        StringSelecao = StringSelecao & " AND {RGL_HORARIO_CALENDARIO.Dia} in Date(" & Year(DataIni) & "," & Month(DataIni) & "," & Microsoft.VisualBasic.DateAndTime.Day(DataIni) & ") to  Date(" & Year(DataFin) & "," & Month(DataFin) & "," & Microsoft.VisualBasic.DateAndTime.Day(DataFin) & ")"
             
     End If
     

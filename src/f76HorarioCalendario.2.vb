@@ -171,7 +171,7 @@ TrataErro:
 
         lfAlterou = True
         ' Row 0 of grCot is the header, so row n is day n of the displayed month.
-        grCot.Row = Day(CDate(CRCalendar1.Data))
+        grCot.Row = Microsoft.VisualBasic.DateAndTime.Day(CDate(CRCalendar1.Data))
         grCot.Col = 1
         grCot.ColAlignment(1) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignLeftBottom
 

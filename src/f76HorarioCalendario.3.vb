@@ -80,7 +80,7 @@ Partial Friend Class f76HorarioCalendario
 					
 					' The grid row is the day of the month. Rows exist only for days 1 to
 					' DiasNoMes, so each record is expected to fall in the displayed month.
-					DiaCorr = Day(.Data)
+					DiaCorr = Microsoft.VisualBasic.DateAndTime.Day(.Data)
 					
 					grCot.Row = DiaCorr
 					grCot.Col = 1

@@ -461,11 +461,11 @@ TB_Error:
                 ' month is compared, and a date outside the period gives an index outside chkDia,
                 ' which raises an error and jumps to L_Erro.
                 If Month(CDate(oD.DataEscalada)) = PTO.P1Mes Then
-                    chkDia(Day(CDate(oD.DataEscalada)) - PTO.P1DiaI + 1).Value = 1
-                    dia = Day(CDate(oD.DataEscalada)) - PTO.P1DiaI + 1
+                    chkDia(Microsoft.VisualBasic.DateAndTime.Day(CDate(oD.DataEscalada)) - PTO.P1DiaI + 1).Value = 1
+                    dia = Microsoft.VisualBasic.DateAndTime.Day(CDate(oD.DataEscalada)) - PTO.P1DiaI + 1
                 Else
-                    chkDia(Day(CDate(oD.DataEscalada)) + PTO.P1NDias).Value = 1
-                    dia = Day(CDate(oD.DataEscalada)) + PTO.P1NDias
+                    chkDia(Microsoft.VisualBasic.DateAndTime.Day(CDate(oD.DataEscalada)) + PTO.P1NDias).Value = 1
+                    dia = Microsoft.VisualBasic.DateAndTime.Day(CDate(oD.DataEscalada)) + PTO.P1NDias
                 End If
 
 

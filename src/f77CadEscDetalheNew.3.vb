@@ -45,7 +45,7 @@ Partial Friend Class f77CadEscDetalheNew
 		Next z
 		' mDataInicio and mDataTermino must be dates that CDate can parse.
 		PTO.P1Ano = Year(CDate(mDataInicio))
-		PTO.P1DiaI = Day(CDate(mDataInicio))
+		PTO.P1DiaI = Microsoft.VisualBasic.DateAndTime.Day(CDate(mDataInicio))
 		PTO.P1Mes = Month(CDate(mDataInicio))
 		
 		PTO.P1DiaF = CR77Lib.oLib.CR_fUltimoDiaMes(PTO.P1Mes, PTO.P1Ano)
@@ -54,7 +54,7 @@ Partial Friend Class f77CadEscDetalheNew
 		' Avalia se tem mais de um mês
 		If PTO.P1DiaI > 1 Then
 			PTO.P2DiaI = 1
-			PTO.P2DiaF = Day(CDate(mDataTermino))
+			PTO.P2DiaF = Microsoft.VisualBasic.DateAndTime.Day(CDate(mDataTermino))
 			PTO.P2Mes = Month(CDate(mDataTermino))
 			PTO.P2Ano = Year(CDate(mDataTermino))
 			' Slot count is the first month's days plus the second month's days up to the end
@@ -181,12 +181,12 @@ Partial Friend Class f77CadEscDetalheNew
 			' run first.
 			If PTO.P2Mes <> 0 Then
 				If Month(CDate(oDiaCal.Data)) = PTO.P1Mes Then
-					intCounter = Day(CDate(oDiaCal.Data)) - PTO.P1DiaI + 1
+					intCounter = Microsoft.VisualBasic.DateAndTime.Day(CDate(oDiaCal.Data)) - PTO.P1DiaI + 1
 				Else 
 					' Second-month days follow the first month's slots. For example, with P1DiaI =
 					' 16 in a 31-day month, P1NDias = 16, so day 3 of the next month goes to slot
 					' 19.
-					intCounter = PTO.P1NDias + Day(CDate(oDiaCal.Data))
+					intCounter = PTO.P1NDias + Microsoft.VisualBasic.DateAndTime.Day(CDate(oDiaCal.Data))
 				End If
 				' Ocorrencia 1 and 2 take legend colours 0 and 1. Both 3 and 4 end on legend 3, 3
 				' explicitly and 4 through Ocorrencia - 1. Zero or negative values leave the
@@ -198,9 +198,9 @@ Partial Friend Class f77CadEscDetalheNew
 				End If
 			Else 
 				If oDiaCal.Ocorrencia = 3 Then
-					lblDiaCal.Item(Day(CDate(oDiaCal.Data))).BackColor = lblCor.Item(3).BackColor
+					lblDiaCal.Item(Microsoft.VisualBasic.DateAndTime.Day(CDate(oDiaCal.Data))).BackColor = lblCor.Item(3).BackColor
 				Else
-					If oDiaCal.Ocorrencia > 0 Then lblDiaCal.Item(Day(CDate(oDiaCal.Data))).BackColor = lblCor.Item(oDiaCal.Ocorrencia - 1).BackColor
+					If oDiaCal.Ocorrencia > 0 Then lblDiaCal.Item(Microsoft.VisualBasic.DateAndTime.Day(CDate(oDiaCal.Data))).BackColor = lblCor.Item(oDiaCal.Ocorrencia - 1).BackColor
 				End If
 			End If
 			VBLibrary.VB6Methods.DoEvents6()

@@ -280,9 +280,9 @@ Form_Error:
 					' In a two-month period, slots are numbered from the start day, as laid out by
 					' sMarcaEscala. For 21 Jan to 20 Feb, 21 Jan is slot 1 (21 - 21 + 1). P1NDias
 					' is 11 there, so 5 Feb is slot 16.
-					vDia = (Day(oHorCal.Data) - PTO.P1DiaI) + 1
+					vDia = (Microsoft.VisualBasic.DateAndTime.Day(oHorCal.Data) - PTO.P1DiaI) + 1
 				Else
-					vDia = PTO.P1NDias + Day(oHorCal.Data)
+					vDia = PTO.P1NDias + Microsoft.VisualBasic.DateAndTime.Day(oHorCal.Data)
 				End If
 				
 				' Ocorrencia 1 and 2 take legend colours 0 and 1. Both 3 and 4 take colour 3, and
@@ -295,9 +295,9 @@ Form_Error:
 				End If
 			Else
 				If oHorCal.Ocorrencia = 3 Then
-					lblDia(Day(oHorCal.Data)).BackColor = lblCor(3).BackColor
+					lblDia(Microsoft.VisualBasic.DateAndTime.Day(oHorCal.Data)).BackColor = lblCor(3).BackColor
 				ElseIf oHorCal.Ocorrencia > 0 Then
-					lblDia(Day(oHorCal.Data)).BackColor = lblCor(oHorCal.Ocorrencia - 1).BackColor
+					lblDia(Microsoft.VisualBasic.DateAndTime.Day(oHorCal.Data)).BackColor = lblCor(oHorCal.Ocorrencia - 1).BackColor
 				End If
 			End If
 			VBLibrary.VB6Methods.DoEvents6()
@@ -327,7 +327,7 @@ Form_Error:
 		If txCompetencia.Text <> "" Then
 			
 			PTO.P1Ano = Year(mDataInicio)
-			PTO.P1DiaI = Day(mDataInicio)
+			PTO.P1DiaI = Microsoft.VisualBasic.DateAndTime.Day(mDataInicio)
 			PTO.P1Mes = Month(mDataInicio)
 			
 			PTO.P1DiaF = oLib.CR_fUltimoDiaMes(PTO.P1Mes, PTO.P1Ano)
@@ -339,7 +339,7 @@ Form_Error:
 			' run of slots.
 			If PTO.P1DiaI > 1 Then
 				PTO.P2DiaI = 1
-				PTO.P2DiaF = Day(mDataTermino)
+				PTO.P2DiaF = Microsoft.VisualBasic.DateAndTime.Day(mDataTermino)
 				PTO.P2Mes = Month(mDataTermino)
 				PTO.P2Ano = Year(mDataTermino)
 				
@@ -619,7 +619,7 @@ Form_Error:
 			For X = 1 To 31
 				' Records are matched to slots by day number only; the first slot showing that
 				' number gets the schedule.
-				If Val(lblDia(X).Caption) = Day(rsConsulta.Fields("Data").Value) Then
+				If Val(lblDia(X).Caption) = Microsoft.VisualBasic.DateAndTime.Day(rsConsulta.Fields("Data").Value) Then
 					
 					' The stored CodHorario is turned back into its letter code through grid
 					' column 1. A code that is not in the grid leaves the slot blank.
