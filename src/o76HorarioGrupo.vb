@@ -10,6 +10,15 @@ Friend Class o76HorarioGrupo
     Public Property CodGrupo As String = ""
     Public Property Descricao As String = ""
     Public Property CodGrpHorPrincipal As String = ""
+    Public Property IndGrpHorPrincipal As Short
+    Public Property CHMensal As Double
+    Public Property CHSemanal As Double
+    Public Property CHDiaria As Double
+    Public Property DiasVT As Short
+    Public Property DiasVR As Short
+    Public Property Habilitado As Short
+    ' For MontaSet: only the enabled groups (Habilitado 0 or Null).
+    Public Property SoHabilitados As Boolean
 
     Protected Overrides ReadOnly Property Tabela() As String
         Get
@@ -18,7 +27,7 @@ Friend Class o76HorarioGrupo
     End Property
     Protected Overrides ReadOnly Property Colunas() As String()
         Get
-            Return New String() {"CodEmpresa", "CodGrupo", "Descricao", "CodGrpHorPrincipal"}
+            Return New String() {"CodEmpresa", "CodGrupo", "Descricao", "CodGrpHorPrincipal", "IndGrpHorPrincipal", "CHMensal", "CHSemanal", "CHDiaria", "DiasVT", "DiasVR", "Habilitado"}
         End Get
     End Property
     Protected Overrides ReadOnly Property NroChaves() As Short
@@ -27,8 +36,20 @@ Friend Class o76HorarioGrupo
         End Get
     End Property
 
-    ' The company's groups (TotalSet) or the group CodGrupo.
+    ' The company's groups (TotalSet) or the group CodGrupo; OrdemSet 1 puts the principal
+    ' groups first.
     Public Sub MontaSet()
-        sMonta(fFiltroChave(If(TotalSet, 1, 2)), "CodGrupo", fValores(0, If(TotalSet, 0, 1)))
+        Dim sFiltro As String = fFiltroChave(If(TotalSet, 1, 2))
+        If SoHabilitados Then sFiltro &= " AND (Habilitado = 0 OR Habilitado IS NULL)"
+        sMonta(sFiltro, If(OrdemSet = 1, "IndGrpHorPrincipal DESC, CodGrupo", "CodGrupo"), fValores(0, If(TotalSet, 0, 1)))
+    End Sub
+
+    Public Sub Salva()
+        sChecaConexao("Salva")
+        sGrava()
+    End Sub
+
+    Public Sub Exclui()
+        sApaga(fFiltroChave(), fValores(0, 1))
     End Sub
 End Class

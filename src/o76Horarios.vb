@@ -13,6 +13,15 @@ Friend Class o76Horarios
     Public Property Descricao As String = ""
     Public Property CodGrupo As String = ""
     Public Property Habilitado As Short
+    Public Property RegRevezamento As String = ""
+    Public Property Observacao As String = ""
+    Public Property TipoJornada As Short
+    Public Property ESTipoJornada As Short
+    Public Property ESHorDiaVariavel As Short
+    Public Property ESHorFlexivel As Short
+    Public Property ESHorNoturno As Short
+    ' For MontaSet: CodGrupo also takes in the groups linked to it (CodGrpHorPrincipal).
+    Public Property GrpVinculados As Boolean
 
     Protected Overrides ReadOnly Property Tabela() As String
         Get
@@ -21,7 +30,7 @@ Friend Class o76Horarios
     End Property
     Protected Overrides ReadOnly Property Colunas() As String()
         Get
-            Return New String() {"CodEmpresa", "CodHorario", "Descricao", "CodGrupo", "Habilitado"}
+            Return New String() {"CodEmpresa", "CodHorario", "Descricao", "CodGrupo", "Habilitado", "RegRevezamento", "Observacao", "TipoJornada", "ESTipoJornada", "ESHorDiaVariavel", "ESHorFlexivel", "ESHorNoturno"}
         End Get
     End Property
     Protected Overrides ReadOnly Property NroChaves() As Short
@@ -33,11 +42,23 @@ Friend Class o76Horarios
     Public Sub MontaSet()
         Dim sFiltro As String = fFiltroChave(If(TotalSet, 1, 2))
         Dim vPar As New List(Of Object)(fValores(0, If(TotalSet, 0, 1)))
-        If Trim(CodGrupo) <> "" Then
+        If Trim(CodGrupo) <> "" And GrpVinculados Then
+            sFiltro &= " AND (CodGrupo = ? OR CodGrupo IN (SELECT G.CodGrupo FROM RGL_GRUPO_HORARIO G WHERE G.CodEmpresa = ? AND G.CodGrpHorPrincipal = ?))"
+            vPar.AddRange(New Object() {CodGrupo, CodEmpresa, CodGrupo})
+        ElseIf Trim(CodGrupo) <> "" Then
             sFiltro &= " AND CodGrupo = ?"
             vPar.Add(CodGrupo)
         End If
         If Habilitado <> 0 Then sFiltro &= " AND (Habilitado = 0 OR Habilitado IS NULL)"
         sMonta(sFiltro, If(OrdemSet = 2, "Descricao", "CodHorario"), vPar.ToArray)
+    End Sub
+
+    Public Sub Salva()
+        sChecaConexao("Salva")
+        sGrava()
+    End Sub
+
+    Public Sub Exclui()
+        sApaga(fFiltroChave(), fValores(0, 1))
     End Sub
 End Class

@@ -239,6 +239,52 @@ Friend Class o77CadHorario
         Return Val(Left(s, 2)) <= 23 And Val(Right(s, 2)) <= 59
     End Function
 
+    Private Const ctColHorario As String = "TurnoUnico, CHDiaria, RepousoSemanal, TipoCiclo, DiaSemanaInicioCiclo, Compensatoria," &
+        " Interjornada, IntervPreAssinalado, CodigoCJEF, ValorDSR, IntervaloAdicional, DescontaIntervaloTunico, MudaFlexFixo," &
+        " HorarCargaReduzida, CodEmpHorario, CodHorario"
+
+    ' The values of ctColHorario, in its order.
+    Private Function fValHorario(ByVal pObjeto As o77Horario) As Object()
+        With pObjeto
+            Return New Object() {.TurnoUnico, .CHDiaria, .RepousoSemanal, .TipoCiclo, .DiaSemanaInicioCiclo, .Compensatoria,
+                .Interjornada, .IntervPreAssinalado, .CodigoCJEF, .ValorDSR, .IntervaloAdicional, .DescontaIntervaloTunico, .MudaFlexFixo,
+                .HorarCargaReduzida, .CodEmpHorario, .CodHorario}
+        End With
+    End Function
+
+    Public Sub Inclui(ByVal pObjeto As o77Horario)
+        sChecaConexao("Inclui")
+        sExecuta(mCnx, "INSERT INTO CPA_HORARIO (" & ctColHorario & ") VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", fValHorario(pObjeto))
+    End Sub
+
+    Public Sub Edita(ByVal pObjeto As o77Horario)
+        sChecaConexao("Edita")
+        sExecuta(mCnx, "UPDATE CPA_HORARIO SET " & Replace(Replace(ctColHorario, ", CodEmpHorario, CodHorario", ""), ",", " = ?,") &
+                 " = ? WHERE CodEmpHorario = ? AND CodHorario = ?", fValHorario(pObjeto))
+    End Sub
+
+    ' Deletes the schedule and its journeys.
+    Public Sub Exclui(ByVal pObjeto As o77Horario)
+        sChecaConexao("Exclui")
+        sExecuta(mCnx, "DELETE FROM CPA_HORARIO_JORNADA WHERE CodEmpHorario = ? AND CodHorario = ?", pObjeto.CodEmpHorario, pObjeto.CodHorario)
+        sExecuta(mCnx, "DELETE FROM CPA_HORARIO WHERE CodEmpHorario = ? AND CodHorario = ?", pObjeto.CodEmpHorario, pObjeto.CodHorario)
+    End Sub
+
+    ' Writes the journey of one day of the schedule, replacing the one stored for that day.
+    Public Sub SalvaJornada(ByVal pJornada As o77HorarioJornada)
+        sChecaConexao("SalvaJornada")
+        With pJornada
+            sExecuta(mCnx, "DELETE FROM CPA_HORARIO_JORNADA WHERE CodEmpHorario = ? AND CodHorario = ? AND Ciclo = ? AND DiaSemana = ?",
+                     .CodEmpHorario, .CodHorario, .Ciclo, .DiaSemana)
+            sExecuta(mCnx, "INSERT INTO CPA_HORARIO_JORNADA (CodEmpHorario, CodHorario, Ciclo, DiaSemana, Turno1Inicio, Turno1Fim, Turno2Inicio," &
+                     " Turno2Fim, Folga, DispensaCalendario, TipoIntervalo1, TipoIntervalo2, Interv1Ini, Interv1Fim, Interv2Ini, Interv2Fim," &
+                     " DurInterv1, DurInterv2, TUHorasTrab, TUInterv) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                     .CodEmpHorario, .CodHorario, .Ciclo, .DiaSemana, .T1Inicio, .T1Fim, .T2Inicio, .T2Fim, .Folga, .DispensaCalendario,
+                     .TipoIntervalo1, .TipoIntervalo2, .Interv1Ini, .Interv1fim, .Interv2Ini, .Interv2fim, .DurInterv1, .DurInterv2,
+                     .TUHorasTrab, .TUInterv)
+        End With
+    End Sub
+
     Private Function fLeHorario(ByVal pRs As Recordset) As o77Horario
         fLeHorario = New o77Horario
         With fLeHorario
