@@ -328,4 +328,173 @@ Partial Friend Class f76HorarioCadastro
             CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crTBSalvar, CRToolBar80.crEnumTBBotaoStatus.crTBStatus_Habilitado)
         End If
     End Sub
+
+    Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button)
+        Dim i As Short
+        On Error GoTo Trata_Erro
+        Select Case Button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+            Case "INCLUI"
+                If Not CR_f76ChecaUsrPriv(P_horUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivInclui, 0) Then Exit Sub
+                fLoading = True
+                sLimpaTela()
+                fLoading = False
+                iModoEdicao = 1
+                txCodHorar.Enabled = True
+                frEdicao.Text = "Inclusão"
+                frEdicao.Visible = True
+                CRTBAR1.CR_SetBarra("2222100")
+                txCodHorar.SetFocus()
+            Case "EDITA"
+                If Not CR_f76ChecaUsrPriv(P_horUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crAlterarRegistros, 0) Then Exit Sub
+                fLoading = True
+                sLimpaTela()
+                With oHorar
+                    .CodEmpresa = P_EmpHorar
+                    .CodHorario = P_horCodHorario
+                    .CodGrupo = ""
+                    .GrpVinculados = False
+                    .Habilitado = 0
+                    .TotalSet = False
+                    .MontaSet()
+                    If .Retorno = 0 Then
+                        txCodHorar.Text = .CodHorario
+                        txDenom.Text = .Descricao
+                        lblGrupo.Caption = .CodGrupo
+                        txRegRevezamento.Text = .RegRevezamento
+                        txObs.Text = .Observacao
+                        optJornada(.TipoJornada).Value = True
+                        opTipoJornada(.ESTipoJornada).Value = True
+                        chkDesabilitado.Value = .Habilitado
+                        chkDiaVariavel.Value = .ESHorDiaVariavel
+                        chkperHorFlexivel.Value = .ESHorFlexivel
+                        chkHorNoturno.Value = .ESHorNoturno
+                    End If
+                End With
+                fLoading = False
+                iModoEdicao = 2
+                txCodHorar.Enabled = False
+                frEdicao.Text = "Edição"
+                frEdicao.Visible = True
+                CRTBAR1.CR_SetBarra("2212100")
+            Case "EXCLUI"
+                If Not CR_f76ChecaUsrPriv(P_horUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExclui, 0) Then Exit Sub
+                If CR77Lib.oErr.CR_Msg(12, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Exclusão") = MsgBoxResult.Yes Then
+                    With oHorar
+                        .CodEmpresa = P_EmpHorar
+                        .CodHorario = P_horCodHorario
+                        .Exclui()
+                    End With
+                    oAudit.CR_Registra("Quadro de Horários/Exclusão/Horário: " & P_horCodHorario)
+                    CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBLimpar)
+                End If
+            Case "SALVA"
+                If Not CR_f76ChecaUsrPriv(P_horUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crAlterarRegistros, 0) Then Exit Sub
+                If Trim(txCodHorar.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(13, 16, "Crítica")
+                    txCodHorar.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txDenom.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(152, 16, "Crítica")
+                    txDenom.SetFocus()
+                    Exit Sub
+                End If
+                With oHorar
+                    .CodEmpresa = P_EmpHorar
+                    .CodHorario = Trim(txCodHorar.Text)
+                    If iModoEdicao = 1 Then
+                        .CodGrupo = ""
+                        .GrpVinculados = False
+                        .Habilitado = 0
+                        .TotalSet = False
+                        .MontaSet()
+                        If .Retorno = 0 Then
+                            CR77Lib.oErr.CR_Msg(45, 16, "Crítica")
+                            txCodHorar.SetFocus()
+                            Exit Sub
+                        End If
+                    End If
+                    .Descricao = Trim(txDenom.Text)
+                    .CodGrupo = Trim(lblGrupo.Caption)
+                    .RegRevezamento = txRegRevezamento.Text
+                    .Observacao = txObs.Text
+                    For i = 0 To 3
+                        If optJornada(i).Value Then .TipoJornada = i
+                    Next
+                    For i = 0 To 7
+                        If opTipoJornada(i).Value Then .ESTipoJornada = i
+                    Next
+                    .Habilitado = chkDesabilitado.Value
+                    .ESHorDiaVariavel = chkDiaVariavel.Value
+                    .ESHorFlexivel = chkperHorFlexivel.Value
+                    .ESHorNoturno = chkHorNoturno.Value
+                    .Salva()
+                    P_horCodHorario = .CodHorario
+                    P_horCodGrupo = .CodGrupo
+                    P_horDescricao = .Descricao
+                End With
+                oAudit.CR_Registra("Quadro de Horários/" & IIf(iModoEdicao = 1, "Inclusão", "Edição") & "/Horário: " & Trim(txCodHorar.Text))
+                CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBLimpar)
+            Case "CANCELA"
+                fLoading = True
+                sLimpaTela()
+                fLoading = False
+                iModoEdicao = 0
+                frEdicao.Visible = False
+                cmdJornadas.Enabled = False
+                cmdVincRubr.Enabled = False
+                sMostraGrid()
+                CRTBAR1.CR_SetBarra("1220202")
+            Case "IMPRIME"
+                f76HorJornadaImp.Show(0, Nothing)
+        End Select
+
+StsPadrao:
+        Me.MousePointer = 0
+        Exit Sub
+
+Trata_Erro:
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume StsPadrao
+    End Sub
+
+    ' Fills the grid with the company's schedules: of the group in lblGrp (and of the groups
+    ' linked to it, when chkGrpVinc is checked), only the enabled ones when chkHabilitFiltro is.
+    Private Sub sMostraGrid()
+        Dim i As Integer = 0
+        grCot.Clear()
+        With grCot
+            .Row = 0
+            .Col = 0 : .Text = "Código"
+            .Col = 1 : .Text = "Descricao"
+            .Col = 2 : .Text = "Tipo"
+            .Col = 3 : .Text = "Grupo"
+            .Col = 4 : .Text = "Regime Revezamento"
+            .Col = 5 : .Text = "Desabilitado"
+        End With
+        With oHorar
+            .CodEmpresa = P_EmpHorar
+            .CodGrupo = Trim(lblGrp.Caption)
+            .GrpVinculados = (chkGrpVinc.Value = 1)
+            .Habilitado = chkHabilitFiltro.Value
+            .TotalSet = True
+            .MontaSet()
+            Do While .Retorno = 0
+                i += 1
+                If i > grCot.Rows - 1 Then grCot.Rows = i + 1
+                grCot.Row = i
+                grCot.Col = 0 : grCot.Text = .CodHorario
+                grCot.Col = 1 : grCot.Text = .Descricao
+                grCot.Col = 2 : grCot.Text = IIf(.TipoJornada = 0, "Integral", "Reduzida")
+                grCot.Col = 3 : grCot.Text = .CodGrupo
+                grCot.Col = 4 : grCot.Text = .RegRevezamento
+                grCot.Col = 5 : grCot.Text = IIf(.Habilitado = 1, "Sim", "Não")
+                .LeProximo()
+            Loop
+        End With
+        bAltera = True
+    End Sub
 End Class

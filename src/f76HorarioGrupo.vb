@@ -380,4 +380,177 @@ Partial Friend Class f76HorarioGrupo
         If Not fLoading Then CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crTBBOpAdc, CRToolBar80.crEnumTBBotaoStatus.crTBStNormal)
     End Sub
 
+
+    Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button)
+        On Error GoTo Trata_Erro
+        Select Case Button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+            Case "INCLUI"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivInclui, 0) Then Exit Sub
+                fLoading = True
+                sLimpaTela()
+                fLoading = False
+                iModoEdicao = 1
+                txCodGrupo.Enabled = True
+                frEdicao.Visible = True
+                CRTBAR1.CR_SetBarra("2222101")
+                txCodGrupo.SetFocus()
+            Case "EDITA"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAltera, 0) Then Exit Sub
+                fLoading = True
+                sLimpaTela()
+                With oGrpHor
+                    .CodEmpresa = CR77Lib.P_EmpHorar
+                    .CodGrupo = L_LIB.P_horCodGrupo
+                    .TotalSet = False
+                    .MontaSet()
+                    If .Retorno = 0 Then
+                        txCodGrupo.Text = .CodGrupo
+                        txDenom.Text = .Descricao
+                        txCHMes.Text = VBLibrary.VB6Methods.Format6(.CHMensal, "#,##0.00")
+                        txCHSemana.Text = VBLibrary.VB6Methods.Format6(.CHSemanal, "#,##0.00")
+                        txCHDia.Text = VBLibrary.VB6Methods.Format6(.CHDiaria, "#,##0.00")
+                        txDiasValeTransp.Text = CStr(.DiasVT)
+                        txDiasValeRefeicao.Text = CStr(.DiasVR)
+                        chkIndGrpPrincipal.Value = .IndGrpHorPrincipal
+                        cmdPlist.Enabled = (.IndGrpHorPrincipal <> 1)
+                        lblGrupo.Caption = .CodGrpHorPrincipal
+                        lblNomeGrupo.Caption = ""
+                        If .CodGrpHorPrincipal <> "" Then lblNomeGrupo.Caption = fDescricaoGrupo(.CodGrpHorPrincipal)
+                        chkDesabilitado.Value = .Habilitado
+                    End If
+                End With
+                fLoading = False
+                iModoEdicao = 2
+                txCodGrupo.Enabled = False
+                frEdicao.Visible = True
+                CRTBAR1.CR_SetBarra("2212101")
+            Case "EXCLUI"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExclui, 0) Then Exit Sub
+                If CR77Lib.oErr.CR_Msg(12, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Exclusão") = MsgBoxResult.Yes Then
+                    With oGrpHor
+                        .CodEmpresa = CR77Lib.P_EmpHorar
+                        .CodGrupo = L_LIB.P_horCodGrupo
+                        .Exclui()
+                    End With
+                    oAudit.CR_Registra("Grupo de Horários/Exclusão/Grupo: " & L_LIB.P_horCodGrupo)
+                    CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBBOpIr)
+                End If
+            Case "SALVA"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAltera, 0) Then Exit Sub
+                If Trim(txCodGrupo.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(701, 16, "Crítica")
+                    txCodGrupo.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txDenom.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(152, 16, "Crítica")
+                    txDenom.SetFocus()
+                    Exit Sub
+                End If
+                With oGrpHor
+                    .CodEmpresa = CR77Lib.P_EmpHorar
+                    .CodGrupo = Trim(txCodGrupo.Text)
+                    If iModoEdicao = 1 Then
+                        .TotalSet = False
+                        .MontaSet()
+                        If .Retorno = 0 Then
+                            CR77Lib.oErr.CR_Msg(45, 16, "Crítica")
+                            txCodGrupo.SetFocus()
+                            Exit Sub
+                        End If
+                    End If
+                    .Descricao = Trim(txDenom.Text)
+                    .CHMensal = Val(Replace(txCHMes.Text, ",", "."))
+                    .CHSemanal = Val(Replace(txCHSemana.Text, ",", "."))
+                    .CHDiaria = Val(Replace(txCHDia.Text, ",", "."))
+                    .DiasVT = Val(txDiasValeTransp.Text)
+                    .DiasVR = Val(txDiasValeRefeicao.Text)
+                    .IndGrpHorPrincipal = chkIndGrpPrincipal.Value
+                    .CodGrpHorPrincipal = If(chkIndGrpPrincipal.Value = 1, "", Trim(lblGrupo.Caption))
+                    .Habilitado = chkDesabilitado.Value
+                    .Salva()
+                End With
+                oAudit.CR_Registra("Grupo de Horários/" & IIf(iModoEdicao = 1, "Inclusão", "Edição") & "/Grupo: " & Trim(txCodGrupo.Text))
+                CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBBOpIr)
+            Case "CANCELA"
+                fLoading = True
+                sLimpaTela()
+                fLoading = False
+                iModoEdicao = 0
+                frEdicao.Visible = False
+                cmdVales.Enabled = False
+                cmdCalendario.Enabled = False
+                smostragrid()
+                CRTBAR1.CR_SetBarra("1222201")
+            Case "IMPRIME"
+                Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
+                Report1.SelectionFormula = "{RGL_GRUPO_HORARIO.CodEmpresa} = '" & CR77Lib.P_EmpHorar & "'"
+                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+                Report1.ReportFileName = CR_f76MontaNomeExterno("raHrgr", False, 0)
+                If Not Report1.Action(1) Then
+                    CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
+                End If
+        End Select
+
+StsPadrao:
+        Me.MousePointer = 0
+        Exit Sub
+
+Trata_Erro:
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume StsPadrao
+    End Sub
+
+    ' Fills the grid with the company's groups, following the order and filter check boxes.
+    Private Sub smostragrid()
+        Dim i As Integer = 0
+        grGrade.Clear()
+        With grGrade
+            .Row = 0
+            .Col = 0 : .Text = "Código"
+            .Col = 1 : .Text = "Descrição"
+            .Col = 2 : .Text = "CH Mês"
+            .Col = 3 : .Text = "CH Sem"
+            .Col = 4 : .Text = "CH Dia"
+            .Col = 5 : .Text = "Dias VT"
+            .Col = 6 : .Text = "Dias VR"
+            .Col = 7 : .Text = "Grupo Principal"
+            .Col = 8 : .Text = "Grupo Vinculado"
+        End With
+        With oGrpHor
+            .CodEmpresa = CR77Lib.P_EmpHorar
+            .TotalSet = True
+            .OrdemSet = IIf(chkOrdemPrinc.Value = 1, 1, 0)
+            .SoHabilitados = (chkHabilitFiltro.Value = 1)
+            .MontaSet()
+            Do While .Retorno = 0
+                i += 1
+                If i > grGrade.Rows - 1 Then grGrade.Rows = i + 1
+                grGrade.Row = i
+                grGrade.Col = 0 : grGrade.Text = .CodGrupo
+                grGrade.Col = 1 : grGrade.Text = .Descricao
+                grGrade.Col = 2 : grGrade.Text = VBLibrary.VB6Methods.Format6(.CHMensal, "#,##0.00")
+                grGrade.Col = 3 : grGrade.Text = VBLibrary.VB6Methods.Format6(.CHSemanal, "#,##0.00")
+                grGrade.Col = 4 : grGrade.Text = VBLibrary.VB6Methods.Format6(.CHDiaria, "#,##0.00")
+                grGrade.Col = 5 : grGrade.Text = CStr(.DiasVT)
+                grGrade.Col = 6 : grGrade.Text = CStr(.DiasVR)
+                grGrade.Col = 7 : grGrade.Text = IIf(.IndGrpHorPrincipal = 1, "Sim", "Não")
+                grGrade.Col = 8 : grGrade.Text = .CodGrpHorPrincipal
+                .LeProximo()
+            Loop
+        End With
+    End Sub
+
+    Private Function fDescricaoGrupo(ByVal pCodGrupo As String) As String
+        Dim oGrp As New o76HorarioGrupo
+        oGrp.BDClasse = CR77LibLogin.HSIS.BDClasse
+        oGrp.BDConexao = oGrpHor.BDConexao
+        oGrp.CodEmpresa = CR77Lib.P_EmpHorar
+        oGrp.CodGrupo = pCodGrupo
+        oGrp.MontaSet()
+        If oGrp.Retorno = 0 Then fDescricaoGrupo = oGrp.Descricao Else fDescricaoGrupo = ""
+    End Function
 End Class

@@ -513,7 +513,7 @@ Erro:
     End Sub
 
 
-    Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As Short)
+    Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As Short = 0)
         ' fLoading stays True until sCarregaGrade finishes, so setting up the controls does not
         ' enable saving.
         fLoading = True
@@ -833,5 +833,104 @@ Erro:
         If Not fLoading Then
             CRTBAR1.CR_SetBarra("2221121") 'liga o botao grava
         End If
+    End Sub
+
+    Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button)
+        On Error GoTo Trata_Erro
+        Select Case Button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+            Case "INCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivInclui, 0) Then Exit Sub
+                sLimpaTela()
+                fInclusao = True
+                cmdCodHorario.Enabled = True
+                txCodHorario.Enabled = True
+                cmdJornadas.Enabled = False
+                cmdCiclos.Enabled = False
+                SSTab1.Tab = 1
+                SSTab1.TabCaption(1) = "Inclusão"
+                SSTab1.TabEnabled(1) = True
+                CRTBAR1.CR_SetBarra("2222121")
+            Case "EDITA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAltera, 0) Then Exit Sub
+                fInclusao = False
+                cmdCodHorario.Enabled = False
+                txCodHorario.Enabled = False
+                SSTab1.Tab = 1
+                SSTab1.TabCaption(1) = "Edição"
+                SSTab1.TabEnabled(1) = True
+                CRTBAR1.CR_SetBarra("2212121")
+            Case "EXCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExclui, 0) Then Exit Sub
+                If CR77Lib.oErr.CR_Msg(12, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Exclusão") = MsgBoxResult.Yes Then
+                    oHorario = New o77Horario
+                    oHorario.CodEmpHorario = CR77Lib.P_EmpHorar
+                    oHorario.CodHorario = txCodHorario.Text
+                    oCadJor.Exclui(oHorario)
+                    CR77Lib.oAudit.CR_Registra("Cad. Horários/Exclusão/Horário: " & txCodHorario.Text)
+                    CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.CR_TB_NOVO)
+                End If
+            Case "SALVA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAltera, 0) Then Exit Sub
+                If Trim(txCodHorario.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(13, 16, "Crítica")
+                    Exit Sub
+                End If
+                If fInclusao Then
+                    oCadJor.Carrega(CR77Lib.P_EmpHorar, Trim(txCodHorario.Text), "")
+                    If Not oCadJor.Horarios Is Nothing Then
+                        CR77Lib.oErr.CR_Msg(45, 16, "Crítica")
+                        Exit Sub
+                    End If
+                End If
+                oHorario = New o77Horario
+                With oHorario
+                    .CodEmpHorario = CR77Lib.P_EmpHorar
+                    .CodHorario = Trim(txCodHorario.Text)
+                    .TurnoUnico = chkTurnoUnico.Value
+                    .CHDiaria = oCadJor.ConvQH2Inteiro(Val(Replace(txCHDia.Text, ",", ".")), False)
+                    .RepousoSemanal = oCadJor.ConvQH2Inteiro(Val(Replace(txDRSemanal.Text, ",", ".")), False)
+                    .TipoCiclo = cbTipoCiclo.ListIndex
+                    .DiaSemanaInicioCiclo = cbDiaSemana.ListIndex
+                    .Compensatoria = chkCompensatoria.Value
+                    .Interjornada = oCadJor.ConvQH2Inteiro(Val(Replace(txInterJornada.Text, ",", ".")), False)
+                    .IntervPreAssinalado = chkIntervPreAssinalado.Value
+                    .CodigoCJEF = Val(lblCodCJEF.Caption)
+                    .ValorDSR = Val(Replace(txValorDSR.Text, ",", "."))
+                    .IntervaloAdicional = chkIntervaloAdicional.Value
+                    .DescontaIntervaloTunico = chkDescontaIntervaloTunico.Value
+                    .MudaFlexFixo = chkMudaFlexFixo.Value
+                    .HorarCargaReduzida = IIf(chkHorCargaReduzida.Checked, 1, 0)
+                End With
+                If fInclusao Then
+                    oCadJor.Inclui(oHorario)
+                Else
+                    oCadJor.Edita(oHorario)
+                End If
+                CR77Lib.oAudit.CR_Registra("Cad. Horários/" & If(fInclusao, "Inclusão", "Edição") & "/Horário: " & txCodHorario.Text)
+                CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.CR_TB_NOVO)
+            Case "CANCELA"
+                CRTBAR1.CR_SetBarra("1222221")
+                fInclusao = False
+                SSTab1.Tab = 0
+                SSTab1.TabCaption(1) = "..."
+                SSTab1.TabEnabled(1) = False
+                sLimpaTela()
+                sCarregaGrade()
+                cmdJornadas.Enabled = False
+                cmdCiclos.Enabled = False
+            Case "IMPRIME"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivImprime, 0) Then Exit Sub
+                sImprime()
+        End Select
+
+Trata_Fim:
+        MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbArrow
+        Exit Sub
+Trata_Erro:
+        CR77Lib.CR_s77ExibeMsg(Err, "Operação")
+        Resume Trata_Fim
     End Sub
 End Class

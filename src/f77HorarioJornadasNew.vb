@@ -726,4 +726,80 @@ TrataErro:
         txNT2S.SelStart = 0
         txNT2S.SelLength = 5
     End Sub
+
+    Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button)
+        Dim oJor As o77HorarioJornada
+        Dim i As Short
+        On Error GoTo TrataErro
+        Select Case Button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+            Case "EDITA"
+                If Not CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAltera, 0) Then Exit Sub
+                frEdicao.Enabled = True
+                CRTBAR1.CR_SetBarra("0202100")
+                txNT1E.SetFocus()
+            Case "SALVA"
+                If Not CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAltera, 0) Then Exit Sub
+                For Each sHora As String In New String() {txNT1E.Text, txNT1S.Text, txNT2E.Text, txNT2S.Text, txFixoIni1.Text, txFixoFim1.Text, txFixoIni2.Text, txFixoFim2.Text}
+                    If fHoraInformada(sHora) And Not oCadHor.ValidaHora(sHora) Then
+                        VBLibrary.VB6Methods.MsgBox6("Horário inválido: " & sHora, MsgBoxStyle.Information, "AVISO")
+                        Exit Sub
+                    End If
+                Next
+                oJor = New o77HorarioJornada
+                With oJor
+                    .CodEmpHorario = mHorario.CodEmpHorario
+                    .CodHorario = mHorario.CodHorario
+                    .T1Inicio = oCadHor.ConvHora2Inteiro(txNT1E.Text)
+                    .T1Fim = oCadHor.ConvHora2Inteiro(txNT1S.Text)
+                    .T2Inicio = oCadHor.ConvHora2Inteiro(txNT2E.Text)
+                    .T2Fim = oCadHor.ConvHora2Inteiro(txNT2S.Text)
+                    ' Folga: 0 working day, 1 rest, 2 rest and compensated.
+                    .Folga = IIf(chkNUtil.Value = 1, IIf(chkCompensado.Value = 1, 2, 1), 0)
+                    .DispensaCalendario = chkDispensaCalendario.Value
+                    .TipoIntervalo1 = IIf(opTpIntervaloAdc1(0).Value, 1, IIf(opTpIntervaloAdc1(1).Value, 2, 0))
+                    .TipoIntervalo2 = IIf(opTpIntervaloAdc2(0).Value, 1, IIf(opTpIntervaloAdc2(1).Value, 2, 0))
+                    .Interv1Ini = oCadHor.ConvHora2Inteiro(txFixoIni1.Text)
+                    .Interv1fim = oCadHor.ConvHora2Inteiro(txFixoFim1.Text)
+                    .Interv2Ini = oCadHor.ConvHora2Inteiro(txFixoIni2.Text)
+                    .Interv2fim = oCadHor.ConvHora2Inteiro(txFixoFim2.Text)
+                    .DurInterv1 = Val(txIntervVariavelDurAdc1.Text)
+                    .DurInterv2 = Val(txIntervVariavelDurAdc2.Text)
+                    .TUHorasTrab = Val(txHorasTrab.Text)
+                    .TUInterv = Val(TxIntervalo.Text)
+                End With
+                ' "Todos" gives every day of the list the same journey.
+                For i = 0 To List1.ListCount - 1
+                    If Strings.Left(List1.List(i), 1) <> "-" Then
+                        If chkRepete.Value = 1 Or (Val(Strings.Left(List1.List(i), 1)) = iCiclo And Val(Mid$(List1.List(i), 3, 1)) = iDiaSemana) Then
+                            oJor.Ciclo = Val(Strings.Left(List1.List(i), 1))
+                            oJor.DiaSemana = Val(Mid$(List1.List(i), 3, 1))
+                            oCadHor.SalvaJornada(oJor)
+                        End If
+                    End If
+                Next
+                oAudit.CR_Registra("Cad. Horários/Jornadas/Horário/Ciclo/Dia: " & mHorario.CodHorario & "/" & iCiclo & "/" & iDiaSemana)
+                CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancela)
+            Case "CANCELA"
+                sLimpaTela()
+                frEdicao.Caption = "<...>"
+                frEdicao.Enabled = False
+                sExibeJornadas()
+                CRTBAR1.CR_SetBarra("0202200")
+        End Select
+
+Sair:
+        MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbArrow
+        Exit Sub
+TrataErro:
+        Call CR77Lib.CR_s77ExibeMsg(Err, "Operação")
+        Resume Sair
+    End Sub
+
+    ' A time box left blank or all zeros needs no check.
+    Private Function fHoraInformada(ByVal pHora As String) As Boolean
+        Return Val(Replace(Replace(Replace(pHora, "_", ""), ":", ""), " ", "")) <> 0
+    End Function
 End Class
