@@ -54,8 +54,11 @@ Namespace Global.VBLibrary
         vb3D = 1
     End Enum
 
-    ''' Empty: the VB constants themselves come from Microsoft.VisualBasic.
+    ''' VB6's global mouse pointer constants; the other VB constants come from Microsoft.VisualBasic.
     Public Module Constants
+        Public Const vbDefault As VBRUN.MousePointerConstants = VBRUN.MousePointerConstants.vbDefault
+        Public Const vbArrow As VBRUN.MousePointerConstants = VBRUN.MousePointerConstants.vbArrow
+        Public Const vbHourglass As VBRUN.MousePointerConstants = VBRUN.MousePointerConstants.vbHourglass
     End Module
 
     Namespace VBRUN
