@@ -1276,6 +1276,13 @@ Namespace Global.VBLibrary
     ''' VB6 shape: a rectangle drawn with its border colour.
     Public Class VB6Shape
         Inherits Control
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         ' VB6 measures: Left, Top, Width and Height in twips.
         Public Shadows Property Left As Single
@@ -1405,6 +1412,13 @@ Namespace Global.VBLibrary
     ''' VB6 drive list: the machine's drives; Change when another is chosen.
     Public Class VB6DriveListBox
         Inherits ComboBox
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         ' VB6 measures: Left, Top, Width and Height in twips.
         Public Shadows Property Left As Single
@@ -1474,6 +1488,13 @@ Namespace Global.VBLibrary
     ''' VB6 directory list: the folders under Path.
     Public Class VB6DirListBox
         Inherits ListBox
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         ' VB6 measures: Left, Top, Width and Height in twips.
         Public Shadows Property Left As Single

@@ -557,12 +557,6 @@ Namespace Global.VisualBasic6_Support
             If IO.File.Exists(procFile) Then Return IO.File.ReadAllText(procFile).Split(New Char() {ChrW(0)}, StringSplitOptions.RemoveEmptyEntries)
             Return New String() {p.MainModule.FileName}
         End Function
-
-        Public Shared ReadOnly Property Path As String
-            Get
-                Return Windows.Forms.Application.StartupPath
-            End Get
-        End Property
     End Class
 
     ''' VB6's Screen object: sizes in twips as the forms' Left/Width are, MousePointer for the whole program.
