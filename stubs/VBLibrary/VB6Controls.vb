@@ -1342,6 +1342,13 @@ Namespace Global.VBLibrary
     ''' VB6 line: from (X1, Y1) to (X2, Y2) in the container's twips.
     Public Class VB6Line
         Inherits Control
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Private mX1, mY1, mX2, mY2 As Integer
         Public Property Name6 As String
