@@ -527,40 +527,6 @@ Namespace Global.VBLibrary
     Public Class VB6TreeView
         Inherits TreeView
 
-        ' VB6 measures: Left, Top, Width and Height in twips.
-        Public Shadows Property Left As Single
-            Get
-                Return MyBase.Left * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Top As Single
-            Get
-                Return MyBase.Top * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Width As Single
-            Get
-                Return MyBase.Width * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Height As Single
-            Get
-                Return MyBase.Height * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-
         Private mImages As VB6ImageList
         Public Shadows Event Click()
         Public Event DblClick()
@@ -624,40 +590,6 @@ Namespace Global.VBLibrary
     Public Class VB6SSTabBase
         Inherits TabControl
         Implements ISupportInitialize
-
-        ' VB6 measures: Left, Top, Width and Height in twips.
-        Public Shadows Property Left As Single
-            Get
-                Return MyBase.Left * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Top As Single
-            Get
-                Return MyBase.Top * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Width As Single
-            Get
-                Return MyBase.Width * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Height As Single
-            Get
-                Return MyBase.Height * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub

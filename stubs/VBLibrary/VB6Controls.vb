@@ -43,10 +43,6 @@ Namespace Global.VBLibrary
             End Set
         End Property
 
-        Public Sub SetFocus()
-            Focus()
-        End Sub
-
         Public Event Change()
         Private mBackStyle As VB6BackStyleConstants = VB6BackStyleConstants.Opaque
 
@@ -115,40 +111,6 @@ Namespace Global.VBLibrary
     Public Class VB6TextBox
         Inherits TextBox
 
-        ' VB6 measures: Left, Top, Width and Height in twips.
-        Public Shadows Property Left As Single
-            Get
-                Return MyBase.Left * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Top As Single
-            Get
-                Return MyBase.Top * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Width As Single
-            Get
-                Return MyBase.Width * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Height As Single
-            Get
-                Return MyBase.Height * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-
         Public Sub SetFocus()
             Focus()
         End Sub
@@ -206,52 +168,10 @@ Namespace Global.VBLibrary
             End Set
         End Property
 
-        Public Property ToolTipText As String
-            Get
-                Return VB6Support.GetToolTip(Me)
-            End Get
-            Set(ByVal value As String)
-                VB6Support.SetToolTip(Me, value)
-            End Set
-        End Property
     End Class
 
     Public Class VB6CommandButton
         Inherits Button
-
-        ' VB6 measures: Left, Top, Width and Height in twips.
-        Public Shadows Property Left As Single
-            Get
-                Return MyBase.Left * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Top As Single
-            Get
-                Return MyBase.Top * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Width As Single
-            Get
-                Return MyBase.Width * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Height As Single
-            Get
-                Return MyBase.Height * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
 
         Public Sub SetFocus()
             Focus()
@@ -314,57 +234,11 @@ Namespace Global.VBLibrary
             End If
         End Sub
 
-        Public Property ToolTipText As String
-            Get
-                Return VB6Support.GetToolTip(Me)
-            End Get
-            Set(ByVal value As String)
-                VB6Support.SetToolTip(Me, value)
-            End Set
-        End Property
     End Class
 
     ''' VB6 check box: Value 0/1/2, Click raised whenever the value changes (by code too).
     Public Class VB6CheckBox
         Inherits CheckBox
-
-        ' VB6 measures: Left, Top, Width and Height in twips.
-        Public Shadows Property Left As Single
-            Get
-                Return MyBase.Left * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Top As Single
-            Get
-                Return MyBase.Top * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Width As Single
-            Get
-                Return MyBase.Width * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Height As Single
-            Get
-                Return MyBase.Height * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-
-        Public Sub SetFocus()
-            Focus()
-        End Sub
 
         Public Shadows Event Click()
 
@@ -399,14 +273,6 @@ Namespace Global.VBLibrary
             If VB6Support.EventsOn Then RaiseEvent Click()
         End Sub
 
-        Public Property ToolTipText As String
-            Get
-                Return VB6Support.GetToolTip(Me)
-            End Get
-            Set(ByVal value As String)
-                VB6Support.SetToolTip(Me, value)
-            End Set
-        End Property
     End Class
 
     ''' VB6 option button: Value is Checked; Click raised when it becomes selected (by code too).
@@ -447,10 +313,6 @@ Namespace Global.VBLibrary
             End Set
         End Property
 
-        Public Sub SetFocus()
-            Focus()
-        End Sub
-
         Public Shadows Event Click()
 
         Public Property Caption As String
@@ -476,14 +338,6 @@ Namespace Global.VBLibrary
             If Checked AndAlso VB6Support.EventsOn Then RaiseEvent Click()
         End Sub
 
-        Public Property ToolTipText As String
-            Get
-                Return VB6Support.GetToolTip(Me)
-            End Get
-            Set(ByVal value As String)
-                VB6Support.SetToolTip(Me, value)
-            End Set
-        End Property
     End Class
 
     Public Class VB6Frame
@@ -522,10 +376,6 @@ Namespace Global.VBLibrary
                 MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
             End Set
         End Property
-
-        Public Sub SetFocus()
-            Focus()
-        End Sub
 
         Public Property HelpContextID As Integer
 
@@ -658,10 +508,6 @@ Namespace Global.VBLibrary
             End Set
         End Property
 
-        Public Sub SetFocus()
-            Focus()
-        End Sub
-
         Friend ReadOnly mList As VB6ListData
         Public Shadows Event Click()
         Public Event DblClick()
@@ -778,44 +624,6 @@ Namespace Global.VBLibrary
     Public Class VB6CheckedListBox
         Inherits CheckedListBox
 
-        ' VB6 measures: Left, Top, Width and Height in twips.
-        Public Shadows Property Left As Single
-            Get
-                Return MyBase.Left * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Top As Single
-            Get
-                Return MyBase.Top * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Width As Single
-            Get
-                Return MyBase.Width * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Height As Single
-            Get
-                Return MyBase.Height * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-
-        Public Sub SetFocus()
-            Focus()
-        End Sub
-
         Private ReadOnly mList As VB6ListData
         Public Shadows Event Click()
         Public Shadows Event ItemCheck(ByRef Item As Short)
@@ -905,40 +713,6 @@ Namespace Global.VBLibrary
     ''' VB6 combo box: Style, List, ListIndex, ItemData; Click when the selection changes.
     Public Class VB6ComboBox
         Inherits ComboBox
-
-        ' VB6 measures: Left, Top, Width and Height in twips.
-        Public Shadows Property Left As Single
-            Get
-                Return MyBase.Left * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Top As Single
-            Get
-                Return MyBase.Top * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Width As Single
-            Get
-                Return MyBase.Width * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Height As Single
-            Get
-                Return MyBase.Height * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
 
         Public Sub SetFocus()
             Focus()
@@ -1054,48 +828,10 @@ Namespace Global.VBLibrary
         Inherits PictureBox
         Implements ISupportInitialize
 
-        ' VB6 measures: Left, Top, Width and Height in twips.
-        Public Shadows Property Left As Single
-            Get
-                Return MyBase.Left * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Top As Single
-            Get
-                Return MyBase.Top * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Width As Single
-            Get
-                Return MyBase.Width * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Height As Single
-            Get
-                Return MyBase.Height * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-        End Sub
-
-        Public Sub SetFocus()
-            Focus()
         End Sub
 
         Public Property Appearance As VB6AppearanceConstants
@@ -1263,14 +999,6 @@ Namespace Global.VBLibrary
             MyBase.OnKeyUp(e)
         End Sub
 
-        Public Property ToolTipText As String
-            Get
-                Return VB6Support.GetToolTip(Me)
-            End Get
-            Set(ByVal value As String)
-                VB6Support.SetToolTip(Me, value)
-            End Set
-        End Property
     End Class
 
     ''' VB6 shape: a rectangle drawn with its border colour.
@@ -1427,44 +1155,6 @@ Namespace Global.VBLibrary
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
 
-        ' VB6 measures: Left, Top, Width and Height in twips.
-        Public Shadows Property Left As Single
-            Get
-                Return MyBase.Left * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Top As Single
-            Get
-                Return MyBase.Top * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Width As Single
-            Get
-                Return MyBase.Width * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Height As Single
-            Get
-                Return MyBase.Height * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-
-        Public Sub SetFocus()
-            Focus()
-        End Sub
-
         Public Event Change()
 
         Public Sub New()
@@ -1501,44 +1191,6 @@ Namespace Global.VBLibrary
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-        End Sub
-
-        ' VB6 measures: Left, Top, Width and Height in twips.
-        Public Shadows Property Left As Single
-            Get
-                Return MyBase.Left * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Top As Single
-            Get
-                Return MyBase.Top * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Width As Single
-            Get
-                Return MyBase.Width * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Height As Single
-            Get
-                Return MyBase.Height * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-
-        Public Sub SetFocus()
-            Focus()
         End Sub
 
         Private mPath As String = Directory.GetCurrentDirectory()
@@ -1585,40 +1237,6 @@ Namespace Global.VBLibrary
 
     Public Class VB6ProgressBar
         Inherits ProgressBar
-
-        ' VB6 measures: Left, Top, Width and Height in twips.
-        Public Shadows Property Left As Single
-            Get
-                Return MyBase.Left * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Top As Single
-            Get
-                Return MyBase.Top * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Width As Single
-            Get
-                Return MyBase.Width * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
-        Public Shadows Property Height As Single
-            Get
-                Return MyBase.Height * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Single)
-                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
-            End Set
-        End Property
 
         Public Property Align As VBRUN.AlignConstants
             Get
