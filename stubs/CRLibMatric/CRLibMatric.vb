@@ -15,16 +15,16 @@ Namespace CRLibMatric
 
         Public MATRIC As New TD_Matric
         ' The session, set by the start.
-        Public BDConexao As ADODB.Connection
-        Public BDClasse As Short
-        Public CodEmpresa As String = ""
+        Public CR_BDConexao As ADODB.Connection
+        Public CR_BDClasse As Short
+        Public CR_CodEmpresa As String = ""
 
         ' False when there is no session to start the selector on.
         Public Function CR_fStartMATRIC(ByVal pSeletor As Object) As Boolean
-            If BDConexao Is Nothing Then Return False
-            pSeletor.BD = BDConexao
-            pSeletor.BDClasse = BDClasse
-            pSeletor.CodEmpresa = CodEmpresa
+            If CR_BDConexao Is Nothing Then Return False
+            pSeletor.BD = CR_BDConexao
+            pSeletor.BDClasse = CR_BDClasse
+            pSeletor.CodEmpresa = CR_CodEmpresa
             pSeletor.Candidato = MATRIC.Candidato
             pSeletor.Cadastro = MATRIC.Cadastro
             pSeletor.Pessoa = MATRIC.Pessoa

@@ -33,7 +33,12 @@ Namespace CRRelMgr80
         Public Destination As crExpDestinationType
         Public PrintFormatType As Integer
         Public PrintFileName As String = ""
+        ' Title and place of the window that shows the record.
         Public WindowTitle As String = ""
+        Public WindowLeft As Integer
+        Public WindowTop As Integer
+        Public WindowWidth As Integer = 800
+        Public WindowHeight As Integer = 500
         ' Directory of the record; the program gives it its temporary directory.
         Public CR_DirTemp As String = ""
         Public CodErro As Integer
@@ -96,7 +101,8 @@ Namespace CRRelMgr80
             Dim sArq As String = Path.Combine(If(CR_DirTemp = "", Path.GetTempPath(), CR_DirTemp),
                                               "Relatorio_" & Path.GetFileNameWithoutExtension(ReportFileName) & "_" & Now.ToString("yyyyMMddHHmmssfff") & ".txt")
             File.WriteAllText(sArq, sb.ToString(), Encoding.UTF8)
-            Dim frm As New Form With {.Text = If(WindowTitle = "", ReportFileName, WindowTitle), .Size = New Size(800, 500), .StartPosition = FormStartPosition.CenterScreen}
+            Dim frm As New Form With {.Text = If(WindowTitle = "", ReportFileName, WindowTitle), .StartPosition = FormStartPosition.Manual,
+                                      .Bounds = New Rectangle(WindowLeft, WindowTop, WindowWidth, WindowHeight)}
             frm.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False,
                                                .Dock = DockStyle.Fill, .Text = sb.ToString() & vbCrLf & "Registro: " & sArq})
             frm.Show()

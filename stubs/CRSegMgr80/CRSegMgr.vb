@@ -104,7 +104,7 @@ Namespace CRSegMgr80
         ' SIS_PERFIL_FILIAL rows in the company), otherwise 1: only the company.
         Public Function CR_TipoRestricao(ByVal pCodEmpresa As String) As Short
             Dim sUsr As String = UCase(CodUsuario)
-            Dim rs As ADODB.Recordset = Consulta("SELECT Nivel FROM SIS_USUARIO WHERE Codigo = ?", sUsr)
+            Dim rs As ADODB.Recordset = Consulta("SELECT Nivel FROM SIS_USUARIO WHERE CodUsuario = ?", sUsr)
             Dim iNivel As Integer = If(rs.EOF, 1, CInt(Val("" & rs.Fields("Nivel").Value)))
             rs.Close()
             If iNivel = 0 Then
