@@ -1,5 +1,6 @@
-' Stands in for the maker's CRLib80 constants and enums (CRLibConst, VBLIB, crEnumValCompetencia,
-' crEnumTipoRestricao) that the program imports and compares with.
+' Stands in for the maker's CRLib80 constants, enums and helper module (CRLibConst, VBLIB,
+' crEnumValCompetencia, crEnumTipoRestricao, crEnumModOBJTipoRestr) that the program imports and
+' compares with.
 Namespace CRLib80
 
     ' Result of CRBiblioteca.CR_fValidaCompetencia: zero is a valid competence (YYYYMM), anything
@@ -23,14 +24,23 @@ Namespace CRLib80
         FilialLotacao = 3
     End Enum
 
+    ' The same restriction as oModObj's screens compare it: above cr55RestrRestrita (1) the user
+    ' sees only the branches, and departments, of the profiles.
+    Public Enum crEnumModOBJTipoRestr
+        cr55RestrRestrita = 1
+    End Enum
+
     Public Module CRLibConst
         ' The same two results of CR_fValidaCompetencia, as constants.
         Public Const CR0DATAVALIDA As Short = 0
         Public Const CR0DATAINVALIDA As Short = 1
     End Module
 
-    ' The library's VB helpers: the files import the name, nothing in it is called.
+    ' The library's VB helpers, reached through Imports CRLib80: the value typed in a box.
     Public Module VBLIB
+        Public Function GetTextBoxValue(ByVal pCampo As Object) As String
+            Return CRBiblioteca.GetTextBoxValue(pCampo)
+        End Function
     End Module
 
 End Namespace
