@@ -11,8 +11,8 @@ Friend Class o77DiaOcorrencia
     Public Indice As Short
     Public CodOcorrencia As Short
     ' Minutos.
-    Public ValorOcorrencia As Double
-    Public ValorAbonado As Double
+    Public ValorOcorrencia As Integer
+    Public ValorAbonado As Integer
     Public Justificativa As String = ""
     Public Sindicato As String = ""
     Public TpPessoa As String = ""

@@ -29,11 +29,21 @@ Friend Class o77Periodo
     Private mInicio As Date
     Private mTermino As Date
 
-    Public Sub Monta(ByVal pCompetencia As Integer, ByVal pDiaFechamento As Short)
-        Dim iAno As Integer = pCompetencia \ 100
-        Dim iMes As Integer = pCompetencia Mod 100
-        Dim dMes As New Date(iAno, iMes, 1)
-        Dim dAnterior As Date
+    ' A competência vem como AAAAMM ou como o texto da máscara (AAAA/MM ou MM/AAAA).
+    Public Sub Monta(ByVal pCompetencia As Object, ByVal pDiaFechamento As Short)
+        Dim sComp As String = Trim("" & pCompetencia)
+        Dim vPartes() As String = Split(sComp, "/")
+        Dim iAno, iMes As Integer
+        Dim dMes, dAnterior As Date
+
+        If vPartes.Length = 2 And Len(vPartes(0)) = 4 Then
+            iAno = CInt(vPartes(0)) : iMes = CInt(vPartes(1))
+        ElseIf vPartes.Length = 2 Then
+            iMes = CInt(vPartes(0)) : iAno = CInt(vPartes(1))
+        Else
+            iAno = CInt(sComp) \ 100 : iMes = CInt(sComp) Mod 100
+        End If
+        dMes = New Date(iAno, iMes, 1)
 
         If pDiaFechamento <= 0 Then
             mInicio = dMes
