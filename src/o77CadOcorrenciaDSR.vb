@@ -43,13 +43,12 @@ Friend Class o77CadOcorrenciaDSR
         If mCnx Is Nothing Then Err.Raise(1002, ctObj & "Carrega", Nothing, ctErr)
         If mTipoBanco = -1 Then Err.Raise(1020, ctObj & "Carrega", Nothing, ctErr)
         mOcorrencias = Nothing
-        oRs = fBDAbre(mCnx, "SELECT Sindicato, CodigoOcor, SindicatoOcor, TpPessoaOcor, Quantidade, Proporcional FROM CPA_OCORRENCIA_DSR" &
+        oRs = fBDAbre(mCnx, "SELECT CodigoOcor, SindicatoOcor, TpPessoaOcor, Quantidade, Proporcional FROM CPA_OCORRENCIA_DSR" &
                       " WHERE Sindicato = ? ORDER BY CodigoOcor, SindicatoOcor, TpPessoaOcor", "" & pSindicato)
         Do While Not oRs.EOF
             If mOcorrencias Is Nothing Then mOcorrencias = New Collection
             oOcor = New o77OcorrenciaDSR
             With oOcor
-                .Sindicato = "" & oRs.Fields("Sindicato").Value
                 .Codigo = CShort(0 & oRs.Fields("CodigoOcor").Value)
                 .SindicatoOcor = "" & oRs.Fields("SindicatoOcor").Value
                 .TpPessoa = "" & oRs.Fields("TpPessoaOcor").Value

@@ -36,8 +36,8 @@ Friend Class o77Ocorrencia
         Select Case pCodigo
             Case 1 : Return "Horas de Férias"
             Case 2 : Return "Horas de Atraso"
-            Case 3 : Return "Horas a Menor"
-            Case 4 : Return "Horas a Maior"
+            Case 3 : Return "Horas de Atraso na Entrada"
+            Case 4 : Return "Horas Excedentes da Jornada"
             Case 5 : Return "Horas Extras de Entrada Antecipada"
             Case 6 : Return "Horas de Faltas"
             Case 7 : Return "Horas de Saída Antecipada"

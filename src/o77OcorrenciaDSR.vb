@@ -7,7 +7,6 @@ Option Explicit On
 '== pessoa da ocorrência, minutos e se é proporcional.
 '=========================================================
 Friend Class o77OcorrenciaDSR
-    Public Sindicato As String = ""
     Public Codigo As Short
     Public SindicatoOcor As String = ""
     Public TpPessoa As String = ""

@@ -55,8 +55,8 @@ Friend Class o77Periodo
             mTermino = New Date(iAno, iMes, Math.Min(pDiaFechamento, Date.DaysInMonth(iAno, iMes)))
         End If
 
-        DataInicio = mInicio.ToString("dd/MM/yyyy")
-        DataTermino = mTermino.ToString("dd/MM/yyyy")
+        DataInicio = mInicio.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
+        DataTermino = mTermino.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
         NDias = CShort((mTermino - mInicio).Days + 1)
 
         P1Ano = mInicio.Year
