@@ -298,11 +298,6 @@ Public Enum crEnumTipoBanco As Short
     crSemBanco = -1
 End Enum
 
-' The set o76Lotacao reads: the type of lotação (lotTipoLotacao).
-Public Enum crEnumLotSelectSet As Short
-    cr0Lotacao = 0
-End Enum
-
 Public Enum crEnumTipoDiaPonto As Short
     crDiaNormal = 0
     crDiaExtra = 1
