@@ -81,7 +81,7 @@ Module CR77LibLogin
 
         cmd = New ADODB.Command
         cmd.ActiveConnection = HSIS.BDConexao
-        cmd.CommandText = "SELECT Nome, Senha, Nivel, PrivilegioNivel FROM SIS_USUARIO WHERE CodUsuario = ?"
+        cmd.CommandText = "SELECT Nome, Senha, Nivel, PrivilegioNivel FROM SIS_USUARIO WHERE Codigo = ?"
         cmd.Parameters.Append(cmd.CreateParameter("u", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 30, HSIS.UsrNome))
         rs = cmd.Execute()
         If rs.EOF Then

@@ -26,6 +26,8 @@ Module L_Main
     Public Sub Main()
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
+        ' Datas, horas e valores como o programa os escreve e lê: dd/mm/aaaa, vírgula decimal.
+        System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("pt-BR")
 
         If Not CR77LibLogin.CR_fLogin() Then Exit Sub
 

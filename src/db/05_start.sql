@@ -21,7 +21,7 @@ ALTER TABLE EMPRESA_DESCRITOR ADD COLUMN IF NOT EXISTS dcrInsNumMatr smallint DE
 -- Users: Nivel 0 = supervisor (every privilege, no restriction); PrivilegioNivel is the user's
 -- general privilege string (one '1'/'0' per privilege)
 CREATE TABLE IF NOT EXISTS SIS_USUARIO (
-  CodUsuario varchar(30) NOT NULL PRIMARY KEY
+  Codigo varchar(30) NOT NULL PRIMARY KEY
 );
 ALTER TABLE SIS_USUARIO ADD COLUMN IF NOT EXISTS Nome varchar(60);
 ALTER TABLE SIS_USUARIO ADD COLUMN IF NOT EXISTS Senha varchar(60) DEFAULT '';
@@ -29,6 +29,7 @@ ALTER TABLE SIS_USUARIO ADD COLUMN IF NOT EXISTS Nivel smallint DEFAULT 0;
 ALTER TABLE SIS_USUARIO ADD COLUMN IF NOT EXISTS PrivilegioNivel varchar(20) DEFAULT '';
 ALTER TABLE SIS_USUARIO ADD COLUMN IF NOT EXISTS TempoMaxInatividade smallint DEFAULT 0;
 ALTER TABLE SIS_USUARIO ADD COLUMN IF NOT EXISTS RestricaoHorario smallint DEFAULT 0;
+ALTER TABLE SIS_USUARIO ADD COLUMN IF NOT EXISTS Situacao smallint DEFAULT 0;
 
 CREATE TABLE IF NOT EXISTS SIS_USUARIO_PERFIL (
   CodUsuario varchar(30) NOT NULL,
@@ -63,7 +64,7 @@ INSERT IGNORE INTO EMPRESA (empCodEmpresa, empNomeFantasia) VALUES ('0001', 'Emp
 INSERT IGNORE INTO EMPRESA_DESCRITOR (dcrCodEmpresa, dcrCodEmpHorar, dcrCodEmpLotac, dcrCodEmpCargo, dcrCodEmpCCusto, dcrCodEmpRubrica, dcrCodEmpTpFolha, dcrInsNumMatr)
   VALUES ('0001', '0001', '0001', '0001', '0001', '0001', '0001', 0);
 
-INSERT IGNORE INTO SIS_USUARIO (CodUsuario, Nome, Senha, Nivel, PrivilegioNivel, TempoMaxInatividade, RestricaoHorario)
+INSERT IGNORE INTO SIS_USUARIO (Codigo, Nome, Senha, Nivel, PrivilegioNivel, TempoMaxInatividade, RestricaoHorario)
   VALUES ('ADMIN', 'Administrador', '', 0, '11111111111111111111', 0, 0);
 INSERT IGNORE INTO SIS_USUARIO_PERFIL (CodUsuario, CodPerfil) VALUES ('ADMIN', 'ADMIN');
 INSERT IGNORE INTO SIS_PERFIL_FILIAL (CodPerfil, CodEmpresa, NroFilial) VALUES ('ADMIN', '0001', 1);
