@@ -10,6 +10,15 @@ Option Explicit On
 '== denominação, os demais pelo código. Sem TotalSet, só o
 '== cargo CodCargo.
 '=========================================================
+'== OrdemSet: 1 pelo código; Habilitado: crNaoHabilCargo (0) traz também os desabilitados.
+Friend Enum crEnumOrdemCargo
+    cr1CodCargo = 1
+End Enum
+
+Friend Module o76CadCargosConst
+    Public Const crNaoHabilCargo As Short = 0
+End Module
+
 Friend Class o76CadCargos
 
     Public BD As ADODB.Connection

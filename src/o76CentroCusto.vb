@@ -7,6 +7,10 @@ Option Explicit On
 '== o seguinte; Retorno 0 quer dizer registro lido, 1 fim
 '== do conjunto. Sem TotalSet, só o centro CodCentroCusto.
 '=========================================================
+Friend Enum crEnumCCustoSelectSet
+    cr0CCusto = 0
+End Enum
+
 Friend Class o76CentroCusto
 
     Public BD As ADODB.Connection
@@ -19,7 +23,7 @@ Friend Class o76CentroCusto
 
     Private mRs As ADODB.Recordset
 
-    Public Sub MontaSet()
+    Public Sub MontaSet(Optional ByVal pSet As crEnumCCustoSelectSet = crEnumCCustoSelectSet.cr0CCusto)
         Const ctSQL As String = "SELECT ccuCodCentroCusto, ccuDenominacao FROM CENTRO_CUSTO WHERE ccuCodEmpresa = ?"
         If TotalSet Then
             mRs = fBDAbre(BD, ctSQL & " ORDER BY ccuCodCentroCusto", CodEmpresa)
@@ -29,7 +33,7 @@ Friend Class o76CentroCusto
         sLeRegistro()
     End Sub
 
-    Public Sub LeProximo()
+    Public Sub LeProximo(Optional ByVal pSet As crEnumCCustoSelectSet = crEnumCCustoSelectSet.cr0CCusto)
         mRs.MoveNext()
         sLeRegistro()
     End Sub

@@ -9,6 +9,10 @@ Option Explicit On
 '== tipo de lotação (cr0Lotacao = lotTipoLotacao 0). LotAtiva
 '== 1 deixa só as habilitadas; sem TotalSet, só CodLotacao.
 '=========================================================
+Friend Enum crEnumLotSelectSet
+    cr0Lotacao = 0
+End Enum
+
 Friend Class o76Lotacao
 
     Public BD As ADODB.Connection

@@ -45,6 +45,7 @@ Public Module Programa
     End Sub
 
     Private Sub Laco()
+        System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("pt-BR")
         Dim relogio As New System.Windows.Forms.Timer With {.Interval = 30}
         AddHandler relogio.Tick, AddressOf FechaMensagens
         relogio.Start()
