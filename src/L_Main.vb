@@ -18,6 +18,10 @@ Module L_Main
     'Descrições de afastamento achadas pela busca de ocorrências
     Public sDescrAfast As String = ""
     Public sDescrAfast2 As String = ""
+    'Espera pela escolha do motivo de justificativa (cartão ponto, seleção AFDT)
+    Public bExec As Boolean
+    'Havia tela aberta quando os parâmetros foram chamados pelo menu
+    Public bTelaAberta As Boolean
 
     ''' <summary>
     ''' Entra no sistema (sessão e conexão em CR77LibLogin) e roda a janela principal, cuja carga

@@ -15,7 +15,7 @@ Partial Friend Class MDIPonto
                 '/---------------------CHAMAR PROCEDIMENTOS PADRÃO
                 fCadPessoa = New f77CadPessoa    'cria um novo objeto
                 VB6Methods.Load6(fCadPessoa)  'visivel=true
-                fCadPessoa.Exibe()
+                fCadPessoa.Exibe(False, 0)
 
             Case 1 'GRUPO DE HORÁRIOS
                 '/---------------------CHAMAR PROCEDIMENTOS PADRÃO
@@ -28,29 +28,29 @@ Partial Friend Class MDIPonto
                 '/---------------------CHAMAR PROCEDIMENTOS PADRÃO
                 fCadHorario = New f77CadHorario    'cria um novo objeto
                 VB6Methods.Load6(fCadHorario)  'visivel=true
-                fCadHorario.Exibe()
+                fCadHorario.Exibe(False, 0)
             Case 4 'MATRÍCULAS VÁLIDAS
 
             Case 5 'CRACHÁS
                 '/---------------------CHAMAR PROCEDIMENTOS PADRÃO
                 fCadCracha = New f77CadCracha    'cria um novo objeto
                 VB6Methods.Load6(fCadCracha)  'visivel=true
-                fCadCracha.Exibe()
+                fCadCracha.Exibe(False, 0)
 
             Case 6 'LEITORATEC
 
             Case 7 'LOCAL DE ACESSO
                 '/---------------------CHAMAR PROCEDIMENTOS PADRÃO
-                f77CadLocalAcesso.Exibe()
+                f77CadLocalAcesso.Exibe(False, 0)
             Case 8 ' FABRICANTE
                 fCadFabricante = New f77CadFabricante    'cria um novo objeto
                 VB6Methods.Load6(fCadFabricante)  'visivel=true
-                fCadFabricante.Exibe()
+                fCadFabricante.Exibe(False, 0)
 
             Case 9 'DISPOSITIVO QUE CAPTA MARCAÇÕES
                 fCadDispositivo = New f77CadDispositivo    'cria um novo objeto
                 VB6Methods.Load6(fCadDispositivo)  'visivel=true
-                fCadDispositivo.Exibe()
+                fCadDispositivo.Exibe(False, 0)
 
             Case 10 ' cadastro de Motivos de Ocorrência
                 '/---------------------CHAMAR PROCEDIMENTOS PADRÃO
@@ -67,12 +67,12 @@ Partial Friend Class MDIPonto
                 ' <<< CADASTRO CITAÇÃO AFDT 
                 fCadAFDTMotivos = New f77CadAFDTMotivos    'cria um novo objeto
                 VB6Methods.Load6(fCadAFDTMotivos)  'visivel=true
-                fCadAFDTMotivos.Exibe()
+                fCadAFDTMotivos.Exibe(False, 0)
 
             Case 12
                 fCadDiaPonte = New f77CadDiaPonte
                 VB6Methods.Load6(fCadDiaPonte)
-                fCadDiaPonte.Exibe()
+                fCadDiaPonte.Exibe(False)
 
             Case 13 'Tela tempo de serviço (Lotação)
                 '/---------------------CHAMAR PROCEDIMENTOS PADRÃO
@@ -168,7 +168,7 @@ Partial Friend Class MDIPonto
                 'TROCAR OS HORÁRIOS ***********************
                 If f77ImgCartaoPonto.lblJustifMarcacao.Caption = "" Then
                     IndJust = 1
-                    fCadAFDTMot.Exibe(True)
+                    fCadAFDTMot.Exibe(True, 0)
                     bExec = True
                 End If
                 ' This method never clears bExec, so the loop ends only when other code sets it
@@ -216,7 +216,7 @@ Partial Friend Class MDIPonto
             Case 1 'DIA DA ESCALA
                 '/---------------------CHAMAR PROCEDIMENTOS PADRÃO
                 VB6Methods.Load6(f77CadEscalaNew2)
-                f77CadEscalaNew2.Exibe()
+                f77CadEscalaNew2.Exibe(False, 0)
         End Select
 
     End Sub
@@ -264,16 +264,16 @@ Partial Friend Class MDIPonto
                 End If
 
                 VB6Methods.Load6(f77CadParametroNew)
-                f77CadParametroNew.Exibe()
+                f77CadParametroNew.Exibe(False)
 
             Case 10 'ESCALAS
                 '/---------------------CHAMAR PROCEDIMENTOS PADRÃO
                 VB6Methods.Load6(f77CadEscalaNew2)
-                f77CadEscalaNew2.Exibe()
+                f77CadEscalaNew2.Exibe(False, 0)
 
             Case 12
                 VB6Methods.Load6(f77CadHistoricoHorario)  'visivel=true
-                f77CadHistoricoHorario.Exibe()
+                f77CadHistoricoHorario.Exibe(False)
 
             Case 13 'ABONO COLETIVO
                 '/---------------------CHAMAR PROCEDIMENTOS PADRÃO
@@ -292,7 +292,7 @@ Partial Friend Class MDIPonto
             Case 19
                 ' < < < Cadastro de Histórico de Sindicato
                 VB6Methods.Load6(f77CadHistoricoSindicato)  'visivel=true
-                f77CadHistoricoSindicato.Exibe()
+                f77CadHistoricoSindicato.Exibe(False)
 
         End Select
 

@@ -131,7 +131,7 @@ Partial Friend Class MDIPonto
         sLinha = FileLineInput6(iArq)
         ' The first line must be the header record, whose first nine characters are all zeros. Any
         ' other file is rejected with False before a log is created.
-        If Left(sLinha, 9) <> "000000000" Then
+        If Strings.Left(sLinha, 9) <> "000000000" Then
             'Caso o arquivo seja inválido fecha o arquivo
             fImporta = False
             FileClose6(iArq)
@@ -225,7 +225,7 @@ Partial Friend Class MDIPonto
         Do While Not EOF6(iArq)
             sLinha = FileLineInput6(iArq)
             iLin = iLin + 1
-            dAux = Left(sLinha, 9)
+            dAux = Strings.Left(sLinha, 9)
 
             ' Header fields sit at fixed 1-based positions, and the period start date read at 205
             ' is the same one used above to find the competence.
