@@ -67,10 +67,10 @@ Partial Friend Class MDIPonto
         InitializeComponent()
         mnuArqOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuArqOpc_000, mnuArqOpc_002, mnuArqOpc_003, mnuArqOpc_004, mnuArqOpc_006})
         mnuCadOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuCadOpc_000, mnuCadOpc_001, mnuCadOpc_002, mnuCadOpc_003, mnuCadOpc_005, mnuCadOpc_007, mnuCadOpc_008, mnuCadOpc_009, mnuCadOpc_010, mnuCadOpc_011, mnuCadOpc_012, mnuCadOpc_013, mnuCadOpc_014, mnuCadOpc_015, mnuCadOpc_016, mnuCadOpc_017})
-        mnuOperOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuOperOpc_000, mnuOperOpc_001, mnuOperOpc_002, mnuOperOpc_003, mnuOperOpc_005, mnuOperOpc_007, mnuOperOpc_008, mnuOperOpc_010, mnuOperOpc_012, mnuOperOpc_013, mnuOperOpc_015, mnuOperOpc_016, mnuOperOpc_017, mnuOperOpc_018})
+        mnuOperOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuOperOpc_000, mnuOperOpc_001, mnuOperOpc_002, mnuOperOpc_003, mnuOperOpc_005, mnuOperOpc_007, mnuOperOpc_008, mnuOperOpc_010, mnuOperOpc_012, mnuOperOpc_013, mnuOperOpc_015, mnuOperOpc_016, mnuOperOpc_017, mnuOperOpc_018, mnuOperOpc_019})
         mnuOperProcOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuOperProcOpc_000, mnuOperProcOpc_001, mnuOperProcOpc_002})
         mnuUtilOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuUtilOpc_000, mnuUtilOpc_001, mnuUtilOpc_002, mnuUtilOpc_003, mnuUtilOpc_005, mnuUtilOpc_006, mnuUtilOpc_007, mnuUtilOpc_009})
-        mnuRelatOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuRelatOpc_001, mnuRelatOpc_003, mnuRelatOpc_005, mnuRelatOpc_006, mnuRelatOpc_007, mnuRelatOpc_008, mnuRelatOpc_009, mnuRelatOpc_010, mnuRelatOpc_011, mnuRelatOpc_012, mnuRelatOpc_017})
+        mnuRelatOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuRelatOpc_001, mnuRelatOpc_003, mnuRelatOpc_005, mnuRelatOpc_006, mnuRelatOpc_007, mnuRelatOpc_008, mnuRelatOpc_009, mnuRelatOpc_010, mnuRelatOpc_011, mnuRelatOpc_012, mnuRelatOpc_013, mnuRelatOpc_014, mnuRelatOpc_016, mnuRelatOpc_017})
         mnuCustomOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuCustomOpc_000})
         mnuAjuOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuAjuOpc_000, mnuAjuOpc_002})
         MyBase.ObjectIsInitializing = False
