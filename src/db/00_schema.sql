@@ -31,7 +31,7 @@ CREATE TABLE TIPOFOLHA (
 );
 CREATE TABLE TIPOFOLHA_APROPR (tpaCodEmpresa VARCHAR(10), tpaCodFolha VARCHAR(10), tpaCodFolhaAprop VARCHAR(10));
 CREATE TABLE TIPOFOLHA_RUBRICA (CodEmpresa VARCHAR(10), CodFolha VARCHAR(10), CodRubrica INT);
-CREATE TABLE PARAMCALC (pclCodEmpresa VARCHAR(10), pclCodFolha VARCHAR(10), pclDataCompetencia DATETIME, pclReserva INT);
+CREATE TABLE PARAMCALC (pclCodEmpresa VARCHAR(10), pclCodFolha VARCHAR(10), pclDataCompetencia INT, pclReserva VARCHAR(20));
 CREATE TABLE MATRICULA_EXTERNA (
   mteCodEmpresa VARCHAR(10), mteCodPessoa INT, mteNroMatrExterno VARCHAR(20), mteNomeExtenso VARCHAR(255),
   mteNroFilial INT, mteUltSituacao INT, mteCandidato INT
@@ -55,15 +55,15 @@ CREATE TABLE HIST_AFASTAMENTO (
 );
 CREATE TABLE CAMPO_USUARIO (cusCodPessoa INT, cusUsuNroSeql INT, cusString VARCHAR(255));
 CREATE TABLE FICHAFINANC_HEADER (
-  fihCodEmpresa VARCHAR(10), fihCodPessoa INT, fihDataCompet DATETIME, fihTipoFolha VARCHAR(10),
+  fihCodEmpresa VARCHAR(10), fihCodPessoa INT, fihDataCompet INT, fihTipoFolha VARCHAR(10),
   fihTipoFolhaSecund VARCHAR(10), fihCaracFolha VARCHAR(10), fihDtInicVigencia DATETIME, fihDtFimVigencia DATETIME,
   fihNroFilial INT, fihCodLotacao VARCHAR(20), fihCodCargo VARCHAR(20), fihCodSindicato VARCHAR(10)
 );
 CREATE TABLE FICHAFINANC_DETALHE (
-  finCodPessoa INT, finDataCompet DATETIME, finTipoFolha VARCHAR(10), finTipoFolhaSecund VARCHAR(10),
+  finCodPessoa INT, finDataCompet INT, finTipoFolha VARCHAR(10), finTipoFolhaSecund VARCHAR(10),
   finCaracFolha VARCHAR(10), finDtInicVigencia DATETIME, finCodigoRubrica INT, finValorReferencia DOUBLE
 );
-CREATE TABLE MOVIMENTO (movCodPessoa INT, movDataCompetencia DATETIME, movTipoFolhaSecund VARCHAR(10), movCodRubrica INT);
+CREATE TABLE MOVIMENTO (movCodPessoa INT, movDataCompetencia INT, movTipoFolhaSecund VARCHAR(10), movCodRubrica INT);
 CREATE TABLE RGL_HISTORICO_DISCIPLINAR (hdcCodPessoa INT, hdcCodTipo VARCHAR(10), hdcDataOcorrencia DATETIME, hdcNroDias INT);
 CREATE TABLE RGL_TIPOOCORR_DISCIPLINAR (todCodTipo VARCHAR(10), todDenominacao VARCHAR(255));
 CREATE TABLE RGL_HISTORICO_HORARIO (CodPessoa INT, DataAlteracao DATETIME, CodHorario VARCHAR(10), TipoHorario INT);
@@ -126,7 +126,7 @@ CREATE TABLE CPA_OCORRENCIA_TMP (
   Opcional INT, CodRubrica INT, CausaExcecao INT
 );
 CREATE TABLE CPA_OCORRENCIA_BH (
-  Sindicato VARCHAR(10), CodigoOcor INT, Pagamento INT, Desconto INT, Compensacao INT, Quantidade DOUBLE, Natureza INT
+  Sindicato VARCHAR(10), CodigoOcor INT, Pagamento VARCHAR(255), Desconto VARCHAR(255), Compensacao VARCHAR(255), Quantidade DOUBLE, Natureza INT
 );
 CREATE TABLE CPA_OCORRENCIA_DSR (CodigoOcor INT, Quantidade DOUBLE, Proporcional INT);
 CREATE TABLE CPA_OCORRENCIA_EMAIL (CodigoOcor INT, SindicatoOcor VARCHAR(10), TpPessoaOcor VARCHAR(10), Quantidade DOUBLE);
