@@ -18,6 +18,10 @@ Module L_Main
     'Descrições de afastamento achadas pela busca de ocorrências
     Public sDescrAfast As String = ""
     Public sDescrAfast2 As String = ""
+    'Espera pela escolha do motivo de justificativa (cartão ponto, seleção AFDT)
+    Public bExec As Boolean
+    'Havia tela aberta quando os parâmetros foram chamados pelo menu
+    Public bTelaAberta As Boolean
 
     ''' <summary>
     ''' Entra no sistema (sessão e conexão em CR77LibLogin) e roda a janela principal, cuja carga
@@ -26,6 +30,8 @@ Module L_Main
     Public Sub Main()
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
+        ' Datas, horas e valores como o programa os escreve e lê: dd/mm/aaaa, vírgula decimal.
+        System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("pt-BR")
 
         If Not CR77LibLogin.CR_fLogin() Then Exit Sub
 
