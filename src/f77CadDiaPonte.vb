@@ -29,7 +29,7 @@ Friend Class f77CadDiaPonte
 	''' <summary>
 	''' ModoSelecao enables SELECT, which raises Selecao and closes the form.
 	''' </summary>
-	Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False)
+	Public Sub Exibe(ByVal ModoSelecao As Boolean)
 		
 		CRTBAR1.CR_MostraTitulo((CR77LibLogin.HSIS.MostraTituloTBar))
 		CRTBAR1.CR_PermiteSelecao = ModoSelecao

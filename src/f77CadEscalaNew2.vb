@@ -52,7 +52,7 @@ Partial Friend Class f77CadEscalaNew2
 	''' The form opens on the list. ModoSelecao lets the toolbar pick a schedule, raise Selecao and
 	''' close.
 	''' </summary>
-	Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As Short = 0)
+	Public Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As Short)
 		CRTBAR1.CR_MostraTitulo(CR77LibLogin.HSIS.MostraTituloTBar)
 		CRTBAR1.CR_PermiteSelecao = ModoSelecao
 		CRTBAR1.CR_SetBarra("1222220")

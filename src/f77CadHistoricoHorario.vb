@@ -32,7 +32,7 @@ Friend Class f77CadHistoricoHorario
         Me.CRTBAR1.CR_MostraTitulo(Mostra)
     End Sub
 
-    Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False)
+    Public Sub Exibe(ByVal ModoSelecao As Boolean)
         Me.CRTBAR1.CR_MostraTitulo(CR77LibLogin.HSIS.MostraTituloTBar)
         Me.CRTBAR1.CR_PermiteSelecao = ModoSelecao
         Me.CRTBAR1.CR_SetBarra("0202200")

@@ -513,7 +513,7 @@ Erro:
     End Sub
 
 
-    Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As Short = 0)
+    Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As Short)
         ' fLoading stays True until sCarregaGrade finishes, so setting up the controls does not
         ' enable saving.
         fLoading = True
