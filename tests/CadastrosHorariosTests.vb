@@ -1,0 +1,130 @@
+Option Strict Off
+Option Explicit On
+
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Cadastros part 2: schedule groups, schedule tables, shifts, rosters and schedule history,
+''' each opened from MDIPonto as a user does.
+''' </summary>
+Public Class CadastrosHorariosTests
+
+    ' ---- the user's hands ----
+
+    Private Shared Function Tela(Of T As Form)() As T
+        Dim achada As T = Nothing
+        Programa.Ui(Sub()
+                        For Each f As Form In Application.OpenForms
+                            If TypeOf f Is T Then achada = DirectCast(f, T)
+                        Next
+                    End Sub)
+        Assert.NotNull(achada)
+        Return achada
+    End Function
+
+    ' A menu item of MDIPonto, through the handler its menu array reaches (mnuCadOpc, 1).
+    Private Shared Sub Menu(ByVal arranjo As String, ByVal indice As Short)
+        Dim m = Programa.Principal()
+        Programa.Ui(Sub() m.GetType().GetMethod(arranjo & "_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, New Object() {indice}))
+    End Sub
+
+    ' A button of the screen's toolbar, pressed; it must be enabled.
+    Private Shared Sub Botao(ByVal tela As Form, ByVal legenda As String)
+        Programa.Ui(Sub()
+                        Dim barra As Control = CallByName(tela, "CRTBAR1", CallType.Get)
+                        Dim b = barra.Controls.OfType(Of ToolStrip)().First().Items.OfType(Of ToolStripButton)().First(Function(i) i.ToolTipText = legenda)
+                        Assert.True(b.Enabled AndAlso b.Visible, legenda & " não está habilitado")
+                        b.PerformClick()
+                    End Sub)
+    End Sub
+
+    ' Clicks the first grid row whose first cell holds the text.
+    Private Shared Sub ClicaLinha(ByVal grade As VBLibrary.VB6MSFlexGrid, ByVal codigo As String)
+        Programa.Ui(Sub()
+                        Dim linha As DataGridViewRow = CType(grade, DataGridView).Rows.Cast(Of DataGridViewRow)().First(Function(r) ("" & r.Cells(0).Value) = codigo)
+                        grade.Row = linha.Index
+                        grade.Col = 0
+                        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grade, New Object() {New DataGridViewCellEventArgs(0, linha.Index)})
+                    End Sub)
+    End Sub
+
+    Private Shared Function Linhas(ByVal grade As VBLibrary.VB6MSFlexGrid) As List(Of String)
+        Dim lista As New List(Of String)
+        Programa.Ui(Sub()
+                        For Each r As DataGridViewRow In CType(grade, DataGridView).Rows
+                            lista.Add("" & r.Cells(0).Value)
+                        Next
+                    End Sub)
+        Return lista
+    End Function
+
+    Private Shared Function Valor(ByVal sql As String) As Object
+        Dim rs = Programa.Sql(sql)
+        If rs.EOF Then Return Nothing
+        Return rs.Fields(0).Value
+    End Function
+
+    ' ---- jobs ----
+
+    <Fact>
+    Public Sub Grupo_de_horarios_inclui_dois_e_edita()
+        Programa.Sql("delete from RGL_GRUPO_HORARIO where CodGrupo in ('S14G1', 'S14G2')")
+        Menu("mnuCadOpc", 1)
+        Dim f = Tela(Of CtrPto.f76HorarioGrupo)()
+
+        Botao(f, "Incluir")
+        Programa.Ui(Sub()
+                        f.txCodGrupo.Text = "S14G1"
+                        f.txDenom.Text = "Grupo principal S14"
+                        f.txCHMes.Text = "220,00"
+                        f.txCHSemana.Text = "44,00"
+                        f.txCHDia.Text = "8,00"
+                        f.txDiasValeTransp.Text = "22"
+                    End Sub)
+        Botao(f, "Salvar")
+        Botao(f, "Incluir")
+        Programa.Ui(Sub()
+                        f.txCodGrupo.Text = "S14G2"
+                        f.txDenom.Text = "Grupo vinculado S14"
+                        f.chkIndGrpPrincipal.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked
+                        f.lblGrupo.Caption = "S14G1"
+                    End Sub)
+        Botao(f, "Salvar")
+
+        Assert.Equal(220.0, CDbl(Valor("select CHMensal from RGL_GRUPO_HORARIO where CodGrupo = 'S14G1'")))
+        Assert.Equal(1, CInt(Valor("select IndGrpHorPrincipal from RGL_GRUPO_HORARIO where CodGrupo = 'S14G1'")))
+        Assert.Equal("S14G1", Valor("select CodGrpHorPrincipal from RGL_GRUPO_HORARIO where CodGrupo = 'S14G2'"))
+        Assert.Contains("S14G2", Linhas(f.grGrade))
+
+        ClicaLinha(f.grGrade, "S14G2")
+        Botao(f, "Editar")
+        Assert.Equal("Grupo vinculado S14", f.txDenom.Text)
+        Programa.Ui(Sub() f.txDenom.Text = "Grupo vinculado editado")
+        Botao(f, "Salvar")
+        Assert.Equal("Grupo vinculado editado", Valor("select Descricao from RGL_GRUPO_HORARIO where CodGrupo = 'S14G2'"))
+        Botao(f, "Sair")
+    End Sub
+
+    <Fact>
+    Public Sub Grupo_de_horarios_sem_descricao_e_recusado()
+        Programa.Sql("delete from RGL_GRUPO_HORARIO where CodGrupo = 'S14G3'")
+        Menu("mnuCadOpc", 1)
+        Dim f = Tela(Of CtrPto.f76HorarioGrupo)()
+        Botao(f, "Incluir")
+        Programa.Mensagens.Clear()
+        Programa.Ui(Sub()
+                        f.txCodGrupo.Text = "S14G3"
+                        f.txDenom.Text = ""
+                        f.txCHDia.Text = "8,00"
+                    End Sub)
+        Botao(f, "Salvar")
+        Programa.Espera(300)
+        Assert.Contains("Informe a descrição.", Programa.Mensagens)
+        Assert.Null(Valor("select CodGrupo from RGL_GRUPO_HORARIO where CodGrupo = 'S14G3'"))
+        Botao(f, "Cancelar")
+        Botao(f, "Sair")
+    End Sub
+
+End Class
