@@ -24,9 +24,21 @@ Public Class CadastrosHorariosTests
         Return achada
     End Function
 
-    ' A menu item of MDIPonto, through the handler its menu array reaches (mnuCadOpc, 1).
+    ' A menu item of MDIPonto, through the handler its menu array reaches (mnuCadOpc, 1), with
+    ' the company 0001 chosen in MDIPonto's picker first.
     Private Shared Sub Menu(ByVal arranjo As String, ByVal indice As Short)
         Dim m = Programa.Principal()
+        Programa.Ui(Sub()
+                        For Each f In m.MdiChildren
+                            f.Close()
+                        Next
+                    End Sub)
+        If CtrPto.CR77Lib.P_EmpHorar = "" Then
+            Programa.Ui(Sub()
+                            m.cbEmpresa.ListIndex = Enumerable.Range(0, m.cbEmpresa.Items.Count).First(Function(i) m.cbEmpresa.Items(i).ToString().StartsWith("0001"))
+                            m.GetType().GetMethod("cbEmpresa_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, Nothing)
+                        End Sub)
+        End If
         Programa.Ui(Sub() m.GetType().GetMethod(arranjo & "_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, New Object() {indice}))
     End Sub
 
@@ -124,6 +136,66 @@ Public Class CadastrosHorariosTests
         Assert.Contains("Informe a descrição.", Programa.Mensagens)
         Assert.Null(Valor("select CodGrupo from RGL_GRUPO_HORARIO where CodGrupo = 'S14G3'"))
         Botao(f, "Cancelar")
+        Botao(f, "Sair")
+    End Sub
+
+    <Fact>
+    Public Sub Quadro_de_horarios_inclui_dois_horarios_e_a_jornada_de_um_dia()
+        Programa.Sql("delete from RGL_HORARIO where CodHorario in ('S14A', 'S14B')")
+        Programa.Sql("delete from RGL_HORARIO_DIA where CodHorario in ('S14A', 'S14B')")
+        Menu("mnuCadOpc", 2)
+        Dim f = Tela(Of CtrPto.f76HorarioCadastro)()
+
+        For Each h In New String() {"S14A", "S14B"}
+            Botao(f, "Incluir")
+            Programa.Ui(Sub()
+                            f.txCodHorar.Text = h
+                            f.txDenom.Text = "Horário " & h
+                            f.txRegRevezamento.Text = "12x36"
+                        End Sub)
+            Botao(f, "Salvar")
+        Next
+        Assert.Equal("Horário S14B", Valor("select Descricao from RGL_HORARIO where CodHorario = 'S14B'"))
+        Assert.Equal("12x36", Valor("select RegRevezamento from RGL_HORARIO where CodHorario = 'S14A'"))
+        Assert.Contains("S14A", Linhas(f.grCot))
+
+        ClicaLinha(f.grCot, "S14A")
+        Programa.Ui(Sub() f.cmdJornadas.PerformClick())
+        Dim j = Tela(Of CtrPto.f76HorarioJornadas)()
+        Botao(j, "Incluir")
+        Programa.Ui(Sub()
+                        j.cbDiaSem.ListIndex = 2
+                        j.txeHoraInicT1.Text = "0800"
+                        j.txeHoraFimT1.Text = "1200"
+                        j.txeHoraInicT2.Text = "1300"
+                        j.txeHoraFimT2.Text = "1700"
+                        j.txHorasDia.Text = "8"
+                        j.txESdurJornada.Text = "480"
+                    End Sub)
+        Botao(j, "Salvar")
+        Assert.Equal(480, CInt(Valor("select ESdurJornada from RGL_HORARIO_DIA where CodHorario = 'S14A' and DiaSemana = 2")))
+        Botao(j, "Sair")
+        Botao(f, "Sair")
+    End Sub
+
+    <Fact>
+    Public Sub Jornada_sem_dia_da_semana_e_recusada()
+        Programa.Sql("delete from RGL_HORARIO where CodHorario = 'S14C'")
+        Programa.Sql("insert into RGL_HORARIO (CodEmpresa, CodHorario, Descricao) values ('0001', 'S14C', 'Horário S14C')")
+        Menu("mnuCadOpc", 2)
+        Dim f = Tela(Of CtrPto.f76HorarioCadastro)()
+        ClicaLinha(f.grCot, "S14C")
+        Programa.Ui(Sub() f.cmdJornadas.PerformClick())
+        Dim j = Tela(Of CtrPto.f76HorarioJornadas)()
+        Botao(j, "Incluir")
+        Programa.Mensagens.Clear()
+        Programa.Ui(Sub() j.txHorasDia.Text = "8")
+        Botao(j, "Salvar")
+        Programa.Espera(300)
+        Assert.Contains("Campo obrigatório não informado ou com valor inválido.", Programa.Mensagens)
+        Assert.Null(Valor("select CodHorario from RGL_HORARIO_DIA where CodHorario = 'S14C'"))
+        Botao(j, "Cancelar")
+        Botao(j, "Sair")
         Botao(f, "Sair")
     End Sub
 
