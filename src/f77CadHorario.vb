@@ -849,18 +849,18 @@ Erro:
                 txCodHorario.Enabled = True
                 cmdJornadas.Enabled = False
                 cmdCiclos.Enabled = False
-                SSTab1.Tab = 1
-                SSTab1.TabCaption(1) = "Inclusão"
                 SSTab1.TabEnabled(1) = True
+                SSTab1.TabCaption(1) = "Inclusão"
+                SSTab1.Tab = 1
                 CRTBAR1.CR_SetBarra("2222121")
             Case "EDITA"
                 If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAltera, 0) Then Exit Sub
                 fInclusao = False
                 cmdCodHorario.Enabled = False
                 txCodHorario.Enabled = False
-                SSTab1.Tab = 1
-                SSTab1.TabCaption(1) = "Edição"
                 SSTab1.TabEnabled(1) = True
+                SSTab1.TabCaption(1) = "Edição"
+                SSTab1.Tab = 1
                 CRTBAR1.CR_SetBarra("2212121")
             Case "EXCLUI"
                 If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExclui, 0) Then Exit Sub

@@ -199,4 +199,58 @@ Public Class CadastrosHorariosTests
         Botao(f, "Sair")
     End Sub
 
+    <Fact>
+    Public Sub Horarios_antigo_inclui_dois_horarios_e_a_jornada()
+        Programa.Sql("delete from CPA_HORARIO where CodHorario in ('S14A', 'S14B')")
+        Programa.Sql("delete from CPA_HORARIO_JORNADA where CodHorario in ('S14A', 'S14B')")
+        Menu("mnuCadOpc", 3)
+        Dim f = Tela(Of CtrPto.f77CadHorario)()
+
+        For Each h In New String() {"S14A", "S14B"}
+            Botao(f, "Incluir")
+            Programa.Ui(Sub()
+                            f.txCodHorario.Text = h
+                            f.txCHDia.Text = "8,30"
+                            f.txDRSemanal.Text = "24,00"
+                        End Sub)
+            Botao(f, "Salvar")
+        Next
+        Assert.Equal(510, CInt(Valor("select CHDiaria from CPA_HORARIO where CodHorario = 'S14A'")))
+        Assert.Equal(1440, CInt(Valor("select RepousoSemanal from CPA_HORARIO where CodHorario = 'S14B'")))
+        Assert.Contains("S14B", Linhas(f.grGrid))
+
+        ClicaLinha(f.grGrid, "S14A")
+        Assert.Equal("8,30", f.txCHDia.Text)
+        Botao(f, "Editar")
+        Programa.Ui(Sub() f.cmdJornadas.PerformClick())
+        Dim j = Tela(Of CtrPto.f77HorarioJornadasNew)()
+        Programa.Ui(Sub() j.List1.ListIndex = 0)
+        Botao(j, "Editar")
+        Programa.Ui(Sub()
+                        j.txNT1E.Text = "0800"
+                        j.txNT1S.Text = "1200"
+                        j.txNT2E.Text = "1300"
+                        j.txNT2S.Text = "1730"
+                    End Sub)
+        Botao(j, "Salvar")
+        Assert.Equal(480, CInt(Valor("select Turno1Inicio from CPA_HORARIO_JORNADA where CodHorario = 'S14A'")))
+        Assert.Equal(1050, CInt(Valor("select Turno2Fim from CPA_HORARIO_JORNADA where CodHorario = 'S14A'")))
+        Botao(j, "Sair")
+        Botao(f, "Sair")
+    End Sub
+
+    <Fact>
+    Public Sub Horario_antigo_sem_codigo_e_recusado()
+        Menu("mnuCadOpc", 3)
+        Dim f = Tela(Of CtrPto.f77CadHorario)()
+        Botao(f, "Incluir")
+        Programa.Mensagens.Clear()
+        Programa.Ui(Sub() f.txCHDia.Text = "8,00")
+        Botao(f, "Salvar")
+        Programa.Espera(300)
+        Assert.Contains("Informe o código do horário.", Programa.Mensagens)
+        Botao(f, "Cancelar")
+        Botao(f, "Sair")
+    End Sub
+
 End Class
