@@ -52,14 +52,19 @@ Public Class CadastrosHorariosTests
                     End Sub)
     End Sub
 
-    ' Clicks the first grid row whose first cell holds the text.
-    Private Shared Sub ClicaLinha(ByVal grade As VBLibrary.VB6MSFlexGrid, ByVal codigo As String)
+    ' Clicks the first grid row whose cell in the column holds the text.
+    Private Shared Sub ClicaLinha(ByVal grade As VBLibrary.VB6MSFlexGrid, ByVal codigo As String, Optional ByVal coluna As Integer = 0)
         Programa.Ui(Sub()
-                        Dim linha As DataGridViewRow = CType(grade, DataGridView).Rows.Cast(Of DataGridViewRow)().First(Function(r) ("" & r.Cells(0).Value) = codigo)
+                        Dim linha As DataGridViewRow = CType(grade, DataGridView).Rows.Cast(Of DataGridViewRow)().First(Function(r) ("" & r.Cells(coluna).Value) = codigo)
                         grade.Row = linha.Index
                         grade.Col = 0
                         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grade, New Object() {New DataGridViewCellEventArgs(0, linha.Index)})
                     End Sub)
+    End Sub
+
+    ' A control of the screen, clicked.
+    Private Shared Sub Clica(ByVal controle As Control)
+        Programa.Ui(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(controle, New Object() {EventArgs.Empty}))
     End Sub
 
     Private Shared Function Linhas(ByVal grade As VBLibrary.VB6MSFlexGrid) As List(Of String)
@@ -181,7 +186,7 @@ Public Class CadastrosHorariosTests
     <Fact>
     Public Sub Jornada_sem_dia_da_semana_e_recusada()
         Programa.Sql("delete from RGL_HORARIO where CodHorario = 'S14C'")
-        Programa.Sql("insert into RGL_HORARIO (CodEmpresa, CodHorario, Descricao) values ('0001', 'S14C', 'Horário S14C')")
+        Programa.Sql("insert into RGL_HORARIO (CodEmpresa, CodHorario, CodGrupo, Descricao) values ('0001', 'S14C', '', 'Horário S14C')")
         Menu("mnuCadOpc", 2)
         Dim f = Tela(Of CtrPto.f76HorarioCadastro)()
         ClicaLinha(f.grCot, "S14C")
@@ -251,6 +256,64 @@ Public Class CadastrosHorariosTests
         Assert.Contains("Informe o código do horário.", Programa.Mensagens)
         Botao(f, "Cancelar")
         Botao(f, "Sair")
+    End Sub
+
+    ' A person of company 0001 on the roster S14E.
+    Private Shared Sub CriaPessoaEscala()
+        Programa.Sql("delete from CPA_PESSOA where CodPessoa = 914001")
+        Programa.Sql("delete from MATRICULA_EXTERNA where mteCodPessoa = 914001")
+        Programa.Sql("insert into CPA_PESSOA (CodPessoa, Cracha, CodEscala, TipoHorario) values (914001, '914001', 'S14E', 1)")
+        Programa.Sql("insert into MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteUltSituacao) values ('0001', 914001, '914001', 'Pessoa S14', 1)")
+        Programa.Sql("delete from RGL_HORARIO where CodHorario = 'S14E1'")
+        Programa.Sql("delete from CPA_HORARIO where CodHorario = 'S14E1'")
+        Programa.Sql("insert into RGL_HORARIO (CodEmpresa, CodHorario, CodGrupo, Descricao) values ('0001', 'S14E1', 'S14G1', 'Turno S14')")
+        Programa.Sql("insert into CPA_HORARIO (CodEmpHorario, CodHorario, TipoCiclo) values ('0001', 'S14E1', 0)")
+    End Sub
+
+    <Fact>
+    Public Sub Escala_por_turma_grava_os_dias_escalados()
+        CriaPessoaEscala()
+        Programa.Sql("delete from CPA_ESCALA where CodEscala = 'S14E'")
+        Programa.Sql("delete from CPA_ESCALA_PADRAO where CodEscala = 'S14E'")
+        Programa.Sql("delete from CPA_ESCALA_DETALHE where Cracha = '914001'")
+        Menu("mnuOperOpc", 10)
+        Dim f = Tela(Of CtrPto.f77CadEscalaNew2)()
+        Botao(f, "Cancelar")
+        Botao(f, "Incluir")
+        Dim t = Tela(Of CtrPto.f77EscalaPorTurmaNew)()
+        Programa.Ui(Sub()
+                        t.txCompetencia.Text = "202401"
+                        t.txCompetencia_LostFocus()
+                        t.txCodEscala.Text = "S14E"
+                        t.txDescricao.Text = "Escala S14"
+                    End Sub)
+        ClicaLinha(t.GridHorario, "S14E1", 1)
+        Clica(t.lblHorario(1))
+        Clica(t.lblHorario(2))
+        Programa.Ui(Sub() t.cmdProcessa.PerformClick())
+        Assert.Equal("Escala S14", Valor("select Descricao from CPA_ESCALA where CodEscala = 'S14E' and Competencia = 202401"))
+        Assert.Equal(2, CInt(Valor("select count(*) from CPA_ESCALA_PADRAO where CodEscala = 'S14E' and CodHorario = 'S14E1'")))
+        Assert.Equal(2, CInt(Valor("select count(*) from CPA_ESCALA_DETALHE where Cracha = '914001' and CodHorario = 'S14E1' and Competencia = 202401")))
+    End Sub
+
+    <Fact>
+    Public Sub Escala_sem_codigo_e_recusada()
+        CriaPessoaEscala()
+        Menu("mnuOperOpc", 10)
+        Dim f = Tela(Of CtrPto.f77CadEscalaNew2)()
+        Botao(f, "Cancelar")
+        Botao(f, "Incluir")
+        Dim t = Tela(Of CtrPto.f77EscalaPorTurmaNew)()
+        Programa.Mensagens.Clear()
+        Programa.Ui(Sub()
+                        t.txCompetencia.Text = "202402"
+                        t.txCompetencia_LostFocus()
+                        t.txCodEscala.Text = ""
+                    End Sub)
+        Programa.Ui(Sub() t.cmdProcessa.PerformClick())
+        Programa.Espera(300)
+        Assert.Contains("Informe o Código da escala", Programa.Mensagens)
+        Assert.Null(Valor("select CodEscala from CPA_ESCALA where CodEscala = '' and Competencia = 202402"))
     End Sub
 
 End Class
