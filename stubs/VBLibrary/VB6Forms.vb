@@ -57,6 +57,7 @@ Namespace Global.VBLibrary
 
         Private mLoaded As Boolean
         Private mUnloadMode As Short = -1
+        Private mUnloaded As Boolean
         Private mMousePointer As VBRUN.MousePointerConstants
 
         Public Event QueryUnload(ByRef Cancel As Short, ByRef UnloadMode As Short)
@@ -182,7 +183,10 @@ Namespace Global.VBLibrary
         Public Overloads Sub Show(ByVal Modal As Integer, Optional ByVal OwnerForm As Object = Nothing)
             If Modal = 1 Then
                 LoadForm()
+                mUnloaded = False
                 If TypeOf OwnerForm Is IWin32Window Then ShowDialog(DirectCast(OwnerForm, IWin32Window)) Else ShowDialog()
+                ' An unloaded modal form is freed once its dialog has ended; a hidden one stays.
+                If mUnloaded AndAlso Not IsDisposed Then Dispose()
             Else
                 Show()
             End If
@@ -205,17 +209,21 @@ Namespace Global.VBLibrary
         Public Sub PrintForm()
         End Sub
 
+        ''' VB6's Load event: raised once, when the form is loaded (Load6) or first shown.
+        Public Shadows Event Load(ByVal sender As Object, ByVal e As EventArgs)
+
         ''' VB6 Load: runs the Load event once, without showing the form.
         Friend Sub LoadForm()
-            If Not mLoaded Then OnLoad(EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
             If mLoaded Then Return
             mLoaded = True
             ' A form that failed while being built leaves no events switched off.
             If Not mInitializing Then VB6Support.InitializingForms = 0
+            RaiseEvent Load(Me, EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
             MyBase.OnLoad(e)
+            LoadForm()
         End Sub
 
         Protected Overrides Sub OnActivated(ByVal e As EventArgs)
@@ -238,7 +246,7 @@ Namespace Global.VBLibrary
                 mUnloadMode = VBRUN.QueryUnloadConstants.vbFormCode
                 Close()
                 mUnloadMode = -1
-                If Not IsDisposed AndAlso Not Visible Then Dispose()
+                If Not Modal AndAlso Not IsDisposed AndAlso Not Visible Then Dispose()
             Else
                 If mLoaded AndAlso Not RunUnload(VBRUN.QueryUnloadConstants.vbFormCode) Then Return
                 Dispose()
@@ -258,6 +266,7 @@ Namespace Global.VBLibrary
             End If
             If Not e.Cancel AndAlso Not RunUnload(mode) Then e.Cancel = True
             MyBase.OnFormClosing(e)
+            If Not e.Cancel Then mUnloaded = True
         End Sub
 
     End Class
