@@ -233,10 +233,15 @@ Namespace Global.VBLibrary
 
         ''' VB6 Unload: QueryUnload, then Unload; either may cancel. Returns False when cancelled.
         Friend Function RunUnload(ByVal UnloadMode As Short) As Boolean
+            If Not RunQueryUnload(UnloadMode) Then Return False
+            Dim Cancel As Short = 0
+            RaiseEvent Unload(Cancel)
+            Return Cancel = 0
+        End Function
+
+        Friend Overridable Function RunQueryUnload(ByVal UnloadMode As Short) As Boolean
             Dim Cancel As Short = 0
             RaiseEvent QueryUnload(Cancel, UnloadMode)
-            If Cancel <> 0 Then Return False
-            RaiseEvent Unload(Cancel)
             Return Cancel = 0
         End Function
 
@@ -264,6 +269,9 @@ Namespace Global.VBLibrary
                     Case Else : mode = VBRUN.QueryUnloadConstants.vbFormControlMenu
                 End Select
             End If
+            ' VB6 asks the MDI form's QueryUnload before its children's.
+            Dim parent As VB6MdiForm = TryCast(MdiParent, VB6MdiForm)
+            If Not e.Cancel AndAlso e.CloseReason = CloseReason.MdiFormClosing AndAlso parent IsNot Nothing AndAlso Not parent.AskFirst() Then e.Cancel = True
             If Not e.Cancel AndAlso Not RunUnload(mode) Then e.Cancel = True
             MyBase.OnFormClosing(e)
             If Not e.Cancel Then mUnloaded = True
@@ -281,6 +289,24 @@ Namespace Global.VBLibrary
             MyBase.New()
             IsMdiContainer = True
             mCurrent = Me
+        End Sub
+
+        ' The answer of QueryUnload while the MDI form and its children close: 0 not asked yet.
+        Private mAnswer As Integer
+
+        Friend Function AskFirst() As Boolean
+            If mAnswer = 0 Then mAnswer = If(MyBase.RunQueryUnload(VBRUN.QueryUnloadConstants.vbFormControlMenu), 1, 2)
+            Return mAnswer = 1
+        End Function
+
+        Friend Overrides Function RunQueryUnload(ByVal UnloadMode As Short) As Boolean
+            If mAnswer <> 0 Then Return mAnswer = 1
+            Return MyBase.RunQueryUnload(UnloadMode)
+        End Function
+
+        Protected Overrides Sub OnFormClosing(ByVal e As FormClosingEventArgs)
+            MyBase.OnFormClosing(e)
+            mAnswer = 0
         End Sub
 
         Public Shared ReadOnly Property Current As VB6MdiForm
