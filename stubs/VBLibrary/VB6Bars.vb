@@ -348,7 +348,10 @@ Namespace Global.VBLibrary
         End Property
         Private mZero As Boolean
 
+        ''' As in VB6, a form's timer runs only while its form is loaded.
         Private Sub mTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mTimer.Tick
+            Dim f As VB6Form = TryCast(ParentForm, VB6Form)
+            If f IsNot Nothing AndAlso (f.IsDisposed OrElse Not f.IsLoaded6) Then Return
             RaiseEvent Timer()
         End Sub
 

@@ -209,6 +209,12 @@ Namespace Global.VBLibrary
         Public Sub PrintForm()
         End Sub
 
+        Friend ReadOnly Property IsLoaded6 As Boolean
+            Get
+                Return mLoaded
+            End Get
+        End Property
+
         ''' VB6's Load event: raised once, when the form is loaded (Load6) or first shown.
         Public Shadows Event Load(ByVal sender As Object, ByVal e As EventArgs)
 
