@@ -21,8 +21,43 @@ Namespace Global.VBLibrary
     Public Class VB6Form
         Inherits Form
 
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+
         Private mLoaded As Boolean
         Private mUnloadMode As Short = -1
+        Private mUnloaded As Boolean
         Private mMousePointer As VBRUN.MousePointerConstants
 
         Public Event QueryUnload(ByRef Cancel As Short, ByRef UnloadMode As Short)
@@ -31,14 +66,24 @@ Namespace Global.VBLibrary
 
         Public Sub New()
             MyBase.New()
-            KeyPreview = KeyPreview
         End Sub
 
         Protected Overridable Sub InitializeComponents()
         End Sub
 
+        Private mInitializing As Boolean
+
         <Browsable(False)>
         Public Property ObjectIsInitializing As Boolean
+            Get
+                Return mInitializing
+            End Get
+            Set(ByVal value As Boolean)
+                If value = mInitializing Then Return
+                mInitializing = value
+                VB6Support.InitializingForms += If(value, 1, -1)
+            End Set
+        End Property
 
         Public Property MDIChild As Boolean
         Public Property HelpContextID As Integer
@@ -138,7 +183,10 @@ Namespace Global.VBLibrary
         Public Overloads Sub Show(ByVal Modal As Integer, Optional ByVal OwnerForm As Object = Nothing)
             If Modal = 1 Then
                 LoadForm()
+                mUnloaded = False
                 If TypeOf OwnerForm Is IWin32Window Then ShowDialog(DirectCast(OwnerForm, IWin32Window)) Else ShowDialog()
+                ' An unloaded modal form is freed once its dialog has ended; a hidden one stays.
+                If mUnloaded AndAlso Not IsDisposed Then Dispose()
             Else
                 Show()
             End If
@@ -161,15 +209,27 @@ Namespace Global.VBLibrary
         Public Sub PrintForm()
         End Sub
 
+        Friend ReadOnly Property IsLoaded6 As Boolean
+            Get
+                Return mLoaded
+            End Get
+        End Property
+
+        ''' VB6's Load event: raised once, when the form is loaded (Load6) or first shown.
+        Public Shadows Event Load(ByVal sender As Object, ByVal e As EventArgs)
+
         ''' VB6 Load: runs the Load event once, without showing the form.
         Friend Sub LoadForm()
-            If Not mLoaded Then OnLoad(EventArgs.Empty)
+            If mLoaded Then Return
+            mLoaded = True
+            ' A form that failed while being built leaves no events switched off.
+            If Not mInitializing Then VB6Support.InitializingForms = 0
+            RaiseEvent Load(Me, EventArgs.Empty)
         End Sub
 
         Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-            If mLoaded Then Return
-            mLoaded = True
             MyBase.OnLoad(e)
+            LoadForm()
         End Sub
 
         Protected Overrides Sub OnActivated(ByVal e As EventArgs)
@@ -179,10 +239,15 @@ Namespace Global.VBLibrary
 
         ''' VB6 Unload: QueryUnload, then Unload; either may cancel. Returns False when cancelled.
         Friend Function RunUnload(ByVal UnloadMode As Short) As Boolean
+            If Not RunQueryUnload(UnloadMode) Then Return False
+            Dim Cancel As Short = 0
+            RaiseEvent Unload(Cancel)
+            Return Cancel = 0
+        End Function
+
+        Friend Overridable Function RunQueryUnload(ByVal UnloadMode As Short) As Boolean
             Dim Cancel As Short = 0
             RaiseEvent QueryUnload(Cancel, UnloadMode)
-            If Cancel <> 0 Then Return False
-            RaiseEvent Unload(Cancel)
             Return Cancel = 0
         End Function
 
@@ -192,7 +257,7 @@ Namespace Global.VBLibrary
                 mUnloadMode = VBRUN.QueryUnloadConstants.vbFormCode
                 Close()
                 mUnloadMode = -1
-                If Not IsDisposed AndAlso Not Visible Then Dispose()
+                If Not Modal AndAlso Not IsDisposed AndAlso Not Visible Then Dispose()
             Else
                 If mLoaded AndAlso Not RunUnload(VBRUN.QueryUnloadConstants.vbFormCode) Then Return
                 Dispose()
@@ -210,8 +275,12 @@ Namespace Global.VBLibrary
                     Case Else : mode = VBRUN.QueryUnloadConstants.vbFormControlMenu
                 End Select
             End If
+            ' VB6 asks the MDI form's QueryUnload before its children's.
+            Dim parent As VB6MdiForm = TryCast(MdiParent, VB6MdiForm)
+            If Not e.Cancel AndAlso e.CloseReason = CloseReason.MdiFormClosing AndAlso parent IsNot Nothing AndAlso Not parent.AskFirst() Then e.Cancel = True
             If Not e.Cancel AndAlso Not RunUnload(mode) Then e.Cancel = True
             MyBase.OnFormClosing(e)
+            If Not e.Cancel Then mUnloaded = True
         End Sub
 
     End Class
@@ -226,6 +295,24 @@ Namespace Global.VBLibrary
             MyBase.New()
             IsMdiContainer = True
             mCurrent = Me
+        End Sub
+
+        ' The answer of QueryUnload while the MDI form and its children close: 0 not asked yet.
+        Private mAnswer As Integer
+
+        Friend Function AskFirst() As Boolean
+            If mAnswer = 0 Then mAnswer = If(MyBase.RunQueryUnload(VBRUN.QueryUnloadConstants.vbFormControlMenu), 1, 2)
+            Return mAnswer = 1
+        End Function
+
+        Friend Overrides Function RunQueryUnload(ByVal UnloadMode As Short) As Boolean
+            If mAnswer <> 0 Then Return mAnswer = 1
+            Return MyBase.RunQueryUnload(UnloadMode)
+        End Function
+
+        Protected Overrides Sub OnFormClosing(ByVal e As FormClosingEventArgs)
+            MyBase.OnFormClosing(e)
+            mAnswer = 0
         End Sub
 
         Public Shared ReadOnly Property Current As VB6MdiForm
@@ -427,6 +514,7 @@ Namespace Global.VBLibrary
 
         ''' Calls the owner's <array>_<Event>(Index, args...) when it has one; ByRef arguments come back.
         Private Sub Fire(ByVal sender As Object, ByVal eventName As String, ByVal ParamArray args As Object())
+            If Not VB6Support.EventsOn Then Return
             Dim owner As Object = VB6Support.OwnerOf(sender)
             If owner Is Nothing Then Return
             Dim m As MethodInfo = owner.GetType().GetMethod(mArrayName & "_" & eventName, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase)
@@ -479,29 +567,40 @@ Namespace Global.VisualBasic6_Support
 
         Public Shared Property HelpFile As String = ""
 
+        ''' Another process runs the same program: the same runner (mono, or the program itself)
+        ''' with the same program file, read from the command lines in /proc; elsewhere the
+        ''' processes' own files.
         Public Shared ReadOnly Property PrevInstance As Boolean
             Get
-                Dim me6 As Process = Process.GetCurrentProcess()
-                For Each p As Process In Process.GetProcessesByName(me6.ProcessName)
-                    If p.Id <> me6.Id Then
-                        Try
-                            If String.Equals(p.MainModule.FileName, me6.MainModule.FileName, StringComparison.OrdinalIgnoreCase) Then Return True
-                        Catch
-                        End Try
-                    End If
+                Dim entry As Reflection.Assembly = Reflection.Assembly.GetEntryAssembly()
+                If entry Is Nothing Then Return False
+                Dim exe As String = IO.Path.GetFileName(entry.Location)
+                Dim self As Process = Process.GetCurrentProcess()
+                Dim ownArgs As String() = CommandLineOf(self)
+                For Each p As Process In Process.GetProcesses()
+                    If p.Id = self.Id Then Continue For
+                    Try
+                        Dim args As String() = CommandLineOf(p)
+                        If args.Length = 0 OrElse Not String.Equals(IO.Path.GetFileName(args(0)), IO.Path.GetFileName(ownArgs(0)), StringComparison.OrdinalIgnoreCase) Then Continue For
+                        For Each a As String In args
+                            If a <> "" AndAlso String.Equals(IO.Path.GetFileName(a), exe, StringComparison.OrdinalIgnoreCase) Then Return True
+                        Next
+                    Catch ex As Exception
+                        ' a process that ended or can't be read is not the program
+                    End Try
                 Next
                 Return False
             End Get
         End Property
 
-        Public Shared ReadOnly Property Path As String
-            Get
-                Return Windows.Forms.Application.StartupPath
-            End Get
-        End Property
+        Private Shared Function CommandLineOf(ByVal p As Process) As String()
+            Dim procFile As String = "/proc/" & p.Id & "/cmdline"
+            If IO.File.Exists(procFile) Then Return IO.File.ReadAllText(procFile).Split(New Char() {ChrW(0)}, StringSplitOptions.RemoveEmptyEntries)
+            Return New String() {p.MainModule.FileName}
+        End Function
     End Class
 
-    ''' VB6's Screen object: sizes in pixels as the forms' Left/Width are, MousePointer for the whole program.
+    ''' VB6's Screen object: sizes in twips as the forms' Left/Width are, MousePointer for the whole program.
     Public NotInheritable Class Screen6
         Private Sub New()
         End Sub
@@ -522,13 +621,13 @@ Namespace Global.VisualBasic6_Support
 
         Public Shared ReadOnly Property Width As Integer
             Get
-                Return Windows.Forms.Screen.PrimaryScreen.Bounds.Width
+                Return Windows.Forms.Screen.PrimaryScreen.Bounds.Width * 15
             End Get
         End Property
 
         Public Shared ReadOnly Property Height As Integer
             Get
-                Return Windows.Forms.Screen.PrimaryScreen.Bounds.Height
+                Return Windows.Forms.Screen.PrimaryScreen.Bounds.Height * 15
             End Get
         End Property
 
