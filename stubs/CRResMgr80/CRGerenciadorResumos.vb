@@ -4,14 +4,15 @@ Imports System.IO
 
 Namespace CRResMgr80
 
-    ' How the file name is made from CR_NomeArquivo.
+    ' How the file name is made from CR_NomeArquivo: text file named after it and the station
+    ' number, or named as given (the caller has made it unique).
     Public Enum crEnumRESNomeArquivo
-        CR_RES_NOME_MANUAL = 0      ' the name as given
-        CR_GRNomeDefault = 1        ' name_station
-        crResNomeMMDDYYYY = 2       ' name_MMDDYYYY
-        crNomeUnicoTemp = 3         ' name_<moment of the first line>, one file per summary
-        CR_RESFORMATTXT = 4         ' the name as given, text file
-        fieRESTXT = 4
+        CR_RESFORMATTXT = 0
+        fieRESTXT = 0
+        CR_RES_NOME_MANUAL = 1
+        crNomeUnicoTemp = 1
+        crResNomeMMDDYYYY = 1
+        CR_GRNomeDefault = 1
     End Enum
 
     Public Class CRGerenciadorResumos
@@ -23,18 +24,10 @@ Namespace CRResMgr80
         Public CR_Titulo As String = ""
         Public CR_MostraTitTBar As Boolean = True
 
-        Private mUnico As String = ""
         Private mArquivosIniciados As New List(Of String)
 
         Private Function Arquivo() As String
-            Dim sNome As String = CR_NomeArquivo
-            Select Case CR_Formato
-                Case crEnumRESNomeArquivo.CR_GRNomeDefault : sNome = sNome & "_" & CR_NroEstacao
-                Case crEnumRESNomeArquivo.crResNomeMMDDYYYY : sNome = sNome & "_" & Today.ToString("MMddyyyy")
-                Case crEnumRESNomeArquivo.crNomeUnicoTemp
-                    If mUnico = "" Then mUnico = Now.ToString("yyyyMMddHHmmssfff")
-                    sNome = sNome & "_" & mUnico
-            End Select
+            Dim sNome As String = CR_NomeArquivo & If(CR_Formato = crEnumRESNomeArquivo.CR_RESFORMATTXT, CStr(CR_NroEstacao), "")
             Return Path.Combine(If(CR_DirTemp = "", Path.GetTempPath(), CR_DirTemp), sNome & ".txt")
         End Function
 
