@@ -1,5 +1,5 @@
 ' Stands in for the maker's sign-in library CRLgnMgr80: a plain sign-in over SIS_USUARIO
-' (CodUsuario, Nome, Senha, Nivel, PrivilegioNivel) and the change of a user's password.
+' (Codigo, Nome, Senha, Nivel, PrivilegioNivel) and the change of a user's password.
 Namespace CRLgnMgr80
 
     ' The signed-in user: level (0 supervisor), name and general privilege string.
@@ -34,7 +34,7 @@ Namespace CRLgnMgr80
                 ElseIf v(1) <> v(2) Then
                     MsgBox("A confirmação não confere com a nova senha.", MsgBoxStyle.Critical, "Troca de Senha")
                 Else
-                    Executa("UPDATE SIS_USUARIO SET Senha = ? WHERE CodUsuario = ?", v(1), UCase(pUsuario))
+                    Executa("UPDATE SIS_USUARIO SET Senha = ? WHERE Codigo = ?", v(1), UCase(pUsuario))
                     Return True
                 End If
             Loop
@@ -44,10 +44,10 @@ Namespace CRLgnMgr80
             Do
                 Dim v() As String = Pergunta("Acesso ao Sistema", {"Usuário", "Senha"}, {pUsuario, ""}, {False, True}, {Not pMudaUsuario, False})
                 If v Is Nothing Then Return Nothing
-                Dim rs As ADODB.Recordset = Executa("SELECT CodUsuario, Nome, Senha, Nivel, PrivilegioNivel FROM SIS_USUARIO WHERE CodUsuario = ?", UCase(Trim(v(0))))
+                Dim rs As ADODB.Recordset = Executa("SELECT Codigo, Nome, Senha, Nivel, PrivilegioNivel FROM SIS_USUARIO WHERE Codigo = ?", UCase(Trim(v(0))))
                 If Not rs.EOF AndAlso ("" & rs.Fields("Senha").Value) = v(1) Then
                     Dim oPerfil As New CRPerfil
-                    oPerfil.CR_UserID = Trim("" & rs.Fields("CodUsuario").Value)
+                    oPerfil.CR_UserID = Trim("" & rs.Fields("Codigo").Value)
                     oPerfil.CR_UserNivel = CShort(Val("" & rs.Fields("Nivel").Value))
                     oPerfil.CR_UserNomeNivel = "" & rs.Fields("Nome").Value
                     oPerfil.CR_UserPrivilegioNivel = "" & rs.Fields("PrivilegioNivel").Value
@@ -61,7 +61,7 @@ Namespace CRLgnMgr80
         End Function
 
         Private Function SenhaUsuario(ByVal pUsuario As String) As String
-            Dim rs As ADODB.Recordset = Executa("SELECT Senha FROM SIS_USUARIO WHERE CodUsuario = ?", UCase(pUsuario))
+            Dim rs As ADODB.Recordset = Executa("SELECT Senha FROM SIS_USUARIO WHERE Codigo = ?", UCase(pUsuario))
             SenhaUsuario = If(rs.EOF, Nothing, "" & rs.Fields("Senha").Value)
             rs.Close()
         End Function

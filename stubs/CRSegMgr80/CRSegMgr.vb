@@ -104,11 +104,11 @@ Namespace CRSegMgr80
         ' SIS_PERFIL_FILIAL rows in the company), otherwise 1: only the company.
         Public Function CR_TipoRestricao(ByVal pCodEmpresa As String) As Short
             Dim sUsr As String = UCase(CodUsuario)
-            Dim rs As ADODB.Recordset = Consulta("SELECT Nivel FROM SIS_USUARIO WHERE CodUsuario = ?", sUsr)
+            Dim rs As ADODB.Recordset = Consulta("SELECT Nivel FROM SIS_USUARIO WHERE Codigo = ?", sUsr)
             Dim iNivel As Integer = If(rs.EOF, 1, CInt(Val("" & rs.Fields("Nivel").Value)))
             rs.Close()
             If iNivel = 0 Then
-                mRestricao = 0
+                mRestricao = 1
             ElseIf TemLinhas("SIS_PERFIL_LOTACAO", sUsr, pCodEmpresa) Then
                 mRestricao = 3
             ElseIf TemLinhas("SIS_PERFIL_FILIAL", sUsr, pCodEmpresa) Then

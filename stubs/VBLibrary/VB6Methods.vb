@@ -241,6 +241,13 @@ Namespace Global.VBLibrary
 
         ''' No COM here: makes the program's class whose ProgId attribute or full name is the given one.
         Public Function CreateObject6(ByVal ProgId As String, Optional ByVal ServerName As String = "") As Object
+            ' The stand-ins of COM servers are libraries beside the program, loaded on first use.
+            For Each sDll As String In IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "*.dll")
+                Try
+                    Assembly.LoadFrom(sDll)
+                Catch
+                End Try
+            Next
             For Each asm As Assembly In AppDomain.CurrentDomain.GetAssemblies()
                 Dim types As Type()
                 Try
