@@ -12,6 +12,7 @@ Module CR77LibRelats
         Dim rArea As System.Drawing.Rectangle = Screen.PrimaryScreen.WorkingArea
 
         If CR77LibView.FMDI IsNot Nothing Then rArea = CR77LibView.FMDI.RectangleToScreen(CR77LibView.FMDI.ClientRectangle)
+        pRelatorio.CR_DirTemp = CR77LibLogin.HSIS.DiretorioTemp
         pRelatorio.WindowTitle = pTitulo
         pRelatorio.WindowLeft = rArea.Left
         pRelatorio.WindowTop = rArea.Top
