@@ -316,4 +316,46 @@ Public Class CadastrosHorariosTests
         Assert.Null(Valor("select CodEscala from CPA_ESCALA where CodEscala = '' and Competencia = 202402"))
     End Sub
 
+    <Fact>
+    Public Sub Historico_de_horarios_inclui_duas_alteracoes_da_pessoa()
+        CriaPessoaEscala()
+        Programa.Sql("delete from RGL_HISTORICO_HORARIO where CodPessoa = 914001")
+        Menu("mnuOperOpc", 12)
+        Dim f = Tela(Of CtrPto.f77CadHistoricoHorario)()
+        Programa.Ui(Sub() f.CRMATR1.CR_SetPessoa(914001))
+        For Each d In New String() {"01/02/2024", "01/03/2024"}
+            Botao(f, "Incluir")
+            Programa.Ui(Sub()
+                            f.txDataAlteracao.Text = d
+                            f.txCodHorario.Text = "S14E1"
+                            f.txObservacao.Text = "Troca " & d
+                        End Sub)
+            Botao(f, "Salvar")
+        Next
+        Assert.Equal(2, CInt(Valor("select count(*) from RGL_HISTORICO_HORARIO where CodPessoa = 914001 and CodHorario = 'S14E1'")))
+        Assert.Equal("Troca 01/03/2024", Valor("select Observacao from RGL_HISTORICO_HORARIO where CodPessoa = 914001 and DataAlteracao = '2024-03-01'"))
+        Assert.Contains("01/02/2024", Linhas(f.grGrid))
+        Botao(f, "Sair")
+    End Sub
+
+    <Fact>
+    Public Sub Historico_sem_data_e_recusado()
+        CriaPessoaEscala()
+        Programa.Sql("delete from RGL_HISTORICO_HORARIO where CodPessoa = 914001")
+        Menu("mnuOperOpc", 12)
+        Dim f = Tela(Of CtrPto.f77CadHistoricoHorario)()
+        Programa.Ui(Sub() f.CRMATR1.CR_SetPessoa(914001))
+        Botao(f, "Incluir")
+        Programa.Mensagens.Clear()
+        Programa.Ui(Sub()
+                        f.txCodHorario.Text = "S14E1"
+                        f.txObservacao.Text = "Sem data"
+                    End Sub)
+        Botao(f, "Salvar")
+        Programa.Espera(300)
+        Assert.Contains("Informe a data do histórico", Programa.Mensagens)
+        Assert.Null(Valor("select CodPessoa from RGL_HISTORICO_HORARIO where CodPessoa = 914001"))
+        Botao(f, "Sair")
+    End Sub
+
 End Class
