@@ -358,4 +358,31 @@ Public Class CadastrosHorariosTests
         Botao(f, "Sair")
     End Sub
 
+    <Fact>
+    Public Sub Cria_historico_da_admissao_com_o_horario_e_o_sindicato_atuais()
+        CriaPessoaEscala()
+        Programa.Sql("delete from PESSOA_FUNC where pfuCodPessoa = 914001")
+        Programa.Sql("delete from PESSOA_FIS_FUNC where pffCodPessoa = 914001")
+        Programa.Sql("insert into PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato) values (914001, '2020-05-04')")
+        Programa.Sql("insert into PESSOA_FIS_FUNC (pffCodPessoa, pffCodHorario, pffCodSindicato) values (914001, 'S14E1', 'S14')")
+        Programa.Sql("delete from RGL_HISTORICO_HORARIO where CodPessoa = 914001")
+        Programa.Sql("delete from RGL_HISTORICO_SINDICATO where CodPessoa = 914001")
+        Programa.Sql("insert into RGL_HISTORICO_HORARIO (CodPessoa, DataAlteracao, CodHorario, TipoHorario) values (914001, '2019-01-01', 'ANT', 0)")
+        Menu("mnuUtilOpc", 7)
+        Dim f = Tela(Of CtrPto.f77CriaHistorico)()
+
+        ' A person who has a history keeps it unless the screen is told to clear it.
+        Programa.Ui(Sub() f.cmdCria.PerformClick())
+        Assert.Equal("ANT", Valor("select CodHorario from RGL_HISTORICO_HORARIO where CodPessoa = 914001"))
+        Programa.Ui(Sub()
+                        f.chkMandatorio.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
+                        f.cmdCria.PerformClick()
+                        f.cmdCriaSind.PerformClick()
+                    End Sub)
+        Assert.Equal(1, CInt(Valor("select count(*) from RGL_HISTORICO_HORARIO where CodPessoa = 914001")))
+        Assert.Equal("S14E", Valor("select CodHorario from RGL_HISTORICO_HORARIO where CodPessoa = 914001 and DataAlteracao = '2020-05-04'"))
+        Assert.Equal("S14", Valor("select CodSindicato from RGL_HISTORICO_SINDICATO where CodPessoa = 914001 and DataAlteracao = '2020-05-04'"))
+        Botao(f, "Sair")
+    End Sub
+
 End Class
