@@ -577,7 +577,7 @@ L1:
 			.Carrega(CR77Lib.P_EmpHorar, txCodHorario.Text, "")
 			
 			' The collection is 1-based, so oCadH(1) is the first schedule loaded.
-			If .Horarios.Count > 0 Then
+			If Not .Horarios Is Nothing AndAlso .Horarios.Count > 0 Then
 				oH = oCadH(1)
 				lblCHDia.Caption = Format6(oCadH.ConvInt2QH(oH.CHDiaria), "##0.00")
 				lblDRSemanal.Caption = Format6(oCadH.ConvInt2QH(oH.RepousoSemanal), "##0.00")

@@ -258,12 +258,18 @@ Public Class CadastrosHorariosTests
         Botao(f, "Sair")
     End Sub
 
-    ' A person of company 0001 on the roster S14E.
+    ' A person of company 0001 on the roster S14E, admitted on 04/05/2020 with schedule S14E1.
     Private Shared Sub CriaPessoaEscala()
         Programa.Sql("delete from CPA_PESSOA where CodPessoa = 914001")
         Programa.Sql("delete from MATRICULA_EXTERNA where mteCodPessoa = 914001")
         Programa.Sql("insert into CPA_PESSOA (CodPessoa, Cracha, CodEscala, TipoHorario) values (914001, '914001', 'S14E', 1)")
         Programa.Sql("insert into MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteUltSituacao) values ('0001', 914001, '914001', 'Pessoa S14', 1)")
+        Programa.Sql("delete from PESSOA_PESS where pesCodPessoa = 914001")
+        Programa.Sql("delete from PESSOA_FUNC where pfuCodPessoa = 914001")
+        Programa.Sql("delete from PESSOA_FIS_FUNC where pffCodPessoa = 914001")
+        Programa.Sql("insert into PESSOA_PESS (pesCodPessoa, pesNomeExtenso) values (914001, 'Pessoa S14')")
+        Programa.Sql("insert into PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato) values (914001, '2020-05-04')")
+        Programa.Sql("insert into PESSOA_FIS_FUNC (pffCodPessoa, pffCodHorario, pffCodSindicato) values (914001, 'S14E1', 'S14')")
         Programa.Sql("delete from RGL_HORARIO where CodHorario = 'S14E1'")
         Programa.Sql("delete from CPA_HORARIO where CodHorario = 'S14E1'")
         Programa.Sql("insert into RGL_HORARIO (CodEmpresa, CodHorario, CodGrupo, Descricao) values ('0001', 'S14E1', 'S14G1', 'Turno S14')")
@@ -361,10 +367,6 @@ Public Class CadastrosHorariosTests
     <Fact>
     Public Sub Cria_historico_da_admissao_com_o_horario_e_o_sindicato_atuais()
         CriaPessoaEscala()
-        Programa.Sql("delete from PESSOA_FUNC where pfuCodPessoa = 914001")
-        Programa.Sql("delete from PESSOA_FIS_FUNC where pffCodPessoa = 914001")
-        Programa.Sql("insert into PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato) values (914001, '2020-05-04')")
-        Programa.Sql("insert into PESSOA_FIS_FUNC (pffCodPessoa, pffCodHorario, pffCodSindicato) values (914001, 'S14E1', 'S14')")
         Programa.Sql("delete from RGL_HISTORICO_HORARIO where CodPessoa = 914001")
         Programa.Sql("delete from RGL_HISTORICO_SINDICATO where CodPessoa = 914001")
         Programa.Sql("insert into RGL_HISTORICO_HORARIO (CodPessoa, DataAlteracao, CodHorario, TipoHorario) values (914001, '2019-01-01', 'ANT', 0)")
@@ -382,6 +384,42 @@ Public Class CadastrosHorariosTests
         Assert.Equal(1, CInt(Valor("select count(*) from RGL_HISTORICO_HORARIO where CodPessoa = 914001")))
         Assert.Equal("S14E", Valor("select CodHorario from RGL_HISTORICO_HORARIO where CodPessoa = 914001 and DataAlteracao = '2020-05-04'"))
         Assert.Equal("S14", Valor("select CodSindicato from RGL_HISTORICO_SINDICATO where CodPessoa = 914001 and DataAlteracao = '2020-05-04'"))
+        Botao(f, "Sair")
+    End Sub
+
+    <Fact>
+    Public Sub Troca_de_horario_grava_o_historico_e_o_horario_da_pessoa()
+        CriaPessoaEscala()
+        Programa.Sql("update PESSOA_FIS_FUNC set pffCodHorario = 'S14A' where pffCodPessoa = 914001")
+        Programa.Sql("delete from RGL_HISTORICO_HORARIO where CodPessoa = 914001")
+        Menu("mnuOperOpc", 17)
+        Dim f = Tela(Of CtrPto.F77TrocaHorario)()
+        Programa.Ui(Sub()
+                        f.txCodHorario.Text = "S14E1"
+                        f.optHorario(0).Value = True
+                        f.txDataAlteracao.Text = "01042024"
+                        f.txObservacao.Text = "Troca S14"
+                        f.SSTab.Tab = 4
+                        f.lstColab.Selected(Enumerable.Range(0, f.lstColab.ListCount).First(Function(i) f.lstColab.List(i).EndsWith("914001"))) = True
+                    End Sub)
+        Botao(f, "Salvar")
+        Assert.Equal("S14E1", Valor("select CodHorario from RGL_HISTORICO_HORARIO where CodPessoa = 914001 and DataAlteracao = '2024-04-01'"))
+        Assert.Equal("S14E1", Valor("select pffCodHorario from PESSOA_FIS_FUNC where pffCodPessoa = 914001"))
+        Botao(f, "Sair")
+    End Sub
+
+    <Fact>
+    Public Sub Troca_de_horario_sem_horario_e_recusada()
+        CriaPessoaEscala()
+        Programa.Sql("delete from RGL_HISTORICO_HORARIO where CodPessoa = 914001")
+        Menu("mnuOperOpc", 17)
+        Dim f = Tela(Of CtrPto.F77TrocaHorario)()
+        Programa.Mensagens.Clear()
+        Programa.Ui(Sub() f.txDataAlteracao.Text = "01042024")
+        Botao(f, "Salvar")
+        Programa.Espera(300)
+        Assert.Contains("Informe o código do horário.", Programa.Mensagens)
+        Assert.Null(Valor("select CodPessoa from RGL_HISTORICO_HORARIO where CodPessoa = 914001"))
         Botao(f, "Sair")
     End Sub
 
