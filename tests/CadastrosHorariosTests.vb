@@ -423,4 +423,47 @@ Public Class CadastrosHorariosTests
         Botao(f, "Sair")
     End Sub
 
+    <Fact>
+    Public Sub Dia_ponte_gera_o_dia_e_o_periodo_de_compensacao_da_pessoa()
+        CriaPessoaEscala()
+        Programa.Sql("delete from CPA_HORARIO_JORNADA where CodHorario = 'S14E1'")
+        Programa.Sql("insert into CPA_HORARIO_JORNADA (CodEmpHorario, CodHorario, Ciclo, DiaSemana, Turno1Inicio, Turno1Fim, Turno2Inicio, Turno2Fim, Folga) values ('0001', 'S14E1', 1, 0, 480, 720, 780, 1020, 0)")
+        Programa.Sql("delete from CPA_DIA_PONTE where CodPessoa = 914001")
+        Menu("mnuCadOpc", 12)
+        Dim f = Tela(Of CtrPto.f77CadDiaPonte)()
+        Botao(f, "Incluir")
+        Dim g = Tela(Of CtrPto.F77DiaPonte)()
+        Programa.Ui(Sub()
+                        g.txDiaPonte.Text = "02012024"
+                        g.txInicio.Text = "01022024"
+                        g.txFim.Text = "29022024"
+                        g.txValor.Text = "60"
+                        g.SSTab.Tab = 4
+                        g.lstColab.Selected(Enumerable.Range(0, g.lstColab.ListCount).First(Function(i) g.lstColab.List(i).EndsWith("914001"))) = True
+                    End Sub)
+        Botao(g, "Salvar")
+        Assert.Equal(480, CInt(Valor("select HorasDebito from CPA_DIA_PONTE where CodPessoa = 914001 and DataPte = '2024-01-02'")))
+        Assert.Equal(60, CInt(Valor("select Horas from CPA_DIA_PONTE where CodPessoa = 914001 and DataPte = '2024-01-02'")))
+        Botao(g, "Sair")
+        Botao(f, "Sair")
+    End Sub
+
+    <Fact>
+    Public Sub Dia_ponte_sem_data_e_recusado()
+        CriaPessoaEscala()
+        Programa.Sql("delete from CPA_DIA_PONTE where CodPessoa = 914001")
+        Menu("mnuCadOpc", 12)
+        Dim f = Tela(Of CtrPto.f77CadDiaPonte)()
+        Botao(f, "Incluir")
+        Dim g = Tela(Of CtrPto.F77DiaPonte)()
+        Programa.Mensagens.Clear()
+        Programa.Ui(Sub() g.txValor.Text = "60")
+        Botao(g, "Salvar")
+        Programa.Espera(300)
+        Assert.Contains("Data inválida.", Programa.Mensagens)
+        Assert.Null(Valor("select CodPessoa from CPA_DIA_PONTE where CodPessoa = 914001"))
+        Botao(g, "Sair")
+        Botao(f, "Sair")
+    End Sub
+
 End Class
