@@ -24,9 +24,8 @@ Public Class CadastrosHorariosTests
         Return achada
     End Function
 
-    ' A menu item of MDIPonto, through the handler its menu array reaches (mnuCadOpc, 1), with
-    ' the company 0001 chosen in MDIPonto's picker first.
-    Private Shared Sub Menu(ByVal arranjo As String, ByVal indice As Short)
+    ' The main window with no screen open and the company 0001 chosen in its picker.
+    Private Shared Function Inicia() As CtrPto.MDIPonto
         Dim m = Programa.Principal()
         Programa.Ui(Sub()
                         For Each f In m.MdiChildren
@@ -39,6 +38,12 @@ Public Class CadastrosHorariosTests
                             m.GetType().GetMethod("cbEmpresa_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, Nothing)
                         End Sub)
         End If
+        Return m
+    End Function
+
+    ' A menu item of MDIPonto, through the handler its menu array reaches (mnuCadOpc, 1).
+    Private Shared Sub Menu(ByVal arranjo As String, ByVal indice As Short)
+        Dim m = Inicia()
         Programa.Ui(Sub() m.GetType().GetMethod(arranjo & "_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, New Object() {indice}))
     End Sub
 
@@ -463,6 +468,51 @@ Public Class CadastrosHorariosTests
         Assert.Contains("Data inválida.", Programa.Mensagens)
         Assert.Null(Valor("select CodPessoa from CPA_DIA_PONTE where CodPessoa = 914001"))
         Botao(g, "Sair")
+        Botao(f, "Sair")
+    End Sub
+
+    ' Controle de pessoa opens the schedule change with the person and the current schedule.
+    Private Shared Function AlteraHorario() As CtrPto.f77AlteraHorario
+        Dim f As CtrPto.f77AlteraHorario = Nothing
+        Inicia()
+        Programa.Ui(Sub()
+                        f = New CtrPto.f77AlteraHorario
+                        f.Matricula = 914001
+                        f.IUP = 914001
+                        f.Nome = "Pessoa S14"
+                        f.CodHorario = "S14E1"
+                        f.Descricao = "Turno S14"
+                        f.Exibe()
+                    End Sub)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Alteracao_de_horario_da_pessoa_grava_a_troca_e_o_retorno()
+        CriaPessoaEscala()
+        Programa.Sql("delete from RGL_HISTORICO_HORARIO where CodPessoa = 914001")
+        Dim f = AlteraHorario()
+        Programa.Ui(Sub()
+                        f.txCodHorario.Text = "S14A"
+                        f.txDataAlteracao.Text = "01052024"
+                        f.txDataRetorno.Text = "01062024"
+                    End Sub)
+        Botao(f, "Salvar")
+        Assert.Equal("S14A", Valor("select CodHorario from RGL_HISTORICO_HORARIO where CodPessoa = 914001 and DataAlteracao = '2024-05-01'"))
+        Assert.Equal("S14E1", Valor("select CodHorario from RGL_HISTORICO_HORARIO where CodPessoa = 914001 and DataAlteracao = '2024-06-01'"))
+    End Sub
+
+    <Fact>
+    Public Sub Alteracao_de_horario_sem_data_e_recusada()
+        CriaPessoaEscala()
+        Programa.Sql("delete from RGL_HISTORICO_HORARIO where CodPessoa = 914001")
+        Dim f = AlteraHorario()
+        Programa.Mensagens.Clear()
+        Programa.Ui(Sub() f.txDataAlteracao.Text = "")
+        Botao(f, "Salvar")
+        Programa.Espera(300)
+        Assert.Contains("Data inválida.", Programa.Mensagens)
+        Assert.Null(Valor("select CodPessoa from RGL_HISTORICO_HORARIO where CodPessoa = 914001"))
         Botao(f, "Sair")
     End Sub
 
