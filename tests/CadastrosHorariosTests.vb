@@ -516,4 +516,53 @@ Public Class CadastrosHorariosTests
         Botao(f, "Sair")
     End Sub
 
+    ' The cycle screen of a two-week schedule, opened from Horários (antigo).
+    Private Shared Function IniCiclo() As CtrPto.f77IniCiclo
+        Programa.Sql("delete from RGL_HORARIO where CodHorario = 'S14F'")
+        Programa.Sql("delete from CPA_HORARIO where CodHorario = 'S14F'")
+        Programa.Sql("delete from CPA_HORARIO_INICIO_CICLO where CodHorario = 'S14F'")
+        Programa.Sql("insert into RGL_HORARIO (CodEmpresa, CodHorario, CodGrupo, Descricao) values ('0001', 'S14F', 'S14G1', 'Ciclo S14')")
+        Programa.Sql("insert into CPA_HORARIO (CodEmpHorario, CodHorario, TipoCiclo, DiaSemanaInicioCiclo) values ('0001', 'S14F', 2, 1)")
+        Menu("mnuCadOpc", 3)
+        Dim f = Tela(Of CtrPto.f77CadHorario)()
+        ClicaLinha(f.grGrid, "S14F")
+        Botao(f, "Editar")
+        Programa.Ui(Sub() f.cmdCiclos.PerformClick())
+        Dim c = Tela(Of CtrPto.f77IniCiclo)()
+        Botao(c, "Incluir")
+        Return c
+    End Function
+
+    <Fact>
+    Public Sub Inicio_de_ciclo_grava_a_fase_da_competencia()
+        Dim c = IniCiclo()
+        Programa.Ui(Sub()
+                        c.mskCompet.Text = "202401"
+                        c.txCiclo.Text = "2"
+                    End Sub)
+        Programa.Resposta = DialogResult.Yes
+        Try
+            Botao(c, "Salvar")
+        Finally
+            Programa.Resposta = DialogResult.OK
+        End Try
+        Assert.Equal(2, CInt(Valor("select Ciclo from CPA_HORARIO_INICIO_CICLO where CodHorario = 'S14F' and Compet = 202401")))
+        Botao(c, "Sair")
+    End Sub
+
+    <Fact>
+    Public Sub Inicio_de_ciclo_fora_das_fases_e_recusado()
+        Dim c = IniCiclo()
+        Programa.Mensagens.Clear()
+        Programa.Ui(Sub()
+                        c.mskCompet.Text = "202401"
+                        c.txCiclo.Text = "7"
+                    End Sub)
+        Botao(c, "Salvar")
+        Programa.Espera(300)
+        Assert.Contains("Os Ciclos devem estar entre 1 e 5", Programa.Mensagens)
+        Assert.Null(Valor("select Ciclo from CPA_HORARIO_INICIO_CICLO where CodHorario = 'S14F'"))
+        Botao(c, "Sair")
+    End Sub
+
 End Class
