@@ -6,6 +6,11 @@ Namespace CRErro80
         Cr16Critico = 16
     End Enum
 
+    ' Kind of message that screens write without a name: 1 is a numbered notice.
+    Public Module crErroGlobais
+        Public Const crAvisoServidor As Integer = 1
+    End Module
+
     Public Class ErrorSet
 
         ' Shows a numbered message (pTipo 1) or an error with its description (pTipo 0).

@@ -40,6 +40,12 @@ Namespace CRPLst80
         crEnumPLModoSitAtivos = 1
     End Enum
 
+    ' List kinds that screens write without the enum's name, as VB6 let them.
+    Public Module crPickListGlobais
+        Public Const L_PickListChar As crEnumTipoPickList = crEnumTipoPickList.crPLTabela
+        Public Const Tipo_Lista As crEnumTipoPickList = crEnumTipoPickList.crPLTabela
+    End Module
+
     Public Class PL
         Inherits UserControl
         Implements ISupportInitialize

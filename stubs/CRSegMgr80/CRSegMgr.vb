@@ -53,6 +53,19 @@ Namespace CRSegMgr80
         crRelaxado = 7
     End Enum
 
+    ' Privilege names that screens write without the enum's name, as VB6 let them.
+    Public Module crPrivilegiosGlobais
+        Public Const crIncluir As crEnumPrivilegios = crEnumPrivilegios.crPrivInclui
+        Public Const crEA As crEnumPrivilegios = crEnumPrivilegios.crPrivEdita
+        Public Const PrivEdita As crEnumPrivilegios = crEnumPrivilegios.crPrivEdita
+        Public Const criptoedita As crEnumPrivilegios = crEnumPrivilegios.crPrivEdita
+        Public Const crEX As crEnumPrivilegios = crEnumPrivilegios.crPrivExclui
+        Public Const PrivExclui As crEnumPrivilegios = crEnumPrivilegios.crPrivExclui
+        Public Const criptoexclui As crEnumPrivilegios = crEnumPrivilegios.crPrivExclui
+        Public Const PrivImprime As crEnumPrivilegios = crEnumPrivilegios.crPrivImprime
+        Public Const criptoimprime As crEnumPrivilegios = crEnumPrivilegios.crPrivImprime
+    End Module
+
     Public Enum crEnumModoBusca
         crModoBuscaCompletaUsuario = 0
     End Enum

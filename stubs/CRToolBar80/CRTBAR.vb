@@ -77,6 +77,13 @@ Namespace CRToolBar80
     End Enum
 
     ' A button's state, as the digits of CR_SetBarra: 0 hidden, 1 enabled, 2 shown but disabled.
+    ' Button names that screens write without the enum's name, as VB6 let them.
+    Public Module crBotoesGlobais
+        Public Const crAbre As crEnumTBBotoes = crEnumTBBotoes.crAbre
+        Public Const crTBGrabar As crEnumTBBotoes = crEnumTBBotoes.crTBGrabar
+        Public Const crSalvar As crEnumTBBotoes = crEnumTBBotoes.crSalvar
+    End Module
+
     Public Enum crEnumTBBotaoStatus
         crTBBotaoInvisivel = 0
         crTBBotaoHabilitado = 1
