@@ -60,6 +60,7 @@ Namespace Global.VBLibrary
 
         Public Property Key As String
             Get
+                If mKey = "" AndAlso mItem IsNot Nothing Then mKey = VB6Support.TagValue(mItem.Tag, "Key")
                 Return mKey
             End Get
             Set(ByVal value As String)
@@ -526,6 +527,40 @@ Namespace Global.VBLibrary
     Public Class VB6TreeView
         Inherits TreeView
 
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+
         Private mImages As VB6ImageList
         Public Shadows Event Click()
         Public Event DblClick()
@@ -589,6 +624,40 @@ Namespace Global.VBLibrary
     Public Class VB6SSTabBase
         Inherits TabControl
         Implements ISupportInitialize
+
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -674,7 +743,7 @@ Namespace Global.VBLibrary
             MyBase.OnSelectedIndexChanged(e)
             Dim prev As Short = CShort(mPrevious)
             mPrevious = Tab
-            If prev <> mPrevious Then RaiseEvent Click(prev)
+            If prev <> mPrevious AndAlso VB6Support.EventsOn Then RaiseEvent Click(prev)
         End Sub
     End Class
 
