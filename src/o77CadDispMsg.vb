@@ -90,4 +90,12 @@ Friend Class o77CadDispMsg
         End With
     End Sub
 
+    ' Serve à exclusão da tela f77CadDispMsg.
+    Public Sub Exclui(ByVal pMsg As o77DispMsg)
+        sChecaConexao("Exclui")
+        With pMsg
+            sBDExecuta(mCnx, "DELETE FROM CPA_DISPOSITIVO_MSG WHERE CodDispositivo = ? AND CodGrupoMensagem = ? AND TipoMensagem = ?", .CodDispositivo, .CodGrupoMensagem, .TipoMensagem)
+        End With
+    End Sub
+
 End Class
