@@ -97,6 +97,129 @@ Friend Class f77AtribuicaoCrachas
         End With
 	End Sub
 	
+	Private Sub cmdProcessa_Click()
+		Dim oCadCrc As New o77CadCracha
+		Dim oCrc As o77Cracha
+		Dim oPes As o77PessoaPto
+		Dim oRs As ADODB.Recordset
+		Dim sSQL As String
+		Dim aValores As New List(Of Object)
+		Dim sTipos As String = ""
+		Dim sCracha As String
+		Dim lProximo As Long
+		Dim iAtrib As Integer
+		Dim i As Short
+
+		On Error GoTo Erro
+
+		If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivEdita, 0) Then Exit Sub
+
+		If chkUsaMatricula.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked Then
+			If Not VBLibrary.VB6Methods.IsNumeric6(txNroInicial.Text) OrElse Val(txNroInicial.Text) < 1 Then
+				CR77Lib.oErr.CR_ExibeErros(969, "", 16, "Crítica", 1)
+				Exit Sub
+			End If
+			lProximo = Val(txNroInicial.Text)
+		End If
+
+		' Active people of the company that hold no badge yet, by registration number; equal
+		' numbers are ordered by person type (Label3).
+		sSQL = "SELECT M.mteCodPessoa, M.mteNroMatrExterno FROM MATRICULA_EXTERNA M" & _
+			" LEFT JOIN CPA_PESSOA P ON P.CodPessoa = M.mteCodPessoa" & _
+			" LEFT JOIN PESSOA_FUNC F ON F.pfuCodPessoa = M.mteCodPessoa" & _
+			" LEFT JOIN PESSOA_FIS_FUNC FF ON FF.pffCodPessoa = M.mteCodPessoa" & _
+			" LEFT JOIN PESSOA_PESS PP ON PP.pesCodPessoa = M.mteCodPessoa" & _
+			" WHERE M.mteCodEmpresa = ? AND COALESCE(M.mteUltSituacao, '') <> '3' AND COALESCE(P.Cracha, '') = ''"
+		aValores.Add(CR77LibLogin.HSIS.CodEmpresa)
+		If chkPorLotacao.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked And lblCodLotacao.Caption <> "" Then
+			sSQL = sSQL & " AND F.pfuCodLotacao = ?"
+			aValores.Add(lblCodLotacao.Caption)
+		End If
+		If chkPorCargo.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked And lblCodCargo.Caption <> "" Then
+			sSQL = sSQL & " AND FF.pffCodCargo = ?"
+			aValores.Add(lblCodCargo.Caption)
+		End If
+		If chkPorHorario.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked And lblCodHorario.Caption <> "" Then
+			sSQL = sSQL & " AND FF.pffCodHorario = ?"
+			aValores.Add(lblCodHorario.Caption)
+		End If
+		If chkTipoPessoa.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
+			' Each checked item is "code-name".
+			For i = 0 To List1.ListCount - 1
+				If List1.Selected(i) Then
+					sTipos = sTipos & ", ?"
+					aValores.Add(Strings.Left(List1.List(i), InStr(List1.List(i), "-") - 1))
+				End If
+			Next i
+			If sTipos <> "" Then sSQL = sSQL & " AND PP.pesTipoPessoa IN (" & Mid(sTipos, 3) & ")"
+		End If
+		sSQL = sSQL & " ORDER BY M.mteNroMatrExterno, PP.pesTipoPessoa"
+
+		If VBLibrary.VB6Methods.MsgBox6("Confirma a atribuição de crachás aos colaboradores selecionados?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Confirmação") = MsgBoxResult.No Then Exit Sub
+
+		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+
+		With oCadCrc
+			.BDClasse = CR77LibLogin.HSIS.BDClasse
+			CR77LibLogin.SetaConexao(.BDConexao)
+		End With
+
+		oRs = fBDAbre(CR77LibLogin.HSIS.BDConexao, sSQL, aValores.ToArray())
+		Do While Not oRs.EOF
+			If chkUsaMatricula.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
+				sCracha = CStr(oRs.Fields("mteNroMatrExterno").Value)
+			Else
+				' The next number that no one holds.
+				Do While oCadPes.CrachaEmUso(CStr(lProximo))
+					lProximo = lProximo + 1
+				Loop
+				sCracha = CStr(lProximo)
+				lProximo = lProximo + 1
+			End If
+
+			' With a repeated registration number, the badge went to the first person.
+			If Not oCadPes.CrachaEmUso(sCracha) Then
+				oPes = oCadPes.Carrega(CInt(oRs.Fields("mteCodPessoa").Value))
+				If oPes Is Nothing Then
+					oPes = New o77PessoaPto
+					oPes.CodPessoa = CInt(oRs.Fields("mteCodPessoa").Value)
+				End If
+				With oPes
+					.Cracha = sCracha
+					.TipoMarcacao = If(optTipo(1).Value, 1, 0)
+					.MarcaIntervalo = chkMarcaIntervalo.Value
+					.TipoHorario = If(optHorario(1).Value, 1, 0)
+				End With
+				oCadPes.Salva(oPes)
+
+				' A badge that the register does not hold yet is added to it.
+				If Not oCadCrc.BuscaChave(sCracha) Then
+					oCrc = New o77Cracha
+					oCrc.Codigo = sCracha
+					oCrc.Habilitado = 1
+					oCrc.Via = 1
+					oCadCrc.Inclui(oCrc)
+				End If
+				iAtrib = iAtrib + 1
+			End If
+
+			oRs.MoveNext()
+			VBLibrary.VB6Methods.DoEvents6()
+		Loop
+		oRs.Close()
+
+		CR77Lib.oAudit.CR_Registra("Atribuição de Crachás/" & CStr(iAtrib) & " colaboradores")
+		VBLibrary.VB6Methods.MsgBox6("Crachás atribuídos: " & CStr(iAtrib), MsgBoxStyle.Information, "Atribuição de Crachás")
+
+Fim:
+		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbArrow
+		Exit Sub
+
+Erro:
+		CR77Lib.CR_s77ExibeMsg(Err, "Atribuição de Crachás")
+		Resume Fim
+	End Sub
+
 	Private Sub CRTBAR1_Clicado(ByVal Button As Object) Handles CRTBAR1.Clicado
 		' Any error is shown to the user, then execution resumes at L0 so the cursor is always
 		' reset.

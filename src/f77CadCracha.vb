@@ -127,7 +127,7 @@ Friend Class f77CadCracha
         End If
     End Sub
 
-    Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As Short)
+    Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As Short = 0)
         Me.CRTBAR1.CR_MostraTitulo(CR77LibLogin.HSIS.MostraTituloTBar)
         Me.CRTBAR1.CR_PermiteSelecao = ModoSelecao
         Me.CRTBAR1.CR_SetBarra("1222220")
@@ -148,6 +148,102 @@ Friend Class f77CadCracha
 
     Sub MostraTituloTBar(ByVal Mostra As Boolean)
         CRTBAR1.CR_MostraTitulo(Mostra)
+    End Sub
+
+    Private Sub CRTBAR1_Clicado(ByVal Button As Object)
+        On Error GoTo Trata_Erro
+
+        Select Case Button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "SELECT"
+                RaiseEvent Selecao(Me.oCracha)
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "EDITA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivEdita, 0) Then Exit Sub
+                Me.fInclusao = False
+                ' The code is the key of the badge, so only its flags change.
+                Me.frEdicao.Enabled = True
+                Me.txCodigo.Enabled = False
+                CRTBAR1.CR_SetBarra("2112110")
+
+            Case "INCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivEdita, 0) Then Exit Sub
+                sLimpaTela()
+                Me.fInclusao = True
+                Me.oCracha = New CtrPto.o77Cracha
+                Me.frEdicao.Enabled = True
+                Me.txCodigo.Enabled = True
+                CRTBAR1.CR_SetBarra("2222120")
+
+            Case "EXCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExclui, 0) Then Exit Sub
+                If Trim(txCodigo.Text) = "" Then Exit Sub
+
+                ' A badge that a person holds stays in the register.
+                If Me.oCracha.EmUso = 1 Then
+                    CR77Lib.oErr.CR_ExibeErros(967, "", 16, "Cad Crachá", 1)
+                    Exit Sub
+                End If
+
+                Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+                Me.oCracha.Codigo = Trim(txCodigo.Text)
+                Me.oCadCracha.Exclui(Me.oCracha)
+                CR77Lib.oAudit.CR_Registra("Cad. Crachá/Exclusão Código: " & txCodigo.Text)
+                CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crCancela)
+
+            Case "SALVA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivEdita, 0) Then Exit Sub
+
+                If Trim(txCodigo.Text) = "" Then
+                    CR77Lib.oErr.CR_ExibeErros(972, "", 16, "Crítica", 1)
+                    Exit Sub
+                End If
+                If Me.fInclusao And Me.oCadCracha.BuscaChave(txCodigo.Text) Then
+                    CR77Lib.oErr.CR_ExibeErros(45, "", 16, "Crítica", 1)
+                    Exit Sub
+                End If
+
+                Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+
+                With Me.oCracha
+                    .Codigo = Trim(txCodigo.Text)
+                    .Habilitado = chkHabilitado.Value
+                    .EmUso = chkEmUso.Value
+                    .Via = Val(cbVia.Text)
+                    .Digito = Val(lblDV.Caption)
+                End With
+                If Me.fInclusao Then
+                    Me.oCadCracha.Inclui(Me.oCracha)
+                Else
+                    Me.oCadCracha.Edita(Me.oCracha)
+                End If
+                CR77Lib.oAudit.CR_Registra("Cad. Crachá/" & If(Me.fInclusao, "Inclui/", "Edita/") & "Código: " & txCodigo.Text)
+
+                ' The saved badge is the one selected after the reload.
+                Me.iCodigo = Trim(txCodigo.Text)
+                CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crCancela)
+
+            Case "CANCELA"
+                CRTBAR1.CR_SetBarra("1222220")
+                Me.frEdicao.Enabled = False
+                Me.fInclusao = False
+                sLimpaTela()
+                sCarregaGrade()
+
+        End Select
+
+SAIDA:
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbArrow
+        Exit Sub
+
+Trata_Erro:
+        CR77Lib.CR_s77ExibeMsg(Err, "Operação")
+        Resume SAIDA
     End Sub
 
     Private Sub sCarregaGrade()

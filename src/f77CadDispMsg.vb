@@ -135,6 +135,15 @@ Friend Class f77CadDispMsg
                         CRSegMgr80.crEnumPrivilegios.priExclusao, 0) Then
                     Exit Sub
                 End If
+                ' iCodigo is the type of the message clicked in the grid; -1 is an empty row.
+                If iCodigo < 0 Then Exit Sub
+                MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+                oDMsg.CodDispositivo = mCodDisp
+                oDMsg.CodGrupoMensagem = 1
+                oDMsg.TipoMensagem = iCodigo
+                oCadDMsg.Exclui(oDMsg)
+                oAudit.CR_Registra("Msg. Dispositivos/Exclui/Disp.:" & CStr(mCodDisp) & "/Código: " & CStr(iCodigo))
+                CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.tbReconsulta)
             Case "SALVA"
 
                 'Checa Usuario

@@ -101,8 +101,8 @@ Friend Class f77CadDispositivo
 
         ' The device code and name are set before Exibe so the message screen has them when it
         ' opens.
-        f77CadDispMsg.CodDispositivo = txCodigo.Text
-        f77CadDispMsg.NomeDispositivo = txDenominacao.Text
+        fCadDispMsg.CodDispositivo = txCodigo.Text
+        fCadDispMsg.NomeDispositivo = txDenominacao.Text
 
         fCadDispMsg.Exibe(False, 0)
 
@@ -303,7 +303,7 @@ Friend Class f77CadDispositivo
         CRTBAR1.CR_SetBarra("2221121")
     End Sub
 
-    Public Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As Short)
+    Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As Short = 0)
 
         CRTBAR1.CR_MostraTitulo(CR77LibLogin.HSIS.MostraTituloTBar)
 
@@ -334,6 +334,107 @@ Friend Class f77CadDispositivo
 
     Public Sub MostraTituloTBar(ByVal Mostra As Boolean)
         CRTBAR1.CR_MostraTitulo(Mostra)
+    End Sub
+
+    Private Sub CRTBAR1_Clicado(ByVal Button As Object)
+        On Error GoTo LTrata
+
+        Select Case Button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "SELECT"
+                RaiseEvent Selecao(odisp)
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "EDITA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivEdita, 0) Then Exit Sub
+                fInclusao = False
+                SSTab1.Tab = 1
+                SSTab1.TabCaption(1) = "Edição"
+                SSTab1.TabEnabled(1) = True
+                CRTBAR1.CR_SetBarra("2112110")
+
+            Case "INCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivEdita, 0) Then Exit Sub
+                sLimpaTela()
+                fInclusao = True
+                iCodigo = oCadDisp.Proximo()
+                txCodigo.Text = iCodigo
+                odisp = New o77Dispositivo
+                CRTBAR1.CR_SetBarra("2222120")
+                SSTab1.Enabled = True
+                SSTab1.Tab = 1
+                SSTab1.TabEnabled(1) = True
+                SSTab1.TabCaption(1) = "Inclusão"
+
+            Case "EXCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExclui, 0) Then Exit Sub
+                If txCodigo.Text = "" Then Exit Sub
+                Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+                odisp.Codigo = CShort(txCodigo.Text)
+                oCadDisp.Exclui(odisp)
+                CR77Lib.oAudit.CR_Registra("Cad. Dispositivo/Exclusão Código: " & txCodigo.Text)
+                CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crCancela)
+
+            Case "SALVA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivEdita, 0) Then Exit Sub
+                If Trim(txDenominacao.Text) = "" Then
+                    CR77Lib.oErr.CR_ExibeErros(980, "", 16, "Crítica", 1)
+                    Exit Sub
+                End If
+
+                Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+
+                ' The list positions are the stored codes (see Form_Load).
+                With odisp
+                    .Codigo = CShort(txCodigo.Text)
+                    .Denominacao = txDenominacao.Text
+                    .TipoComunicacao = cbTipoComunicacao.ListIndex
+                    .ModoComunicacao = cbModoComunicacao.ListIndex
+                    .Catraca = chkCatraca.Value
+                    .COMNroDispositivo = txCOMNroDispositivo.Text
+                    .COMPorta = txCOMPorta.Text
+                    .COMVelocidade = cbCOMVelocidade.ListIndex
+                    .Situacao = chkSituacao.Value
+                    .CodLocal = Val(txCodLocal.Text)
+                    .EndIP = txEnderIP.Text
+                    .PortaTCP = txPortaTCP.Text
+                    .NroFabREP = txNroFabricacao.Text
+                    .CodLotacao = txCodLotacao.Text
+                    .CodFabricante = Val(txCodFabricante.Text)
+                End With
+                If fInclusao Then
+                    oCadDisp.Inclui(odisp)
+                Else
+                    oCadDisp.Edita(odisp)
+                End If
+                CR77Lib.oAudit.CR_Registra("Cad. Dispositivo/" & If(fInclusao, "Inclui/", "Edita/") & "Código: " & txCodigo.Text)
+                CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crCancela)
+
+            Case "CANCELA"
+                CRTBAR1.CR_SetBarra("1222220")
+                SSTab1.Tab = 0
+                SSTab1.TabCaption(1) = "..."
+                SSTab1.TabEnabled(1) = False
+                fInclusao = False
+                sLimpaTela()
+                sCarregaGrade()
+
+            Case "IMPRIME"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivImprime, 0) Then Exit Sub
+                VBLibrary.VB6Methods.DoEvents6()
+
+        End Select
+
+LFim:
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbArrow
+        Exit Sub
+LTrata:
+        CR77Lib.CR_s77ExibeMsg(Err, "Operação")
+        Resume LFim
     End Sub
 
     Private Sub sCarregaGrade()

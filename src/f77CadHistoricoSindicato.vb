@@ -28,7 +28,7 @@ Friend Class f77CadHistoricoSindicato
         CRTBAR1.CR_MostraTitulo(Mostra)
     End Sub
 
-    Public Sub Exibe(ByVal ModoSelecao As Boolean)
+    Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False)
 
         CRTBAR1.CR_MostraTitulo(CR77LibLogin.HSIS.MostraTituloTBar)
         CRTBAR1.CR_PermiteSelecao = ModoSelecao
@@ -91,7 +91,7 @@ Friend Class f77CadHistoricoSindicato
 
     End Sub
 
-    Private Sub CRMATR1_Erro(ByVal CodErro As Integer, ByVal Descricao As String, ByVal Onde As String, ByVal Tipo As Short)
+    Private Sub CRMATR1_Erro(ByVal CodErro As Integer, ByVal Descricao As String, ByVal Onde As String, ByVal Tipo As Short) Handles CRMATR1.Erro
 
         CR77Lib.oErr.CR_ExibeErros(CodErro, Descricao, 16, Onde, Tipo)
 

@@ -22,7 +22,7 @@ Friend Class f77CadLocalAcesso
 		Me.CRTBAR1.CR_MostraTitulo(Mostra)
 	End Sub
 
-	Public Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As Short)
+	Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As Short = 0)
 		Me.CRTBAR1.CR_MostraTitulo((HSIS.MostraTituloTBar))
 		Me.CRTBAR1.CR_PermiteSelecao = ModoSelecao
 		Me.CRTBAR1.CR_SetBarra("1222220")
@@ -94,6 +94,13 @@ Friend Class f77CadLocalAcesso
 			Me.SSTab1.set_TabCaption(1, "Inclusão")
 		ElseIf Botao = "EXCLUI" Then
 			If Not CR_f76ChecaUsrPriv(sUsrPrivInd, CType(3, CRSegMgr80.crEnumPrivilegios), 0) Then Exit Sub
+			If Me.txCodigo.Text = "" Then Exit Sub
+			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+			oLocAcc.CodEmpresa = HSIS.CodEmpresa
+			oLocAcc.Codigo = CShort(Me.txCodigo.Text)
+			oCadLocAcc.Exclui(oLocAcc)
+			Call oAudit.CR_Registra("Cad. Locais/Exclusão Código: " & Me.txCodigo.Text)
+			Me.CRTBAR1.CR_ClicaBotao(CType(7, CRToolBar80.crEnumTBBotoes))
 		ElseIf Botao = "SALVA" Then
 			If Not CR_f76ChecaUsrPriv(sUsrPrivInd, CType(2, CRSegMgr80.crEnumPrivilegios), 0) Then Exit Sub
 			If (Me.chkEntrada.Value = 0 And Me.chkSaida.Value = 0) Then

@@ -25,7 +25,7 @@ Friend Class f77CadLotacaoPonto
 
         Call CR_s77SetLeftPos(Me, 0)
 
-        Dim wPrivilegio As Privilegios : wPrivilegio = A_Priv.CadOcorrPonto
+        Dim wPrivilegio As String : wPrivilegio = A_Priv.CadOcorrPonto
 
         With CRTBAR1
             Call .CR_SetBarra("0002200")
@@ -121,6 +121,49 @@ Friend Class f77CadLotacaoPonto
 
         fLoading = False
 
+    End Sub
+
+    Private Sub chkDesabilitadas_Click() Handles chkDesabilitadas.Click
+        ' Checked lists every department of the company; unchecked only the enabled ones.
+        Call sCarregaGrid(CShort(chkDesabilitadas.Value))
+        CRTBAR1.CR_SetBarra("0002200")
+    End Sub
+
+    Private Sub CRTBAR1_Clicado(ByVal Button As Object) Handles CRTBAR1.Clicado
+        On Error GoTo TrapErro
+
+        Select Case Button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "SALVA"
+                If Not CR_f76ChecaUsrPriv(A_Priv.CadOcorrPonto, CRSegMgr80.crEnumPrivilegios.crPrivEdita, 0) Then Exit Sub
+                ' A department is chosen in the grid before its ID can be saved.
+                If txCodigo.Text = "" Then Exit Sub
+
+                Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+                ' One clock code (DePara) per department; an empty ID removes it.
+                sBDExecuta(HSIS.BDConexao, "DELETE FROM CPA_LOTACAO WHERE CodEmpLotac = ? AND CodLotacao = ?", P_EmpLotac, txCodigo.Text)
+                If Trim(txID.Text) <> "" Then
+                    sBDExecuta(HSIS.BDConexao, "INSERT INTO CPA_LOTACAO (CodEmpLotac, CodLotacao, DePara) VALUES (?, ?, ?)", P_EmpLotac, txCodigo.Text, Trim(txID.Text))
+                End If
+                Call oAudit.CR_Registra("Cad. Lotação Ponto/Edita/Código: " & txCodigo.Text)
+                CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crCancela)
+
+            Case "CANCELA"
+                Call sCarregaGrid(CShort(chkDesabilitadas.Value))
+                CRTBAR1.CR_SetBarra("0002200")
+
+        End Select
+
+GoExit:
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbArrow
+        Exit Sub
+
+TrapErro:
+        Call CR_s77ExibeMsg(Err, "Operação")
+        Resume GoExit
     End Sub
 
     Private Sub Form_Unload(ByRef Cancel As Short) Handles MyBase.Unload

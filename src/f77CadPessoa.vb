@@ -48,7 +48,7 @@ Partial Friend Class f77CadPessoa
     Public Sub MostraTituloTBar(ByVal Mostra As Boolean)
         CRTBAR1.CR_MostraTitulo(Mostra)
     End Sub
-    Public Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As Short)
+    Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As Short = 0)
 
         Try
             ' Errors while showing the form are reported with their stack trace and not rethrown.
@@ -61,6 +61,82 @@ Partial Friend Class f77CadPessoa
         Catch EX As Exception
             MessageBox.Show(EX.Message & " - " & EX.StackTrace)
         End Try
+    End Sub
+
+    Private Sub CRTBAR1_Clicado(ByVal Button As Object)
+
+        On Error GoTo TrapErro
+
+        Dim i As Short
+
+        Select Case Button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "SELECT"
+                RaiseEvent Selecao(oCadCPess)
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "SALVA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivEdita, 0) Then Exit Sub
+                ' Nothing to save until the person selector has answered with someone.
+                If lCodPessoa <= 0 Then Exit Sub
+
+                If lblCracha.Caption = "" Then
+                    CR77Lib.oErr.CR_ExibeErros(972, "", 16, "Crítica", 1)
+                    Exit Sub
+                End If
+
+                Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+
+                ' A person not yet in the Ponto (fCarregaObjeto found no record) is included.
+                If oPessoa Is Nothing OrElse oPessoa.CodPessoa <> lCodPessoa Then
+                    oPessoa = New o77PessoaPto
+                    oPessoa.CodPessoa = lCodPessoa
+                End If
+
+                With oPessoa
+                    .Cracha = lblCracha.Caption
+                    .VIP = chkVIP.Value
+                    For i = 0 To 2
+                        If optTipo(i).Value Then .TipoMarcacao = i
+                    Next
+                    .MarcaIntervalo = chkMarcaIntervalo.Value
+                    .TipoHorario = If(optHorario(1).Value, 1, 0)
+                    .CodEscala = txCodEscala.Text
+                    .Geolocalizacao = chkGeolocalizacao.Value
+                End With
+                oCadCPess.Salva(oPessoa)
+
+                CR77Lib.oAudit.CR_Registra("Cad. Pessoa/Salva/Código: " & CStr(lCodPessoa))
+
+                frEdicao.Caption = "Edição"
+                CRTBAR1.CR_SetBarra("0002201")
+
+            Case "CANCELA"
+                ' Drops the changes: the person is read again as stored.
+                sLimpaTela()
+                If lCodPessoa > 0 Then
+                    If fCarregaObjeto() = 0 Then cmdAlteraHorario.Enabled = True
+                End If
+                CRTBAR1.CR_SetBarra("0002201")
+
+            Case "IMPRIME"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivImprime, 0) Then Exit Sub
+                ' The print screen reads the current person from its CodPessoa, set by CRMATR1_Resposta.
+                f77ColabsPontoImp.Show()
+
+        End Select
+
+GoExit:
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbArrow
+        Exit Sub
+
+TrapErro:
+        Call CR77Lib.CR_s77ExibeMsg(Err(), "Operação")
+        Resume GoExit
     End Sub
 
     Private Sub chkGeolocalizacao_Click() Handles chkGeolocalizacao.Click
