@@ -108,7 +108,7 @@ Namespace CRSegMgr80
             Dim iNivel As Integer = If(rs.EOF, 1, CInt(Val("" & rs.Fields("Nivel").Value)))
             rs.Close()
             If iNivel = 0 Then
-                mRestricao = 0
+                mRestricao = 1
             ElseIf TemLinhas("SIS_PERFIL_LOTACAO", sUsr, pCodEmpresa) Then
                 mRestricao = 3
             ElseIf TemLinhas("SIS_PERFIL_FILIAL", sUsr, pCodEmpresa) Then

@@ -57,6 +57,7 @@ Namespace Global.VBLibrary
 
         Private mLoaded As Boolean
         Private mUnloadMode As Short = -1
+        Private mUnloaded As Boolean
         Private mMousePointer As VBRUN.MousePointerConstants
 
         Public Event QueryUnload(ByRef Cancel As Short, ByRef UnloadMode As Short)
@@ -182,7 +183,10 @@ Namespace Global.VBLibrary
         Public Overloads Sub Show(ByVal Modal As Integer, Optional ByVal OwnerForm As Object = Nothing)
             If Modal = 1 Then
                 LoadForm()
+                mUnloaded = False
                 If TypeOf OwnerForm Is IWin32Window Then ShowDialog(DirectCast(OwnerForm, IWin32Window)) Else ShowDialog()
+                ' An unloaded modal form is freed once its dialog has ended; a hidden one stays.
+                If mUnloaded AndAlso Not IsDisposed Then Dispose()
             Else
                 Show()
             End If
@@ -205,17 +209,27 @@ Namespace Global.VBLibrary
         Public Sub PrintForm()
         End Sub
 
+        Friend ReadOnly Property IsLoaded6 As Boolean
+            Get
+                Return mLoaded
+            End Get
+        End Property
+
+        ''' VB6's Load event: raised once, when the form is loaded (Load6) or first shown.
+        Public Shadows Event Load(ByVal sender As Object, ByVal e As EventArgs)
+
         ''' VB6 Load: runs the Load event once, without showing the form.
         Friend Sub LoadForm()
-            If Not mLoaded Then OnLoad(EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
             If mLoaded Then Return
             mLoaded = True
             ' A form that failed while being built leaves no events switched off.
             If Not mInitializing Then VB6Support.InitializingForms = 0
+            RaiseEvent Load(Me, EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
             MyBase.OnLoad(e)
+            LoadForm()
         End Sub
 
         Protected Overrides Sub OnActivated(ByVal e As EventArgs)
@@ -225,10 +239,15 @@ Namespace Global.VBLibrary
 
         ''' VB6 Unload: QueryUnload, then Unload; either may cancel. Returns False when cancelled.
         Friend Function RunUnload(ByVal UnloadMode As Short) As Boolean
+            If Not RunQueryUnload(UnloadMode) Then Return False
+            Dim Cancel As Short = 0
+            RaiseEvent Unload(Cancel)
+            Return Cancel = 0
+        End Function
+
+        Friend Overridable Function RunQueryUnload(ByVal UnloadMode As Short) As Boolean
             Dim Cancel As Short = 0
             RaiseEvent QueryUnload(Cancel, UnloadMode)
-            If Cancel <> 0 Then Return False
-            RaiseEvent Unload(Cancel)
             Return Cancel = 0
         End Function
 
@@ -238,7 +257,7 @@ Namespace Global.VBLibrary
                 mUnloadMode = VBRUN.QueryUnloadConstants.vbFormCode
                 Close()
                 mUnloadMode = -1
-                If Not IsDisposed AndAlso Not Visible Then Dispose()
+                If Not Modal AndAlso Not IsDisposed AndAlso Not Visible Then Dispose()
             Else
                 If mLoaded AndAlso Not RunUnload(VBRUN.QueryUnloadConstants.vbFormCode) Then Return
                 Dispose()
@@ -256,8 +275,12 @@ Namespace Global.VBLibrary
                     Case Else : mode = VBRUN.QueryUnloadConstants.vbFormControlMenu
                 End Select
             End If
+            ' VB6 asks the MDI form's QueryUnload before its children's.
+            Dim parent As VB6MdiForm = TryCast(MdiParent, VB6MdiForm)
+            If Not e.Cancel AndAlso e.CloseReason = CloseReason.MdiFormClosing AndAlso parent IsNot Nothing AndAlso Not parent.AskFirst() Then e.Cancel = True
             If Not e.Cancel AndAlso Not RunUnload(mode) Then e.Cancel = True
             MyBase.OnFormClosing(e)
+            If Not e.Cancel Then mUnloaded = True
         End Sub
 
     End Class
@@ -272,6 +295,24 @@ Namespace Global.VBLibrary
             MyBase.New()
             IsMdiContainer = True
             mCurrent = Me
+        End Sub
+
+        ' The answer of QueryUnload while the MDI form and its children close: 0 not asked yet.
+        Private mAnswer As Integer
+
+        Friend Function AskFirst() As Boolean
+            If mAnswer = 0 Then mAnswer = If(MyBase.RunQueryUnload(VBRUN.QueryUnloadConstants.vbFormControlMenu), 1, 2)
+            Return mAnswer = 1
+        End Function
+
+        Friend Overrides Function RunQueryUnload(ByVal UnloadMode As Short) As Boolean
+            If mAnswer <> 0 Then Return mAnswer = 1
+            Return MyBase.RunQueryUnload(UnloadMode)
+        End Function
+
+        Protected Overrides Sub OnFormClosing(ByVal e As FormClosingEventArgs)
+            MyBase.OnFormClosing(e)
+            mAnswer = 0
         End Sub
 
         Public Shared ReadOnly Property Current As VB6MdiForm
@@ -557,12 +598,6 @@ Namespace Global.VisualBasic6_Support
             If IO.File.Exists(procFile) Then Return IO.File.ReadAllText(procFile).Split(New Char() {ChrW(0)}, StringSplitOptions.RemoveEmptyEntries)
             Return New String() {p.MainModule.FileName}
         End Function
-
-        Public Shared ReadOnly Property Path As String
-            Get
-                Return Windows.Forms.Application.StartupPath
-            End Get
-        End Property
     End Class
 
     ''' VB6's Screen object: sizes in twips as the forms' Left/Width are, MousePointer for the whole program.
