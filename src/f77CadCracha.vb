@@ -127,7 +127,7 @@ Friend Class f77CadCracha
         End If
     End Sub
 
-    Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As Short = 0)
+    Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As Short)
         Me.CRTBAR1.CR_MostraTitulo(CR77LibLogin.HSIS.MostraTituloTBar)
         Me.CRTBAR1.CR_PermiteSelecao = ModoSelecao
         Me.CRTBAR1.CR_SetBarra("1222220")

@@ -303,7 +303,7 @@ Friend Class f77CadDispositivo
         CRTBAR1.CR_SetBarra("2221121")
     End Sub
 
-    Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As Short = 0)
+    Public Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As Short)
 
         CRTBAR1.CR_MostraTitulo(CR77LibLogin.HSIS.MostraTituloTBar)
 

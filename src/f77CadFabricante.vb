@@ -42,7 +42,7 @@ Friend Class f77CadFabricante
 		Me.CRTBAR1.CR_MostraTitulo(Mostra)
 	End Sub
 
-	Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As Short = 0)
+	Public Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As Short)
 		Me.CRTBAR1.CR_MostraTitulo(HSIS.MostraTituloTBar)
 
 		Me.CRTBAR1.CR_PermiteSelecao = ModoSelecao

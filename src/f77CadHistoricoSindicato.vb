@@ -28,7 +28,7 @@ Friend Class f77CadHistoricoSindicato
         CRTBAR1.CR_MostraTitulo(Mostra)
     End Sub
 
-    Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False)
+    Public Sub Exibe(ByVal ModoSelecao As Boolean)
 
         CRTBAR1.CR_MostraTitulo(CR77LibLogin.HSIS.MostraTituloTBar)
         CRTBAR1.CR_PermiteSelecao = ModoSelecao

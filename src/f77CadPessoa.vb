@@ -48,7 +48,7 @@ Partial Friend Class f77CadPessoa
     Public Sub MostraTituloTBar(ByVal Mostra As Boolean)
         CRTBAR1.CR_MostraTitulo(Mostra)
     End Sub
-    Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As Short = 0)
+    Public Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As Short)
 
         Try
             ' Errors while showing the form are reported with their stack trace and not rethrown.
