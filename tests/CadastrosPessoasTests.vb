@@ -17,7 +17,7 @@ Public Class CadastrosPessoasTests
 
     Private Shared Function Novo() As Integer
         Seq += 1
-        Return Base * 10 + Seq
+        Return Base * 100 + Seq
     End Function
 
     ' ---- the user's hands ----
@@ -255,6 +255,14 @@ Public Class CadastrosPessoasTests
         escolhe(c2)
         Botao(f, "Excluir")
         Assert.Equal(0, Conta("CPA_CRACHA where Codigo = '" & c2 & "'"))
+
+        ' A badge that someone holds stays.
+        Programa.Sql("insert into CPA_PESSOA (CodPessoa, Cracha) values (" & Novo() & ", '" & c1 & "')")
+        escolhe(c1)
+        Botao(f, "Excluir")
+        Assert.Contains("Crachá já está em uso.", Programa.Mensagens)
+        Assert.Equal(1, Conta("CPA_CRACHA where Codigo = '" & c1 & "'"))
+        Botao(f, "Cancelar")
 
         ' No code: the badge screen's own message.
         Botao(f, "Incluir")
