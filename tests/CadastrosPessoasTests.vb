@@ -451,6 +451,36 @@ Public Class CadastrosPessoasTests
     End Sub
 
     <Fact>
+    Public Sub ImportaCracha_nao_importa_arquivo_com_linha_fora_do_leiaute()
+        Dim p1 = CriaPessoa("Importa S13 Tres", CriaLotacao("Lotação S13 J"))
+        Dim arq = IO.Path.Combine(IO.Path.GetTempPath(), "crachas_s13_erro_" & Base & ".txt")
+        IO.File.WriteAllLines(arq, {"0001;1;" & p1 & ";1;1;1;0;0;J" & p1, "0001;1;" & p1 & ";1"})
+
+        Menu("mnuUtilOpc_003")
+        Dim f = Tela(Of CtrPto.f77ImportaCracha)()
+        ' The import log opens as a dialog: read and closed as the user does.
+        Dim log As String = ""
+        Programa.Ui(Sub()
+                        f.lblArquivo.Caption = arq
+                        Dim relogio As New System.Windows.Forms.Timer With {.Interval = 50}
+                        AddHandler relogio.Tick, Sub()
+                                                     Dim janela = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Text = "Log da Importação dos Crachás")
+                                                     If janela Is Nothing Then Exit Sub
+                                                     relogio.Stop()
+                                                     log = String.Join("", janela.Controls.OfType(Of TextBox)().Select(Function(b) b.Text))
+                                                     janela.Close()
+                                                 End Sub
+                        relogio.Start()
+                    End Sub)
+        Clica(f.cmdImporta)
+
+        Assert.Contains("Layout incorreto linha 2", log)
+        Assert.Equal(0, Conta("CPA_PESSOA where CodPessoa = " & p1))
+        Assert.Equal(0, Conta("CPA_CRACHA where Codigo = 'J" & p1 & "'"))
+        Fecha(f)
+    End Sub
+
+    <Fact>
     Public Sub LotacaoPonto_guarda_o_ID_de_cada_lotacao()
         Dim l1 = CriaLotacao("Tempo S13 Um")
         Dim l2 = CriaLotacao("Tempo S13 Dois")
