@@ -12,7 +12,7 @@ Imports Xunit
 ''' (CR77LibLogin.CR_fLogin, as Sub Main), MDIPonto created and shown through My.Forms, the company
 ''' chosen in its picker. Message boxes are answered and their texts kept in Mensagens.
 ''' </summary>
-Public Module Programa
+Friend Module Programa
 
     Private ReadOnly fila As New System.Collections.Concurrent.BlockingCollection(Of Action)
     Private uiThread As Thread
@@ -81,14 +81,16 @@ Public Module Programa
     ''' Signs in and opens the main window with the company chosen, once for the whole run.
     ''' </summary>
     Public Function Principal() As CtrPto.MDIPonto
+        Static mdi As CtrPto.MDIPonto
         If Not iniciado Then
             Ui(Sub()
                    Assert.True(CtrPto.CR77LibLogin.CR_fLogin(), "sign-in failed")
-                   CtrPto.My.MyProject.Forms.MDIPonto.Show()
+                   mdi = CtrPto.My.MyProject.Forms.MDIPonto
+                   mdi.Show()
                End Sub)
             iniciado = True
         End If
-        Return CtrPto.My.MyProject.Forms.MDIPonto
+        Return mdi
     End Function
 
     ''' <summary>Runs a SQL statement on the program's own connection (HSIS.BDConexao).</summary>

@@ -423,7 +423,7 @@ Namespace Global.VBLibrary
         Public Sub AddItem(ByVal Item As String, ByVal Index As Object)
             Sync()
             Dim i As Integer
-            If Index Is Nothing OrElse TypeOf Index Is Reflection.Missing Then
+            If Index Is Nothing OrElse TypeOf Index Is Reflection.Missing OrElse CInt(Index) < 0 Then
                 i = Items.Add(Item)
             Else
                 i = CInt(Index)
