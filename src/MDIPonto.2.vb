@@ -40,6 +40,7 @@ Partial Friend Class MDIPonto
         If CR77Lib.CR_f77IniciaEmpresa() Then
             'OK
             stBar.Panels.Item(2).Text = HSIS.CodEmpresa & "-" & HSIS.NomeEmpresa
+            stBar.Panels.Item(3).Text = Format6(L_LIB.fBuscaCompAtiva(), "@@@@/@@", 0, 0)
 
             'Grava em Registry
             With CR77Lib.oRegistry

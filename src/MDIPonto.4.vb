@@ -35,6 +35,8 @@ Partial Friend Class MDIPonto
 						' Below the limit, neither the lock nor the unlock runs.
 						GoTo Final
 					End If
+				Else
+					GoTo Final
 				End If
 			ElseIf (I_TempoMaxInatividade > 0) Then
 				'entra se o tempo de inatividade exceder o tempo definido
@@ -44,6 +46,8 @@ Partial Friend Class MDIPonto
 				Else
 					GoTo Final
 				End If
+			Else
+				GoTo Final
 			End If
 
 			'configura e inicializa o timer do mdi
