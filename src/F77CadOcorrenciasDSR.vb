@@ -495,6 +495,54 @@ L1:
         End If
     End Sub
 
+    ''' <summary>
+    ''' Marks or unmarks the clicked occurrence for the DSR of the union chosen in the combo, with
+    ''' the minutes and the proportional flag on screen. Saving the same occurrence again removes
+    ''' it.
+    ''' </summary>
+    Private Sub grGrid1_Click()
+        Dim oImage As Image
+
+        With grGrid1
+            If .CurrentRow Is Nothing OrElse .CurrentRow.Cells(0).Value = "" Then
+                txCodOcorr.Text = ""
+                Exit Sub
+            End If
+
+            txCodOcorr.Text = CShort(.CurrentRow.Cells(0).Value)
+            txDescrOcorr.Text = .CurrentRow.Cells(1).Value
+            If .CurrentRow.Cells(2).Value <> "" Then
+                txSindicato.Text = Trim(VB.Left(.CurrentRow.Cells(2).Value, InStr(1, .CurrentRow.Cells(2).Value, "-") - 1))
+            Else
+                txSindicato.Text = ""
+            End If
+            txTpPessoa.Text = .CurrentRow.Cells(3).Value
+            sCarregaObjeto()
+
+            If .CurrentRow.Cells(4).Value Is picOk.Picture Then
+                .CurrentRow.Cells(4).Value = oImage
+            Else
+                ' A mark needs the minutes from which the DSR is lost.
+                If Val(txMinutosDSR.Text) = 0 Then
+                    VB6Methods.MsgBox6("Informe o campo valor", MsgBoxStyle.Critical, "Cotação DSR")
+                    Exit Sub
+                End If
+                .CurrentRow.Cells(4).Value = picOk.Picture
+            End If
+
+            oOcorDSR = New o77OcorrenciaDSR
+            oOcorDSR.Codigo = Val(txCodOcorr.Text)
+            oOcorDSR.Sindicato = VB.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2)
+            oOcorDSR.SindicatoOcor = txSindicato.Text
+            oOcorDSR.TpPessoa = txTpPessoa.Text
+            oOcorDSR.Quantidade = Val(txMinutosDSR.Text)
+            oOcorDSR.Proporcional = chkProporcional.Value
+            oCadOcorDSR.Salva(oOcorDSR)
+
+            .ClearSelection()
+        End With
+    End Sub
+
     Private Sub grGrid1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grGrid1.CellContentClick
 
     End Sub

@@ -308,7 +308,7 @@ Err_Rotina:
             .Carrega(Val(txCodOcorr.Text), Val(txCodOcorr.Text), Trim(txSindicato.Text), Trim(txTpPessoa.Text), False)
 
             If .Ocorrencias Is Nothing = False Then
-                oOcor = .Ocorrencia(1)
+                oOcor = .Item(1)
 
                 With oOcor
                     ' Codes below 50 or from 550 up are system occurrences. For user occurrences,

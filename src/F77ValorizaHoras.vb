@@ -35,17 +35,17 @@ Friend Class F77ValorizaHoras
             Case 0
                 txPag.Text = ""
                 sSql = "Update CPA_OCORRENCIA_BH set Pagamento = ''"
-                sSql = sSql & " Where Sindicato = '" & Replace(Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2), "'", "''") & "'"
+                sSql = sSql & " Where Sindicato = '" & Replace(Strings.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2), "'", "''") & "'"
                 CR77LibLogin.HSIS.BDConexao.Execute(sSql)
             Case 1
                 txDesc.Text = ""
                 sSql = "Update CPA_OCORRENCIA_BH set Desconto = ''"
-                sSql = sSql & " Where Sindicato = '" & Replace(Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2), "'", "''") & "'"
+                sSql = sSql & " Where Sindicato = '" & Replace(Strings.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2), "'", "''") & "'"
                 CR77LibLogin.HSIS.BDConexao.Execute(sSql)
             Case Else
                 txCompensacao.Text = ""
                 sSql = "Update CPA_OCORRENCIA_BH set Compensacao = ''"
-                sSql = sSql & " Where Sindicato = '" & Replace(Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2), "'", "''") & "'"
+                sSql = sSql & " Where Sindicato = '" & Replace(Strings.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2), "'", "''") & "'"
                 CR77LibLogin.HSIS.BDConexao.Execute(sSql)
         End Select
     End Sub
@@ -147,12 +147,12 @@ TrataErro:
         ' The trailing comma shown in the box is dropped: "101,205," becomes "101,205", and a lone
         ' "," becomes "". Compensation holds a single item with no comma, so it is taken whole.
         If Len6(txPag.Text) > 1 Then
-            sPag = Left(txPag.Text, Len6(txPag.Text) - 1)
+            sPag = Strings.Left(txPag.Text, Len6(txPag.Text) - 1)
         Else
             sPag = ""
         End If
         If Len6(txDesc.Text) > 1 Then
-            sDesc = Left(txDesc.Text, Len6(txDesc.Text) - 1)
+            sDesc = Strings.Left(txDesc.Text, Len6(txDesc.Text) - 1)
         Else
             sDesc = ""
         End If
@@ -176,7 +176,7 @@ TrataErro:
             If .Text <> "" Then
                 ' The union code is everything before the dash, trimmed. "012 - Metal" gives
                 ' "012".
-                txSindicato.Text = Trim(Left(.Text, InStr(1, .Text, "-") - 1))
+                txSindicato.Text = Trim(Strings.Left(.Text, InStr(1, .Text, "-") - 1))
                 If oRegParam.TipoAbragOcor = 2 Then
                     lblSindicato.Caption = CR77Lib.oModObj.CR_fGetNomeLotacaoPonto(Trim(txSindicato.Text))
                 Else
@@ -197,7 +197,7 @@ TrataErro:
             .ColSel = .Cols - 1
             ' An occurrence tied to another union is only reported: its mark is not toggled and
             ' nothing is saved.
-            If txSindicato.Text <> "" And Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2) <> txSindicato.Text Then
+            If txSindicato.Text <> "" And Strings.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2) <> txSindicato.Text Then
                 MsgBox6("Sindicato selecionado é diferente do Sindicato da regra.", MsgBoxStyle.Information, "AVISO")
                 Exit Sub
             End If
@@ -216,7 +216,7 @@ TrataErro:
         End With
         With oValHoras
             .Codigo = txCodOcorr.Text
-            .Sindicato = Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2)
+            .Sindicato = Strings.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2)
             .SindicatoOcor = txSindicato.Text
             .TpPessoa = txTpPessoa.Text
             .Quantidade = Val(txPercentual.Text)
@@ -558,7 +558,7 @@ TrataErro:
 			' The union code is cut from the combo text "code - name". For "012 - Metal", the dash
 			' is at 5, so 5 - 2 = 3 gives "012". Every list item is built in Exibe with " - ", so
 			' this rule holds only while that format is kept.
-			.Carrega(Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2))
+			.Carrega(Strings.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2))
 			' Every row loses its nature text and its mark first, so no row stays marked from the
 			' union chosen before.
 			For i = 1 To grGrid.Rows - 1
@@ -583,7 +583,7 @@ TrataErro:
                             If .TextMatrix(i, 2) <> "" Then
                                 ' The grid's union cell is read the same way as the combo, so both
                                 ' give a bare code that can be compared.
-                                sTipo = Left(.TextMatrix(i, 2), InStr(.TextMatrix(i, 2), "-") - 2)
+                                sTipo = Strings.Left(.TextMatrix(i, 2), InStr(.TextMatrix(i, 2), "-") - 2)
                             Else
                                 sTipo = ""
                             End If
@@ -654,28 +654,28 @@ TrataErro:
             If Indice = 0 Then
                 txPag.AppendText(PL1.Retorno1 & ",")
                 If Len6(txPag.Text) > 1 Then
-                    sPag = Left(txPag.Text, Len6(txPag.Text) - 1)
+                    sPag = Strings.Left(txPag.Text, Len6(txPag.Text) - 1)
                 Else
                     sPag = ""
                 End If
                 sSql = "Update CPA_OCORRENCIA_BH set Pagamento = '" & Replace(sPag, "'", "''") & "'"
-                sSql = sSql & " Where Sindicato = '" & Replace(Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2), "'", "''") & "'"
+                sSql = sSql & " Where Sindicato = '" & Replace(Strings.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2), "'", "''") & "'"
                 CR77LibLogin.HSIS.BDConexao.Execute(sSql)
             ElseIf Indice = 1 Then
                 txDesc.AppendText(PL1.Retorno1 & ",")
                 If Len6(txDesc.Text) > 1 Then
-                    sDesc = Left(txDesc.Text, Len6(txDesc.Text) - 1)
+                    sDesc = Strings.Left(txDesc.Text, Len6(txDesc.Text) - 1)
                 Else
                     sDesc = ""
                 End If
                 sSql = "Update CPA_OCORRENCIA_BH set Desconto = '" & Replace(sDesc, "'", "''") & "'"
-                sSql = sSql & " Where Sindicato = '" & Replace(Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2), "'", "''") & "'"
+                sSql = sSql & " Where Sindicato = '" & Replace(Strings.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2), "'", "''") & "'"
                 CR77LibLogin.HSIS.BDConexao.Execute(sSql)
             Else
                 ' Compensation holds one rubrica, so a new pick replaces the old one.
                 txCompensacao.Text = CStr(PL1.Retorno1)
                 sSql = "Update CPA_OCORRENCIA_BH set Compensacao = '" & Replace(txCompensacao.Text, "'", "''") & "'"
-                sSql = sSql & " Where Sindicato = '" & Replace(Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2), "'", "''") & "'"
+                sSql = sSql & " Where Sindicato = '" & Replace(Strings.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2), "'", "''") & "'"
                 CR77LibLogin.HSIS.BDConexao.Execute(sSql)
             End If
         End If

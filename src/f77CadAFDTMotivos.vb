@@ -45,7 +45,7 @@ Friend Class f77CadAFDTMotivos
         CRTBAR1.CR_MostraTitulo(Mostra)
     End Sub
 
-    Public Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As Short)
+    Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As Short = 0)
         CRTBAR1.CR_MostraTitulo(HSIS.MostraTituloTBar)
         CRTBAR1.CR_PermiteSelecao = ModoSelecao
         CRTBAR1.CR_SetBarra("1222220")

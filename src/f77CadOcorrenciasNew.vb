@@ -52,6 +52,99 @@ Friend Class f77CadOcorrenciasNew
         End If
     End Sub
 
+    Private Sub CRTBAR1_Clicado(ByVal Button As Object)
+        On Error GoTo L1
+
+        Select Case Button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "SELECT"
+                RaiseEvent Selecao(oOcor)
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "EDITA"
+                If Not CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivEdita, 0) Then Exit Sub
+                fInclusao = False
+                frEdicao.Enabled = True
+                frEdicao.Caption = "Edição"
+                CRTBAR1.CR_SetBarra("2202121")
+
+            Case "INCLUI"
+                If Not CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivEdita, 0) Then Exit Sub
+                sLimpaTela()
+                fInclusao = True
+                oOcor = New o77Ocorrencia
+                ' A new occurrence is a user one: the next free code from 50 on, without
+                ' sindicato or tipo pessoa.
+                txCodOcorr.Text = CStr(oCadOcor.Proximo())
+                lblTipo.Caption = "Usuário"
+                frGeracao.Visible = False
+                txSindicato.Text = ""
+                txTpPessoa.Text = ""
+                cmdPList.Item(1).Enabled = False
+                cmdPList.Item(2).Enabled = False
+                txDuracao.Enabled = False
+                chkOcorPortal.Enabled = True
+                chkDesabilitada.Enabled = True
+                frEdicao.Enabled = True
+                frEdicao.Caption = "Inclusão"
+                CRTBAR1.CR_SetBarra("2202121")
+
+            Case "SALVA"
+                If Not CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivEdita, 0) Then Exit Sub
+                If Trim(txDescrOcorr.Text) = "" Then
+                    oErr.CR_ExibeErros(152, "", 16, "Crítica", 1)
+                    Exit Sub
+                End If
+
+                Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+                If oOcor Is Nothing Then oOcor = New o77Ocorrencia
+                With oOcor
+                    .Codigo = CShort(txCodOcorr.Text)
+                    .Descricao = txDescrOcorr.Text
+                    ' The duration is shown as hours (NN,NN); it is kept in minutes.
+                    .Duracao = oJ.ConvQH2Inteiro(Val(Replace(txDuracao.Text, ",", ".")), False)
+                    .CodRubrica = Val(txCodRubrica.Text)
+                    .Opcional = If(optGeracao(1).Value, 1, 0)
+                    .CausaExcecao = chkCausaExcecao.Value
+                    .VeNoPortal = chkOcorPortal.Value
+                    .Desabilitada = chkDesabilitada.Value
+                    ' Another sindicato or tipo pessoa on a system code saves a row of its own.
+                    .Sindicato = If(Trim(txSindicato.Text) = "", "XXX", Trim(txSindicato.Text))
+                    .TpPessoa = If(Trim(txTpPessoa.Text) = "", "XX", Trim(txTpPessoa.Text))
+                End With
+                oCadOcor.Salva(oOcor)
+
+                oAudit.CR_Registra("Cad. Ocorrências/" & If(fInclusao, "Inclui/", "Edita/") & "Código: " & txCodOcorr.Text)
+                CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancela)
+
+            Case "CANCELA"
+                fInclusao = False
+                sLimpaTela()
+                frEdicao.Enabled = False
+                frEdicao.Caption = "<...>"
+                txCodOcorr.Text = ""
+                txSindicato.Text = ""
+                txTpPessoa.Text = ""
+                sCarregaGrid()
+                CRTBAR1.CR_SetBarra("1202221")
+
+            Case "IMPRIME"
+                If Not CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivImprime, 0) Then Exit Sub
+                sImprime()
+        End Select
+
+L0:
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbArrow
+        Exit Sub
+L1:
+        CR_s77ExibeMsg(Err, "Operação")
+        Resume L0
+    End Sub
+
     'Carrega tela de pre-selecao
 	Private Sub cmdPList_Click(ByRef Index As Short)
         Dim sSelect As String = ""

@@ -64,7 +64,7 @@ Friend Class f77CadParametroNew
     ''' ModoSelecao is passed to the toolbar as its selection mode. The grid is filled before the
     ''' form is shown.
     ''' </summary>
-    Public Sub Exibe(ByVal ModoSelecao As Boolean)
+    Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False)
         CRTBAR1.CR_MostraTitulo(HSIS.MostraTituloTBar)
         CRTBAR1.CR_PermiteSelecao = ModoSelecao
         CRTBAR1.CR_SetBarra("0202200")

@@ -15,7 +15,7 @@ Friend Class f77Competencia
 
             Case "EXCLUI"
                 '-> Controle de Usuários
-                If Not CR_f76ChecaUsrPriv(sUsrPrivInd, enuExclusao, 0) Then Exit Sub
+                If Not CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExclui, 0) Then Exit Sub
 
                 If VBLibrary.VB6Methods.MsgBox6("ATENÇÃO - Ao excluir a competência todas as informações relacionadas a mesma serão excluídas." & vbCrLf & "Deseja continuar ? ", vbQuestion + vbYesNo, Nothing) = vbYes Then
                     oAudit.CR_Registra("Exclusão de Competência: " & Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6))
@@ -44,7 +44,7 @@ TrataSai:
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Exit Sub
 TrataErro:
-        oErr.CR_ExibeErros(Err.Number, Err.Description, enuOperacao, "Operação", 0)
+        oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
         Resume TrataSai
     End Sub
 
@@ -186,7 +186,7 @@ TrataErro:
             sMostraCompet()
         End If
 
-        CRTBAR1.CR_ClicaBotao(crOK)
+        CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crOK)
 
     End Sub
 End Class
