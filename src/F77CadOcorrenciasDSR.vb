@@ -497,11 +497,12 @@ L1:
 
     ''' <summary>
     ''' Marks or unmarks the clicked occurrence for the DSR of the union chosen in the combo, with
-    ''' the minutes and the proportional flag on screen. Saving the same occurrence again removes
-    ''' it.
+    ''' the minutes and the proportional flag on screen.
     ''' </summary>
     Private Sub grGrid1_Click()
         Dim oImage As Image
+        Dim sSindicato As String
+        Dim sChave As String
 
         With grGrid1
             If .CurrentRow Is Nothing OrElse .CurrentRow.Cells(0).Value = "" Then
@@ -530,14 +531,16 @@ L1:
                 .CurrentRow.Cells(4).Value = picOk.Picture
             End If
 
-            oOcorDSR = New o77OcorrenciaDSR
-            oOcorDSR.Codigo = Val(txCodOcorr.Text)
-            oOcorDSR.Sindicato = VB.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2)
-            oOcorDSR.SindicatoOcor = txSindicato.Text
-            oOcorDSR.TpPessoa = txTpPessoa.Text
-            oOcorDSR.Quantidade = Val(txMinutosDSR.Text)
-            oOcorDSR.Proporcional = chkProporcional.Value
-            oCadOcorDSR.Salva(oOcorDSR)
+            ' The union chosen in the combo counts this occurrence (code, its own union and tipo
+            ' pessoa) for its DSR; clicking it again removes it.
+            sSindicato = VB.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2)
+            sChave = " WHERE Sindicato = ? AND CodigoOcor = ? AND SindicatoOcor = ? AND TpPessoaOcor = ?"
+            If fBDValor(HSIS.BDConexao, "SELECT COUNT(*) FROM CPA_OCORRENCIA_DSR" & sChave, sSindicato, Val(txCodOcorr.Text), txSindicato.Text, txTpPessoa.Text) > 0 Then
+                sBDExecuta(HSIS.BDConexao, "DELETE FROM CPA_OCORRENCIA_DSR" & sChave, sSindicato, Val(txCodOcorr.Text), txSindicato.Text, txTpPessoa.Text)
+            Else
+                sBDExecuta(HSIS.BDConexao, "INSERT INTO CPA_OCORRENCIA_DSR (Sindicato, CodigoOcor, SindicatoOcor, TpPessoaOcor, Quantidade, Proporcional) VALUES (?, ?, ?, ?, ?, ?)",
+                           sSindicato, Val(txCodOcorr.Text), txSindicato.Text, txTpPessoa.Text, Val(txMinutosDSR.Text), CShort(chkProporcional.Value))
+            End If
 
             .ClearSelection()
         End With
