@@ -495,6 +495,57 @@ L1:
         End If
     End Sub
 
+    ''' <summary>
+    ''' Marks or unmarks the clicked occurrence for the DSR of the union chosen in the combo, with
+    ''' the minutes and the proportional flag on screen.
+    ''' </summary>
+    Private Sub grGrid1_Click()
+        Dim oImage As Image
+        Dim sSindicato As String
+        Dim sChave As String
+
+        With grGrid1
+            If .CurrentRow Is Nothing OrElse .CurrentRow.Cells(0).Value = "" Then
+                txCodOcorr.Text = ""
+                Exit Sub
+            End If
+
+            txCodOcorr.Text = CShort(.CurrentRow.Cells(0).Value)
+            txDescrOcorr.Text = .CurrentRow.Cells(1).Value
+            If .CurrentRow.Cells(2).Value <> "" Then
+                txSindicato.Text = Trim(VB.Left(.CurrentRow.Cells(2).Value, InStr(1, .CurrentRow.Cells(2).Value, "-") - 1))
+            Else
+                txSindicato.Text = ""
+            End If
+            txTpPessoa.Text = .CurrentRow.Cells(3).Value
+            sCarregaObjeto()
+
+            If .CurrentRow.Cells(4).Value Is picOk.Picture Then
+                .CurrentRow.Cells(4).Value = oImage
+            Else
+                ' A mark needs the minutes from which the DSR is lost.
+                If Val(txMinutosDSR.Text) = 0 Then
+                    VB6Methods.MsgBox6("Informe o campo valor", MsgBoxStyle.Critical, "Cotação DSR")
+                    Exit Sub
+                End If
+                .CurrentRow.Cells(4).Value = picOk.Picture
+            End If
+
+            ' The union chosen in the combo counts this occurrence (code, its own union and tipo
+            ' pessoa) for its DSR; clicking it again removes it.
+            sSindicato = VB.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2)
+            sChave = " WHERE Sindicato = ? AND CodigoOcor = ? AND SindicatoOcor = ? AND TpPessoaOcor = ?"
+            If fBDValor(HSIS.BDConexao, "SELECT COUNT(*) FROM CPA_OCORRENCIA_DSR" & sChave, sSindicato, Val(txCodOcorr.Text), txSindicato.Text, txTpPessoa.Text) > 0 Then
+                sBDExecuta(HSIS.BDConexao, "DELETE FROM CPA_OCORRENCIA_DSR" & sChave, sSindicato, Val(txCodOcorr.Text), txSindicato.Text, txTpPessoa.Text)
+            Else
+                sBDExecuta(HSIS.BDConexao, "INSERT INTO CPA_OCORRENCIA_DSR (Sindicato, CodigoOcor, SindicatoOcor, TpPessoaOcor, Quantidade, Proporcional) VALUES (?, ?, ?, ?, ?, ?)",
+                           sSindicato, Val(txCodOcorr.Text), txSindicato.Text, txTpPessoa.Text, Val(txMinutosDSR.Text), CShort(chkProporcional.Value))
+            End If
+
+            .ClearSelection()
+        End With
+    End Sub
+
     Private Sub grGrid1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grGrid1.CellContentClick
 
     End Sub
