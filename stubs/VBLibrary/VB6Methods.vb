@@ -23,7 +23,7 @@ Namespace Global.VBLibrary
                 Dim s As String = CStr(value)
                 If Style = "" Then Return s
                 If isDateStyle AndAlso Information.IsDate(s) Then
-                    value = DateTime.Parse(s, CultureInfo.CurrentCulture)
+                    value = CDate(s)
                 ElseIf Information.IsNumeric(s) Then
                     value = Double.Parse(s, CultureInfo.CurrentCulture)
                 Else
@@ -388,6 +388,16 @@ Namespace Global.VBLibrary
         End Function
 
         ' ---- helpers of the library itself ----
+
+        ''' Forms whose InitializeComponents is running (ObjectIsInitializing): VB6 raises no
+        ''' control events while a form is being built from its design.
+        Friend InitializingForms As Integer
+
+        Friend ReadOnly Property EventsOn As Boolean
+            Get
+                Return InitializingForms = 0
+            End Get
+        End Property
 
         Friend Function CursorOf(ByVal p As VBRUN.MousePointerConstants) As Cursor
             Select Case p
