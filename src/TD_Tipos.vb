@@ -336,6 +336,11 @@ Public Enum crEnumControleMarcacao As Short
     crInterPreAssinalado = 3
 End Enum
 
+'Tipo de marcação da pessoa (o77PessoaPto.TipoMarcacao)
+Public Enum TIPOMARCACOES As Short
+    Fixa = 0
+End Enum
+
 Public Enum enumTipoHorario As Short
     TipoNormal = 0
     TipoEscala = 1
