@@ -160,7 +160,7 @@ Partial Friend Class f77ImgCartaoPonto
         End If
 
         Dim LogPessoa As Integer
-        LogPessoa = CR_oCodPessoa
+        LogPessoa = CRMATR1.CR_oCodPessoa
         ' The log is keyed by CR_oCodPessoa, not by IUP, the person whose card is being edited.
         pSalvaLogAuditoriaAbonamento(LogPessoa, (lblCodO.Caption), (lblODescricao.Caption), (lblCodOA.Text), (lblOAbDescricao.Caption), oCadHor.ConvQH2Inteiro(txValorAbono.Text, False), Val(txCodJustificativa.Text), (lblJustificativa.Text), lblData)
         oAudit.CR_Registra("Crachá/Competência : " & txCracha.Text & " / " & txCompetencia.Text & " " & "Abonamento de ocorrência" & " - Abonadora : " & lblCodOA.Text & " Abonada : " & lblCodO.Caption & " Valor abonado : " & txValorAbono.Text & " Justificativa : " & lblJustificativa.Text & " Dia : " & lblData.Caption)

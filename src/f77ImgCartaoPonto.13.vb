@@ -118,9 +118,9 @@ Partial Friend Class f77ImgCartaoPonto
                     ' - 21 + 1 + 5 = 16.
                     If Month(CDate(Di)) <> Month(CDate(Df)) Then
                         If Month(CDate(oDiaC.Data)) = Month(CDate(Di)) Then
-                            x = Day(CDate(oDiaC.Data)) - Day(CDate(Di)) + 1
+                            x = DateAndTime.Day(CDate(oDiaC.Data)) - DateAndTime.Day(CDate(Di)) + 1
                         Else
-                            x = oLib.CR_fUltimoDiaMes(Month(CDate(Di)), Year(CDate(Di))) - Day(CDate(Di)) + 1 + Day(CDate(oDiaC.Data))
+                            x = oLib.CR_fUltimoDiaMes(Month(CDate(Di)), Year(CDate(Di))) - DateAndTime.Day(CDate(Di)) + 1 + DateAndTime.Day(CDate(oDiaC.Data))
                         End If
                         ' idx is added to the day position to give the grid row.
                         grGrid.Row = x + idx
@@ -137,7 +137,7 @@ Partial Friend Class f77ImgCartaoPonto
                         End If
                     Else
                         ' Within a single month, the day of the month is the position.
-                        x = Day(CDate(oDiaC.Data))
+                        x = DateAndTime.Day(CDate(oDiaC.Data))
                         grGrid.Row = x + idx
                         grGrid.Col = 0
                         If oDiaC.Ocorrencia = 3 Then
@@ -145,7 +145,7 @@ Partial Friend Class f77ImgCartaoPonto
                         ElseIf oDiaC.Ocorrencia = 4 Then
                             grGrid.CellBackColor = lblCor(5).BackColor
                         ElseIf oDiaC.Ocorrencia > 0 Then
-                            grGrid.Row = Day(CDate(oDiaC.Data)) + idx
+                            grGrid.Row = DateAndTime.Day(CDate(oDiaC.Data)) + idx
                             grGrid.CellBackColor = lblCor(oDiaC.Ocorrencia - 1).BackColor
                         End If
                     End If

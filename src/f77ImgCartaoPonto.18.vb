@@ -353,7 +353,7 @@ Erro_sGeraInterjornada_Dig:
         If lblJustifMarcacao.Caption = "" Then
             IndJust = 1
 
-            fCadAFDTMot.Exibe(True)
+            fCadAFDTMot.Exibe(True, 0)
             bExec = True
         End If
 

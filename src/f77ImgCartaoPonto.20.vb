@@ -39,7 +39,7 @@ Partial Class f77ImgCartaoPonto
     ''' The declaration gives the upper bound, so this holds 33 entries, indices 0 to 32.
     ''' </summary>
     Private DPP(32) As TD_DiaPonto
-    Private HContratual As New TD_PtoDiasPeriodo(True)
+    Private HContratual As TD_PtoDiasPeriodo
 
     Public Data As String = ""
     Public CodHor As String = ""

@@ -397,7 +397,7 @@ L1:
         ' For CST0027, a system parameter 5000 for the person's branch that starts with "S"
         ' (trimmed, any case) skips the lookup entirely.
         If HSIS.CustomID = "CST0027" Then
-            CR77Lib.oFAD.CR_fGetParametrosSistema(crEnumFAD_TipoGEF.ConstrgeFAD_CadastradoraGEF, _
+            CR77Lib.oFAD.CR_fGetParametrosSistema(CRLibFAD80.crEnumFAD_TipoGEF.ConstrgeFAD_CadastradoraGEF, _
                                         HSIS.CodEmpresa, oPessoa.NroFilial, 5000, strAux)
             If Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Trim(UCase(strAux)), 1) = "S" Then
                 Exit Sub

@@ -123,7 +123,7 @@ Friend Class f77ListaMarcacao
 							' Rows whose trimmed text ends in "]" have no source label, so they
 							' are imported punches and cannot be deleted. Trim removes the two
 							' spaces that follow "]" when the label is empty.
-							If Right(Trim(List1.List(i)), 1) <> "]" Then
+							If VB.Right(Trim(List1.List(i)), 1) <> "]" Then
 								bHa = True
 							End If
 						End If
@@ -136,7 +136,7 @@ Friend Class f77ListaMarcacao
 				For i = 0 To List1.ListCount - 1
 					If i >= 3 Then
 						If List1.Selected(i) Then
-							If Right(Trim(List1.List(i)), 1) <> "]" Then
+							If VB.Right(Trim(List1.List(i)), 1) <> "]" Then
 								' These offsets depend on the row layout built in sCarregaGrade.
 								' The 15-character prefix "Data Marcação: " puts the date in
 								' columns 16 to 25. Two spaces follow, so the hour starts at
@@ -147,7 +147,7 @@ Friend Class f77ListaMarcacao
 								oMarcacao.NroPIS = oPessoa.NroPIS
 								' "b" is the last letter of "Web". Any other label, which here can
 								' only be "Portal", is treated as source 2.
-								If Right(Trim(List1.List(i)), 1) = "b" Then
+								If VB.Right(Trim(List1.List(i)), 1) = "b" Then
 									oMarcacao.PontoWEB = 1
 								Else
 									oMarcacao.PontoWEB = 2
@@ -312,7 +312,7 @@ sTratErro:
 			List1.Selected(List1.ListIndex) = False
 			Exit Sub
 		Else
-			If Right(Trim(List1.Text), 1) = "]" Then
+			If VB.Right(Trim(List1.Text), 1) = "]" Then
 				List1.Selected(List1.ListIndex) = False
 			End If
 		End If

@@ -368,9 +368,9 @@ ERRO_Renamed:
 
 
         With CRLibMatric.MATRIC
-            .Cadastro = TD_CAD.crCadTodos
-            .Pessoa = TD_PES.crPesFisica
-            .Situacao = TD_ULTIMA_SITU.crSitAtiva
+            .Cadastro = CRSelMat80.crEnumTipoCadastro.Todos
+            .Pessoa = CRSelMat80.crEnumTipoPessoa.crPessoaFisica
+            .Situacao = CRSelMat80.crEnumUltimaSituacao.crAtiva
             .PermiteSelecao = True
         End With
 

@@ -15,6 +15,11 @@ Friend Class o77CartaoPonto
     Private Const ctObj As String = "o77CartaoPonto:"
     Private Const ctErr As String = "HUMANUS"
 
+    ' Order of BuscaColabs' list: by name (0) or by registration.
+    Public Enum eOrdemCPA
+        ipPorNome = 0
+    End Enum
+
     Private mCodErro As Integer
     Private mDescErro As String = ""
 
@@ -33,7 +38,7 @@ Friend Class o77CartaoPonto
                         ByVal pLot As String, ByVal pCargo As String, ByVal pTipo As Short, Optional ByVal pMenorQ As Short = 0, _
                         Optional ByVal pOrdem As Short = 0) As Collection
 
-        Dim rs As New RecordsetClass
+        Dim rs As New Recordset
         Dim cMatrics As Collection
         Dim oDO As o77DiaOcorrencia
         Dim sComando As String = ""
@@ -99,7 +104,7 @@ Friend Class o77CartaoPonto
             sComando += " AND mt.mteNroFilial in list (" & pFilial & ")"
         End If
 
-        If HSIS.UsrNivel > 0 And oModObj.CR_TipoRestricao = crEnumRestricaoUsuario.crEnumFilialLot Then
+        If HSIS.UsrNivel > 0 And oModObj.CR_TipoRestricao = crEnumTipoRestricao.FilialLotacao Then
             arr = Split6(pLot, ",", -1, CompareMethod.Binary)
             j = UBound6(arr, 1)
             i = 0
@@ -226,7 +231,7 @@ Friend Class o77CartaoPonto
         'Firebird_OK: AGO/2004
         '---------------------------------------------------------------------------------
 
-        Dim rs As New RecordsetClass
+        Dim rs As New Recordset
         Dim colDO As Collection
         Dim oDO As o77DiaOcorrencia
         Dim sComando As String = ""
@@ -288,7 +293,7 @@ Friend Class o77CartaoPonto
 
     Public Function ContaFaltas(ByVal pCompet As Integer, ByVal pCodPessoa As Integer) As Short
 
-        Dim rs As New RecordsetClass
+        Dim rs As New Recordset
         Dim sComando As String = ""
 
         If mCnx Is Nothing Then
@@ -429,7 +434,7 @@ Friend Class o77CartaoPonto
         'Firebird_OK: AGO/2004
         '---------------------------------------------------------------------------------
 
-        Dim rs As New RecordsetClass
+        Dim rs As New Recordset
         Dim cDiaPont As Collection
         Dim oDP As o77DiaPonto
         Dim sComando As New System.Text.StringBuilder()
@@ -515,7 +520,7 @@ Friend Class o77CartaoPonto
         'Firebird_OK: AGO/2004
         '--------------------------------------------------------------------------------
 
-        Dim rs As New RecordsetClass
+        Dim rs As New Recordset
         Dim oDP As o77DiaPonto = Nothing
         Dim sComando As String = ""
 
@@ -603,7 +608,7 @@ Friend Class o77CartaoPonto
         'CONVERS?O -- CASO PONTO
         If L_Main.bImportacaoAutomatica = False Then
             If HSIS.CustomID = "CST0027" Then
-                Call oFAD.CR_fGetParametrosSistema(crEnumFAD_TipoGEF.crEnumGEF, HSIS.CodEmpresa, oModObj.CR_fGetFilialPessoa(pDO.CodPessoa), 5000, cTela)
+                Call oFAD.CR_fGetParametrosSistema(CRLibFAD80.crEnumFAD_TipoGEF.crEnumGEF, HSIS.CodEmpresa, oModObj.CR_fGetFilialPessoa(pDO.CodPessoa), 5000, cTela)
                 If Left(Trim(UCase(cTela)), 1) = "S" Then
                     Exit Sub
                 End If
@@ -872,7 +877,7 @@ Friend Class o77CartaoPonto
         'Firebird_OK: AGO/2004
         '---------------------------------------------------------------------------------
 
-        Dim rs As New RecordsetClass
+        Dim rs As New Recordset
         Dim cOcorr As Collection
         Dim oDO As o77DiaOcorrencia
         Dim sComando As String = ""
@@ -1479,7 +1484,7 @@ Friend Class o77CartaoPonto
         'FirebirdOK : AGO/2004
         '---------------------------------------------------------------------------------
 
-        Dim rs As New RecordsetClass
+        Dim rs As New Recordset
         Dim cOcorr As Collection
         Dim oDO As o77DiaOcorrencia
         Dim sComando As String = ""
@@ -1552,7 +1557,7 @@ Friend Class o77CartaoPonto
         'FirebirdOK : AGO/2004
         '---------------------------------------------------------------------------------
 
-        Dim rs As New RecordsetClass
+        Dim rs As New Recordset
         Dim cOcorr As Collection
         Dim oDO As o77DiaOcorrencia
         Dim sComando As String = ""
@@ -1631,7 +1636,7 @@ Friend Class o77CartaoPonto
         'Firebird_OK: AGO/2004
         '---------------------------------------------------------------------------------
 
-        Dim rs As New RecordsetClass
+        Dim rs As New Recordset
         Dim sComando As New System.Text.StringBuilder()
         Dim bRet As Boolean = False
 
@@ -1691,7 +1696,7 @@ Friend Class o77CartaoPonto
         'Firebird_OK: AGO/2004
         '---------------------------------------------------------------------------------
 
-        Dim rs As New RecordsetClass
+        Dim rs As New Recordset
         Dim sComando As New System.Text.StringBuilder()
         Dim bRet As Boolean = False
 
@@ -1780,7 +1785,7 @@ Friend Class o77CartaoPonto
         'Retorno    : Ciclo do ?ltimo dia da compet?ncia
         '---------------------------------------------------------------------------------
 
-        Dim rs As New RecordsetClass
+        Dim rs As New Recordset
         Dim sComando As String = ""
 
         If mCnx Is Nothing Then
@@ -1825,7 +1830,7 @@ Friend Class o77CartaoPonto
 
     Public Function BuscaUltimoCicloAux(ByVal pIUP As Integer, ByVal pCompAnt As Integer, ByRef pCiclo As Short, ByRef pData As String) As Short
 
-        Dim rs As New RecordsetClass
+        Dim rs As New Recordset
         Dim sComando As String = ""
 
         If mCnx Is Nothing Then
