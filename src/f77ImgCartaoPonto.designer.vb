@@ -292,7 +292,7 @@ Partial Class f77ImgCartaoPonto
     '
     'ImageList1_Control
     '
-    Me.ImageList1_Control.ImageStream = CType(resources.GetObject("ImageList1_Control.ImageStream"), System.Windows.Forms.ImageListStreamer)
+    Me.ImageList1_Control.Images.AddStrip(New System.Drawing.Bitmap(64, 16))
     Me.ImageList1_Control.TransparentColor = System.Drawing.Color.Transparent
     Me.ImageList1_Control.Images.SetKeyName(0, "")
     Me.ImageList1_Control.Images.SetKeyName(1, "")
