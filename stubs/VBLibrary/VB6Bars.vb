@@ -60,6 +60,7 @@ Namespace Global.VBLibrary
 
         Public Property Key As String
             Get
+                If mKey = "" AndAlso mItem IsNot Nothing Then mKey = VB6Support.TagValue(mItem.Tag, "Key")
                 Return mKey
             End Get
             Set(ByVal value As String)
@@ -347,7 +348,10 @@ Namespace Global.VBLibrary
         End Property
         Private mZero As Boolean
 
+        ''' As in VB6, a form's timer runs only while its form is loaded.
         Private Sub mTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mTimer.Tick
+            Dim f As VB6Form = TryCast(ParentForm, VB6Form)
+            If f IsNot Nothing AndAlso (f.IsDisposed OrElse Not f.IsLoaded6) Then Return
             RaiseEvent Timer()
         End Sub
 
@@ -674,7 +678,7 @@ Namespace Global.VBLibrary
             MyBase.OnSelectedIndexChanged(e)
             Dim prev As Short = CShort(mPrevious)
             mPrevious = Tab
-            If prev <> mPrevious Then RaiseEvent Click(prev)
+            If prev <> mPrevious AndAlso VB6Support.EventsOn Then RaiseEvent Click(prev)
         End Sub
     End Class
 
