@@ -223,11 +223,11 @@ Public Structure TD_RelatEscala
     Public CodHorario As String
 End Structure
 
-'Faixa de uma marcação na linha do tempo (minutos)
-Public Structure TD_TlFaixa
+'Faixa de uma marcação na linha do tempo (minutos); classe, para que Tln(x).Marcacao(i).Inicio = v grave
+Public Class TD_TlFaixa
     Public Inicio As Integer
     Public Fim As Integer
-End Structure
+End Class
 
 'Linha do tempo de um dia: faixas de aceitação de cada marcação
 Public Structure TD_TimeLine
@@ -238,6 +238,7 @@ Public Structure TD_TimeLine
         Get
             If mMarcacao Is Nothing Then ReDim mMarcacao(3)
             If Index > UBound(mMarcacao) Then ReDim Preserve mMarcacao(Index)
+            If mMarcacao(Index) Is Nothing Then mMarcacao(Index) = New TD_TlFaixa
             Return mMarcacao(Index)
         End Get
         Set(ByVal Value As TD_TlFaixa)
@@ -296,6 +297,11 @@ End Enum
 
 Public Enum crEnumTipoBanco As Short
     crSemBanco = -1
+End Enum
+
+'Tipo do dia no calendário do grupo (RGL_HORARIO_CALENDARIO.TipoOcorrencia: 1 DSR, 2 feriado, 3 folga)
+Public Enum crEnumTipoDia As Short
+    crDiaFolga = 3
 End Enum
 
 Public Enum crEnumTipoDiaPonto As Short

@@ -22,6 +22,12 @@ Friend Class o77PessoaPto
     Public NroFilial As Integer
     Public CodAgrupMatriculas As String = ""
     Public CodLotacao As String = ""
+    ' Lotação do departamento pessoal (a do funcionário), que escolhe as ocorrências quando TipoAbragOcor = 2.
+    Public ReadOnly Property CodLotDP() As String
+        Get
+            Return CodLotacao
+        End Get
+    End Property
     Public CodSindicato As String = ""
     Public TpPes As String = ""
     Public Email As String = ""
