@@ -61,7 +61,7 @@ Partial Friend Class o77Processamento
         ' justificativa change between writes, so each write carries the last values set.
         oDiaOc.CodPessoa = REG.IUP
         oDiaOc.Competencia = REG.Competencia
-        oDiaOc.TpPessoa = CR_fGetTipoPessoa(REG.IUP)
+        oDiaOc.TpPessoa = oModObj.CR_fGetTipoPessoa(REG.IUP)
         oDP.BDClasse = HSIS.BDClasse
         SetaConexao(oDP.BDConexao)
 
@@ -91,9 +91,9 @@ Partial Friend Class o77Processamento
             ' This is the position of sDtRef inside the period. With P1DiaI = 21, day 25 of P1Mes
             ' gives 5. Day 3 of the following month gives 3 + P1NDias.
             If Month(sDtRef) = PTO.P1Mes Then
-                iCalend = (Day(sDtRef) - PTO.P1DiaI) + 1
+                iCalend = (VB.Day(sDtRef) - PTO.P1DiaI) + 1
             Else
-                iCalend = Day(sDtRef) + PTO.P1NDias
+                iCalend = VB.Day(sDtRef) + PTO.P1NDias
             End If
             If iCalend <= REG.IndFim Then
                 ' Days after the reference index get Processado = 0. They are still saved at the
@@ -365,7 +365,7 @@ ApagaOcor:
                 ' edits in place.
                 oCD = o77CP.MontaImagem(REG.Competencia, REG.IUP, i)
                 For Each oDPTMP In oCD
-                    If InStr(1, oDPTMP.Controle, crEnumControleMarcacao.crEditada) >= 1 Then
+                    If InStr(1, oDPTMP.Controle, CStr(crEnumControleMarcacao.crEditada)) >= 1 Then
                         GoTo ProxDia
                     End If
                 Next

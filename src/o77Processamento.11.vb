@@ -28,6 +28,7 @@ Partial Friend Class o77Processamento
 		Public Property S5 As String
 		Public Property E6 As String
 		Public Property S6 As String
+		Public Property DataEditada As String
 	End Structure
 	
 	Private DPP(33) As TD_PtoDiasPeriodo
@@ -112,6 +113,7 @@ Partial Friend Class o77Processamento
 						DE = New TD_DiaEditado
 						DE.Indice = rs1.Fields("Indice").Value
 						DE.Tipo = rs1.Fields("Editada").Value
+						DE.DataEditada = DPP(DE.Indice).Data
 						' Prefixing with "" turns a null field into an empty string.
 						DE.E1 = "" & rs1.Fields("wT1E").Value
 						DE.S1 = "" & rs1.Fields("wT1S").Value
@@ -133,6 +135,7 @@ Partial Friend Class o77Processamento
 					DE = New TD_DiaEditado
 					DE.Indice = rs1.Fields("Indice").Value
 					DE.Tipo = rs1.Fields("Editada").Value
+						DE.DataEditada = DPP(DE.Indice).Data
 					DE.E1 = "" & rs1.Fields("cT1E").Value
 					DE.S1 = "" & rs1.Fields("cT1S").Value
 					DE.E2 = "" & rs1.Fields("cT2E").Value

@@ -114,7 +114,7 @@ Partial Friend Class o77Processamento
         With oResPto
             .CR_DirTemp = HSIS.DiretorioTemp
             .CR_NomeArquivo = "PontoLog" & sTimer
-            .CR_Formato = crRESNomeArqTXT
+            .CR_Formato = CRResMgr80.crEnumRESNomeArquivo.CR_RESFORMATTXT
             .CR_NroEstacao = HSIS.NroEstacao
         End With
         '

@@ -373,7 +373,7 @@ Err_Renamed:
         xDiaF = PTO.P2DiaF
         If HSIS.CustomID = "CST0095" Then
             xOPP = False
-            xDiaF = Day(DateAdd6("d", 1, mDataTermino))
+            xDiaF = VB.Day(DateAdd6("d", 1, mDataTermino))
         End If
 
         H = 1

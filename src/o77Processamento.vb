@@ -18,6 +18,8 @@ Partial Friend Class o77Processamento
     Const DESCON As Short = 12
 
     Private oResPto As CRResMgr80.CRGerenciadorResumos
+    ' Hora do processamento, que dá ao resumo (PontoLog) um nome próprio.
+    Private sTimer As String = VB.Format(Now, "yyyyMMddHHmmss")
     Private oPessoa As o77PessoaPto
     Private oCadMov As o77CadMovimentoApurado
 
