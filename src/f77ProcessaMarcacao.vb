@@ -206,6 +206,50 @@ ErrorHandler:
         Resume Saida
     End Sub
 
+    ' Processa a competência para a faixa de crachás ou de matrículas (com a filial, o tipo de
+    ' pessoa e a lotação escolhidos), como f77ProcessaMarcacaoNew faz com os seus filtros.
+    Private Sub cmdProcessa_Click(ByVal sender As Object, ByVal e As EventArgs)
+        On Error GoTo Trata
+        If CR77Lib.oLib.CR_fValidaCompetencia(CRLib80.CRBiblioteca.GetTextBoxValue(txCompetencia)) <> CRLib80.crEnumValCompetencia.OK Then
+            Call CR77Lib.oErr.CR_Msg(535, 16, "Crítica")
+            Exit Sub
+        End If
+        If TemOcorrenciaSemRubrica() Then
+            VBLibrary.VB6Methods.MsgBox6("Existem ocorrências sem rubrica pendentes de validação: o processamento não pode ser feito.", MsgBoxStyle.Critical, "Processamento")
+            Exit Sub
+        End If
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+        oProc = New o77Processamento
+        With oProc
+            .BDClasse = HSIS.BDClasse
+            Call CR77LibLogin.SetaConexao(.BDConexao)
+            .Parametros = L_LIB.oRegParam
+            .CodEmpresa = HSIS.CodEmpresa
+            .DataInicio = txDataInicial.Text
+            .DataTermino = txDataFinal.Text
+            .CrachaInicial = Trim(txCrachaI.Text)
+            .CrachaFinal = Trim(txCrachaF.Text)
+            .MatriculaInicial = Val(txMatrI.Text)
+            .MatriculaFinal = Val(txMatrF.Text)
+            .NroFilial = iNroFilial
+            .CodAgrupMatricula = sCdAgrMatr
+            .CodLotacao = sCodLotacao
+            .DesfazAbonos = chkDesfazerAbonos.Value
+            .DesfazDigitadas = chkDesfazerDigitadas.Value
+            .ProcDesconsideradas = chkDesconsideradas.Value
+            .ProcDigitadasAbono = chkReprocDigAbon.Value
+            .ProcessaReg(CInt(CRLib80.CRBiblioteca.GetTextBoxValue(txCompetencia)))
+        End With
+Fim:
+        CR77Lib.oProgresso.CR_Termina()
+        oProc = Nothing
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+Trata:
+        CR77Lib.CR_s77ExibeMsg(Err, "Processamento")
+        Resume Fim
+    End Sub
+
     Private Sub CRTPES1_Erro(ByVal CodErro As Integer, ByVal Descricao As String, ByVal OndeOcorreu As String, ByVal Tipo As Short) Handles CRTPES1.Erro
         CR77Lib.oErr.CR_ExibeErros(CodErro, Descricao, 16, OndeOcorreu, Tipo)
     End Sub

@@ -32,7 +32,7 @@ Partial Friend Class f77ProcessaMarcacaoNew
 
                 ' Leaving through the exit button resets vTpOper, hides the save panel and
                 ' re-enables the main frames.
-                Me.CRTBAR2.CR_ClicaBotao(crSai)
+                Me.CRTBAR2.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crSai)
 
             Case "EDITA"
                 vTpOper = 2 'Edita
@@ -69,10 +69,10 @@ Partial Friend Class f77ProcessaMarcacaoNew
                     End With
                 End If
 
-                Me.CRTBAR2.CR_ClicaBotao(crSai)
+                Me.CRTBAR2.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crSai)
             Case "CANCELA"
                 vTpOper = 0
-                Me.CRTBAR2.CR_ClicaBotao(crAnterior)
+                Me.CRTBAR2.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crAnterior)
         End Select
     End Sub
     Private Sub pSalvaFiltros()
