@@ -108,6 +108,15 @@ Partial Friend Class f77ExportaMovimentoNew
             TxCompFolha.Enabled = False
         End If
     End Sub
+    ' Saindo da aba Empresa depois de mudar as empresas marcadas (iSelEmpresa), as filiais e as
+    ' lotações são listadas de novo para elas.
+    Private Sub SSTab_Click(ByRef PreviousTab As Short)
+        If SSTab.Tab > 0 And iSelEmpresa = 1 Then
+            sListaFilial()
+            sListaLotacao(0)
+            iSelEmpresa = 0
+        End If
+    End Sub
     Private Sub chkDesabilitadas_Click() Handles chkDesabilitadas.Click
 
         With oLot
@@ -1189,7 +1198,7 @@ L_Erro_Trata:
     Private Function fCarregaParamCalc(ByVal pCodFolha As String) As Boolean
         On Error GoTo L_Erro_Trata
 
-        Dim oApParam As New oParamCalculo
+        Dim oApParam As New o77ParametroCalculo
         fCarregaParamCalc = False
 
         With oApParam

@@ -151,7 +151,7 @@ TrataErro:
         oAFDMgr.BDClasse = HSIS.BDClasse
         SetaConexao(oAFDMgr.BDConexao)
 
-        With MATRIC                                                  'Define parametros do CRSELMAT. Obrigatório!
+        With CRLibMatric.MATRIC                                                  'Define parametros do CRSELMAT. Obrigatório!
             .Cadastro = CRSelMat80.crEnumTipoCadastro.crMatrEmpregado           'Tipo de Cadastro.
             .Pessoa = CRSelMat80.crEnumTipoPessoa.crFisica                      'Tipo de Pessoa.
             .Situacao = CRSelMat80.crEnumUltimaSituacao.crTodasSituacoes        'Última Situacao.
@@ -159,7 +159,7 @@ TrataErro:
         End With
 
         ' If the selector cannot be started, the form unloads before any list is loaded.
-        If Not CR_fStartMATRIC(CRMATR1) Then                         'Define parametros do CRSELMAT. Obrigatório!
+        If Not CRLibMatric.CR_fStartMATRIC(CRMATR1) Then                         'Define parametros do CRSELMAT. Obrigatório!
             VB6Methods.Unload6(Me)                                   'Config. os parâmetros. Caso ocorra algum erro, descarrega da Memória.
             Exit Sub
         End If
