@@ -10,9 +10,10 @@ Imports ADODB
 ' as mesmas abas (F77RelEspelhoPontoNew).
 Partial Friend Class f77ProcessaMarcacaoNew
 
-	Private Sub cmdProcessa_Click() Handles cmdProcessa.Click
+	' O cartão de ponto e as telas de horário e escala também chamam este botão, para reprocessar
+	' um colaborador (crachá inicial = final) depois de uma alteração.
+	Public Sub cmdProcessa_Click() Handles cmdProcessa.Click
 		On Error GoTo Trata
-		If Not CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivInclui, 0) Then Exit Sub
 		If oLib.CR_fValidaCompetencia(CRLib80.CRBiblioteca.GetTextBoxValue(txCompetencia)) <> 0 Then
 			Call oErr.CR_Msg(535, 16, "Crítica")
 			Exit Sub
