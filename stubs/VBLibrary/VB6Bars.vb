@@ -60,6 +60,7 @@ Namespace Global.VBLibrary
 
         Public Property Key As String
             Get
+                If mKey = "" AndAlso mItem IsNot Nothing Then mKey = VB6Support.TagValue(mItem.Tag, "Key")
                 Return mKey
             End Get
             Set(ByVal value As String)
@@ -674,7 +675,7 @@ Namespace Global.VBLibrary
             MyBase.OnSelectedIndexChanged(e)
             Dim prev As Short = CShort(mPrevious)
             mPrevious = Tab
-            If prev <> mPrevious Then RaiseEvent Click(prev)
+            If prev <> mPrevious AndAlso VB6Support.EventsOn Then RaiseEvent Click(prev)
         End Sub
     End Class
 

@@ -9,9 +9,39 @@ Namespace Global.VBLibrary
     Public Class VB6Label
         Inherits Label
 
-        Public Sub SetFocus()
-            Focus()
-        End Sub
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Public Event Change()
         Private mBackStyle As VB6BackStyleConstants = VB6BackStyleConstants.Opaque
@@ -27,7 +57,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             MyBase.OnTextChanged(e)
-            RaiseEvent Change()
+            If VB6Support.EventsOn Then RaiseEvent Change()
         End Sub
 
         Public Property BackStyle As VB6BackStyleConstants
@@ -92,7 +122,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             MyBase.OnTextChanged(e)
-            RaiseEvent Change()
+            If VB6Support.EventsOn Then RaiseEvent Change()
         End Sub
 
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
@@ -138,14 +168,6 @@ Namespace Global.VBLibrary
             End Set
         End Property
 
-        Public Property ToolTipText As String
-            Get
-                Return VB6Support.GetToolTip(Me)
-            End Get
-            Set(ByVal value As String)
-                VB6Support.SetToolTip(Me, value)
-            End Set
-        End Property
     End Class
 
     Public Class VB6CommandButton
@@ -212,23 +234,11 @@ Namespace Global.VBLibrary
             End If
         End Sub
 
-        Public Property ToolTipText As String
-            Get
-                Return VB6Support.GetToolTip(Me)
-            End Get
-            Set(ByVal value As String)
-                VB6Support.SetToolTip(Me, value)
-            End Set
-        End Property
     End Class
 
     ''' VB6 check box: Value 0/1/2, Click raised whenever the value changes (by code too).
     Public Class VB6CheckBox
         Inherits CheckBox
-
-        Public Sub SetFocus()
-            Focus()
-        End Sub
 
         Public Shadows Event Click()
 
@@ -260,26 +270,48 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnCheckStateChanged(ByVal e As EventArgs)
             MyBase.OnCheckStateChanged(e)
-            RaiseEvent Click()
+            If VB6Support.EventsOn Then RaiseEvent Click()
         End Sub
 
-        Public Property ToolTipText As String
-            Get
-                Return VB6Support.GetToolTip(Me)
-            End Get
-            Set(ByVal value As String)
-                VB6Support.SetToolTip(Me, value)
-            End Set
-        End Property
     End Class
 
     ''' VB6 option button: Value is Checked; Click raised when it becomes selected (by code too).
     Public Class VB6OptionButton
         Inherits RadioButton
 
-        Public Sub SetFocus()
-            Focus()
-        End Sub
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Public Shadows Event Click()
 
@@ -303,25 +335,47 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
             MyBase.OnCheckedChanged(e)
-            If Checked Then RaiseEvent Click()
+            If Checked AndAlso VB6Support.EventsOn Then RaiseEvent Click()
         End Sub
 
-        Public Property ToolTipText As String
-            Get
-                Return VB6Support.GetToolTip(Me)
-            End Get
-            Set(ByVal value As String)
-                VB6Support.SetToolTip(Me, value)
-            End Set
-        End Property
     End Class
 
     Public Class VB6Frame
         Inherits GroupBox
 
-        Public Sub SetFocus()
-            Focus()
-        End Sub
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Public Property HelpContextID As Integer
 
@@ -420,9 +474,39 @@ Namespace Global.VBLibrary
     Public Class VB6ListBoxBase
         Inherits ListBox
 
-        Public Sub SetFocus()
-            Focus()
-        End Sub
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Friend ReadOnly mList As VB6ListData
         Public Shadows Event Click()
@@ -515,7 +599,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            RaiseEvent Click()
+            If VB6Support.EventsOn Then RaiseEvent Click()
         End Sub
 
         Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
@@ -539,10 +623,6 @@ Namespace Global.VBLibrary
     ''' VB6 list box with check boxes: Selected and SelCount speak of the checked items.
     Public Class VB6CheckedListBox
         Inherits CheckedListBox
-
-        Public Sub SetFocus()
-            Focus()
-        End Sub
 
         Private ReadOnly mList As VB6ListData
         Public Shadows Event Click()
@@ -615,7 +695,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            RaiseEvent Click()
+            If VB6Support.EventsOn Then RaiseEvent Click()
         End Sub
 
         Protected Overrides Sub OnItemCheck(ByVal ice As ItemCheckEventArgs)
@@ -735,12 +815,12 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            RaiseEvent Click()
+            If VB6Support.EventsOn Then RaiseEvent Click()
         End Sub
 
         Protected Overrides Sub OnTextUpdate(ByVal e As EventArgs)
             MyBase.OnTextUpdate(e)
-            RaiseEvent Change()
+            If VB6Support.EventsOn Then RaiseEvent Change()
         End Sub
     End Class
 
@@ -752,10 +832,6 @@ Namespace Global.VBLibrary
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-        End Sub
-
-        Public Sub SetFocus()
-            Focus()
         End Sub
 
         Public Property Appearance As VB6AppearanceConstants
@@ -793,6 +869,40 @@ Namespace Global.VBLibrary
     ''' VB6 masked edit box over MaskedTextBox; Mask is written in VB6's form ("##/##/####").
     Public Class VB6MaskEdBox
         Inherits MaskedTextBox
+
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Public Sub SetFocus()
             Focus()
@@ -872,7 +982,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             MyBase.OnTextChanged(e)
-            RaiseEvent Change()
+            If VB6Support.EventsOn Then RaiseEvent Change()
         End Sub
 
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
@@ -889,19 +999,52 @@ Namespace Global.VBLibrary
             MyBase.OnKeyUp(e)
         End Sub
 
-        Public Property ToolTipText As String
-            Get
-                Return VB6Support.GetToolTip(Me)
-            End Get
-            Set(ByVal value As String)
-                VB6Support.SetToolTip(Me, value)
-            End Set
-        End Property
     End Class
 
     ''' VB6 shape: a rectangle drawn with its border colour.
     Public Class VB6Shape
         Inherits Control
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
 
         Public Property Name6 As String
         Public Property ParentForm As Form
@@ -919,14 +1062,21 @@ Namespace Global.VBLibrary
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
             Using p As New Pen(BorderColor)
-                e.Graphics.DrawRectangle(p, 0, 0, Width - 1, Height - 1)
+                e.Graphics.DrawRectangle(p, 0, 0, ClientSize.Width - 1, ClientSize.Height - 1)
             End Using
         End Sub
     End Class
 
-    ''' VB6 line: from (X1, Y1) to (X2, Y2) in the container's pixels.
+    ''' VB6 line: from (X1, Y1) to (X2, Y2) in the container's twips.
     Public Class VB6Line
         Inherits Control
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Private mX1, mY1, mX2, mY2 As Integer
         Public Property Name6 As String
@@ -942,51 +1092,54 @@ Namespace Global.VBLibrary
             End Set
         End Property
 
-        Public Property X1 As Integer
+        Public Property X1 As Single
             Get
                 Return mX1
             End Get
-            Set(ByVal value As Integer)
-                mX1 = value : Place()
+            Set(ByVal value As Single)
+                mX1 = CInt(value) : Place()
             End Set
         End Property
 
-        Public Property Y1 As Integer
+        Public Property Y1 As Single
             Get
                 Return mY1
             End Get
-            Set(ByVal value As Integer)
-                mY1 = value : Place()
+            Set(ByVal value As Single)
+                mY1 = CInt(value) : Place()
             End Set
         End Property
 
-        Public Property X2 As Integer
+        Public Property X2 As Single
             Get
                 Return mX2
             End Get
-            Set(ByVal value As Integer)
-                mX2 = value : Place()
+            Set(ByVal value As Single)
+                mX2 = CInt(value) : Place()
             End Set
         End Property
 
-        Public Property Y2 As Integer
+        Public Property Y2 As Single
             Get
                 Return mY2
             End Get
-            Set(ByVal value As Integer)
-                mY2 = value : Place()
+            Set(ByVal value As Single)
+                mY2 = CInt(value) : Place()
             End Set
         End Property
 
         Private Sub Place()
-            SetBounds(Math.Min(mX1, mX2), Math.Min(mY1, mY2), Math.Abs(mX2 - mX1) + 1, Math.Abs(mY2 - mY1) + 1)
+            Dim t As Integer = VB6Twips.TwipsPerPixel
+            SetBounds(Math.Min(mX1, mX2) \ t, Math.Min(mY1, mY2) \ t, Math.Abs(mX2 - mX1) \ t + 1, Math.Abs(mY2 - mY1) \ t + 1)
             Invalidate()
         End Sub
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
+            Dim t As Integer = VB6Twips.TwipsPerPixel
+            Dim x0 As Integer = Math.Min(mX1, mX2), y0 As Integer = Math.Min(mY1, mY2)
             Using p As New Pen(BorderColor)
-                e.Graphics.DrawLine(p, mX1 - Left, mY1 - Top, mX2 - Left, mY2 - Top)
+                e.Graphics.DrawLine(p, (mX1 - x0) \ t, (mY1 - y0) \ t, (mX2 - x0) \ t, (mY2 - y0) \ t)
             End Using
         End Sub
     End Class
@@ -994,9 +1147,12 @@ Namespace Global.VBLibrary
     ''' VB6 drive list: the machine's drives; Change when another is chosen.
     Public Class VB6DriveListBox
         Inherits ComboBox
+        Implements ISupportInitialize
 
-        Public Sub SetFocus()
-            Focus()
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
 
         Public Event Change()
@@ -1022,16 +1178,19 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            RaiseEvent Change()
+            If VB6Support.EventsOn Then RaiseEvent Change()
         End Sub
     End Class
 
     ''' VB6 directory list: the folders under Path.
     Public Class VB6DirListBox
         Inherits ListBox
+        Implements ISupportInitialize
 
-        Public Sub SetFocus()
-            Focus()
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
 
         Private mPath As String = Directory.GetCurrentDirectory()
@@ -1072,7 +1231,7 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            RaiseEvent Click()
+            If VB6Support.EventsOn Then RaiseEvent Click()
         End Sub
     End Class
 

@@ -21,6 +21,40 @@ Namespace Global.VBLibrary
     Public Class VB6Form
         Inherits Form
 
+        ' VB6 measures: Left, Top, Width and Height in twips.
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Left = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Top = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Width = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * VB6Twips.TwipsPerPixel
+            End Get
+            Set(ByVal value As Single)
+                MyBase.Height = CInt(value / VB6Twips.TwipsPerPixel)
+            End Set
+        End Property
+
         Private mLoaded As Boolean
         Private mUnloadMode As Short = -1
         Private mMousePointer As VBRUN.MousePointerConstants
@@ -31,14 +65,24 @@ Namespace Global.VBLibrary
 
         Public Sub New()
             MyBase.New()
-            KeyPreview = KeyPreview
         End Sub
 
         Protected Overridable Sub InitializeComponents()
         End Sub
 
+        Private mInitializing As Boolean
+
         <Browsable(False)>
         Public Property ObjectIsInitializing As Boolean
+            Get
+                Return mInitializing
+            End Get
+            Set(ByVal value As Boolean)
+                If value = mInitializing Then Return
+                mInitializing = value
+                VB6Support.InitializingForms += If(value, 1, -1)
+            End Set
+        End Property
 
         Public Property MDIChild As Boolean
         Public Property HelpContextID As Integer
@@ -169,6 +213,8 @@ Namespace Global.VBLibrary
         Protected Overrides Sub OnLoad(ByVal e As EventArgs)
             If mLoaded Then Return
             mLoaded = True
+            ' A form that failed while being built leaves no events switched off.
+            If Not mInitializing Then VB6Support.InitializingForms = 0
             MyBase.OnLoad(e)
         End Sub
 
@@ -427,6 +473,7 @@ Namespace Global.VBLibrary
 
         ''' Calls the owner's <array>_<Event>(Index, args...) when it has one; ByRef arguments come back.
         Private Sub Fire(ByVal sender As Object, ByVal eventName As String, ByVal ParamArray args As Object())
+            If Not VB6Support.EventsOn Then Return
             Dim owner As Object = VB6Support.OwnerOf(sender)
             If owner Is Nothing Then Return
             Dim m As MethodInfo = owner.GetType().GetMethod(mArrayName & "_" & eventName, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase)
@@ -479,29 +526,40 @@ Namespace Global.VisualBasic6_Support
 
         Public Shared Property HelpFile As String = ""
 
+        ''' Another process runs the same program: the same runner (mono, or the program itself)
+        ''' with the same program file, read from the command lines in /proc; elsewhere the
+        ''' processes' own files.
         Public Shared ReadOnly Property PrevInstance As Boolean
             Get
-                Dim me6 As Process = Process.GetCurrentProcess()
-                For Each p As Process In Process.GetProcessesByName(me6.ProcessName)
-                    If p.Id <> me6.Id Then
-                        Try
-                            If String.Equals(p.MainModule.FileName, me6.MainModule.FileName, StringComparison.OrdinalIgnoreCase) Then Return True
-                        Catch
-                        End Try
-                    End If
+                Dim entry As Reflection.Assembly = Reflection.Assembly.GetEntryAssembly()
+                If entry Is Nothing Then Return False
+                Dim exe As String = IO.Path.GetFileName(entry.Location)
+                Dim self As Process = Process.GetCurrentProcess()
+                Dim ownArgs As String() = CommandLineOf(self)
+                For Each p As Process In Process.GetProcesses()
+                    If p.Id = self.Id Then Continue For
+                    Try
+                        Dim args As String() = CommandLineOf(p)
+                        If args.Length = 0 OrElse Not String.Equals(IO.Path.GetFileName(args(0)), IO.Path.GetFileName(ownArgs(0)), StringComparison.OrdinalIgnoreCase) Then Continue For
+                        For Each a As String In args
+                            If a <> "" AndAlso String.Equals(IO.Path.GetFileName(a), exe, StringComparison.OrdinalIgnoreCase) Then Return True
+                        Next
+                    Catch ex As Exception
+                        ' a process that ended or can't be read is not the program
+                    End Try
                 Next
                 Return False
             End Get
         End Property
 
-        Public Shared ReadOnly Property Path As String
-            Get
-                Return Windows.Forms.Application.StartupPath
-            End Get
-        End Property
+        Private Shared Function CommandLineOf(ByVal p As Process) As String()
+            Dim procFile As String = "/proc/" & p.Id & "/cmdline"
+            If IO.File.Exists(procFile) Then Return IO.File.ReadAllText(procFile).Split(New Char() {ChrW(0)}, StringSplitOptions.RemoveEmptyEntries)
+            Return New String() {p.MainModule.FileName}
+        End Function
     End Class
 
-    ''' VB6's Screen object: sizes in pixels as the forms' Left/Width are, MousePointer for the whole program.
+    ''' VB6's Screen object: sizes in twips as the forms' Left/Width are, MousePointer for the whole program.
     Public NotInheritable Class Screen6
         Private Sub New()
         End Sub
@@ -522,13 +580,13 @@ Namespace Global.VisualBasic6_Support
 
         Public Shared ReadOnly Property Width As Integer
             Get
-                Return Windows.Forms.Screen.PrimaryScreen.Bounds.Width
+                Return Windows.Forms.Screen.PrimaryScreen.Bounds.Width * 15
             End Get
         End Property
 
         Public Shared ReadOnly Property Height As Integer
             Get
-                Return Windows.Forms.Screen.PrimaryScreen.Bounds.Height
+                Return Windows.Forms.Screen.PrimaryScreen.Bounds.Height * 15
             End Get
         End Property
 
