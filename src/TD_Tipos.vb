@@ -364,3 +364,14 @@ Public Enum crEnumOcorrenciaPonto As Short
     crTrabalhoFolgaCompensadoNoite = 45
     crTrabalhoFolgaCompensadoNoiteTipoII = 46
 End Enum
+
+' How o77CpaSalvaFiltros.Salva writes a row: 1 inserts it, 2 updates it.
+Public Enum crEnumBancoAcao As Short
+    chBDInsert = 1
+    chBDUpdate = 2
+End Enum
+
+' The user's restriction as CRSegMgr.CR_Restricao gives it: 0 is no restriction.
+Public Enum crEnumSegRestricao As Short
+    cr78RestricaoNenhuma = 0
+End Enum
