@@ -155,7 +155,7 @@ Partial Class F77RelOcorrenciasRec
 
                 ' This matches by person only. Removing the entry lets the next row for the same
                 ' person take the next entry, so entries must come in the same order as the rows.
-                Dim Hst As HorasTrab = ListaHoras.Where(Function(p) p.CodPessoa = ods("PESCODIGO").Value).FirstOrDefault
+                Dim Hst As HorasTrab = ListaHoras.Where(Function(p) p.CodPessoa = ods("MTECODPESSOA").Value).FirstOrDefault
 
                 If Hst.CodPessoa <> 0 Then
                     ' CShort throws for more than 32767 minutes. The Catch below reports that.
@@ -164,7 +164,7 @@ Partial Class F77RelOcorrenciasRec
                 End If
 
                 ' This is consumed in the same order-dependent way as the worked hours.
-                Dim Abon As Abonamento = ListaAbonamento.Where(Function(p) p.CodPessoa = ods("PESCODIGO").Value).FirstOrDefault
+                Dim Abon As Abonamento = ListaAbonamento.Where(Function(p) p.CodPessoa = ods("MTECODPESSOA").Value).FirstOrDefault
 
                 If Abon.CodPessoa <> 0 Then
                     vlArrayExpXLS(pLinha, 44) = Abon.CodOcorrOrig & " - " & Abon.DescOcorrOrig

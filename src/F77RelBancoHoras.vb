@@ -422,9 +422,9 @@ Trata_Erro:
                         sSl = sSl & " AND "
                         ' The date is passed as year, month and day numbers, so the formula text
                         ' does not depend on the machine's date format.
-                        sSl = sSl & "{FICHAFINANC_HEADER.fihDtInicVigencia} =  CDate (" & Year(.DtInicVigencia) & "," & Month(.DtInicVigencia) & "," & Day(.DtInicVigencia) & ")"
+                        sSl = sSl & "{FICHAFINANC_HEADER.fihDtInicVigencia} =  CDate (" & Year(.DtInicVigencia) & "," & Month(.DtInicVigencia) & "," & DateAndTime.Day(.DtInicVigencia) & ")"
                         sSl = sSl & " AND "
-                        sSl = sSl & "{FICHAFINANC_HEADER.fihDtFimVigencia} = CDate (" & Year(.DtFimVigencia) & "," & Month(.DtFimVigencia) & "," & Day(.DtFimVigencia) & ")"
+                        sSl = sSl & "{FICHAFINANC_HEADER.fihDtFimVigencia} = CDate (" & Year(.DtFimVigencia) & "," & Month(.DtFimVigencia) & "," & DateAndTime.Day(.DtFimVigencia) & ")"
                         sSl = sSl & " AND "
                         sSl = sSl & "{FICHAFINANC_HEADER.fihCaracFolha} = " & .CaracFolha
                         sSl = sSl & ")"

@@ -107,16 +107,16 @@ Partial Friend Class F77RelEspelhoPontoNew
 				If CR77LibLogin.HSIS.CustomID <> "CST0003" Then
 					' Crystal range syntax: In Date(y,m,d) To Date(y,m,d). CST0003 filters by
 					' competence only, without the date range.
-					sSelect = sSelect & " AND {CPA_AFDT_TR2.DATAMARCACAO} In Date(" & Year(CDate(dDataIni)) & "," & Month(CDate(dDataIni)) & "," & Day(CDate(dDataIni)) & ")"
-					sSelect = sSelect & " To Date(" & Year(CDate(dDataFim)) & "," & Month(CDate(dDataFim)) & "," & Day(CDate(dDataFim)) & ") "
+					sSelect = sSelect & " AND {CPA_AFDT_TR2.DATAMARCACAO} In Date(" & Year(CDate(dDataIni)) & "," & Month(CDate(dDataIni)) & "," & DateAndTime.Day(CDate(dDataIni)) & ")"
+					sSelect = sSelect & " To Date(" & Year(CDate(dDataFim)) & "," & Month(CDate(dDataFim)) & "," & DateAndTime.Day(CDate(dDataFim)) & ") "
 				End If
 			End If
 		Else
 			If CR77LibLogin.HSIS.CustomID <> "CST0003" Then
 				' sSelect is still empty here, so this range is the first clause and carries no
 				' leading AND.
-				sSelect = sSelect & "  {CPA_IMAGEM_PONTO.DATAMARCADA} In Date(" & Year(CDate(dDataIni)) & "," & Month(CDate(dDataIni)) & "," & Day(CDate(dDataIni)) & ")"
-				sSelect = sSelect & " To Date(" & Year(CDate(dDataFim)) & "," & Month(CDate(dDataFim)) & "," & Day(CDate(dDataFim)) & ") "
+				sSelect = sSelect & "  {CPA_IMAGEM_PONTO.DATAMARCADA} In Date(" & Year(CDate(dDataIni)) & "," & Month(CDate(dDataIni)) & "," & DateAndTime.Day(CDate(dDataIni)) & ")"
+				sSelect = sSelect & " To Date(" & Year(CDate(dDataFim)) & "," & Month(CDate(dDataFim)) & "," & DateAndTime.Day(CDate(dDataFim)) & ") "
 			End If
 		End If
 		

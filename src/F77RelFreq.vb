@@ -449,7 +449,7 @@ ErrorHandler:
 
           ' The day after the closing day starts the next competencia, and the index restarts at
           ' 1. Example: with closing day 20, day 21 is index 1 of the following competencia.
-          If Day(CDate(sData)) = L_LIB.oRegParam.DiaFechamPonto + 1 Then
+          If DateAndTime.Day(CDate(sData)) = L_LIB.oRegParam.DiaFechamPonto + 1 Then
             ' Rebuilds day 1 of the competencia from YYYYMM, adds one month, and formats it back.
             ' A December competencia therefore rolls into January of the next year.
             iCompetencia = VBLibrary.VB6Methods.Format6(VBLibrary.VB6VariantMethods.DateAdd6("m", 1, VBLibrary.VB6Methods.CDate6("01/" & Strings.Right(iCompetencia, 2) & "/" & Strings.Left(iCompetencia, 4))), "YYYYMM", 0, 0)

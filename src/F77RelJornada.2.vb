@@ -452,7 +452,7 @@ GeraFlex:
         End If
 
         If HSis.CustomID = "CST0046" Then
-            sGeraWELRIREN()
+            sGeraCIPLAN()
         End If
 
         If Not bAchou Then

@@ -69,4 +69,53 @@ Partial Friend Class F77RelJornada
         oSheet.Range("A1").Select()
 
     End Sub
+    ' Exports this station's CPA_REL_JORNADA rows (the report's own rows) to a spreadsheet the user names.
+    Private Sub sGeraExcel()
+        Dim rs As ADODB.Recordset
+        Dim oXlApp As Object
+        Dim oXlBook As Object
+        Dim oXlSheet As Object
+        Dim sArquivo As String
+        Dim vCampos() As String = {"mteNroMatrExterno", "mteNomeExtenso", "Competencia", "Data", "Entrada", "Saida", "Excesso", "Intervalo", "Aux1"}
+        Dim vLinhas As New List(Of Object())
+        Try
+            With CR77LibConfig.oCmdDialog
+                .DialogTitle = "Salvar arquivo de exportação como"
+                .InitDir = HSIS.DiretorioTemp
+                .CancelError = True
+                .Filter = "(*.xlsx) | *.xlsx"
+                .FileName = "JORNADA_" & HSIS.CodEmpresa & "_" & HSIS.NroEstacao & ".xlsx"
+                .Action = 2
+                sArquivo = .FileName
+            End With
+
+            vLinhas.Add(New Object() {"Matrícula", "Colaborador", "Competência", "Data", "Entrada", "Saída", "Excesso", "Intervalo", "Auxiliar"})
+            rs = HSIS.BDConexao.Execute("SELECT * FROM CPA_REL_JORNADA, MATRICULA_EXTERNA WHERE CodPessoa=mteCodPessoa and NroEstacao = " & HSIS.NroEstacao & " order by mteNomeExtenso, data")
+            Do While Not rs.EOF
+                vLinhas.Add(Array.ConvertAll(vCampos, Function(c) CObj("" & rs.Fields(c).Value)))
+                rs.MoveNext()
+            Loop
+            rs.Close()
+
+            Dim vArray(vLinhas.Count - 1, vCampos.Length - 1) As Object
+            For i As Integer = 0 To vLinhas.Count - 1
+                For j As Integer = 0 To vCampos.Length - 1
+                    vArray(i, j) = vLinhas(i)(j)
+                Next
+            Next
+
+            oXlApp = CreateObject6("Excel.Application", "")
+            oXlBook = oXlApp.Workbooks.Add()
+            oXlSheet = oXlBook.Worksheets(1)
+            oXlSheet.Range("A1").Resize(vLinhas.Count, vCampos.Length).Value = vArray
+            Call FormataDocXLS(oXlApp, oXlSheet, 2, vLinhas.Count)
+            oXlBook.SaveAs(sArquivo)
+            oXlApp.Quit()
+            MsgBox6("Processo Concluido!", vbInformation, "Exportação")
+
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical, "AVISO - sGeraExcel")
+        End Try
+    End Sub
+
 End Class

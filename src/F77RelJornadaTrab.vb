@@ -577,7 +577,7 @@ L0:
                     RptCriterio.SetFormula("TituloSub = '" & sSubTitulo & "'", 1)
                     RptCriterio.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("ptoJornadaTrab.rpt", True, 0)
 
-                    If Not RptCriterio.Action(crEnumActionRelatorio.cr1MDI) Then
+                    If Not RptCriterio.Action(CRRelMgr80.crEnumActionRelatorio.cr1MDI) Then
                         'UPGRADE_WARNING: Couldn't resolve default property of object CR77Lib.oErr.CR_ExibeErros(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
                         CR77Lib.oErr.CR_ExibeErros(RptCriterio.CodErro, RptCriterio.MsgErro, 16, "Impressão", 0)
 

@@ -219,7 +219,7 @@ TrataErro:
 		End If
 		
 		' ...seleciona as marcações conforme o periodo calculado...
-		sFormula = sFormula & " {CPA_IMAGEM_PONTO.DATAMARCADA} In Date(" & Year(CDate(txDataInicial.FormattedText)) & "," & Month(CDate(txDataInicial.FormattedText)) & "," & Day(CDate(txDataInicial.FormattedText)) & ")" & " To Date(" & Year(CDate(txDataFinal.FormattedText)) & "," & Month(CDate(txDataFinal.FormattedText)) & "," & Day(CDate(txDataFinal.FormattedText)) & ") "
+		sFormula = sFormula & " {CPA_IMAGEM_PONTO.DATAMARCADA} In Date(" & Year(CDate(txDataInicial.FormattedText)) & "," & Month(CDate(txDataInicial.FormattedText)) & "," & DateAndTime.Day(CDate(txDataInicial.FormattedText)) & ")" & " To Date(" & Year(CDate(txDataFinal.FormattedText)) & "," & Month(CDate(txDataFinal.FormattedText)) & "," & DateAndTime.Day(CDate(txDataFinal.FormattedText)) & ") "
 		
 		' Punches are always limited to the company of the logged-in user.
 		sFormula = sFormula & " and {MATRICULA_EXTERNA.MTECODEMPRESA} = '" & CR77LibLogin.HSIS.CodEmpresa & "'"

@@ -372,27 +372,27 @@ L1:
           MskHora.Text = .ConteudoFiltro
           'fim combo de frequencia
         ElseIf .CampoFiltro = "chkExportacao" Then
-          chkExportacao.Value = Val(.ConteudoFiltro())
+          chkExportacao.Value = Val(.ConteudoFiltro)
         ElseIf .CampoFiltro = "OpcRelat" Then
           ' The stored number is used directly as the control-array index. It must stay within the
           ' range the save loops write: OpcRelat 0-1, Ocorrencias 0-2, Quebra 1-6, Abrangencia
           ' 0-1.
-          optRel(Val(.ConteudoFiltro())).Value = True
+          optRel(Val(.ConteudoFiltro)).Value = True
         ElseIf .CampoFiltro = "Abrangencia" Then
-          optAbrangencia(Val(.ConteudoFiltro())).Value = True
+          optAbrangencia(Val(.ConteudoFiltro)).Value = True
         ElseIf .CampoFiltro = "Ocorrencias" Then
-          optAbono(Val(.ConteudoFiltro())).Value = True
+          optAbono(Val(.ConteudoFiltro)).Value = True
         ElseIf .CampoFiltro = "Quebra" Then
-          optQbr(Val(.ConteudoFiltro())).Value = True
+          optQbr(Val(.ConteudoFiltro)).Value = True
         ElseIf .CampoFiltro = "ListOcorrencias" Then
           For i = 0 To Me.lstOcorrencias.ListCount - 1
             ' A saved occurrence matches a list row when the numeric code in the first 4
             ' characters, the trimmed characters 108 to 110 and the last 2 characters all agree.
             ' The saved text is the whole row, so changing the row layout stops old filters from
             ' matching, with no error.
-            If (Val(Strings.Left(Me.lstOcorrencias.List(i), 4)) = Val(Strings.Left(.ConteudoFiltro(), 4))) And _
-            (Trim(Mid(Me.lstOcorrencias.List(i), 108, 3)) = Trim(Mid(.ConteudoFiltro(), 108, 3))) And _
-            (Strings.Right(Me.lstOcorrencias.List(i), 2) = Strings.Right(.ConteudoFiltro(), 2)) Then
+            If (Val(Strings.Left(Me.lstOcorrencias.List(i), 4)) = Val(Strings.Left(.ConteudoFiltro, 4))) And _
+            (Trim(Mid(Me.lstOcorrencias.List(i), 108, 3)) = Trim(Mid(.ConteudoFiltro, 108, 3))) And _
+            (Strings.Right(Me.lstOcorrencias.List(i), 2) = Strings.Right(.ConteudoFiltro, 2)) Then
               Me.lstOcorrencias.Selected(i) = True
             End If
           Next i
@@ -400,44 +400,44 @@ L1:
           For i = 0 To Me.lstFilial.ListCount - 1
             ' A branch matches on the numeric value of the first 4 characters only, so "0012" and
             ' "12  " are the same branch.
-            If (Val(Strings.Left(Me.lstFilial.List(i), 4)) = Val(Strings.Left(.ConteudoFiltro(), 4))) Then
+            If (Val(Strings.Left(Me.lstFilial.List(i), 4)) = Val(Strings.Left(.ConteudoFiltro, 4))) Then
               Me.lstFilial.Selected(i) = True
             End If
           Next i
         ElseIf .CampoFiltro = "ListLotacao" Then
           For i = 0 To Me.lstLotacao.ListCount - 1
             ' A department matches on its first 17 characters with spaces trimmed.
-            If (Trim(Strings.Left(Me.lstLotacao.List(i), 17)) = Trim(Strings.Left(.ConteudoFiltro(), 17))) Then
+            If (Trim(Strings.Left(Me.lstLotacao.List(i), 17)) = Trim(Strings.Left(.ConteudoFiltro, 17))) Then
               Me.lstLotacao.Selected(i) = True
             End If
           Next i
         ElseIf .CampoFiltro = "ListCargo" Then
           For i = 0 To Me.LstCargo.ListCount - 1
             ' A role matches on its first 8 characters with spaces trimmed.
-            If (Trim(Strings.Left(Me.LstCargo.List(i), 8)) = Trim(Strings.Left(.ConteudoFiltro(), 8))) Then
+            If (Trim(Strings.Left(Me.LstCargo.List(i), 8)) = Trim(Strings.Left(.ConteudoFiltro, 8))) Then
               Me.LstCargo.Selected(i) = True
             End If
           Next i
         ElseIf .CampoFiltro = "ListEscala" Then
           For i = 0 To Me.LstEscala.ListCount - 1
             ' A schedule matches on its first 10 characters with spaces trimmed.
-            If (Trim(Strings.Left(Me.LstEscala.List(i), 10)) = Trim(Strings.Left(.ConteudoFiltro(), 10))) Then
+            If (Trim(Strings.Left(Me.LstEscala.List(i), 10)) = Trim(Strings.Left(.ConteudoFiltro, 10))) Then
               Me.LstEscala.Selected(i) = True
             End If
           Next i
         ElseIf .CampoFiltro = "chkSubDivisao" Then
-          chkSubDivisao.Value = Val(.ConteudoFiltro())
+          chkSubDivisao.Value = Val(.ConteudoFiltro)
         ElseIf .CampoFiltro = "chkPaginaNovaLotacao" Then
-          chkPaginaNovaLotacao.Value = Val(.ConteudoFiltro())
+          chkPaginaNovaLotacao.Value = Val(.ConteudoFiltro)
         ElseIf .CampoFiltro = "CodPickOpcLotac" Then
           ' Unlike the Val calls above, CShort raises an error on non-numeric text.
           nroPrm = CShort(.ConteudoFiltro)
         ElseIf .CampoFiltro = "DescPickOpcLotac" Then
           txSubDvLot.Text = .ConteudoFiltro
         ElseIf .CampoFiltro = "Check1" Then
-          Check1.Value = Val(.ConteudoFiltro())
+          Check1.Value = Val(.ConteudoFiltro)
         ElseIf .CampoFiltro = "chkDesabilitadas" Then
-          chkDesabilitadas.Value = Val(.ConteudoFiltro())
+          chkDesabilitadas.Value = Val(.ConteudoFiltro)
         End If
         .LeProximo()
       End While

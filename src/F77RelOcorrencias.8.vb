@@ -160,8 +160,8 @@ Partial Friend Class F77RelOcorrencias
             sFrom = sFrom & " And NroEstacao=" & HSIS.NroEstacao
 
             ' Both ends of the date range are inclusive.
-            sFrom = sFrom & " and (CPA_IMAGEM_PONTO.DATAMARCADA >= " & CR_fFormatData(txDataInicial.FormattedText, HSIS.BDClasse)
-            sFrom = sFrom & " and CPA_IMAGEM_PONTO.DATAMARCADA <= " & CR_fFormatData(txDataFinal.FormattedText, HSIS.BDClasse) & ")"
+            sFrom = sFrom & " and (CPA_IMAGEM_PONTO.DATAMARCADA >= " & CR77Lib.oLib.CR_fFormatData(txDataInicial.FormattedText, HSIS.BDClasse)
+            sFrom = sFrom & " and CPA_IMAGEM_PONTO.DATAMARCADA <= " & CR77Lib.oLib.CR_fFormatData(txDataFinal.FormattedText, HSIS.BDClasse) & ")"
 
             ' Any other option adds no VALORABONADO condition, so both kinds are listed.
             If optAbono(0).Value = True Then

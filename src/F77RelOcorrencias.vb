@@ -49,7 +49,7 @@ Partial Friend Class F77RelOcorrencias
         Do While oCargo.Retorno = 0
             ' The code is padded or cut to 8 characters so descriptions line up: code 12 gives "12
             ' " followed by " - " and the name. Longer codes are truncated in the list text.
-            LstCargo.AddItem(Left(oCargo.CodCargo & Space(8), 8) & " - " & oCargo.Denominacao)
+            LstCargo.AddItem(Strings.Left(oCargo.CodCargo & Space(8), 8) & " - " & oCargo.Denominacao)
             oCargo.LeProximo()
         Loop
     End Sub
@@ -72,7 +72,7 @@ Partial Friend Class F77RelOcorrencias
         Do While oLot.Retorno = 0
             ' Codes are fixed to 17 characters, so anything reading the code back from the item
             ' text has to use that width.
-            lstLotacao.AddItem(Left(oLot.CodLotacao & Space(17), 17) & " - " & oLot.Denominacao)
+            lstLotacao.AddItem(Strings.Left(oLot.CodLotacao & Space(17), 17) & " - " & oLot.Denominacao)
             oLot.LeProximo(crEnumLotSelectSet.cr0Lotacao)
         Loop
     End Sub

@@ -39,7 +39,7 @@ Partial Friend Class F77RelOcorrenciasRec
                 sLinha += ";" & String.Format("{0:#,##0.00}", (ods.Fields("pffValorSalario").Value))
 
                 sLinha += ";" & Format(ods.Fields("DATAMARCADA").Value, "dd/MM/yyyy")
-                sLinha += ";" & Left(CR77Lib.oLib.CR_fDiaDaSemana(Weekday(ods.Fields("DATAMARCADA").Value)), 3).ToUpper
+                sLinha += ";" & Strings.Left(CR77Lib.oLib.CR_fDiaDaSemana(Weekday(ods.Fields("DATAMARCADA").Value)), 3).ToUpper
 
                 Dim iCiclo As Short
                 Dim iDsa As Short
@@ -68,13 +68,13 @@ Partial Friend Class F77RelOcorrenciasRec
                 Dim OEscala As Escalas
                 ' Roster entry for this person and date. An empty CodHorario means the day has no
                 ' roster.
-                OEscala = ListaEscala.Where(Function(PP) PP.CodPessoa = ods.Fields("mtrCodMatr").Value And PP.Data = ods.Fields("DATAMARCADA").Value).FirstOrDefault()
+                OEscala = ListaEscala.Where(Function(PP) PP.Cracha = CInt(ods.Fields("mteNroMatrExterno").Value) And PP.DataEscalada = ods.Fields("DATAMARCADA").Value).FirstOrDefault()
 
                 Dim OHoras As HorasTrab
                 Dim OAbonamento As Abonamento
                 Dim OFeriado As Feriado
 
-                OFeriado = ListaFeriado.Where(Function(PP) PP.CodPessoa = ods.Fields("mtrCodMatr").Value And PP.Data = ods.Fields("DATAMARCADA").Value).FirstOrDefault()
+                OFeriado = ListaFeriado.Where(Function(PP) PP.CodGrupo = ods.Fields("CodGrupo").Value And PP.Dia = ods.Fields("DATAMARCADA").Value).FirstOrDefault()
 
                 ' Day type priority: holiday first, then a roster entry (always Normal), then
                 ' TipoHorario 1 (always Folga), and only then the schedule day's own Folga flag.
@@ -147,7 +147,7 @@ Partial Friend Class F77RelOcorrenciasRec
                 sLinha += ";" & If(VBLibrary.VB6Methods.Format6(ods.Fields("T6ENTRADA").Value, "0#:0#", 0, 0) = "00:00", "", VBLibrary.VB6Methods.Format6(ods.Fields("T6ENTRADA").Value, "0#:0#", 0, 0))
                 sLinha += ";" & If(VBLibrary.VB6Methods.Format6(ods.Fields("T6SAIDA").Value, "0#:0#", 0, 0) = "00:00", "", VBLibrary.VB6Methods.Format6(ods.Fields("T6SAIDA").Value, "0#:0#", 0, 0))
 
-                OHoras = ListaHoras.Where(Function(PP) PP.CodPessoa = ods.Fields("mtrCodMatr").Value And PP.Data = ods.Fields("DATAMARCADA").Value).FirstOrDefault()
+                OHoras = ListaHoras.Where(Function(PP) PP.CodPessoa = ods.Fields("MTECODPESSOA").Value And PP.Data = ods.Fields("DATAMARCADA").Value).FirstOrDefault()
 
                 ' A CodPessoa of zero is read as no hours recorded for this person and day.
                 If OHoras.CodPessoa <> 0 Then
@@ -158,7 +158,7 @@ Partial Friend Class F77RelOcorrenciasRec
                     sLinha += ";"
                 End If
 
-                OAbonamento = ListaAbonamento.Where(Function(PP) PP.CodPessoa = ods.Fields("mtrCodMatr").Value And PP.Data = ods.Fields("DATAMARCADA").Value).FirstOrDefault()
+                OAbonamento = ListaAbonamento.Where(Function(PP) PP.CodPessoa = ods.Fields("MTECODPESSOA").Value And PP.DataAbonada = ods.Fields("DATAMARCADA").Value).FirstOrDefault()
 
                 ' A CodPessoa of zero is read as no justification for this person and day.
                 If OAbonamento.CodPessoa <> 0 Then

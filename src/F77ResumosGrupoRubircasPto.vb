@@ -933,10 +933,10 @@ TrataErro:
                 If vtTpFol(iLaco) <> 2 Then
                     sBuffer = sBuffer & " AND {FICHAFINANC_HEADER.fihDtInicVigencia} = Date(" &
                     Year(vtDtInicVigencia(iLaco)) & "," & Month(vtDtInicVigencia(iLaco)) & "," &
-                    Day(vtDtInicVigencia(iLaco)) & ")"
+                    DateAndTime.Day(vtDtInicVigencia(iLaco)) & ")"
                     sBuffer = sBuffer & " AND {FICHAFINANC_HEADER.fihDtFimVigencia} = Date(" &
                     Year(vtDtFimVigencia(iLaco)) & "," & Month(vtDtFimVigencia(iLaco)) & "," &
-                    Day(vtDtFimVigencia(iLaco)) & ")"
+                    DateAndTime.Day(vtDtFimVigencia(iLaco)) & ")"
                 End If
                 sBuffer = sBuffer & " AND {FICHAFINANC_HEADER.fihCaracFolha} = " & CStr(vtCaracFolha(iLaco)) & ")"
             Else
@@ -945,10 +945,10 @@ TrataErro:
                 If vtTpFol(iLaco) <> 2 Then
                     sBuffer = sBuffer & " AND {FICHAFINANC_HEADER.fihDtInicVigencia} = Date(" &
                     Year(vtDtInicVigencia(iLaco)) & "," & Month(vtDtInicVigencia(iLaco)) & "," &
-                    Day(vtDtInicVigencia(iLaco)) & ")"
+                    DateAndTime.Day(vtDtInicVigencia(iLaco)) & ")"
                     sBuffer = sBuffer & " AND {FICHAFINANC_HEADER.fihDtFimVigencia} = Date(" &
                     Year(vtDtFimVigencia(iLaco)) & "," & Month(vtDtFimVigencia(iLaco)) & "," &
-                    Day(vtDtFimVigencia(iLaco)) & ")"
+                    DateAndTime.Day(vtDtFimVigencia(iLaco)) & ")"
                 End If
                 sBuffer = sBuffer & " AND {FICHAFINANC_HEADER.fihCaracFolha} = " & CStr(vtCaracFolha(iLaco)) & ")"
             End If
@@ -962,9 +962,9 @@ TrataErro:
         ' ignored.
         If oLib.CR_fIsDate(txDataPgto(0).Text) And oLib.CR_fIsDate(txDataPgto(1).Text) Then
             sBuffer = sBuffer & " AND ({FICHAFINANC_HEADER.fihDataPagto} >= Date(" & Year(txDataPgto(0).Text) &
-            "," & Month(txDataPgto(0).Text) & "," & Day(txDataPgto(0).Text) & ")"
+            "," & Month(txDataPgto(0).Text) & "," & DateAndTime.Day(txDataPgto(0).Text) & ")"
             sBuffer = sBuffer & " AND {FICHAFINANC_HEADER.fihDataPagto} <= Date(" & Year(txDataPgto(1).Text) &
-            "," & Month(txDataPgto(1).Text) & "," & Day(txDataPgto(1).Text) & "))"
+            "," & Month(txDataPgto(1).Text) & "," & DateAndTime.Day(txDataPgto(1).Text) & "))"
         End If
 
         ' The restriction text is appended exactly as returned, with no connector added here.
