@@ -458,10 +458,10 @@ ErrorHandler:
           iCont += 1
 
 
-          ' Each insert ends in "; ", so every 200 of them are sent together in one Begin ... End
-          ' block.
+          ' Each insert ends in "; ", so every 200 of them are sent together, in one Begin ... End
+          ' block on Oracle (BDClasse 1).
           If iCont = 200 Then
-            CR77LibLogin.HSIS.BDConexao.Execute("Begin " & sSQLCmd & " End;", , -1)
+            CR77LibLogin.HSIS.BDConexao.Execute(IIf(CR77LibLogin.HSIS.BDClasse = 1, "Begin " & sSQLCmd & " End;", sSQLCmd), , -1)
             iCont = 0
             sSQLCmd = ""
           End If
@@ -471,7 +471,7 @@ ErrorHandler:
 
         ' Sends the remainder, fewer than 200 rows, before moving to the next person.
         If sSQLCmd <> "" Then
-          CR77LibLogin.HSIS.BDConexao.Execute("Begin " & sSQLCmd & " End;", , -1)
+          CR77LibLogin.HSIS.BDConexao.Execute(IIf(CR77LibLogin.HSIS.BDClasse = 1, "Begin " & sSQLCmd & " End;", sSQLCmd), , -1)
         End If
 
       End If

@@ -308,4 +308,22 @@ L1:
 		On Error Resume Next
 
 	End Sub
+	Private Sub PL1_Change(ByVal Indice As Short, ByVal Status As Boolean) Handles PL1.Change
+		' The subdivision picked for the lotação (nroPrm, read by sImprime) and its name.
+		If Not Status Then
+			nroPrm = 0
+			txSubDvLot.Text = ""
+			chkSubDivisao.Value = System.Windows.Forms.CheckState.Unchecked
+		Else
+			nroPrm = CShort(PL1.Retorno1)
+			txSubDvLot.Text = PL1.Retorno2
+			chkSubDivisao.Value = System.Windows.Forms.CheckState.Checked
+		End If
+		Me.MousePointer = VBRUN.MousePointerConstants.vbArrow
+	End Sub
+	
+	Private Sub PL1_TrapError(ByVal Tipo As Short, ByVal CodErro As Integer, ByVal Descricao As String, ByVal OndeOcorreu As String) Handles PL1.TrapError
+		CR77Lib.oErr.CR_TrataErros(CodErro, Descricao, vbCritical + vbOKOnly, "Picklist")
+		Me.MousePointer = VBRUN.MousePointerConstants.vbArrow
+	End Sub
 End Class

@@ -157,7 +157,7 @@ Partial Class F77RelOcorrencias
                                         Exit While
                                     End If
                                     'Vai Inserir os codigos de Pessoa na CPA_TEMP
-                                    HSIS.BDConexao.Execute("Begin " & vInserir & " End;", , -1)
+                                    HSIS.BDConexao.Execute(IIf(HSIS.BDClasse = 1, "Begin " & vInserir & " End;", vInserir), , -1)
                                     vInserir = ""
                                     Exit While
                                 End If
