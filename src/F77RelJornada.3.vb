@@ -76,7 +76,7 @@ Partial Friend Class F77RelJornada
         Dim oXlBook As Object
         Dim oXlSheet As Object
         Dim sArquivo As String
-        Dim vCampos() As String = {"mteNroMatrExterno", "mteNomeExtenso", "Competencia", "Data", "Entrada", "Saida", "Excesso", "Intervalo", "Aux1"}
+        Dim vCampos() As String = {"mteNroMatrExterno", "mteNomeExtenso", "Competencia", "Data", "HoraInicio", "HoraPonto", "Excesso", "Jornada", "Aux1"}
         Dim vLinhas As New List(Of Object())
         Try
             With CR77LibConfig.oCmdDialog
@@ -89,7 +89,7 @@ Partial Friend Class F77RelJornada
                 sArquivo = .FileName
             End With
 
-            vLinhas.Add(New Object() {"Matrícula", "Colaborador", "Competência", "Data", "Entrada", "Saída", "Excesso", "Intervalo", "Auxiliar"})
+            vLinhas.Add(New Object() {"Matrícula", "Colaborador", "Competência", "Data", "Início", "Ponto", "Excesso", "Jornada", "Auxiliar"})
             rs = HSIS.BDConexao.Execute("SELECT * FROM CPA_REL_JORNADA, MATRICULA_EXTERNA WHERE CodPessoa=mteCodPessoa and NroEstacao = " & HSIS.NroEstacao & " order by mteNomeExtenso, data")
             Do While Not rs.EOF
                 vLinhas.Add(Array.ConvertAll(vCampos, Function(c) CObj("" & rs.Fields(c).Value)))
