@@ -94,6 +94,13 @@ Friend Class f77CadLocalAcesso
 			Me.SSTab1.set_TabCaption(1, "Inclusão")
 		ElseIf Botao = "EXCLUI" Then
 			If Not CR_f76ChecaUsrPriv(sUsrPrivInd, CType(3, CRSegMgr80.crEnumPrivilegios), 0) Then Exit Sub
+			If Me.txCodigo.Text = "" Then Exit Sub
+			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+			oLocAcc.CodEmpresa = HSIS.CodEmpresa
+			oLocAcc.Codigo = CShort(Me.txCodigo.Text)
+			oCadLocAcc.Exclui(oLocAcc)
+			Call oAudit.CR_Registra("Cad. Locais/Exclusão Código: " & Me.txCodigo.Text)
+			Me.CRTBAR1.CR_ClicaBotao(CType(7, CRToolBar80.crEnumTBBotoes))
 		ElseIf Botao = "SALVA" Then
 			If Not CR_f76ChecaUsrPriv(sUsrPrivInd, CType(2, CRSegMgr80.crEnumPrivilegios), 0) Then Exit Sub
 			If (Me.chkEntrada.Value = 0 And Me.chkSaida.Value = 0) Then
