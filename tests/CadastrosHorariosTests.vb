@@ -565,4 +565,36 @@ Public Class CadastrosHorariosTests
         Botao(c, "Sair")
     End Sub
 
+    <Fact>
+    Public Sub Telas_dos_horarios_abrem_dos_seus_botoes()
+        Programa.Sql("delete from RGL_HORARIO where CodHorario = 'S14D'")
+        Programa.Sql("delete from CPA_HORARIO where CodHorario = 'S14D'")
+        Programa.Sql("insert into RGL_HORARIO (CodEmpresa, CodHorario, CodGrupo, Descricao) values ('0001', 'S14D', 'S14G1', 'Horário S14D')")
+        Programa.Sql("insert into CPA_HORARIO (CodEmpHorario, CodHorario, TipoCiclo, IntervaloAdicional) values ('0001', 'S14D', 0, 1)")
+        Menu("mnuCadOpc", 2)
+        Dim f = Tela(Of CtrPto.f76HorarioCadastro)()
+        Programa.Mensagens.Clear()
+        ClicaLinha(f.grCot, "S14D")
+        Clica(f.cmdVincRubr)
+        Tela(Of CtrPto.f76HorarioComposicao)()
+        Clica(f.cmdJornadas)
+        Dim j = Tela(Of CtrPto.f76HorarioJornadas)()
+        Clica(j.cmdVariavel)
+        Tela(Of CtrPto.f76HorarioVariavel)()
+        Botao(j, "Imprimir")
+        Tela(Of CtrPto.f76HorJornadaImp)()
+
+        Menu("mnuCadOpc", 3)
+        Dim h = Tela(Of CtrPto.f77CadHorario)()
+        ClicaLinha(h.grGrid, "S14D")
+        Botao(h, "Editar")
+        Clica(h.cmdJornadas)
+        Dim n = Tela(Of CtrPto.f77HorarioJornadasNew)()
+        Programa.Ui(Sub() n.List1.ListIndex = 0)
+        Clica(n.cmdTolerancia)
+        Tela(Of CtrPto.f77HorarioNucleo)()
+        Programa.Espera(300)
+        Assert.Empty(Programa.Mensagens)
+    End Sub
+
 End Class
