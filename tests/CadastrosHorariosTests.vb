@@ -126,6 +126,18 @@ Public Class CadastrosHorariosTests
         Programa.Ui(Sub() f.txDenom.Text = "Grupo vinculado editado")
         Botao(f, "Salvar")
         Assert.Equal("Grupo vinculado editado", Valor("select Descricao from RGL_GRUPO_HORARIO where CodGrupo = 'S14G2'"))
+
+        ' The print goes to the report stand-in with the company's selection.
+        Botao(f, "Imprimir")
+        Dim relatorio As String = ""
+        Programa.Ui(Sub()
+                        For Each r As Form In Application.OpenForms
+                            For Each t In r.Controls.OfType(Of TextBox)()
+                                If t.Text.Contains("raHrgr") Then relatorio = t.Text
+                            Next
+                        Next
+                    End Sub)
+        Assert.Contains("{RGL_GRUPO_HORARIO.CodEmpresa} = '0001'", relatorio)
         Botao(f, "Sair")
     End Sub
 
