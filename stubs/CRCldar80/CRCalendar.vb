@@ -95,7 +95,7 @@ Namespace CRCldar80
                 Exit Sub
             End If
             Fixa(New Date(iAno, iMes, Math.Max(1, Math.Min(iDia, Date.DaysInMonth(iAno, iMes)))))
-            RaiseEvent Change()
+            If Not mIniciando Then RaiseEvent Change()
         End Sub
 
         Private Sub Fixa(ByVal d As Date)
@@ -142,10 +142,15 @@ Namespace CRCldar80
             If e.Y >= c.Height AndAlso d >= 1 AndAlso d <= DiasNoMes Then Dia = CShort(d)
         End Sub
 
+        ' While the form's designer sets Dia, Mes and Ano, no Change is raised.
+        Private mIniciando As Boolean
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            mIniciando = True
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            mIniciando = False
         End Sub
     End Class
 

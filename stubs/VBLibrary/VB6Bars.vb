@@ -602,6 +602,7 @@ Namespace Global.VBLibrary
 
         Private mPrevious As Integer
         Private ReadOnly mDisabled As New HashSet(Of TabPage)
+        Private mPorCodigo As Boolean
         Private ReadOnly mPages As New List(Of TabPage)
         Public Shadows Event Click(ByRef PreviousTab As Short)
 
@@ -623,7 +624,10 @@ Namespace Global.VBLibrary
             End Get
             Set(ByVal value As Short)
                 Dim p As TabPage = AllPages()(value)
+                ' Code may show a tab that the user can't click yet.
+                mPorCodigo = True
                 If TabPages.Contains(p) Then SelectedTab = p
+                mPorCodigo = False
             End Set
         End Property
 
@@ -670,7 +674,7 @@ Namespace Global.VBLibrary
         End Property
 
         Protected Overrides Sub OnSelecting(ByVal e As TabControlCancelEventArgs)
-            If e.TabPage IsNot Nothing AndAlso mDisabled.Contains(e.TabPage) Then e.Cancel = True
+            If e.TabPage IsNot Nothing AndAlso mDisabled.Contains(e.TabPage) AndAlso Not mPorCodigo Then e.Cancel = True
             MyBase.OnSelecting(e)
         End Sub
 
