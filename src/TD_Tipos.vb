@@ -223,11 +223,11 @@ Public Structure TD_RelatEscala
     Public CodHorario As String
 End Structure
 
-'Faixa de uma marcação na linha do tempo (minutos)
-Public Structure TD_TlFaixa
+'Faixa de uma marcação na linha do tempo (minutos); classe, para que Tln(x).Marcacao(i).Inicio = v grave
+Public Class TD_TlFaixa
     Public Inicio As Integer
     Public Fim As Integer
-End Structure
+End Class
 
 'Linha do tempo de um dia: faixas de aceitação de cada marcação
 Public Structure TD_TimeLine
@@ -238,6 +238,7 @@ Public Structure TD_TimeLine
         Get
             If mMarcacao Is Nothing Then ReDim mMarcacao(3)
             If Index > UBound(mMarcacao) Then ReDim Preserve mMarcacao(Index)
+            If mMarcacao(Index) Is Nothing Then mMarcacao(Index) = New TD_TlFaixa
             Return mMarcacao(Index)
         End Get
         Set(ByVal Value As TD_TlFaixa)
@@ -298,6 +299,11 @@ Public Enum crEnumTipoBanco As Short
     crSemBanco = -1
 End Enum
 
+'Tipo do dia no calendário do grupo (RGL_HORARIO_CALENDARIO.TipoOcorrencia: 1 DSR, 2 feriado, 3 folga)
+Public Enum crEnumTipoDia As Short
+    crDiaFolga = 3
+End Enum
+
 Public Enum crEnumTipoDiaPonto As Short
     crDiaNormal = 0
     crDiaExtra = 1
@@ -336,6 +342,11 @@ Public Enum crEnumControleMarcacao As Short
     crInterPreAssinalado = 3
 End Enum
 
+'Tipo de marcação da pessoa (o77PessoaPto.TipoMarcacao)
+Public Enum TIPOMARCACOES As Short
+    Fixa = 0
+End Enum
+
 Public Enum enumTipoHorario As Short
     TipoNormal = 0
     TipoEscala = 1
@@ -363,4 +374,15 @@ Public Enum crEnumOcorrenciaPonto As Short
     crTrabalhoFolgaCompensadoDiaTipoII = 43
     crTrabalhoFolgaCompensadoNoite = 45
     crTrabalhoFolgaCompensadoNoiteTipoII = 46
+End Enum
+
+' How o77CpaSalvaFiltros.Salva writes a row: 1 inserts it, 2 updates it.
+Public Enum crEnumBancoAcao As Short
+    chBDInsert = 1
+    chBDUpdate = 2
+End Enum
+
+' The user's restriction as CRSegMgr.CR_Restricao gives it: 0 is no restriction.
+Public Enum crEnumSegRestricao As Short
+    cr78RestricaoNenhuma = 0
 End Enum
