@@ -40,8 +40,8 @@ Public Class PrincipalTests
             If m.cbEmpresa.ListIndex <> i Then
                 m.cbEmpresa.ListIndex = i
             Else
-                Dim clique = CType(GetType(VBLibrary.VB6ComboBox).GetField("ClickEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m.cbEmpresa), [Delegate])
-                clique.DynamicInvoke()
+                ' As Mono's list does when the user picks the item already selected.
+                GetType(ComboBox).GetMethod("OnSelectedIndexChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m.cbEmpresa, New Object() {EventArgs.Empty})
             End If
         Next
     End Sub
@@ -94,8 +94,7 @@ Public Class PrincipalTests
 
     ' The program as its Sub Main starts it (the running main window first leaves through
     ' Arquivo > Sair). Each step runs on the message loop of Sub Main until it returns True; after
-    ' the last one Arquivo > Sair closes the program. The session is then opened again for the
-    ' other tests, as Programa opens it.
+    ' the last one Arquivo > Sair closes the program.
     Private Shared Sub PelaSubMain(ByVal ParamArray passos() As Func(Of CtrPto.MDIPonto, Boolean))
         Programa.Ui(Sub()
                         Programa.Resposta = DialogResult.Yes
@@ -117,10 +116,9 @@ Public Class PrincipalTests
                         relogio.Start()
                         CtrPto.L_Main.Main()
                         Programa.Resposta = DialogResult.OK
-                        CtrPto.CR77LibLogin.CR_fLogin()
-                        CtrPto.My.MyProject.Forms.MDIPonto.Show()
-                        Escolhe(CtrPto.My.MyProject.Forms.MDIPonto, "0001")
                     End Sub)
+        ' Programa keeps the first main window it opened: the next test signs in and opens it anew.
+        GetType(Programa).GetField("iniciado", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, False)
     End Sub
 
     <Fact>
@@ -358,12 +356,38 @@ Public Class PrincipalTests
     End Sub
 
     <Fact>
-    Public Sub ProcessamentosPendentes_ListaOsDiasPendentes()
+    Public Sub ProcessamentosPendentes_ListaOsDiasPendentesDaPessoa()
         Dim m = Principal()
+        Dim pessoa = Novo()
+        Dim cracha = "S12" & pessoa
+        Dim compet As Integer
+        Dim dia As Date
+        Programa.Ui(Sub()
+                        compet = CtrPto.L_LIB.fBuscaCompAtiva()
+                        Dim periodo As New CtrPto.o77Periodo
+                        periodo.Monta(compet, CtrPto.L_LIB.oRegParam.DiaFechamPonto)
+                        dia = CDate(periodo.DataInicio).AddDays(1)
+                    End Sub)
+        Programa.Sql("insert into CPA_PESSOA (CodPessoa, Cracha) values (" & pessoa & ", '" & cracha & "')")
+        Programa.Sql("insert into PESSOA_FISICA (pfiCodPessoa, pfiPISNumeroDigito) values (" & pessoa & ", '')")
+        Programa.Sql("insert into MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteNroFilial, mteUltSituacao, mteCandidato) values ('0001', " & pessoa & ", " & pessoa & ", 'Pendente S12 " & pessoa & "', 1, 1, 0)")
+        Programa.Sql("insert into CPA_PROC_PENDENTE (Competencia, CodPessoa, Indice, DiaPendente, Origem) values (" & compet & ", " & pessoa & ", 2, '" & Format(dia, "yyyy-MM-dd") & "', 3)")
+
         Clica(m.ProcessamentosPendentesToolStripMenuItem)
         Dim tela = Aberta(Of CtrPto.f77ListaProcPend)()
         Assert.NotNull(tela)
-        Fecha(tela)
+        Try
+            Dim dias As New List(Of String)
+            Programa.Ui(Sub()
+                            Dim i = Enumerable.Range(0, tela.ListCol.Items.Count).First(Function(n) CStr(tela.ListCol.Items(n)).EndsWith(cracha))
+                            tela.ListCol.SelectedIndex = -1
+                            tela.ListCol.SelectedIndex = i
+                            dias.AddRange(tela.List1.Items.Cast(Of Object).Select(Function(o) CStr(o)))
+                        End Sub)
+            Assert.Equal({"Dia pendente: " & Format(dia, "dd/MM/yyyy") & " [AFD]"}, dias.ToArray())
+        Finally
+            Fecha(tela)
+        End Try
     End Sub
 
     <Fact>
