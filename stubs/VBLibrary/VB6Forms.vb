@@ -547,13 +547,13 @@ End Namespace
 
 Namespace Global.VisualBasic6_Support
 
-    ''' VB6's Forms collection.
+    ''' VB6's Forms collection: the program's own open forms (not the dialogs of the stand-ins).
     Public Module VB6Globals
         Public ReadOnly Property Forms6 As IEnumerable
             Get
                 Dim open As New List(Of Form)
                 For Each f As Form In Windows.Forms.Application.OpenForms
-                    open.Add(f)
+                    If TypeOf f Is VBLibrary.VB6Form Then open.Add(f)
                 Next
                 Return open
             End Get
