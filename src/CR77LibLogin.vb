@@ -71,7 +71,7 @@ Module CR77LibLogin
             .VERSAO = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor
             .CustomID = My.Settings.CustomID
             .NroEstacao = fNroEstacao(Environment.MachineName)
-            .DiretorioRoot = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & System.IO.Path.DirectorySeparatorChar
+            .DiretorioRoot = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(System.IO.Path.DirectorySeparatorChar) & System.IO.Path.DirectorySeparatorChar
             .DiretorioTemp = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "CtrPto")
             If Not System.IO.Directory.Exists(.DiretorioTemp) Then System.IO.Directory.CreateDirectory(.DiretorioTemp)
             .DiretorioTemp = .DiretorioTemp & System.IO.Path.DirectorySeparatorChar
