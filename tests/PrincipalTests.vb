@@ -333,6 +333,17 @@ Public Class PrincipalTests
         Assert.NotNull(calc)
         Fecha(calc)
 
+        ' CALENDAR returns the day chosen in the calendar window.
+        Responde("Calendário")
+        Clica(m.Toolbar.Buttons.Item("CALENDAR").Item)
+        Assert.Equal(Today, CtrPto.CR77Lib.I_dArgRet)
+
+        ' GRAVATELA keeps a picture of the screen in the session's temporary folder.
+        Clica(m.Toolbar.Buttons.Item("GRAVATELA").Item)
+        Programa.Espera(300)
+        Dim gravada = Programa.Mensagens.Single(Function(s) s.StartsWith("Tela gravada em ")).Substring(16)
+        Assert.True(IO.File.Exists(gravada))
+
         ' EMPRESA opens the same picker as Arquivo > Seleção.
         Clica(m.Toolbar.Buttons.Item("EMPRESA").Item)
         Programa.Ui(Sub()
