@@ -18,8 +18,8 @@ Public Class CadastrosOcorrenciasTests
     Private Shared Function Tela(Of T As Form)() As T
         Dim achada As T = Nothing
         Programa.Ui(Sub()
-                        For Each f As Form In Application.OpenForms
-                            If TypeOf f Is T Then achada = DirectCast(f, T)
+                        For Each f As Form In Application.OpenForms.Cast(Of Form)().Concat(Programa.Principal().MdiChildren)
+                            If TypeOf f Is T AndAlso Not f.IsDisposed Then achada = DirectCast(f, T)
                         Next
                     End Sub)
         Assert.NotNull(achada)
@@ -349,6 +349,7 @@ Public Class CadastrosOcorrenciasTests
     Public Sub Servidor_de_emails_inicia_e_para()
         ' The screen reads the server's folder from the first line of Bin\CONFIG.TXT.
         Dim config As String = CtrPto.CR77LibLogin.HSIS.DiretorioRoot & "Bin\CONFIG.TXT"
+        IO.Directory.CreateDirectory(CtrPto.CR77LibLogin.HSIS.DiretorioRoot & "Bin")
         IO.File.WriteAllText(config, IO.Path.GetTempPath() & vbCrLf)
         MenuOculto("mnuUtilOpc", 0)
         Dim f = Tela(Of CtrPto.f77IniciaServidor)()
