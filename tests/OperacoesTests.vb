@@ -1,0 +1,144 @@
+Option Strict Off
+Option Explicit On
+
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Operações: the AFD import and its list, the timecard, the collective excuse, the timesheet and
+''' the pending punches, each opened from its MDIPonto menu item.
+''' </summary>
+Public Class OperacoesTests
+
+    Private Const Compet As Integer = 202511
+
+    ' A person of the Ponto with the registration, PIS and badge the screens look up.
+    Private Shared Sub Pessoa(cod As Integer, pis As String, Optional horario As String = "")
+        Programa.Sql("DELETE FROM CPA_PESSOA WHERE CodPessoa = " & cod)
+        Programa.Sql("DELETE FROM PESSOA_FISICA WHERE pfiCodPessoa = " & cod)
+        Programa.Sql("DELETE FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = " & cod)
+        Programa.Sql("DELETE FROM MATRICULA_EXTERNA WHERE mteCodPessoa = " & cod)
+        Programa.Sql("DELETE FROM CPA_AFD_TR3 WHERE NroPIS = '" & pis & "'")
+        Programa.Sql("DELETE FROM CPA_PROC_PENDENTE WHERE CodPessoa = " & cod)
+        Programa.Sql("DELETE FROM CPA_IMAGEM_PONTO WHERE CodPessoa = " & cod)
+        Programa.Sql("INSERT INTO CPA_PESSOA (CodPessoa, Cracha) VALUES (" & cod & ", '" & cod & "')")
+        Programa.Sql("INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiPISNumeroDigito) VALUES (" & cod & ", '" & pis & "')")
+        Programa.Sql("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodHorario) VALUES (" & cod & ", '" & horario & "')")
+        Programa.Sql("INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteNroFilial) VALUES ('0001', " & cod & ", '" & cod & "', 'Pessoa " & cod & "', 1)")
+    End Sub
+
+    Private Shared Function Valor(sql As String) As Object
+        Dim rs = Programa.Sql(sql)
+        Return If(rs.EOF, Nothing, rs.Fields(0).Value)
+    End Function
+
+    ' The menu array's handler, as a click on its item (e.g. mnuOperOpc, 7) reaches it.
+    ' The forms are the UI thread's default instances (My.Forms keeps one set a thread).
+    Private Shared Sub Menu(arranjo As String, indice As Short)
+        Programa.Principal()
+        Programa.Mensagens.Clear()
+        Programa.Ui(Sub()
+                        Dim m = CtrPto.My.MyProject.Forms.MDIPonto
+                        m.GetType().GetMethod(arranjo & "_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m, New Object() {indice})
+                    End Sub)
+    End Sub
+
+    ' Closes, as its user would, the window with this title that the next action shows modally
+    ' (the stand-ins' log and summary windows).
+    Private Shared Sub FechaJanela(titulo As String)
+        Programa.Ui(Sub()
+                        Dim relogio As New Timer With {.Interval = 50}
+                        AddHandler relogio.Tick, Sub()
+                                                     For Each f As Form In Application.OpenForms
+                                                         If f.Text = titulo AndAlso f.Modal Then
+                                                             f.Close()
+                                                             relogio.Stop()
+                                                             Exit For
+                                                         End If
+                                                     Next
+                                                 End Sub
+                        relogio.Start()
+                    End Sub)
+    End Sub
+
+    Private Shared Function Tela(Of T)(nome As String) As T
+        Dim f As T = Nothing
+        Programa.Ui(Sub() f = CallByName(CtrPto.My.MyProject.Forms, nome, CallType.Get))
+        Return f
+    End Function
+
+    Private Shared Sub Fecha(f As Form)
+        Programa.Ui(Sub() f.Close())
+    End Sub
+
+    ' An AFD file: header, punches (NSR, type 3, ddmmyyyy, hhmm, PIS) and trailer.
+    Private Shared Function ArquivoAFD(ParamArray marcacoes() As String) As String
+        Dim arq As String = IO.Path.Combine(IO.Path.GetTempPath(), "afd_s16_" & Guid.NewGuid().ToString("N") & ".txt")
+        Dim linhas As New List(Of String)
+        linhas.Add("000000000" & "1" & "1" & "12345678000199" & "000000000000" & "EMPRESA TESTE".PadRight(150) & "00000000000000001" & "01112025" & "30112025" & "01122025" & "0800")
+        Dim nsr As Integer = 1
+        For Each m As String In marcacoes
+            nsr += 1
+            linhas.Add(nsr.ToString("000000000") & "3" & m)
+        Next
+        linhas.Add("999999999" & "000000000" & marcacoes.Length.ToString("000000000") & "000000000" & "000000000" & "9")
+        IO.File.WriteAllLines(arq, linhas)
+        Return arq
+    End Function
+
+    <Fact>
+    Public Sub ImportaAFD_GravaAsMarcacoesDeDuasPessoasEListaAsDeUma()
+        Pessoa(916001, "91600000011")
+        Pessoa(916002, "91600000022")
+        Dim arq = ArquivoAFD("031120250800091600000011", "031120251200091600000011", "031120250805091600000022", "041120250810091600000022")
+
+        Menu("mnuOperOpc", 0)
+        Dim f = Tela(Of CtrPto.f77ImportaAFD)("f77ImportaAFD")
+        FechaJanela("Log da Importação do AFD")
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = "2025/11"
+                        f.GetType().GetField("sArquivo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, arq)
+                        f.cmdImp.Value = True
+                    End Sub)
+        Assert.Equal(2L, CLng(Valor("SELECT COUNT(*) FROM CPA_AFD_TR3 WHERE NroPIS = '91600000011' AND Competencia = " & Compet)))
+        Assert.Equal(2L, CLng(Valor("SELECT COUNT(*) FROM CPA_AFD_TR3 WHERE NroPIS = '91600000022' AND Competencia = " & Compet)))
+        Assert.Equal(2L, CLng(Valor("SELECT COUNT(*) FROM CPA_PROC_PENDENTE WHERE CodPessoa = 916002 AND Competencia = " & Compet)))
+        Assert.Contains("* Importação concluída com sucesso!", Programa_Lista(f.List2))
+        Fecha(f)
+
+        Menu("mnuOperOpc", 1)
+        Dim l = Tela(Of CtrPto.f77ListaMarcacao)("f77ListaMarcacao")
+        Programa.Ui(Sub()
+                        l.txCompetencia.Text = "2025/11"
+                        l.CRMATR1.CR_SetPessoa(916001)
+                    End Sub)
+        Dim itens = Programa_Lista(l.List1)
+        Assert.Equal(2, itens.Where(Function(s) s.Contains("03/11/2025")).Count())
+        Assert.DoesNotContain(itens, Function(s) s.Contains("04/11/2025"))
+        Fecha(l)
+    End Sub
+
+    <Fact>
+    Public Sub ImportaAFD_SemArquivoRecusa()
+        Menu("mnuOperOpc", 0)
+        Dim f = Tela(Of CtrPto.f77ImportaAFD)("f77ImportaAFD")
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = "2025/11"
+                        f.GetType().GetField("sArquivo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, "")
+                        f.cmdImp.Value = True
+                    End Sub)
+        Assert.Contains("Selecione o arquivo.", Programa.Mensagens)
+        Fecha(f)
+    End Sub
+
+    Private Shared Function Programa_Lista(lista As Object) As List(Of String)
+        Dim itens As New List(Of String)
+        Programa.Ui(Sub()
+                        For i As Integer = 0 To lista.ListCount - 1
+                            itens.Add(CStr(lista.List(i)))
+                        Next
+                    End Sub)
+        Return itens
+    End Function
+
+End Class
