@@ -287,14 +287,14 @@ Bar_Erro:
 		End If
 	End Sub
 	
-	Private Sub txCrachaF_GotFocus()
+	Private Sub txCrachaF_GotFocus() Handles txCrachaF.GotFocus
 		On Error Resume Next
 		' Selecting all text lets a typed badge replace the old one.
 		txCrachaF.SelStart = 0
 		txCrachaF.SelLength = Len6(txCrachaF.Text)
 	End Sub
 	
-	Private Sub txCrachaI_GotFocus()
+	Private Sub txCrachaI_GotFocus() Handles txCrachaI.GotFocus
 		On Error Resume Next
 		txCrachaI.SelStart = 0
 		txCrachaI.SelLength = Len6(txCrachaI.Text)

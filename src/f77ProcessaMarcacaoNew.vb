@@ -20,6 +20,7 @@ Partial Friend Class f77ProcessaMarcacaoNew
 		MyBase.ObjectIsInitializing = True
 		InitializeComponent()
 		cmdBuscaCracha = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6CommandButton)(New VBLibrary.VB6CommandButton() {cmdBuscaCracha_000, cmdBuscaCracha_001})
+		cmdPlist = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6CommandButton)(New VBLibrary.VB6CommandButton() {cmdPlist_002})
 		MyBase.ObjectIsInitializing = False
 	End Sub
 

@@ -22,6 +22,11 @@ Partial Friend Class o77Processador
         Dim iHorasAfast2 As Short, iMinAfast2 As Short, iCodAfast2 As Short, bMenorQ50_2 As Boolean
         Dim iCHDiurna As Short, iCHNoturna As Short, iHrsAfast As Short, iAfastInterv As Short, bPesquisou As Boolean
 
+        ' O cartão de ponto não dá a conexão ao calculador: vale então a do programa.
+        If mCnx Is Nothing Then
+            mTipoBanco = CR77LibLogin.HSIS.BDClasse
+            CR77LibLogin.SetaConexao(mCnx)
+        End If
         oCadHor.BDClasse = mTipoBanco
         oCadHor.BDConexao = mCnx
         oCPonto.BDClasse = mTipoBanco
