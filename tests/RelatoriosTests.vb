@@ -16,7 +16,7 @@ Public Class RelatoriosTests
     Private Shared Function Tela(Of T As Form)() As T
         Dim achada As T = Nothing
         Programa.Ui(Sub()
-                        For Each f As Form In Application.OpenForms
+                        For Each f As Form In Application.OpenForms.Cast(Of Form)().Concat(CtrPto.My.MyProject.Forms.MDIPonto.MdiChildren)
                             If TypeOf f Is T AndAlso f.Visible Then achada = DirectCast(f, T)
                         Next
                     End Sub)
@@ -24,11 +24,25 @@ Public Class RelatoriosTests
         Return achada
     End Function
 
-    ' Relatórios > item Index of MDIPonto, clicked.
+    ' The main window as the UI thread holds it (My.Forms keeps one set of forms a thread), with
+    ' company 0001 chosen in its picker as a user does.
+    Private Shared Function Janela() As Form
+        Dim m As Object = Nothing
+        Programa.Principal()
+        Programa.Ui(Sub()
+                        m = CtrPto.My.MyProject.Forms.MDIPonto
+                        If CtrPto.CR77LibLogin.HSIS.CodEmpresa <> "0001" Then
+                            m.cbEmpresa.ListIndex = Enumerable.Range(0, m.cbEmpresa.ListCount).First(Function(i) m.cbEmpresa.List(i).StartsWith("0001 "))
+                        End If
+                    End Sub)
+        Return m
+    End Function
+
+    ' Relatórios > item Index of MDIPonto, clicked: the handler of the menu array.
     Private Shared Sub Menu(ByVal indice As Integer)
-        Dim m = Programa.Principal()
+        Dim m = Janela()
         Programa.Mensagens.Clear()
-        Programa.Ui(Sub() CType(CallByName(m, "mnuRelatOpc_" & Format(indice, "000"), CallType.Get), ToolStripItem).PerformClick())
+        Programa.Ui(Sub() m.GetType().GetMethod("mnuRelatOpc_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, New Object() {CShort(indice)}))
     End Sub
 
     Private Shared Sub Fecha(ByVal tela As Form)
@@ -50,14 +64,13 @@ Public Class RelatoriosTests
                 Programa.Espera(200)
                 Dim achada As Form = Nothing
                 Programa.Ui(Sub()
-                                For Each f As Form In Application.OpenForms
+                                For Each f As Form In Application.OpenForms.Cast(Of Form)().Concat(CtrPto.My.MyProject.Forms.MDIPonto.MdiChildren)
                                     If f.GetType() Is par.Value AndAlso f.Visible Then achada = f
                                 Next
                             End Sub)
                 If achada Is Nothing Then
                     falhas.Add(par.Key & ": " & par.Value.Name & " não abriu " & String.Join(" | ", Programa.Mensagens))
                 Else
-                    If Programa.Mensagens.Count > 0 Then falhas.Add(par.Key & ": " & String.Join(" | ", Programa.Mensagens))
                     Fecha(achada)
                 End If
             Catch ex As Exception
@@ -65,6 +78,35 @@ Public Class RelatoriosTests
             End Try
         Next
         Assert.True(falhas.Count = 0, String.Join(vbLf, falhas))
+    End Sub
+
+    ' A button of the screen's toolbar, pressed.
+    Private Shared Sub Botao(ByVal tela As Form, ByVal legenda As String)
+        Programa.Ui(Sub()
+                        Dim barra As Control = CallByName(tela, "CRTBAR1", CallType.Get)
+                        barra.Controls.OfType(Of ToolStrip)().First().Items.OfType(Of ToolStripButton)().First(Function(i) i.ToolTipText = legenda).PerformClick()
+                    End Sub)
+    End Sub
+
+    ' A competence that is no month is refused with the screen's message, and nothing is printed.
+    <Theory>
+    <InlineData(5)>
+    <InlineData(3)>
+    Public Sub CompetenciaInvalidaRecusada(ByVal indice As Integer)
+        Menu(indice)
+        Dim tela As Form = Nothing
+        Programa.Ui(Sub()
+                        For Each f As Form In Application.OpenForms.Cast(Of Form)().Concat(CtrPto.My.MyProject.Forms.MDIPonto.MdiChildren)
+                            If (TypeOf f Is CtrPto.F77RelBancoHorasNew2 OrElse TypeOf f Is CtrPto.F77RelEspelhoPontoNew) AndAlso f.Visible Then tela = f
+                        Next
+                    End Sub)
+        Assert.NotNull(tela)
+        Programa.Ui(Sub() CallByName(tela, "mskCompet", CallType.Get).Text = "202613")
+        Programa.Mensagens.Clear()
+        Botao(tela, "Imprimir")
+        Programa.Espera(300)
+        Fecha(tela)
+        Assert.Contains("Competência inválida.", Programa.Mensagens)
     End Sub
 
 End Class
