@@ -109,4 +109,30 @@ Public Class RelatoriosTests
         Assert.Contains("Competência inválida.", Programa.Mensagens)
     End Sub
 
+    ' Ocorrências (item 1) for the active competence: the report manager gets the competence and
+    ' the period of the screen as its selection formula (the stand-in's record).
+    <Fact>
+    Public Sub OcorrenciasEntregaCompetenciaEPeriodoAoRelatorio()
+        Menu(1)
+        Dim tela As CtrPto.F77RelOcorrencias = Nothing
+        Dim sCompet As String = "", sIni As String = "", sDir As String = ""
+        Programa.Ui(Sub()
+                        tela = CtrPto.My.MyProject.Forms.MDIPonto.MdiChildren.OfType(Of CtrPto.F77RelOcorrencias)().First()
+                        sCompet = CRLib80.CRBiblioteca.GetTextBoxValue(tela.mskCompet)
+                        Dim dIni As Date = CDate(tela.txDataInicial.FormattedText)
+                        sIni = dIni.Year & "," & dIni.Month & "," & dIni.Day
+                        sDir = CtrPto.CR77LibLogin.HSIS.DiretorioTemp
+                    End Sub)
+        Dim antes As Date = Now.AddSeconds(-1)
+        Programa.Mensagens.Clear()
+        Botao(tela, "Imprimir")
+        Programa.Espera(300)
+        Fecha(tela)
+        Dim registro = IO.Directory.GetFiles(sDir, "Relatorio_*.txt").Where(Function(a) IO.File.GetLastWriteTime(a) >= antes).OrderBy(Function(a) IO.File.GetLastWriteTime(a)).LastOrDefault()
+        Assert.True(registro IsNot Nothing, "nenhum relatório registrado: " & String.Join(" | ", Programa.Mensagens))
+        Dim texto As String = IO.File.ReadAllText(registro)
+        Assert.Contains("{CPA_IMAGEM_PONTO.Competencia} = " & Val(sCompet), texto)
+        Assert.Contains("{CPA_IMAGEM_PONTO.DATAMARCADA} In Date(" & sIni & ")", texto)
+    End Sub
+
 End Class
