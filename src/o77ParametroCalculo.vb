@@ -27,6 +27,11 @@ Friend Class o77ParametroCalculo
     Public DtInicVigencia As String = ""
     Public DtFimVigencia As String = ""
     Public CaracFolha As Short
+    ' Com IdEspecif 1 só a folha CodFolha entra na lista.
+    Public IdEspecif As Short
+    Public TipoBanco As Short = -1
+    ' pclReserva: 1º caractere folha encerrada, o resto a folha de apropriação.
+    Public Reserva As String = ""
     Public Retorno As Short = 1
 
     Public Property BD() As ADODB.Connection
@@ -40,18 +45,26 @@ Friend Class o77ParametroCalculo
 
     Public Sub MontaSet()
         Dim oRs As ADODB.Recordset
+        Dim sSQL As String = "SELECT * FROM PARAMCALC WHERE pclCodEmpresa = ?"
+        Dim vValores As New List(Of Object) From {CodEmpresa}
         If mCnx Is Nothing Then Err.Raise(1002, "o77ParametroCalculo:MontaSet", Nothing, "HUMANUS")
         If IntervCompet = 1 Then
-            oRs = fBDAbre(mCnx, "SELECT * FROM PARAMCALC WHERE pclCodEmpresa = ? AND pclDataCompetencia >= ? AND pclDataCompetencia <= ?" &
-                          " ORDER BY pclDataCompetencia, pclCodFolha", CodEmpresa, CompetInicial, CompetFinal)
+            sSQL &= " AND pclDataCompetencia >= ? AND pclDataCompetencia <= ?"
+            vValores.Add(CompetInicial)
+            vValores.Add(CompetFinal)
         Else
-            oRs = fBDAbre(mCnx, "SELECT * FROM PARAMCALC WHERE pclCodEmpresa = ? AND pclDataCompetencia = ?" &
-                          " ORDER BY pclDataCompetencia, pclCodFolha", CodEmpresa, DataCompetencia)
+            sSQL &= " AND pclDataCompetencia = ?"
+            vValores.Add(DataCompetencia)
         End If
+        If IdEspecif = 1 Then
+            sSQL &= " AND pclCodFolha = ?"
+            vValores.Add(CodFolha)
+        End If
+        oRs = fBDAbre(mCnx, sSQL & " ORDER BY pclDataCompetencia, pclCodFolha", vValores.ToArray())
         mLinhas = New List(Of Object())
         Do While Not oRs.EOF
             mLinhas.Add(New Object() {oRs.Fields("pclCodFolha").Value, oRs.Fields("pclDataCompetencia").Value, oRs.Fields("pclDtInicVigencia").Value,
-                                      oRs.Fields("pclDtFimVigencia").Value, oRs.Fields("pclCaracFolha").Value})
+                                      oRs.Fields("pclDtFimVigencia").Value, oRs.Fields("pclCaracFolha").Value, oRs.Fields("pclReserva").Value})
             oRs.MoveNext()
         Loop
         oRs.Close()
@@ -72,6 +85,7 @@ Friend Class o77ParametroCalculo
         DtInicVigencia = fBDTextoData(vLinha(2))
         DtFimVigencia = fBDTextoData(vLinha(3))
         CaracFolha = CShort(0 & vLinha(4))
+        Reserva = "" & vLinha(5)
         Retorno = 0
     End Sub
 

@@ -3,6 +3,10 @@
 ' EML_EMAIL_ENVIO; nothing here sends mail.
 Namespace HMailLlib
 
+    ' A message prepared for the queue; the program declares one and fills nothing.
+    Public Class TP_Envio
+    End Class
+
     Public Class HMailLib
 
         Private ReadOnly mCnx As ADODB.Connection
