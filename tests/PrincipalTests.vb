@@ -58,22 +58,24 @@ Public Class PrincipalTests
 
     ' The same, with antes run when the dialog is up (what the user sees before answering).
     Private Shared Sub Responde(ByVal titulo As String, ByVal antes As Action, ByVal ParamArray valores() As String)
-        Dim relogio As New Timer With {.Interval = 50}
-        AddHandler relogio.Tick, Sub()
-                                     For Each f As Form In Application.OpenForms
-                                         If f.Text.StartsWith(titulo) AndAlso f.Visible Then
-                                             relogio.Stop()
-                                             If antes IsNot Nothing Then antes()
-                                             Dim caixas = f.Controls.OfType(Of TextBox)().ToList()
-                                             For i As Integer = 0 To valores.Length - 1
-                                                 caixas(i).Text = valores(i)
-                                             Next
-                                             f.DialogResult = DialogResult.OK
-                                             Exit For
-                                         End If
-                                     Next
-                                 End Sub
-        relogio.Start()
+        Programa.Ui(Sub()
+                        Dim relogio As New Timer With {.Interval = 50}
+                        AddHandler relogio.Tick, Sub()
+                                                     For Each f As Form In Application.OpenForms
+                                                         If f.Text.StartsWith(titulo) AndAlso f.Visible Then
+                                                             relogio.Stop()
+                                                             If antes IsNot Nothing Then antes()
+                                                             Dim caixas = f.Controls.OfType(Of TextBox)().ToList()
+                                                             For i As Integer = 0 To valores.Length - 1
+                                                                 caixas(i).Text = valores(i)
+                                                             Next
+                                                             f.DialogResult = DialogResult.OK
+                                                             Exit For
+                                                         End If
+                                                     Next
+                                                 End Sub
+                        relogio.Start()
+                    End Sub)
     End Sub
 
     Private Shared Function Aberta(Of T As Form)() As T
