@@ -15,10 +15,16 @@ Public Class CadastrosOcorrenciasTests
 
     ' ---- the user's hands ----
 
+    ' The main window the program shows (My.Forms keeps one set of forms per thread).
+    Private Shared Function Mdi() As CtrPto.MDIPonto
+        Programa.Principal()
+        Return CtrPto.CR77LibView.FMDI
+    End Function
+
     Private Shared Function Tela(Of T As Form)() As T
         Dim achada As T = Nothing
         Programa.Ui(Sub()
-                        For Each f As Form In Application.OpenForms.Cast(Of Form)().Concat(Programa.Principal().MdiChildren)
+                        For Each f As Form In Application.OpenForms.Cast(Of Form)().Concat(Mdi().MdiChildren)
                             If TypeOf f Is T AndAlso Not f.IsDisposed Then achada = DirectCast(f, T)
                         Next
                     End Sub)
@@ -28,13 +34,13 @@ Public Class CadastrosOcorrenciasTests
 
     ' A menu item of MDIPonto, clicked.
     Private Shared Sub Menu(ByVal item As String)
-        Dim m = Programa.Principal()
-        Programa.Ui(Sub() CType(CallByName(m, item, CallType.Get), ToolStripItem).PerformClick())
+        Dim m = Mdi()
+        Programa.Ui(Sub() CType(m.GetType().GetProperty(item, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(m), ToolStripItem).PerformClick())
     End Sub
 
     ' The handler MDIPonto's menu array reaches, for items the load leaves hidden here.
     Private Shared Sub MenuOculto(ByVal arranjo As String, ByVal indice As Short)
-        Dim m = Programa.Principal()
+        Dim m = Mdi()
         Programa.Ui(Sub() m.GetType().GetMethod(arranjo & "_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, New Object() {indice}))
     End Sub
 
@@ -43,7 +49,7 @@ Public Class CadastrosOcorrenciasTests
         Programa.Ui(Sub()
                         Dim barra As Control = CallByName(tela, "CRTBAR1", CallType.Get)
                         Dim b = barra.Controls.OfType(Of ToolStrip)().First().Items.OfType(Of ToolStripButton)().First(Function(i) i.ToolTipText = legenda)
-                        Assert.True(b.Enabled AndAlso b.Visible, legenda & " não está habilitado")
+                        Assert.True(b.Enabled AndAlso b.Available, legenda & " não está habilitado")
                         b.PerformClick()
                     End Sub)
     End Sub
@@ -81,7 +87,7 @@ Public Class CadastrosOcorrenciasTests
 
     Private Shared Sub FechaTelas()
         Programa.Ui(Sub()
-                        For Each f In Programa.Principal().MdiChildren
+                        For Each f In Mdi().MdiChildren
                             f.Close()
                         Next
                     End Sub)
@@ -215,11 +221,11 @@ Public Class CadastrosOcorrenciasTests
         Dim f = Tela(Of CtrPto.F77ValorizaHoras)()
         Escolhe(f.cbSindicato, Sindicato & " - ")
         Programa.Ui(Sub()
+                        f.OpNatureza(0).Value = True
                         f.txPercentual.Text = "50"
-                        f.OpNatureza(1).Value = True
                     End Sub)
         ClicaLinha(f.grGrid, "0003")
-        Assert.Equal(2, CInt(Valor("select Natureza from CPA_OCORRENCIA_BH where Sindicato = '" & Sindicato & "' and CodigoOcor = 3")))
+        Assert.Equal(1, CInt(Valor("select Natureza from CPA_OCORRENCIA_BH where Sindicato = '" & Sindicato & "' and CodigoOcor = 3")))
         Assert.Equal(50, CInt(Valor("select Quantidade from CPA_OCORRENCIA_BH where Sindicato = '" & Sindicato & "' and CodigoOcor = 3")))
         Botao(f, "Sair")
     End Sub
@@ -308,8 +314,11 @@ Public Class CadastrosOcorrenciasTests
 
     <Fact>
     Public Sub Layout_de_exportacao_e_seus_campos()
-        Dim importa = CtrPto.My.MyProject.Forms.f77ImportaNaoAFD
-        Programa.Ui(Sub() importa.Show())
+        Dim importa As CtrPto.f77ImportaNaoAFD = Nothing
+        Programa.Ui(Sub()
+                        importa = CtrPto.My.MyProject.Forms.f77ImportaNaoAFD
+                        importa.Show()
+                    End Sub)
         Clica(importa.cmdLayout)
         Dim f = Tela(Of CtrPto.f77CadLayout)()
         Botao(f, "Incluir")
@@ -323,8 +332,10 @@ Public Class CadastrosOcorrenciasTests
                         importa.Close()
                     End Sub)
 
-        importa = CtrPto.My.MyProject.Forms.f77ImportaNaoAFD
-        Programa.Ui(Sub() importa.Show())
+        Programa.Ui(Sub()
+                        importa = CtrPto.My.MyProject.Forms.f77ImportaNaoAFD
+                        importa.Show()
+                    End Sub)
         Clica(importa.cmdLayout)
         f = Tela(Of CtrPto.f77CadLayout)()
         ClicaLinha(f.grGrid, Format(codigo, "0000"))
@@ -348,9 +359,11 @@ Public Class CadastrosOcorrenciasTests
     <Fact>
     Public Sub Servidor_de_emails_inicia_e_para()
         ' The screen reads the server's folder from the first line of Bin\CONFIG.TXT.
+        Mdi()
         Dim config As String = CtrPto.CR77LibLogin.HSIS.DiretorioRoot & "Bin\CONFIG.TXT"
         IO.Directory.CreateDirectory(CtrPto.CR77LibLogin.HSIS.DiretorioRoot & "Bin")
         IO.File.WriteAllText(config, IO.Path.GetTempPath() & vbCrLf)
+        IO.File.WriteAllText(IO.Path.Combine(CtrPto.CR77LibLogin.HSIS.DiretorioRoot, "Bin", "CONFIG.TXT"), IO.Path.GetTempPath() & vbCrLf)
         MenuOculto("mnuUtilOpc", 0)
         Dim f = Tela(Of CtrPto.f77IniciaServidor)()
         Assert.EndsWith("PtoSvr81.exe", f.lblServerPath.Caption)
