@@ -59,6 +59,7 @@ Partial Friend Class f77ImgCartaoPonto
         Dim iCompet As Integer = CInt(CRLib80.CRBiblioteca.GetTextBoxValue(txCompetencia))
         Dim vT() As String
         Dim iCol, iHist As Short
+        Dim sInicio As String
 
         Array.Clear(DPP, 0, DPP.Length)
         With grGrid
@@ -95,9 +96,10 @@ Partial Friend Class f77ImgCartaoPonto
                 Next
 
                 ' The schedule in force is the last List2 entry ("n-dd/mm/yyyy-[code] ...") dated on
-                ' or before the day.
+                ' or before the day; an entry without a date (no admission date) holds from the start.
                 For iHist = 1 To List2.ListCount
-                    If CDate(Mid(List2.List(iHist - 1), InStr(List2.List(iHist - 1), "-") + 1, 10)) <= CDate(DPP(oDP.Indice).Data) Then
+                    sInicio = Mid(List2.List(iHist - 1), InStr(List2.List(iHist - 1), "-") + 1, 10)
+                    If IsDate(sInicio) AndAlso CDate(sInicio) <= CDate(DPP(oDP.Indice).Data) Then
                         .TextMatrix(oDP.Indice, 16) = CStr(iHist)
                     End If
                 Next

@@ -18,12 +18,14 @@ Public Class OperacoesTests
         Programa.Sql("DELETE FROM PESSOA_FISICA WHERE pfiCodPessoa = " & cod)
         Programa.Sql("DELETE FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = " & cod)
         Programa.Sql("DELETE FROM MATRICULA_EXTERNA WHERE mteCodPessoa = " & cod)
+        Programa.Sql("DELETE FROM PESSOA_FUNC WHERE pfuCodPessoa = " & cod)
         Programa.Sql("DELETE FROM CPA_AFD_TR3 WHERE NroPIS = '" & pis & "'")
         Programa.Sql("DELETE FROM CPA_PROC_PENDENTE WHERE CodPessoa = " & cod)
         Programa.Sql("DELETE FROM CPA_IMAGEM_PONTO WHERE CodPessoa = " & cod)
         Programa.Sql("INSERT INTO CPA_PESSOA (CodPessoa, Cracha) VALUES (" & cod & ", '" & cod & "')")
         Programa.Sql("INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiPISNumeroDigito) VALUES (" & cod & ", '" & pis & "')")
         Programa.Sql("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodHorario) VALUES (" & cod & ", '" & horario & "')")
+        Programa.Sql("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato) VALUES (" & cod & ", '2020-01-01')")
         Programa.Sql("INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteNroFilial) VALUES ('0001', " & cod & ", '" & cod & "', 'Pessoa " & cod & "', 1)")
     End Sub
 
@@ -128,6 +130,58 @@ Public Class OperacoesTests
                         f.cmdImp.Value = True
                     End Sub)
         Assert.Contains("Selecione o arquivo.", Programa.Mensagens)
+        Fecha(f)
+    End Sub
+
+    ' A fixed schedule, 08:00-12:00 and 13:00-17:00 every day, and a person's processed
+    ' November: day 3 with its four punches, the other days without any.
+    Private Shared Sub CartaoProcessado(cod As Integer)
+        Programa.Sql("DELETE FROM CPA_HORARIO WHERE CodHorario = 'S16'")
+        Programa.Sql("DELETE FROM RGL_HORARIO WHERE CodHorario = 'S16'")
+        Programa.Sql("DELETE FROM CPA_HORARIO_JORNADA WHERE CodHorario = 'S16'")
+        Programa.Sql("INSERT INTO RGL_HORARIO (CodEmpresa, CodHorario, CodGrupo, Descricao, Habilitado, CHMensal, CHSemanal) VALUES ('0001', 'S16', '', 'Horário S16', 0, 220, 44)")
+        Programa.Sql("INSERT INTO CPA_HORARIO (CodEmpHorario, CodHorario, TipoCiclo, Ciclo, CHDiaria) VALUES ('0001', 'S16', 0, 0, 480)")
+        For dia As Integer = 1 To 7
+            Programa.Sql("INSERT INTO CPA_HORARIO_JORNADA (CodEmpHorario, CodHorario, Ciclo, DiaSemana, Turno1Inicio, Turno1Fim, Turno2Inicio, Turno2Fim, Folga) VALUES ('0001', 'S16', 0, " & dia & ", 480, 720, 780, 1020, 0)")
+        Next
+        For dia As Integer = 1 To 30
+            Dim m As String() = If(dia = 3, New String() {"800", "1200", "1300", "1700"}, New String() {"0", "0", "0", "0"})
+            Programa.Sql("INSERT INTO CPA_IMAGEM_PONTO (CodPessoa, Competencia, Indice, Processado, DataMarcada, CodHorario, T1Entrada, T1Saida, T2Entrada, T2Saida, TEEntrada, TESaida, T4Entrada, T4Saida, T5Entrada, T5Saida, T6Entrada, T6Saida, Controle, Ciclo, Cracha, Editada) VALUES (" &
+                         cod & ", " & Compet & ", " & dia & ", 1, '2025-11-" & dia.ToString("00") & "', 'S16', '" & String.Join("', '", m) & "', '0', '0', '0', '0', '0', '0', '0', '0', '" & If(dia = 3, "111100000000", "000000000000") & "', 0, '" & cod & "', 0)")
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CartaoPonto_MostraOMesDaPessoa()
+        Pessoa(916003, "91600000033", "S16")
+        CartaoProcessado(916003)
+
+        Menu("mnuOperOpc", 7)
+        Dim f = Tela(Of CtrPto.f77ImgCartaoPonto)("f77ImgCartaoPonto")
+        Dim linha As String = ""
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = "2025/11"
+                        f.CRMATR1.CR_SetPessoa(916003)
+                        For c As Integer = 0 To 5
+                            linha &= f.grGrid.TextMatrix(3, c) & ";"
+                        Next
+                        linha &= f.grGrid.TextMatrix(3, 17) & ";" & f.grGrid.TextMatrix(4, 2)
+                    End Sub)
+        Assert.Empty(Programa.Mensagens)
+        Assert.Equal("03/11/2025;" & CtrPto.CR77Lib.oLib.CR_fDiaDaSemana(2) & ";08:00;12:00;13:00;17:00;03/11/2025;", linha)
+        Fecha(f)
+    End Sub
+
+    <Fact>
+    Public Sub CartaoPonto_SemCompetenciaRecusaABusca()
+        Menu("mnuOperOpc", 7)
+        Dim f = Tela(Of CtrPto.f77ImgCartaoPonto)("f77ImgCartaoPonto")
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = ""
+                        f.txCracha.Text = "916003"
+                        f.cmdBusca_Click()
+                    End Sub)
+        Assert.Contains("Competência inválida.", Programa.Mensagens)
         Fecha(f)
     End Sub
 
