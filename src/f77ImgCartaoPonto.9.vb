@@ -273,12 +273,11 @@ Partial Friend Class f77ImgCartaoPonto
                     sSql = sSql & " and Competencia = " & oAux.Competencia
                     sSql = sSql & " and Indice = " & oAux.Indice
                 ElseIf .BDClasse = 3 Then
-                    sSql = "update CPA_OCORRENCIA_PONTO c set Justificativa = '" & Replace(lblJustifMarcacao.Caption, "'", "''") & "'"
-                    sSql = sSql & " from (select * from CPA_OCORRENCIA_PONTO"
+                    sSql = "update CPA_OCORRENCIA_PONTO c, (select * from CPA_OCORRENCIA_PONTO"
                     sSql = sSql & " Where Codpessoa = " & oAux.CodPessoa
                     sSql = sSql & " and Competencia = " & oAux.Competencia
                     sSql = sSql & " and Indice = " & oAux.Indice
-                    sSql = sSql & " limit 1) sub "
+                    sSql = sSql & " limit 1) sub set c.Justificativa = '" & Replace(lblJustifMarcacao.Caption, "'", "''") & "'"
                     sSql = sSql & " Where c.Codpessoa = sub.CodPessoa"
                     sSql = sSql & " and c.Competencia = sub.Competencia"
                     sSql = sSql & " and c.Indice = sub.Indice"

@@ -7,7 +7,7 @@ Partial Friend Class f77ImgCartaoPonto
     Private oPessoa As o77PessoaPto
     Private oDia As o77DiaPonto
     Private oJ As o77HorarioJornada
-    Private oAFDTTR2 As o77AFDTTR2
+    Private oAFDTTR2 As New o77AFDTTR2
     ''' <summary>
     ''' Like the other Boolean fields here, this starts as False when the form is created.
     ''' </summary>

@@ -133,9 +133,11 @@ Public Class OperacoesTests
         Fecha(f)
     End Sub
 
-    ' A fixed schedule, 08:00-12:00 and 13:00-17:00 every day, and a person's processed
+    ' The competence open for calculation, a fixed schedule, 08:00-12:00 and 13:00-17:00 every day, and a person's processed
     ' November: day 3 with its four punches, the other days without any.
     Private Shared Sub CartaoProcessado(cod As Integer)
+        Programa.Sql("DELETE FROM CPA_COMPETENCIA WHERE CodEmpresa = '0001' AND Competencia = " & Compet)
+        Programa.Sql("INSERT INTO CPA_COMPETENCIA (CodEmpresa, Competencia, Sit) VALUES ('0001', " & Compet & ", 1)")
         Programa.Sql("DELETE FROM CPA_HORARIO WHERE CodHorario = 'S16'")
         Programa.Sql("DELETE FROM RGL_HORARIO WHERE CodHorario = 'S16'")
         Programa.Sql("DELETE FROM CPA_HORARIO_JORNADA WHERE CodHorario = 'S16'")
@@ -169,6 +171,34 @@ Public Class OperacoesTests
                     End Sub)
         Assert.Empty(Programa.Mensagens)
         Assert.Equal("03/11/2025;" & CtrPto.CR77Lib.oLib.CR_fDiaDaSemana(2) & ";08:00;12:00;13:00;17:00;03/11/2025;", linha)
+        Fecha(f)
+    End Sub
+
+    <Fact>
+    Public Sub CartaoPonto_MarcacaoIncluidaESalvaComJustificativa()
+        Pessoa(916004, "91600000044", "S16")
+        CartaoProcessado(916004)
+        Programa.Sql("DELETE FROM CPA_AFDT_MOTIVO WHERE Codigo = 916")
+        Programa.Sql("INSERT INTO CPA_AFDT_MOTIVO (Codigo, Descricao) VALUES (916, 'Esquecimento S16')")
+        Programa.Sql("DELETE FROM CPA_AFDT_TR2 WHERE NroPIS = '91600000044'")
+
+        Menu("mnuOperOpc", 7)
+        Dim f = Tela(Of CtrPto.f77ImgCartaoPonto)("f77ImgCartaoPonto")
+        Dim privado = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = "2025/11"
+                        f.CRMATR1.CR_SetPessoa(916004)
+                        ' A click on day 3 of the grid, an extra entry typed, the reason's code and Enter.
+                        f.grGrid.Row = 3
+                        f.grGrid.RowSel = 3
+                        f.GetType().GetMethod("grGrid_MouseDown", privado).Invoke(f, New Object() {f.grGrid, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+                        f.txE3.Text = "18:00"
+                        f.txcodJustMarcacao.Text = "916"
+                        f.GetType().GetMethod("txcodJustMarcacao_KeyPress", privado).Invoke(f, New Object() {CShort(13)})
+                        f.cmdSalvaMarcacao_Click()
+                    End Sub)
+        Assert.Equal("1800", CStr(Valor("SELECT TEEntrada FROM CPA_IMAGEM_PONTO WHERE CodPessoa = 916004 AND Competencia = " & Compet & " AND Indice = 3")))
+        Assert.Equal("Esquecimento S16", CStr(Valor("SELECT Motivo FROM CPA_AFDT_TR2 WHERE NroPIS = '91600000044' AND HoraMarcacao = '1800'")))
         Fecha(f)
     End Sub
 
