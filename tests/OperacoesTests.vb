@@ -26,7 +26,7 @@ Public Class OperacoesTests
         Programa.Sql("INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiPISNumeroDigito) VALUES (" & cod & ", '" & pis & "')")
         Programa.Sql("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodHorario) VALUES (" & cod & ", '" & horario & "')")
         Programa.Sql("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato) VALUES (" & cod & ", '2020-01-01')")
-        Programa.Sql("INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteNroFilial) VALUES ('0001', " & cod & ", '" & cod & "', 'Pessoa " & cod & "', 1)")
+        Programa.Sql("INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteNroFilial, mteNroFilialChave, mteCodAgrupMatr, mteCandidato) VALUES ('0001', " & cod & ", '" & cod & "', 'Pessoa " & cod & "', 1, 1, '01', 0)")
     End Sub
 
     Private Shared Function Valor(sql As String) As Object
@@ -212,6 +212,29 @@ Public Class OperacoesTests
                         f.cmdBusca_Click()
                     End Sub)
         Assert.Contains("Competência inválida.", Programa.Mensagens)
+        Fecha(f)
+    End Sub
+
+    <Fact>
+    Public Sub TimeSheet_ImportaAsHorasDeDuasPessoas()
+        Pessoa(916005, "91600000055")
+        Pessoa(916006, "91600000066")
+        Programa.Sql("DELETE FROM TIPO_PESSOA WHERE tppCodTipoPessoa = 'S16'")
+        Programa.Sql("INSERT INTO TIPO_PESSOA (tppCodTipoPessoa, tppDenominacao, tppCodAgrupMatr) VALUES ('S16', 'Setor S16', '01')")
+        Programa.Sql("DELETE FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa IN (916005, 916006)")
+        Dim arq As String = IO.Path.Combine(IO.Path.GetTempPath(), "timesheet_s16_" & Guid.NewGuid().ToString("N") & ".txt")
+        IO.File.WriteAllLines(arq, {"916005;S16;0001;1;" & Compet & ";05/11/2025;250;2,5", "916006;S16;0001;1;" & Compet & ";06/11/2025;250;1"})
+
+        Menu("mnuOperOpc", 15)
+        Dim f = Tela(Of CtrPto.F77ImportaTimeSheet)("F77ImportaTimeSheet")
+        FechaJanela("Log da Importação TimeSheet")
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = "2025/11"
+                        f.GetType().GetField("sArquivo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, arq)
+                        f.cmdImporta.Value = True
+                    End Sub)
+        Assert.Equal(150L, CLng(Valor("SELECT ValorOcorrencia FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = 916005 AND Competencia = " & Compet & " AND Indice = 5 AND CodOcorrencia = 250")))
+        Assert.Equal(60L, CLng(Valor("SELECT ValorOcorrencia FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = 916006 AND Competencia = " & Compet & " AND Indice = 6 AND CodOcorrencia = 250")))
         Fecha(f)
     End Sub
 
