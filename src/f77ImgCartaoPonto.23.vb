@@ -47,7 +47,6 @@ Partial Friend Class f77ImgCartaoPonto
         End If
 
         sLimpaJornada()
-        SSTab1.Enabled = False
         txCompetencia.Text = VB6Methods.Format6(L_LIB.fBuscaCompAtiva(), "@@@@/@@", 0, 0)
     End Sub
 
