@@ -238,6 +238,59 @@ Public Class OperacoesTests
         Fecha(f)
     End Sub
 
+    <Fact>
+    Public Sub AbonoColetivo_AbonaAFaltaDeDuasPessoas()
+        Dim privado = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Programa.Sql("DELETE FROM CPA_OCORRENCIA WHERE Codigo IN (916, 917)")
+        Programa.Sql("DELETE FROM CPA_OCORRENCIA_TMP WHERE Codigo IN (916, 917)")
+        For Each o As String In {"916, 'XXX', 'XX', 'Falta S16'", "917, 'XXX', 'XX', 'Abono S16'"}
+            Programa.Sql("INSERT INTO CPA_OCORRENCIA (Codigo, Sindicato, TpPessoa, Descricao, Habilitado) VALUES (" & o & ", 0)")
+            Programa.Sql("INSERT INTO CPA_OCORRENCIA_TMP (NroEstacao, Codigo, Sindicato, TpPessoa, Descricao) VALUES (0, " & o & ")")
+        Next
+        For Each cod As Integer In {916007, 916008}
+            Pessoa(cod, "9160000" & (cod Mod 1000).ToString("0000"), "S16")
+            CartaoProcessado(cod)
+            Programa.Sql("DELETE FROM PESSOA_PESS WHERE pesCodPessoa = " & cod)
+            Programa.Sql("INSERT INTO PESSOA_PESS (pesCodPessoa, pesNomeExtenso, pesTipoPessoa) VALUES (" & cod & ", 'Pessoa " & cod & "', 'XX')")
+            Programa.Sql("DELETE FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = " & cod)
+            Programa.Sql("INSERT INTO CPA_OCORRENCIA_PONTO (CodPessoa, Competencia, Indice, CodOcorrencia, ValorOcorrencia, ValorAbonado, Justificativa, Sindicato, TpPessoa) VALUES (" & cod & ", " & Compet & ", 3, 916, 480, 0, '', 'XXX', 'XX')")
+        Next
+        Programa.Sql("DELETE FROM CPA_AFDT_MOTIVO WHERE Codigo = 916")
+        Programa.Sql("INSERT INTO CPA_AFDT_MOTIVO (Codigo, Descricao) VALUES (916, 'Esquecimento S16')")
+
+        Menu("mnuOperOpc", 13)
+        Dim f = Tela(Of CtrPto.f77AbonoColetivoNew)("f77AbonoColetivoNew")
+        Programa.Ui(Sub()
+                        ' Competence and days, the occurrence searched, then the people and their days.
+                        f.txCompetencia.Text = "2025/11"
+                        f.GetType().GetMethod("txCompetencia_KeyPress", privado).Invoke(f, New Object() {CShort(13)})
+                        f.txDataInicial.Text = "03/11/2025"
+                        f.txDataFinal.Text = "03/11/2025"
+                        For i As Integer = 0 To f.List1.ListCount - 1
+                            f.List1.Selected(i) = f.List1.List(i).StartsWith("0916")
+                        Next
+                        f.SSTab1.Tab = 4
+                        For i As Integer = 0 To f.ListColab.ListCount - 1
+                            f.ListColab.Selected(i) = f.ListColab.List(i).Contains("Pessoa 91600")
+                        Next
+                        f.SSTab1.Tab = 5
+                        For i As Integer = 0 To f.ListMarcacao.ListCount - 1
+                            f.ListMarcacao.Selected(i) = True
+                        Next
+                        ' The excusing occurrence and the reason as their lists hand them back.
+                        Dim oOcor As New CtrPto.o77Ocorrencia With {.Codigo = 917, .Descricao = "Abono S16"}
+                        f.GetType().GetMethod("fCadOcorr_Selecao", privado).Invoke(f, New Object() {oOcor})
+                        Dim oMot As New CtrPto.o77AFDTMotivo With {.Codigo = 916, .Descricao = "Esquecimento S16"}
+                        f.GetType().GetMethod("fCadAFDTMot_Selecao", privado).Invoke(f, New Object() {oMot})
+                        f.txValorAbono.Text = "8,00"
+                        f.cmdSalva.Value = True
+                    End Sub)
+        For Each cod As Integer In {916007, 916008}
+            Assert.Equal(480L, CLng(Valor("SELECT ValorOcorrencia FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = " & cod & " AND Competencia = " & Compet & " AND Indice = 3 AND CodOcorrencia = 917")))
+        Next
+        Fecha(f)
+    End Sub
+
     Private Shared Function Programa_Lista(lista As Object) As List(Of String)
         Dim itens As New List(Of String)
         Programa.Ui(Sub()
