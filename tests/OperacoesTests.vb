@@ -133,11 +133,15 @@ Public Class OperacoesTests
         Fecha(f)
     End Sub
 
+    Private Shared Sub CompetenciaAberta()
+        Programa.Sql("DELETE FROM CPA_COMPETENCIA WHERE CodEmpresa = '0001' AND Competencia = " & Compet)
+        Programa.Sql("INSERT INTO CPA_COMPETENCIA (CodEmpresa, Competencia, Sit) VALUES ('0001', " & Compet & ", 1)")
+    End Sub
+
     ' The competence open for calculation, a fixed schedule, 08:00-12:00 and 13:00-17:00 every day, and a person's processed
     ' November: day 3 with its four punches, the other days without any.
     Private Shared Sub CartaoProcessado(cod As Integer)
-        Programa.Sql("DELETE FROM CPA_COMPETENCIA WHERE CodEmpresa = '0001' AND Competencia = " & Compet)
-        Programa.Sql("INSERT INTO CPA_COMPETENCIA (CodEmpresa, Competencia, Sit) VALUES ('0001', " & Compet & ", 1)")
+        CompetenciaAberta()
         Programa.Sql("DELETE FROM CPA_HORARIO WHERE CodHorario = 'S16'")
         Programa.Sql("DELETE FROM RGL_HORARIO WHERE CodHorario = 'S16'")
         Programa.Sql("DELETE FROM CPA_HORARIO_JORNADA WHERE CodHorario = 'S16'")
@@ -288,6 +292,47 @@ Public Class OperacoesTests
         For Each cod As Integer In {916007, 916008}
             Assert.Equal(480L, CLng(Valor("SELECT ValorOcorrencia FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = " & cod & " AND Competencia = " & Compet & " AND Indice = 3 AND CodOcorrencia = 917")))
         Next
+        Fecha(f)
+    End Sub
+
+    <Fact>
+    Public Sub AbonoColetivo_SemJustificativaRecusa()
+        CompetenciaAberta()
+        Menu("mnuOperOpc", 13)
+        Dim f = Tela(Of CtrPto.f77AbonoColetivoNew)("f77AbonoColetivoNew")
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = "2025/11"
+                        f.GetType().GetMethod("txCompetencia_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {CShort(13)})
+                        f.SSTab1.Tab = 5
+                        f.txValorAbono.Text = "8,00"
+                        f.lblJustificativa.Caption = ""
+                        f.cmdSalva.Value = True
+                    End Sub)
+        Assert.Contains("Falta a justificativa de abono!", Programa.Mensagens)
+        Fecha(f)
+    End Sub
+
+    <Fact>
+    Public Sub MarcacoesPendentes_SemCrachaRecusaABusca()
+        Menu("mnuOperOpc", 18)
+        Dim f = Tela(Of CtrPto.f77ListaMarcacaoPend)("f77ListaMarcacaoPend")
+        Programa.Ui(Sub()
+                        f.txCracha.Text = ""
+                        f.cmdBusca.Value = True
+                    End Sub)
+        Assert.Contains("Informe o crachá.", Programa.Mensagens)
+        Fecha(f)
+    End Sub
+
+    <Fact>
+    Public Sub ExportarOcorrencias_SemCompetenciaRecusaABusca()
+        Menu("mnuOperOpc", 3)
+        Dim f = Tela(Of CtrPto.f77ListaOcorrenciaAFDT)("f77ListaOcorrenciaAFDT")
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = ""
+                        f.cmdBusca.Value = True
+                    End Sub)
+        Assert.Contains("Competência inválida.", Programa.Mensagens)
         Fecha(f)
     End Sub
 
