@@ -336,6 +336,19 @@ Public Class OperacoesTests
         Fecha(f)
     End Sub
 
+    <Fact>
+    Public Sub ImportaNaoAFD_SemArquivoRecusa()
+        Menu("mnuUtilOpc", 9)
+        Dim f = Tela(Of CtrPto.f77ImportaNaoAFD)("f77ImportaNaoAFD")
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = "2025/11"
+                        f.lblArquivo.Caption = ""
+                        f.cmdConverte.Value = True
+                    End Sub)
+        Assert.Contains("Selecione o arquivo.", Programa.Mensagens)
+        Fecha(f)
+    End Sub
+
     Private Shared Function Programa_Lista(lista As Object) As List(Of String)
         Dim itens As New List(Of String)
         Programa.Ui(Sub()
