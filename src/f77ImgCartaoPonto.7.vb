@@ -540,7 +540,7 @@ L1:
 
     oCadHor.Carrega(P_EmpHorar, "", "")
 
-    If oCadHor Is Nothing = False Then
+    If oCadHor.Horarios Is Nothing = False Then
       For Each VlHor In oCadHor.Horarios
         oStage.Add(VlHor)
       Next
