@@ -18,13 +18,15 @@ Public Class OperacoesTests
         Programa.Sql("DELETE FROM PESSOA_FISICA WHERE pfiCodPessoa = " & cod)
         Programa.Sql("DELETE FROM PESSOA_FIS_FUNC WHERE pffCodPessoa = " & cod)
         Programa.Sql("DELETE FROM MATRICULA_EXTERNA WHERE mteCodPessoa = " & cod)
+        Programa.Sql("DELETE FROM PESSOA_FUNC WHERE pfuCodPessoa = " & cod)
         Programa.Sql("DELETE FROM CPA_AFD_TR3 WHERE NroPIS = '" & pis & "'")
         Programa.Sql("DELETE FROM CPA_PROC_PENDENTE WHERE CodPessoa = " & cod)
         Programa.Sql("DELETE FROM CPA_IMAGEM_PONTO WHERE CodPessoa = " & cod)
         Programa.Sql("INSERT INTO CPA_PESSOA (CodPessoa, Cracha) VALUES (" & cod & ", '" & cod & "')")
         Programa.Sql("INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiPISNumeroDigito) VALUES (" & cod & ", '" & pis & "')")
         Programa.Sql("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodHorario) VALUES (" & cod & ", '" & horario & "')")
-        Programa.Sql("INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteNroFilial) VALUES ('0001', " & cod & ", '" & cod & "', 'Pessoa " & cod & "', 1)")
+        Programa.Sql("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuDtInicioContrato) VALUES (" & cod & ", '2020-01-01')")
+        Programa.Sql("INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteNroFilial, mteNroFilialChave, mteCodAgrupMatr, mteCandidato) VALUES ('0001', " & cod & ", '" & cod & "', 'Pessoa " & cod & "', 1, 1, '01', 0)")
     End Sub
 
     Private Shared Function Valor(sql As String) As Object
@@ -126,6 +128,222 @@ Public Class OperacoesTests
                         f.txCompetencia.Text = "2025/11"
                         f.GetType().GetField("sArquivo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, "")
                         f.cmdImp.Value = True
+                    End Sub)
+        Assert.Contains("Selecione o arquivo.", Programa.Mensagens)
+        Fecha(f)
+    End Sub
+
+    Private Shared Sub CompetenciaAberta()
+        Programa.Sql("DELETE FROM CPA_COMPETENCIA WHERE CodEmpresa = '0001' AND Competencia = " & Compet)
+        Programa.Sql("INSERT INTO CPA_COMPETENCIA (CodEmpresa, Competencia, Sit) VALUES ('0001', " & Compet & ", 1)")
+    End Sub
+
+    ' The competence open for calculation, a fixed schedule, 08:00-12:00 and 13:00-17:00 every day, and a person's processed
+    ' November: day 3 with its four punches, the other days without any.
+    Private Shared Sub CartaoProcessado(cod As Integer)
+        CompetenciaAberta()
+        Programa.Sql("DELETE FROM CPA_HORARIO WHERE CodHorario = 'S16'")
+        Programa.Sql("DELETE FROM RGL_HORARIO WHERE CodHorario = 'S16'")
+        Programa.Sql("DELETE FROM CPA_HORARIO_JORNADA WHERE CodHorario = 'S16'")
+        Programa.Sql("INSERT INTO RGL_HORARIO (CodEmpresa, CodHorario, CodGrupo, Descricao, Habilitado, CHMensal, CHSemanal) VALUES ('0001', 'S16', '', 'Horário S16', 0, 220, 44)")
+        Programa.Sql("INSERT INTO CPA_HORARIO (CodEmpHorario, CodHorario, TipoCiclo, Ciclo, CHDiaria) VALUES ('0001', 'S16', 0, 0, 480)")
+        For dia As Integer = 1 To 7
+            Programa.Sql("INSERT INTO CPA_HORARIO_JORNADA (CodEmpHorario, CodHorario, Ciclo, DiaSemana, Turno1Inicio, Turno1Fim, Turno2Inicio, Turno2Fim, Folga) VALUES ('0001', 'S16', 0, " & dia & ", 480, 720, 780, 1020, 0)")
+        Next
+        For dia As Integer = 1 To 30
+            Dim m As String() = If(dia = 3, New String() {"800", "1200", "1300", "1700"}, New String() {"0", "0", "0", "0"})
+            Programa.Sql("INSERT INTO CPA_IMAGEM_PONTO (CodPessoa, Competencia, Indice, Processado, DataMarcada, CodHorario, T1Entrada, T1Saida, T2Entrada, T2Saida, TEEntrada, TESaida, T4Entrada, T4Saida, T5Entrada, T5Saida, T6Entrada, T6Saida, Controle, Ciclo, Cracha, Editada) VALUES (" &
+                         cod & ", " & Compet & ", " & dia & ", 1, '2025-11-" & dia.ToString("00") & "', 'S16', '" & String.Join("', '", m) & "', '0', '0', '0', '0', '0', '0', '0', '0', '" & If(dia = 3, "111100000000", "000000000000") & "', 0, '" & cod & "', 0)")
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CartaoPonto_MostraOMesDaPessoa()
+        Pessoa(916003, "91600000033", "S16")
+        CartaoProcessado(916003)
+
+        Menu("mnuOperOpc", 7)
+        Dim f = Tela(Of CtrPto.f77ImgCartaoPonto)("f77ImgCartaoPonto")
+        Dim linha As String = ""
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = "2025/11"
+                        f.CRMATR1.CR_SetPessoa(916003)
+                        For c As Integer = 0 To 5
+                            linha &= f.grGrid.TextMatrix(3, c) & ";"
+                        Next
+                        linha &= f.grGrid.TextMatrix(3, 17) & ";" & f.grGrid.TextMatrix(4, 2)
+                    End Sub)
+        Assert.Empty(Programa.Mensagens)
+        Assert.Equal("03/11/2025;" & CtrPto.CR77Lib.oLib.CR_fDiaDaSemana(2) & ";08:00;12:00;13:00;17:00;03/11/2025;", linha)
+        Fecha(f)
+    End Sub
+
+    <Fact>
+    Public Sub CartaoPonto_MarcacaoIncluidaESalvaComJustificativa()
+        Pessoa(916004, "91600000044", "S16")
+        CartaoProcessado(916004)
+        Programa.Sql("DELETE FROM CPA_AFDT_MOTIVO WHERE Codigo = 916")
+        Programa.Sql("INSERT INTO CPA_AFDT_MOTIVO (Codigo, Descricao) VALUES (916, 'Esquecimento S16')")
+        Programa.Sql("DELETE FROM CPA_AFDT_TR2 WHERE NroPIS = '91600000044'")
+
+        Menu("mnuOperOpc", 7)
+        Dim f = Tela(Of CtrPto.f77ImgCartaoPonto)("f77ImgCartaoPonto")
+        Dim privado = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = "2025/11"
+                        f.CRMATR1.CR_SetPessoa(916004)
+                        ' A click on day 3 of the grid, an extra entry typed, the reason's code and Enter.
+                        f.grGrid.Row = 3
+                        f.grGrid.RowSel = 3
+                        f.GetType().GetMethod("grGrid_MouseDown", privado).Invoke(f, New Object() {f.grGrid, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+                        f.txE3.Text = "18:00"
+                        f.txcodJustMarcacao.Text = "916"
+                        f.GetType().GetMethod("txcodJustMarcacao_KeyPress", privado).Invoke(f, New Object() {CShort(13)})
+                        f.cmdSalvaMarcacao_Click()
+                    End Sub)
+        Assert.Equal("1800", CStr(Valor("SELECT TEEntrada FROM CPA_IMAGEM_PONTO WHERE CodPessoa = 916004 AND Competencia = " & Compet & " AND Indice = 3")))
+        Assert.Equal("Esquecimento S16", CStr(Valor("SELECT Motivo FROM CPA_AFDT_TR2 WHERE NroPIS = '91600000044' AND HoraMarcacao = '1800'")))
+        Fecha(f)
+    End Sub
+
+    <Fact>
+    Public Sub CartaoPonto_SemCompetenciaRecusaABusca()
+        Menu("mnuOperOpc", 7)
+        Dim f = Tela(Of CtrPto.f77ImgCartaoPonto)("f77ImgCartaoPonto")
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = ""
+                        f.txCracha.Text = "916003"
+                        f.cmdBusca_Click()
+                    End Sub)
+        Assert.Contains("Competência inválida.", Programa.Mensagens)
+        Fecha(f)
+    End Sub
+
+    <Fact>
+    Public Sub TimeSheet_ImportaAsHorasDeDuasPessoas()
+        Pessoa(916005, "91600000055")
+        Pessoa(916006, "91600000066")
+        Programa.Sql("DELETE FROM TIPO_PESSOA WHERE tppCodTipoPessoa = 'S16'")
+        Programa.Sql("INSERT INTO TIPO_PESSOA (tppCodTipoPessoa, tppDenominacao, tppCodAgrupMatr) VALUES ('S16', 'Setor S16', '01')")
+        Programa.Sql("DELETE FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa IN (916005, 916006)")
+        Dim arq As String = IO.Path.Combine(IO.Path.GetTempPath(), "timesheet_s16_" & Guid.NewGuid().ToString("N") & ".txt")
+        IO.File.WriteAllLines(arq, {"916005;S16;0001;1;" & Compet & ";05/11/2025;250;2,5", "916006;S16;0001;1;" & Compet & ";06/11/2025;250;1"})
+
+        Menu("mnuOperOpc", 15)
+        Dim f = Tela(Of CtrPto.F77ImportaTimeSheet)("F77ImportaTimeSheet")
+        FechaJanela("Log da Importação TimeSheet")
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = "2025/11"
+                        f.GetType().GetField("sArquivo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, arq)
+                        f.cmdImporta.Value = True
+                    End Sub)
+        Assert.Equal(150L, CLng(Valor("SELECT ValorOcorrencia FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = 916005 AND Competencia = " & Compet & " AND Indice = 5 AND CodOcorrencia = 250")))
+        Assert.Equal(60L, CLng(Valor("SELECT ValorOcorrencia FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = 916006 AND Competencia = " & Compet & " AND Indice = 6 AND CodOcorrencia = 250")))
+        Fecha(f)
+    End Sub
+
+    <Fact>
+    Public Sub AbonoColetivo_AbonaAFaltaDeDuasPessoas()
+        Dim privado = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Programa.Sql("DELETE FROM CPA_OCORRENCIA WHERE Codigo IN (916, 917)")
+        Programa.Sql("DELETE FROM CPA_OCORRENCIA_TMP WHERE Codigo IN (916, 917)")
+        For Each o As String In {"916, 'XXX', 'XX', 'Falta S16'", "917, 'XXX', 'XX', 'Abono S16'"}
+            Programa.Sql("INSERT INTO CPA_OCORRENCIA (Codigo, Sindicato, TpPessoa, Descricao, Habilitado) VALUES (" & o & ", 0)")
+            Programa.Sql("INSERT INTO CPA_OCORRENCIA_TMP (NroEstacao, Codigo, Sindicato, TpPessoa, Descricao) VALUES (0, " & o & ")")
+        Next
+        For Each cod As Integer In {916007, 916008}
+            Pessoa(cod, "9160000" & (cod Mod 1000).ToString("0000"), "S16")
+            CartaoProcessado(cod)
+            Programa.Sql("DELETE FROM PESSOA_PESS WHERE pesCodPessoa = " & cod)
+            Programa.Sql("INSERT INTO PESSOA_PESS (pesCodPessoa, pesNomeExtenso, pesTipoPessoa) VALUES (" & cod & ", 'Pessoa " & cod & "', 'XX')")
+            Programa.Sql("DELETE FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = " & cod)
+            Programa.Sql("INSERT INTO CPA_OCORRENCIA_PONTO (CodPessoa, Competencia, Indice, CodOcorrencia, ValorOcorrencia, ValorAbonado, Justificativa, Sindicato, TpPessoa) VALUES (" & cod & ", " & Compet & ", 3, 916, 480, 0, '', 'XXX', 'XX')")
+        Next
+        Programa.Sql("DELETE FROM CPA_AFDT_MOTIVO WHERE Codigo = 916")
+        Programa.Sql("INSERT INTO CPA_AFDT_MOTIVO (Codigo, Descricao) VALUES (916, 'Esquecimento S16')")
+
+        Menu("mnuOperOpc", 13)
+        Dim f = Tela(Of CtrPto.f77AbonoColetivoNew)("f77AbonoColetivoNew")
+        Programa.Ui(Sub()
+                        ' Competence and days, the occurrence searched, then the people and their days.
+                        f.txCompetencia.Text = "2025/11"
+                        f.GetType().GetMethod("txCompetencia_KeyPress", privado).Invoke(f, New Object() {CShort(13)})
+                        f.txDataInicial.Text = "03/11/2025"
+                        f.txDataFinal.Text = "03/11/2025"
+                        For i As Integer = 0 To f.List1.ListCount - 1
+                            f.List1.Selected(i) = f.List1.List(i).StartsWith("0916")
+                        Next
+                        f.SSTab1.Tab = 4
+                        For i As Integer = 0 To f.ListColab.ListCount - 1
+                            f.ListColab.Selected(i) = f.ListColab.List(i).Contains("Pessoa 91600")
+                        Next
+                        f.SSTab1.Tab = 5
+                        For i As Integer = 0 To f.ListMarcacao.ListCount - 1
+                            f.ListMarcacao.Selected(i) = True
+                        Next
+                        ' The excusing occurrence and the reason as their lists hand them back.
+                        Dim oOcor As New CtrPto.o77Ocorrencia With {.Codigo = 917, .Descricao = "Abono S16"}
+                        f.GetType().GetMethod("fCadOcorr_Selecao", privado).Invoke(f, New Object() {oOcor})
+                        Dim oMot As New CtrPto.o77AFDTMotivo With {.Codigo = 916, .Descricao = "Esquecimento S16"}
+                        f.GetType().GetMethod("fCadAFDTMot_Selecao", privado).Invoke(f, New Object() {oMot})
+                        f.txValorAbono.Text = "8,00"
+                        f.cmdSalva.Value = True
+                    End Sub)
+        For Each cod As Integer In {916007, 916008}
+            Assert.Equal(480L, CLng(Valor("SELECT ValorOcorrencia FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = " & cod & " AND Competencia = " & Compet & " AND Indice = 3 AND CodOcorrencia = 917")))
+        Next
+        Fecha(f)
+    End Sub
+
+    <Fact>
+    Public Sub AbonoColetivo_SemJustificativaRecusa()
+        CompetenciaAberta()
+        Menu("mnuOperOpc", 13)
+        Dim f = Tela(Of CtrPto.f77AbonoColetivoNew)("f77AbonoColetivoNew")
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = "2025/11"
+                        f.GetType().GetMethod("txCompetencia_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {CShort(13)})
+                        f.SSTab1.Tab = 5
+                        f.txValorAbono.Text = "8,00"
+                        f.lblJustificativa.Caption = ""
+                        f.cmdSalva.Value = True
+                    End Sub)
+        Assert.Contains("Falta a justificativa de abono!", Programa.Mensagens)
+        Fecha(f)
+    End Sub
+
+    <Fact>
+    Public Sub MarcacoesPendentes_SemCrachaRecusaABusca()
+        Menu("mnuOperOpc", 18)
+        Dim f = Tela(Of CtrPto.f77ListaMarcacaoPend)("f77ListaMarcacaoPend")
+        Programa.Ui(Sub()
+                        f.txCracha.Text = ""
+                        f.cmdBusca.Value = True
+                    End Sub)
+        Assert.Contains("Informe o crachá.", Programa.Mensagens)
+        Fecha(f)
+    End Sub
+
+    <Fact>
+    Public Sub ExportarOcorrencias_SemCompetenciaRecusaABusca()
+        Menu("mnuOperOpc", 3)
+        Dim f = Tela(Of CtrPto.f77ListaOcorrenciaAFDT)("f77ListaOcorrenciaAFDT")
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = ""
+                        f.cmdBusca.Value = True
+                    End Sub)
+        Assert.Contains("Competência inválida.", Programa.Mensagens)
+        Fecha(f)
+    End Sub
+
+    <Fact>
+    Public Sub ImportaNaoAFD_SemArquivoRecusa()
+        Menu("mnuUtilOpc", 9)
+        Dim f = Tela(Of CtrPto.f77ImportaNaoAFD)("f77ImportaNaoAFD")
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = "2025/11"
+                        f.lblArquivo.Caption = ""
+                        f.cmdConverte.Value = True
                     End Sub)
         Assert.Contains("Selecione o arquivo.", Programa.Mensagens)
         Fecha(f)
