@@ -225,10 +225,11 @@ ErrorHandler:
             Call CR77LibLogin.SetaConexao(.BDConexao)
             .Parametros = L_LIB.oRegParam
             .CodEmpresa = HSIS.CodEmpresa
-            .DataInicio = txDataInicial.Text
-            .DataTermino = txDataFinal.Text
-            .CrachaInicial = Trim(txCrachaI.Text)
-            .CrachaFinal = Trim(txCrachaF.Text)
+            .DataInicio = txDataInicial.FormattedText
+            .DataTermino = txDataFinal.FormattedText
+            ' A faixa de crachás é comparada com zero: sem crachá vai "0" (todos).
+            .CrachaInicial = If(Trim(txCrachaI.Text) = "", "0", Trim(txCrachaI.Text))
+            .CrachaFinal = If(Trim(txCrachaF.Text) = "", "0", Trim(txCrachaF.Text))
             .MatriculaInicial = Val(txMatrI.Text)
             .MatriculaFinal = Val(txMatrF.Text)
             .NroFilial = iNroFilial

@@ -23,11 +23,11 @@ Partial Friend Class f77ProcessaMarcacaoNew
 			VB6Methods.MsgBox6("Existem ocorrências sem rubrica pendentes de validação: o processamento não pode ser feito.", MsgBoxStyle.Critical, "Processamento")
 			Exit Sub
 		End If
-		If Not IsDate(txDataInicial.Text) Or Not IsDate(txDataFinal.Text) Then
-			Call oErr.CR_Msg(535, 16, "Crítica")
+		If Not IsDate6(txDataInicial.FormattedText) Or Not IsDate6(txDataFinal.FormattedText) Then
+			Call oErr.CR_Msg(22, 16, "Crítica")
 			Exit Sub
 		End If
-		If CDate(txDataInicial.Text) < CDate(Oper.DataInicio) Or CDate(txDataFinal.Text) > CDate(Oper.DataTermino) Or CDate(txDataInicial.Text) > CDate(txDataFinal.Text) Then
+		If CDate6(txDataInicial.FormattedText) < CDate6(Oper.DataInicio) Or CDate6(txDataFinal.FormattedText) > CDate6(Oper.DataTermino) Or CDate6(txDataInicial.FormattedText) > CDate6(txDataFinal.FormattedText) Then
 			VB6Methods.MsgBox6("As datas devem estar dentro do período da competência.", MsgBoxStyle.Critical, "Crítica")
 			Exit Sub
 		End If
@@ -40,10 +40,11 @@ Partial Friend Class f77ProcessaMarcacaoNew
 			Call CR77LibLogin.SetaConexao(.BDConexao)
 			.Parametros = oRegParam
 			.CodEmpresa = HSIS.CodEmpresa
-			.DataInicio = txDataInicial.Text
-			.DataTermino = txDataFinal.Text
-			.CrachaInicial = Trim(txCrachaI.Text)
-			.CrachaFinal = Trim(txCrachaF.Text)
+			.DataInicio = txDataInicial.FormattedText
+			.DataTermino = txDataFinal.FormattedText
+			' A faixa de crachás é comparada com zero: sem crachá vai "0" (todos).
+			.CrachaInicial = If(Trim(txCrachaI.Text) = "", "0", Trim(txCrachaI.Text))
+			.CrachaFinal = If(Trim(txCrachaF.Text) = "", "0", Trim(txCrachaF.Text))
 			.ListaCodPessoa = fListaColabs()
 			.DesfazAbonos = chkDesfazerAbonos.Value
 			.DesfazDigitadas = chkDesfazerDigitadas.Value

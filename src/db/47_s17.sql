@@ -4,3 +4,5 @@ CREATE TABLE IF NOT EXISTS MOVIMENTO_LOTE (
   mltDtInicVigencia DATETIME, mltDtFimVigencia DATETIME, mltCodLote VARCHAR(20), mltDenomLote VARCHAR(100),
   mltQtdeLancamento INT, mltTotalLote DOUBLE, mltAnulada SMALLINT
 );
+-- The processing's suspensions (o77Processamento.sGeraHistDisciplinares).
+ALTER TABLE RGL_TIPOOCORR_DISCIPLINAR ADD COLUMN IF NOT EXISTS todSuspendeAtividade SMALLINT;
