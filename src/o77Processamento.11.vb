@@ -135,7 +135,7 @@ Partial Friend Class o77Processamento
 					DE = New TD_DiaEditado
 					DE.Indice = rs1.Fields("Indice").Value
 					DE.Tipo = rs1.Fields("Editada").Value
-						DE.DataEditada = DPP(DE.Indice).Data
+					DE.DataEditada = DPP(DE.Indice).Data
 					DE.E1 = "" & rs1.Fields("cT1E").Value
 					DE.S1 = "" & rs1.Fields("cT1S").Value
 					DE.E2 = "" & rs1.Fields("cT2E").Value
