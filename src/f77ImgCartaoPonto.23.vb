@@ -12,9 +12,6 @@ Partial Friend Class f77ImgCartaoPonto
     Private Const crDelete As Short = CRSegMgr80.crEnumPrivilegios.crPrivExclui
     Private Const crExecutar As Short = CRSegMgr80.crEnumPrivilegios.crConsultaPermitida
 
-    ' Set while the punch justification waits for a reason (mnuHorarioAlt_001); the choice clears it.
-    Private bExec As Boolean
-
     Private Sub Form_Load() Handles MyBase.Load
         CR77Lib.setaHelpContextID(Me)
         Me.Icon = CR77LibView.FMDI.Icon
