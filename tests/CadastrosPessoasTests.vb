@@ -523,7 +523,10 @@ Public Class CadastrosPessoasTests
                         f.lstLotacao.Selected(Enumerable.Range(0, f.lstLotacao.ListCount).First(Function(k) f.lstLotacao.List(k).StartsWith(lot & " "))) = True
                         f.SSTab.Tab = 4
                     End Sub)
-        Programa.Ui(Sub() Assert.True(f.lstColab.ListCount = 2, String.Join(" / ", Enumerable.Range(0, f.lstColab.ListCount).Select(Function(k) f.lstColab.List(k)))))
+        Programa.Ui(Sub()
+                        Dim lista = Enumerable.Range(0, f.lstColab.ListCount).Select(Function(k) f.lstColab.List(k)).ToList()
+                        Assert.True(lista.Any(Function(l) l.Contains("Geo S13 Um")) AndAlso lista.Any(Function(l) l.Contains("Geo S13 Dois")), String.Join(" / ", lista))
+                    End Sub)
         Clica(f.Command6)
         Programa.Ui(Sub()
                         f.chkGeolocalizacao.Value = 1

@@ -37,7 +37,7 @@ Public Class OperacoesTests
     ' The menu array's handler, as a click on its item (e.g. mnuOperOpc, 7) reaches it.
     ' The forms are the UI thread's default instances (My.Forms keeps one set a thread).
     Private Shared Sub Menu(arranjo As String, indice As Short)
-        Programa.Principal()
+        Programa.EscolheEmpresa()
         Programa.Mensagens.Clear()
         Programa.Ui(Sub()
                         Dim m = CtrPto.My.MyProject.Forms.MDIPonto

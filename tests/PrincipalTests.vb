@@ -119,8 +119,6 @@ Public Class PrincipalTests
                         CtrPto.L_Main.Main()
                         Programa.Resposta = DialogResult.OK
                     End Sub)
-        ' Programa keeps the first main window it opened: the next test signs in and opens it anew.
-        GetType(Programa).GetField("iniciado", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, False)
     End Sub
 
     <Fact>

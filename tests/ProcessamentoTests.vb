@@ -22,7 +22,7 @@ Public Class ProcessamentoTests
         Dim pis = "170000000" & (cod - 17000)
         Programa.Sql("insert into PESSOA_FISICA (pfiCodPessoa, pfiPISNumeroDigito) values (" & cod & ", '" & pis & "')")
         Programa.Sql("insert into PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) values (" & cod & ", 'L17', '2020-01-01')")
-        Programa.Sql("insert into PESSOA_FIS_FUNC (pffCodPessoa, pffCodHorario, pffCodSindicato) values (" & cod & ", '" & horario & "', 'S17')")
+        Programa.Sql("insert into PESSOA_FIS_FUNC (pffCodPessoa, pffCodHorario, pffCodSindicato) values (" & cod & ", '" & horario & "', '017')")
         Programa.Sql("insert into PESSOA_PESS (pesCodPessoa, pesNomeExtenso, pesTipoPessoa) values (" & cod & ", 'Pessoa " & cod & "', '01')")
         Programa.Sql("insert into CPA_PESSOA (CodPessoa, Cracha, VIP, TipoHorario) values (" & cod & ", '" & cod & "', 0, 0)")
         Programa.Sql("insert into MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteNroFilial, mteUltSituacao) values ('0001', " & cod & ", '" & cod & "', 'Pessoa " & cod & "', 1, 1)")
@@ -75,6 +75,7 @@ Public Class ProcessamentoTests
         Marca(Noite, "2026-11-03", "0500")
 
         Dim m = Programa.Principal()
+        Programa.EscolheEmpresa()
         Programa.Ui(Sub() m.GetType().GetMethod("mnuOperOpc_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, New Object() {CShort(2)}))
         Programa.Ui(Sub()
                         Dim t = CtrPto.My.MyProject.Forms.f77ProcessaMarcacaoNew

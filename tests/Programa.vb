@@ -82,7 +82,7 @@ Friend Module Programa
     ''' </summary>
     Public Function Principal() As CtrPto.MDIPonto
         Static mdi As CtrPto.MDIPonto
-        If Not iniciado Then
+        If Not iniciado OrElse mdi Is Nothing OrElse mdi.IsDisposed Then
             Ui(Sub()
                    Assert.True(CtrPto.CR77LibLogin.CR_fLogin(), "sign-in failed")
                    mdi = CtrPto.My.MyProject.Forms.MDIPonto
@@ -92,6 +92,17 @@ Friend Module Programa
         End If
         Return mdi
     End Function
+
+    ''' <summary>The user picks company 0001 in the picker of the main window, once.</summary>
+    Public Sub EscolheEmpresa()
+        Dim mdi = Principal()
+        If CtrPto.CR77Lib.P_EmpHorar <> "" Then Return
+        Ui(Sub()
+               For i As Integer = 0 To mdi.cbEmpresa.Items.Count - 1
+                   If CStr(mdi.cbEmpresa.Items(i)).StartsWith("0001") Then mdi.cbEmpresa.ListIndex = i
+               Next
+           End Sub)
+    End Sub
 
     ''' <summary>Runs a SQL statement on the program's own connection (HSIS.BDConexao).</summary>
     Public Function Sql(comando As String) As ADODB.Recordset

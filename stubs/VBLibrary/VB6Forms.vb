@@ -266,6 +266,10 @@ Namespace Global.VBLibrary
 
         Protected Overrides Sub OnFormClosing(ByVal e As FormClosingEventArgs)
             Dim mode As Short = mUnloadMode
+            ' Mono gives a child's own close the MDI form's reason: only the MDI form's close is one.
+            Dim parent As VB6MdiForm = TryCast(MdiParent, VB6MdiForm)
+            Dim porMdi As Boolean = e.CloseReason = CloseReason.MdiFormClosing AndAlso parent IsNot Nothing AndAlso parent.Fechando
+            If mode < 0 AndAlso e.CloseReason = CloseReason.MdiFormClosing AndAlso Not porMdi Then mode = VBRUN.QueryUnloadConstants.vbFormControlMenu
             If mode < 0 Then
                 Select Case e.CloseReason
                     Case CloseReason.MdiFormClosing : mode = VBRUN.QueryUnloadConstants.vbFormMDIForm
@@ -276,8 +280,7 @@ Namespace Global.VBLibrary
                 End Select
             End If
             ' VB6 asks the MDI form's QueryUnload before its children's.
-            Dim parent As VB6MdiForm = TryCast(MdiParent, VB6MdiForm)
-            If Not e.Cancel AndAlso e.CloseReason = CloseReason.MdiFormClosing AndAlso parent IsNot Nothing AndAlso Not parent.AskFirst() Then e.Cancel = True
+            If Not e.Cancel AndAlso porMdi AndAlso Not parent.AskFirst() Then e.Cancel = True
             If Not e.Cancel AndAlso Not RunUnload(mode) Then e.Cancel = True
             MyBase.OnFormClosing(e)
             If Not e.Cancel Then mUnloaded = True
@@ -299,6 +302,21 @@ Namespace Global.VBLibrary
 
         ' The answer of QueryUnload while the MDI form and its children close: 0 not asked yet.
         Private mAnswer As Integer
+        ' True while the MDI form handles its own close (its children close with it).
+        Friend Fechando As Boolean
+
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            If m.Msg <> &H10 Then
+                MyBase.WndProc(m)
+                Return
+            End If
+            Fechando = True
+            Try
+                MyBase.WndProc(m)
+            Finally
+                Fechando = False
+            End Try
+        End Sub
 
         Friend Function AskFirst() As Boolean
             If mAnswer = 0 Then mAnswer = If(MyBase.RunQueryUnload(VBRUN.QueryUnloadConstants.vbFormControlMenu), 1, 2)
