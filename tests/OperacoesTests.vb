@@ -9,8 +9,14 @@ Imports Xunit
 ''' the pending punches, each opened from its MDIPonto menu item.
 ''' </summary>
 Public Class OperacoesTests
+    Implements IDisposable
 
     Private Const Compet As Integer = 202511
+
+    ' The competence a test opened for calculation is not left open for the others.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Programa.Sql("DELETE FROM CPA_COMPETENCIA WHERE CodEmpresa = '0001' AND Competencia = " & Compet)
+    End Sub
 
     ' A person of the Ponto with the registration, PIS and badge the screens look up.
     Private Shared Sub Pessoa(cod As Integer, pis As String, Optional horario As String = "")
