@@ -251,9 +251,9 @@ Public Class OperacoesTests
     <Fact>
     Public Sub AbonoColetivo_AbonaAFaltaDeDuasPessoas()
         Dim privado = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        Programa.Sql("DELETE FROM CPA_OCORRENCIA WHERE Codigo IN (916, 917)")
-        Programa.Sql("DELETE FROM CPA_OCORRENCIA_TMP WHERE Codigo IN (916, 917)")
-        For Each o As String In {"916, 'XXX', 'XX', 'Falta S16'", "917, 'XXX', 'XX', 'Abono S16'"}
+        Programa.Sql("DELETE FROM CPA_OCORRENCIA WHERE Codigo IN (516, 517)")
+        Programa.Sql("DELETE FROM CPA_OCORRENCIA_TMP WHERE Codigo IN (516, 517)")
+        For Each o As String In {"516, 'XXX', 'XX', 'Falta S16'", "517, 'XXX', 'XX', 'Abono S16'"}
             Programa.Sql("INSERT INTO CPA_OCORRENCIA (Codigo, Sindicato, TpPessoa, Descricao, Habilitado) VALUES (" & o & ", 0)")
             Programa.Sql("INSERT INTO CPA_OCORRENCIA_TMP (NroEstacao, Codigo, Sindicato, TpPessoa, Descricao) VALUES (0, " & o & ")")
         Next
@@ -263,7 +263,7 @@ Public Class OperacoesTests
             Programa.Sql("DELETE FROM PESSOA_PESS WHERE pesCodPessoa = " & cod)
             Programa.Sql("INSERT INTO PESSOA_PESS (pesCodPessoa, pesNomeExtenso, pesTipoPessoa) VALUES (" & cod & ", 'Pessoa " & cod & "', 'XX')")
             Programa.Sql("DELETE FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = " & cod)
-            Programa.Sql("INSERT INTO CPA_OCORRENCIA_PONTO (CodPessoa, Competencia, Indice, CodOcorrencia, ValorOcorrencia, ValorAbonado, Justificativa, Sindicato, TpPessoa) VALUES (" & cod & ", " & Compet & ", 3, 916, 480, 0, '', 'XXX', 'XX')")
+            Programa.Sql("INSERT INTO CPA_OCORRENCIA_PONTO (CodPessoa, Competencia, Indice, CodOcorrencia, ValorOcorrencia, ValorAbonado, Justificativa, Sindicato, TpPessoa) VALUES (" & cod & ", " & Compet & ", 3, 516, 480, 0, '', 'XXX', 'XX')")
         Next
         Programa.Sql("DELETE FROM CPA_AFDT_MOTIVO WHERE Codigo = 916")
         Programa.Sql("INSERT INTO CPA_AFDT_MOTIVO (Codigo, Descricao) VALUES (916, 'Esquecimento S16')")
@@ -277,7 +277,7 @@ Public Class OperacoesTests
                         f.txDataInicial.Text = "03/11/2025"
                         f.txDataFinal.Text = "03/11/2025"
                         For i As Integer = 0 To f.List1.ListCount - 1
-                            f.List1.Selected(i) = f.List1.List(i).StartsWith("0916")
+                            f.List1.Selected(i) = f.List1.List(i).StartsWith("0516")
                         Next
                         f.SSTab1.Tab = 4
                         For i As Integer = 0 To f.ListColab.ListCount - 1
@@ -288,7 +288,7 @@ Public Class OperacoesTests
                             f.ListMarcacao.Selected(i) = True
                         Next
                         ' The excusing occurrence and the reason as their lists hand them back.
-                        Dim oOcor As New CtrPto.o77Ocorrencia With {.Codigo = 917, .Descricao = "Abono S16"}
+                        Dim oOcor As New CtrPto.o77Ocorrencia With {.Codigo = 517, .Descricao = "Abono S16"}
                         f.GetType().GetMethod("fCadOcorr_Selecao", privado).Invoke(f, New Object() {oOcor})
                         Dim oMot As New CtrPto.o77AFDTMotivo With {.Codigo = 916, .Descricao = "Esquecimento S16"}
                         f.GetType().GetMethod("fCadAFDTMot_Selecao", privado).Invoke(f, New Object() {oMot})
@@ -296,7 +296,7 @@ Public Class OperacoesTests
                         f.cmdSalva.Value = True
                     End Sub)
         For Each cod As Integer In {916007, 916008}
-            Assert.Equal(480L, CLng(Valor("SELECT ValorOcorrencia FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = " & cod & " AND Competencia = " & Compet & " AND Indice = 3 AND CodOcorrencia = 917")))
+            Assert.Equal(480L, CLng(Valor("SELECT ValorOcorrencia FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = " & cod & " AND Competencia = " & Compet & " AND Indice = 3 AND CodOcorrencia = 517")))
         Next
         Fecha(f)
     End Sub
