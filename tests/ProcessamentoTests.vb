@@ -75,7 +75,11 @@ Public Class ProcessamentoTests
         Marca(Noite, "2026-11-03", "0500")
 
         Dim m = Programa.Principal()
-        Programa.EscolheEmpresa()
+        ' The user picks company 0001 again: its parameters are read anew.
+        Programa.Ui(Sub()
+                        m.cbEmpresa.ListIndex = Enumerable.Range(0, m.cbEmpresa.Items.Count).First(Function(i) m.cbEmpresa.Items(i).ToString().StartsWith("0001"))
+                        m.GetType().GetMethod("cbEmpresa_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, Nothing)
+                    End Sub)
         Programa.Ui(Sub() m.GetType().GetMethod("mnuOperOpc_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, New Object() {CShort(2)}))
         Programa.Ui(Sub()
                         Dim t = CtrPto.My.MyProject.Forms.f77ProcessaMarcacaoNew
