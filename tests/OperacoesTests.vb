@@ -319,6 +319,33 @@ Public Class OperacoesTests
     End Sub
 
     <Fact>
+    Public Sub AbonoColetivo_CompetenciaEncerradaRecusa()
+        CompetenciaAberta()
+        ' The competence closed on its screen, by a double click on it.
+        Menu("mnuOperOpc", 16)
+        Dim c = Tela(Of CtrPto.f77Competencia)("f77Competencia")
+        Programa.Ui(Sub()
+                        Dim no As TreeNode = c.TWCompet.Nodes("CMP" & Compet)
+                        c.TWCompet.SelectedNode = no
+                        Dim args As New TreeNodeMouseClickEventArgs(no, MouseButtons.Left, 2, 0, 0)
+                        GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c.TWCompet, New Object() {args})
+                    End Sub)
+        Assert.Equal(0, CInt(Valor("SELECT Sit FROM CPA_COMPETENCIA WHERE CodEmpresa = '0001' AND Competencia = " & Compet)))
+        Programa.Ui(Sub() VBLibrary.VB6Methods.Unload6(c))
+        Menu("mnuOperOpc", 13)
+        Dim f = Tela(Of CtrPto.f77AbonoColetivoNew)("f77AbonoColetivoNew")
+        Programa.Ui(Sub()
+                        f.txCompetencia.Text = "2025/11"
+                        f.GetType().GetMethod("txCompetencia_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {CShort(13)})
+                        f.SSTab1.Tab = 5
+                        f.txValorAbono.Text = "8,00"
+                        f.cmdSalva.Value = True
+                    End Sub)
+        Assert.Contains("Competência encerrada para cálculo, para o processamento habilite a competência na listagem de competências.", Programa.Mensagens)
+        Fecha(f)
+    End Sub
+
+    <Fact>
     Public Sub MarcacoesPendentes_SemCrachaRecusaABusca()
         Menu("mnuOperOpc", 18)
         Dim f = Tela(Of CtrPto.f77ListaMarcacaoPend)("f77ListaMarcacaoPend")
