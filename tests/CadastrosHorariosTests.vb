@@ -162,6 +162,40 @@ Public Class CadastrosHorariosTests
     End Sub
 
     <Fact>
+    Public Sub Calendario_do_grupo_grava_o_feriado_marcado()
+        Programa.Sql("delete from RGL_GRUPO_HORARIO where CodGrupo = 'S14C'")
+        Programa.Sql("delete from RGL_HORARIO_CALENDARIO where CodGrupo = 'S14C'")
+        Menu("mnuCadOpc", 1)
+        Dim f = Tela(Of CtrPto.f76HorarioGrupo)()
+        Botao(f, "Incluir")
+        Programa.Ui(Sub()
+                        f.txCodGrupo.Text = "S14C"
+                        f.txDenom.Text = "Grupo calendário S14"
+                        f.txCHMes.Text = "220,00"
+                        f.txCHSemana.Text = "44,00"
+                        f.txCHDia.Text = "8,00"
+                        f.txDiasValeTransp.Text = "22"
+                        f.chkIndGrpPrincipal.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked
+                    End Sub)
+        Botao(f, "Salvar")
+        ClicaLinha(f.grGrade, "S14C")
+        Clica(f.cmdCalendario)
+        Dim c = Tela(Of CtrPto.f76HorarioCalendario)()
+        ' The day chosen on the calendar, marked a holiday.
+        Programa.Ui(Sub()
+                        c.CRCalendar1.Ano = 2025
+                        c.CRCalendar1.Mes = 11
+                        c.CRCalendar1.Dia = 10
+                        c.optRep(1).Value = True
+                    End Sub)
+        Clica(c.cmdDiaOk)
+        Assert.Equal(2, CInt(Valor("select TipoOcorrencia from RGL_HORARIO_CALENDARIO where CodEmpresa = '0001' and CodGrupo = 'S14C' and Dia = '2025-11-10'")))
+        Assert.Equal(1L, CLng(Valor("select count(*) from RGL_HORARIO_CALENDARIO where CodGrupo = 'S14C'")))
+        Botao(c, "Sair")
+        Botao(f, "Sair")
+    End Sub
+
+    <Fact>
     Public Sub Quadro_de_horarios_inclui_dois_horarios_e_a_jornada_de_um_dia()
         Programa.Sql("delete from RGL_HORARIO where CodHorario in ('S14A', 'S14B')")
         Programa.Sql("delete from RGL_HORARIO_DIA where CodHorario in ('S14A', 'S14B')")
