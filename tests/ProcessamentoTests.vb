@@ -51,7 +51,7 @@ Public Class ProcessamentoTests
     ' Both people, their schedules, the Sunday 8/11 as DSR in the group's calendar and the
     ' punches, then the competence processed from the menu (the screen's Processa button, the
     ' two people chosen in its Colaboradores tab).
-    Private Shared Sub Processa()
+    Friend Shared Sub Processa()
         If preparado Then Return
         For Each t In New String() {"PESSOA_FISICA where pfiCodPessoa", "PESSOA_FUNC where pfuCodPessoa", "PESSOA_FIS_FUNC where pffCodPessoa",
                                     "PESSOA_PESS where pesCodPessoa", "CPA_PESSOA where CodPessoa", "MATRICULA_EXTERNA where mteCodPessoa",

@@ -46,6 +46,11 @@ Namespace CRSql80
                     If j < 0 Then Return Falha(sb, "Texto sem fechamento ']' na posição " & (i + 1))
                     sb.Append("'").Append(s.Substring(i + 2, j - i - 2).Replace("\", "\\").Replace("'", "''")).Append("'")
                     i = j + 1
+                ElseIf c = "$"c AndAlso i + 1 < s.Length AndAlso Char.IsLetterOrDigit(s(i + 1)) Then
+                    ' A text written without brackets ends at a blank, a comma or a parenthesis.
+                    Dim m As Match = Regex.Match(s.Substring(i + 1), "^[^\s,()]+")
+                    sb.Append("'").Append(m.Value.Replace("'", "''")).Append("'")
+                    i += 1 + m.Length
                 ElseIf c = "%"c Then
                     Dim m As Match = rxNumero.Match(s.Substring(i + 1))
                     If Not m.Success Then Return Falha(sb, "Valor numérico inválido na posição " & (i + 1))
