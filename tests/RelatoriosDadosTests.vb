@@ -37,6 +37,21 @@ Public Class RelatoriosDadosTests
         Return incluidas
     End Function
 
+    ' The two people's occurrences of 2026/11 that the station's CPA_OCORRENCIA_TMP joins, as the
+    ' report reads them: person:code=minutes.
+    Private Shared Function Juntas() As String
+        Dim rs = Programa.Sql("select o.CodPessoa, o.CodOcorrencia, sum(o.ValorOcorrencia) from CPA_OCORRENCIA_PONTO o inner join CPA_OCORRENCIA_TMP t" &
+                              " on o.CodOcorrencia = t.Codigo and o.Sindicato = t.Sindicato and o.TpPessoa = t.TpPessoa" &
+                              " where t.NroEstacao = " & CtrPto.CR77LibLogin.HSIS.NroEstacao & " and o.Competencia = 202611 and o.CodPessoa in (" & Dia & ", " & Noite & ")" &
+                              " and o.CodOcorrencia in (2, 8, 18, 36) group by o.CodPessoa, o.CodOcorrencia order by o.CodPessoa, o.CodOcorrencia")
+        Dim linhas As New List(Of String)
+        Do Until rs.EOF
+            linhas.Add(rs.Fields(0).Value & ":" & rs.Fields(1).Value & "=" & rs.Fields(2).Value)
+            rs.MoveNext()
+        Loop
+        Return String.Join(" ", linhas)
+    End Function
+
     Private Shared Sub Menu(ByVal indice As Integer)
         Dim m As Object = Programa.Principal()
         Programa.Ui(Sub()
@@ -65,9 +80,11 @@ Public Class RelatoriosDadosTests
         Programa.Espera(300)
     End Sub
 
-    ' The stand-in's record written since antes.
+    ' The stand-in's record of this program written since antes (its report file lies under the
+    ' program's folder).
     Private Shared Function Registro(ByVal antes As Date) As String
-        Dim a = IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Relatorio_*.txt").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes).OrderBy(Function(f) IO.File.GetLastWriteTime(f)).LastOrDefault()
+        Dim pasta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Relatorios")
+        Dim a = IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Relatorio_*.txt").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes AndAlso IO.File.ReadAllText(f).Contains(pasta)).OrderBy(Function(f) IO.File.GetLastWriteTime(f)).LastOrDefault()
         Assert.True(a IsNot Nothing, "nenhum relatório registrado: " & String.Join(" | ", Programa.Mensagens))
         Return IO.File.ReadAllText(a)
     End Function
@@ -95,16 +112,29 @@ Public Class RelatoriosDadosTests
         Dim texto = Registro(antes)
         Assert.Contains("{CPA_IMAGEM_PONTO.Competencia} = 202611", texto)
         Assert.Contains("{CPA_IMAGEM_PONTO.DATAMARCADA} In Date(2026,11,1)", texto)
-        Dim rs = Programa.Sql("select o.CodPessoa, o.CodOcorrencia, sum(o.ValorOcorrencia) from CPA_OCORRENCIA_PONTO o inner join CPA_OCORRENCIA_TMP t" &
-                              " on o.CodOcorrencia = t.Codigo and o.Sindicato = t.Sindicato and o.TpPessoa = t.TpPessoa" &
-                              " where t.NroEstacao = " & CtrPto.CR77LibLogin.HSIS.NroEstacao & " and o.Competencia = 202611 and o.CodPessoa in (" & Dia & ", " & Noite & ")" &
-                              " and o.CodOcorrencia in (2, 8, 18, 36) group by o.CodPessoa, o.CodOcorrencia order by o.CodPessoa, o.CodOcorrencia")
-        Dim linhas As New List(Of String)
-        Do Until rs.EOF
-            linhas.Add(rs.Fields(0).Value & ":" & rs.Fields(1).Value & "=" & rs.Fields(2).Value)
-            rs.MoveNext()
-        Loop
-        Assert.Equal("17001:2=20 17001:8=120 17001:36=240 17002:18=420", String.Join(" ", linhas))
+        Assert.Equal("17001:2=20 17001:8=120 17001:36=240 17002:18=420", Juntas())
+    End Sub
+
+    ' Espelho de ponto (item 3) for 2026/11: the station's occurrence table is built again and
+    ' joins the same occurrences of the two people; the record holds the competence and its period.
+    <Fact>
+    Public Sub EspelhoDasDuasPessoas()
+        Processa()
+        Dim incluidas = Ocorrencias()
+        Dim antes As Date = Now.AddSeconds(-1)
+        Try
+            Programa.Sql("delete from CPA_OCORRENCIA_TMP where NroEstacao = " & CtrPto.CR77LibLogin.HSIS.NroEstacao)
+            Menu(3)
+            Dim t = Tela(Of CtrPto.F77RelEspelhoPontoNew)()
+            Programa.Ui(Sub() CallByName(t, "mskCompet", CallType.Get).Text = "202611")
+            Imprime(t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            If incluidas.Count > 0 Then Programa.Sql("delete from CPA_OCORRENCIA where Sindicato = 'XXX' and TpPessoa = 'XX' and Codigo in (" & String.Join(", ", incluidas) & ")")
+        End Try
+        Dim texto = Registro(antes)
+        Assert.Contains("{CPA_AFDT_TR2.Competencia} = 202611 AND {CPA_AFDT_TR2.DATAMARCACAO} In Date(2026,11,1) To Date(2026,11,30)", texto)
+        Assert.Equal("17001:2=20 17001:8=120 17001:36=240 17002:18=420", Juntas())
     End Sub
 
 End Class
