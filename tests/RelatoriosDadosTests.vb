@@ -137,4 +137,26 @@ Public Class RelatoriosDadosTests
         Assert.Equal("17001:2=20 17001:8=120 17001:36=240 17002:18=420", Juntas())
     End Sub
 
+    ' Faltas (item 6) for 3/11/2026, a working day neither person punched: CPA_REL_AUS holds both
+    ' people for the station, and the record selects the station's rows.
+    <Fact>
+    Public Sub FaltasDasDuasPessoas()
+        Processa()
+        Dim antes As Date = Now.AddSeconds(-1)
+        Menu(6)
+        Dim t = Tela(Of CtrPto.F77RelFaltas)()
+        Programa.Ui(Sub() CallByName(t, "mskCompet", CallType.Get).Text = "03/11/2026")
+        Imprime(t)
+        Programa.Ui(Sub() t.Close())
+        Dim texto = Registro(antes)
+        Assert.Contains("{CPA_REL_AUS.NroEstacao} = " & CtrPto.CR77LibLogin.HSIS.NroEstacao, texto)
+        Dim rs = Programa.Sql("select CodPessoa from CPA_REL_AUS where NroEstacao = " & CtrPto.CR77LibLogin.HSIS.NroEstacao & " and CodPessoa in (" & Dia & ", " & Noite & ") order by CodPessoa")
+        Dim linhas As New List(Of String)
+        Do Until rs.EOF
+            linhas.Add("" & rs.Fields(0).Value)
+            rs.MoveNext()
+        Loop
+        Assert.Equal("17001 17002", String.Join(" ", linhas))
+    End Sub
+
 End Class
