@@ -8,27 +8,9 @@ Friend Class o77AFDTMotivo
 
 #Region "Propriedades intrínsecas da classe"
 
-    Private mCodigo As Short
+    Property Codigo As Short
 
-    Property Codigo() As Short
-        Get
-            Codigo = mCodigo
-        End Get
-        Set(ByVal Value As Short)
-            mCodigo = Value
-        End Set
-    End Property
-
-    Private mDescricao As String = ""
-
-    Property Descricao() As String
-        Get
-            Descricao = mDescricao
-        End Get
-        Set(ByVal Value As String)
-            mDescricao = Value
-        End Set
-    End Property
+    Property Descricao As String = ""
 
 #End Region
 

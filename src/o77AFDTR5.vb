@@ -9,82 +9,19 @@ Friend Class o77AFDTR5
 
 #Region "Propriedades intrínsecas da classe"
 
-    Private mCompetencia As Integer
+    Property Competencia As Integer
 
-    Property Competencia() As Integer
-        Get
-            Competencia = mCompetencia
-        End Get
-        Set(ByVal Value As Integer)
-            mCompetencia = Value
-        End Set
-    End Property
+    Property Sequencia As Integer
 
-    Private mSequencia As Integer
+    Property DataGravacao As String = ""
 
-    Property Sequencia() As Integer
-        Get
-            Sequencia = mSequencia
-        End Get
-        Set(ByVal Value As Integer)
-            mSequencia = Value
-        End Set
-    End Property
+    Property HoraGravacao As String = ""
 
-    Private mDataGravacao As String = ""
+    Property TipoOperacao As String = ""
 
-    Property DataGravacao() As String
-        Get
-            DataGravacao = mDataGravacao
-        End Get
-        Set(ByVal Value As String)
-            mDataGravacao = Value
-        End Set
-    End Property
+    Property NroPIS As String = ""
 
-    Private mHoraGravacao As String = ""
-
-    Property HoraGravacao() As String
-        Get
-            HoraGravacao = mHoraGravacao
-        End Get
-        Set(ByVal Value As String)
-            mHoraGravacao = Value
-        End Set
-    End Property
-
-    Private mTipoOperacao As String = ""
-
-    Property TipoOperacao() As String
-        Get
-            TipoOperacao = mTipoOperacao
-        End Get
-        Set(ByVal Value As String)
-            mTipoOperacao = Value
-        End Set
-    End Property
-
-    Private mNroPIS As String = ""
-
-    Property NroPIS() As String
-        Get
-            NroPIS = mNroPIS
-        End Get
-        Set(ByVal Value As String)
-            mNroPIS = Value
-        End Set
-    End Property
-
-    Private mNomeEmpregado As String = ""
-
-    Property NomeEmpregado() As String
-        Get
-            NomeEmpregado = mNomeEmpregado
-        End Get
-        Set(ByVal Value As String)
-            mNomeEmpregado = Value
-        End Set
-    End Property
+    Property NomeEmpregado As String = ""
 
 #End Region
 

@@ -10,115 +10,25 @@ Friend Class o77AFDTTR2
 
 #Region "Propriedades intrínsecas da classe"
 
-    Private mCompetencia As Integer
+    Property Competencia As Integer
 
-    Property Competencia() As Integer
-        Get
-            Competencia = mCompetencia
-        End Get
-        Set(ByVal Value As Integer)
-            mCompetencia = Value
-        End Set
-    End Property
+    Property DataMarcacao As String = ""
 
-    Private mDataMarcacao As String = ""
+    Property HoraMarcacao As String = ""
 
-    Property DataMarcacao() As String
-        Get
-            DataMarcacao = mDataMarcacao
-        End Get
-        Set(ByVal Value As String)
-            mDataMarcacao = Value
-        End Set
-    End Property
+    Property NroPIS As String = ""
 
-    Private mHoraMarcacao As String = ""
+    Property NroFabREP As String = ""
 
-    Property HoraMarcacao() As String
-        Get
-            HoraMarcacao = mHoraMarcacao
-        End Get
-        Set(ByVal Value As String)
-            mHoraMarcacao = Value
-        End Set
-    End Property
+    Property TipoMarcacao As String = ""
 
-    Private mNroPIS As String = ""
+    Property NroSeqEmpregado As Short
 
-    Property NroPIS() As String
-        Get
-            NroPIS = mNroPIS
-        End Get
-        Set(ByVal Value As String)
-            mNroPIS = Value
-        End Set
-    End Property
+    Property TipoOperacao As String = ""
 
-    Private mNroFabREP As String = ""
+    Property Motivo As String = ""
 
-    Property NroFabREP() As String
-        Get
-            NroFabREP = mNroFabREP
-        End Get
-        Set(ByVal Value As String)
-            mNroFabREP = Value
-        End Set
-    End Property
-
-    Private mTipoMarcacao As String = ""
-
-    Property TipoMarcacao() As String
-        Get
-            TipoMarcacao = mTipoMarcacao
-        End Get
-        Set(ByVal Value As String)
-            mTipoMarcacao = Value
-        End Set
-    End Property
-
-    Private mNroSeqEmpregado As Short
-
-    Property NroSeqEmpregado() As Short
-        Get
-            NroSeqEmpregado = mNroSeqEmpregado
-        End Get
-        Set(ByVal Value As Short)
-            mNroSeqEmpregado = Value
-        End Set
-    End Property
-
-    Private mTipoOperacao As String = ""
-
-    Property TipoOperacao() As String
-        Get
-            TipoOperacao = mTipoOperacao
-        End Get
-        Set(ByVal Value As String)
-            mTipoOperacao = Value
-        End Set
-    End Property
-
-    Private mMotivo As String = ""
-
-    Property Motivo() As String
-        Get
-            Motivo = mMotivo
-        End Get
-        Set(ByVal Value As String)
-            mMotivo = Value
-        End Set
-    End Property
-
-    Private mCodHorCJEF As Integer
-
-    Property CodHorCJEF() As Integer
-        Get
-            CodHorCJEF = mCodHorCJEF
-        End Get
-        Set(ByVal Value As Integer)
-            mCodHorCJEF = Value
-        End Set
-    End Property
+    Property CodHorCJEF As Integer
 
 #End Region
 

@@ -9,71 +9,17 @@ Friend Class o77LayoutDetalhe
 
 #Region "Propriedades intrínsecas da classe"
 
-    Private mCodLayout As Short
+    Property CodLayout As Short
 
-    Property CodLayout() As Short
-        Get
-            CodLayout = mCodLayout
-        End Get
-        Set(ByVal Value As Short)
-            mCodLayout = Value
-        End Set
-    End Property
+    Property NroCampo As Short
 
-    Private mNroCampo As Short
+    Property Descricao As String = ""
 
-    Property NroCampo() As Short
-        Get
-            NroCampo = mNroCampo
-        End Get
-        Set(ByVal Value As Short)
-            mNroCampo = Value
-        End Set
-    End Property
+    Property PosicaoInicial As Short
 
-    Private mDescricao As String = ""
+    Property NroPosicoes As Short
 
-    Property Descricao() As String
-        Get
-            Descricao = mDescricao
-        End Get
-        Set(ByVal Value As String)
-            mDescricao = Value
-        End Set
-    End Property
-
-    Private mPosicaoInicial As Short
-
-    Property PosicaoInicial() As Short
-        Get
-            PosicaoInicial = mPosicaoInicial
-        End Get
-        Set(ByVal Value As Short)
-            mPosicaoInicial = Value
-        End Set
-    End Property
-
-    Private mNroPosicoes As Short
-
-    Property NroPosicoes() As Short
-        Get
-            NroPosicoes = mNroPosicoes
-        End Get
-        Set(ByVal Value As Short)
-            mNroPosicoes = Value
-        End Set
-    End Property
-
-    Private mSignificado As Short
-
-    Property Significado() As Short
-        Get
-            Significado = mSignificado
-        End Get
-        Set(ByVal Value As Short)
-            mSignificado = Value
-        End Set
-    End Property
+    Property Significado As Short
 
 #End Region
 
