@@ -225,7 +225,7 @@ Public Class PrincipalTests
     End Sub
 
     <Fact>
-    Public Sub Selecao_RecusadaComTelaAberta()
+    Public Sub SelecaoEBloqueio_RecusadosComTelaAberta()
         Dim m = Principal()
         Clica(m.ProcessamentosPendentesToolStripMenuItem)
         Dim tela = Aberta(Of CtrPto.f77ListaProcPend)()
@@ -237,6 +237,13 @@ Public Class PrincipalTests
             Assert.NotEmpty(Programa.Mensagens)
             Assert.False(m.picSelEmp.Visible)
             Assert.True(m.mnuCadastros.Enabled)
+            Clica(m.mnuArqOpc_003)
+            Programa.Espera(300)
+            Assert.Contains("Feche todas as telas para bloquear o Módulo!", Programa.Mensagens)
+            Programa.Ui(Sub()
+                            Assert.Equal("ATIVO", m.stBar.Panels.Item(4).Text)
+                            Assert.True(m.mnuCadastros.Enabled)
+                        End Sub)
         Finally
             Fecha(tela)
         End Try
@@ -398,6 +405,62 @@ Public Class PrincipalTests
             Assert.Equal({"Dia pendente: " & Format(dia, "dd/MM/yyyy") & " [AFD]"}, dias.ToArray())
         Finally
             Fecha(tela)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Timer1_InatividadeTravaAteNovoLogin()
+        Dim m = Principal()
+        Dim visto As New List(Of Object)
+        Dim ultima = GetType(CtrPto.CR77Lib).GetField("mUltimaEntrada", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+        Try
+            Responde("Acesso ao Sistema", Sub()
+                                              visto.Add(m.stBar.Panels.Item(4).Text)
+                                              visto.Add(m.mnuCadastros.Enabled)
+                                          End Sub, "ADMIN", "")
+            ' A limit of one minute, and no key or mouse for 61 seconds.
+            Programa.Ui(Sub()
+                            CtrPto.CR77Lib.I_TempoMaxInatividade = 1
+                            ultima.SetValue(Nothing, Environment.TickCount - 61000)
+                        End Sub)
+            Programa.Espera(1500)
+            Assert.Equal(New Object() {"BLOQUEADO", False}, visto.ToArray())
+            Programa.Ui(Sub()
+                            Assert.Equal("ATIVO", m.stBar.Panels.Item(4).Text)
+                            Assert.True(m.mnuCadastros.Enabled)
+                        End Sub)
+            Assert.NotNull(Valor("select Evento from SIS_TRILHA_AUDITORIA where Evento = 'Módulo bloqueado por limite do tempo de inatividade'"))
+        Finally
+            Programa.Ui(Sub() CtrPto.CR77Lib.I_TempoMaxInatividade = 0)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Customizacoes_MenuExecutaOProgramaDoCliente()
+        ' The customer's program in Custom\<CustomID>\ writes the arguments it was given.
+        Dim pasta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Custom", "CST9912")
+        Dim saida = IO.Path.Combine(IO.Path.GetTempPath(), "s12custom" & Novo())
+        IO.Directory.CreateDirectory(pasta)
+        Dim executavel = IO.Path.Combine(pasta, "Fechamento.exe")
+        IO.File.WriteAllText(executavel, "#!/bin/sh" & vbLf & "echo ""$@"" > " & saida & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & executavel).WaitForExit()
+        Dim visto As New List(Of Object)
+        Try
+            CtrPto.My.Settings.Item("CustomID") = "CST9912"
+            PelaSubMain(Function(m)
+                            If Not m.picSelEmp.Visible Then Return False
+                            Escolhe(m, "0001")
+                            visto.Add(m.mnuCustom.Visible)
+                            visto.Add(m.mnuCustomOpc_000.Text)
+                            m.mnuCustomOpc_000.PerformClick()
+                            Return True
+                        End Function,
+                        Function(m) IO.File.Exists(saida))
+            Assert.Equal(New Object() {True, "Fechamento"}, visto.ToArray())
+            Assert.Equal("/M" & CtrPto.CR77LibLogin.HSIS.NroModulo & " /E0001", IO.File.ReadAllText(saida).Trim())
+        Finally
+            CtrPto.My.Settings.Item("CustomID") = ""
+            IO.Directory.Delete(IO.Path.GetDirectoryName(pasta), True)
         End Try
     End Sub
 
