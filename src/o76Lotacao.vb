@@ -15,7 +15,7 @@ End Enum
 
 Friend Class o76Lotacao
 
-    Public BD As ADODB.Connection
+    Public BD As ADODB.Connection = HSIS.BDConexao
     Public BDClasse As Short = -1
     Public CodEmpresa As String = ""
     Public TotalSet As Boolean
