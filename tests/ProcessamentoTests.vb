@@ -83,6 +83,8 @@ Public Class ProcessamentoTests
         Programa.Ui(Sub() m.GetType().GetMethod("mnuOperOpc_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, New Object() {CShort(2)}))
         Programa.Ui(Sub()
                         Dim t = CtrPto.My.MyProject.Forms.f77ProcessaMarcacaoNew
+                        ' The screen's Load went through its filter lists.
+                        Assert.True(t.frmConsulta.Enabled)
                         t.txCompetencia.Text = "202611"
                         t.txCompetencia_LostFocus()
                         t.SSTab.Tab = 6
