@@ -418,12 +418,15 @@ Public Class PrincipalTests
                                               visto.Add(m.stBar.Panels.Item(4).Text)
                                               visto.Add(m.mnuCadastros.Enabled)
                                           End Sub, "ADMIN", "")
-            ' A limit of one minute, and no key or mouse for 61 seconds.
-            Programa.Ui(Sub()
-                            CtrPto.CR77Lib.I_TempoMaxInatividade = 1
-                            ultima.SetValue(Nothing, Environment.TickCount - 61000)
-                        End Sub)
-            Programa.Espera(1500)
+            ' A limit of one minute, and no key or mouse for 61 seconds (the pointer's moves over
+            ' windows that open are input too: the idle time is set again until the lock).
+            Programa.Ui(Sub() CtrPto.CR77Lib.I_TempoMaxInatividade = 1)
+            For i As Integer = 1 To 30
+                Programa.Ui(Sub() ultima.SetValue(Nothing, Environment.TickCount - 61000))
+                Programa.Espera(200)
+                If visto.Count > 0 Then Exit For
+            Next
+            Programa.Espera(300)
             Assert.Equal(New Object() {"BLOQUEADO", False}, visto.ToArray())
             Programa.Ui(Sub()
                             Assert.Equal("ATIVO", m.stBar.Panels.Item(4).Text)
