@@ -2,6 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports System.Reflection
+Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
@@ -13,6 +14,85 @@ Public Class FechamentoTests
     Private Shared Sub Menu(ByVal metodo As String, ByVal indice As Short)
         Dim m = Programa.Principal()
         Programa.Ui(Sub() m.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, New Object() {indice}))
+    End Sub
+
+    Private Shared Sub Clica(ByVal tela As Object, ByVal metodo As String)
+        tela.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(tela, Nothing)
+    End Sub
+
+    Private Shared Sub Imprime(ByVal tela As Form)
+        Programa.Ui(Sub()
+                        Dim barra As Control = CallByName(tela, "CRTBAR1", CallType.Get)
+                        barra.Controls.OfType(Of ToolStrip)().First().Items.OfType(Of ToolStripButton)().First(Function(i) i.ToolTipText = "Imprimir").PerformClick()
+                    End Sub)
+        Programa.Espera(200)
+    End Sub
+
+    ' The payroll items (rubricas 17xx) that pay the occurrences of the two people's union 017 in
+    ' the occurrence register: late 2, absence 6, overtime 8, night 18, rest-day work 36; the
+    ' generic occurrence the station's table starts from is added where the register lacks it.
+    ' Gives back what takes them away again.
+    Private Shared Function Rubricas() As Action
+        ProcessamentoTests.Processa()
+        Programa.Sql("insert into SINDICATO (sinCodSindicato, sinNomeSindicato, sinHabilitado) select '017', 'Sindicato 017', 1 from dual where not exists (select 1 from SINDICATO where sinCodSindicato = '017')")
+        Programa.Sql("insert into TIPO_PESSOA (tppCodTipoPessoa, tppDenominacao) select '01', 'Empregado' from dual where not exists (select 1 from TIPO_PESSOA where tppCodTipoPessoa = '01')")
+        Programa.Sql("delete from RUBRICA where rubCodigoRubrica between 1700 and 1799")
+        Programa.Sql("delete from CPA_OCORRENCIA where Sindicato = '017'")
+        Dim incluidas As New List(Of Integer)
+        For Each cod In New Integer() {2, 6, 8, 18, 36}
+            Programa.Sql("insert into RUBRICA (rubCodEmpresa, rubCodigoRubrica, rubDenominacao, rubHabilitada, rubTipo) values ('000', " & (1700 + cod) & ", 'Rubrica " & (1700 + cod) & "', 0, 'P')")
+            Programa.Sql("insert into CPA_OCORRENCIA (Codigo, Sindicato, TpPessoa, Descricao, Opcional, Duracao, CodRubrica, CausaExcecao, VisNoPortal, Habilitado) values (" & cod & ", '017', 'XX', 'Ocorrência " & cod & "', 0, 0, " & (1700 + cod) & ", 0, 0, 0)")
+            If CInt(Programa.Sql("select count(*) from CPA_OCORRENCIA where Codigo = " & cod & " and Sindicato = 'XXX' and TpPessoa = 'XX'").Fields(0).Value) = 0 Then
+                Programa.Sql("insert into CPA_OCORRENCIA (Codigo, Sindicato, TpPessoa, Descricao, Opcional, Duracao, CodRubrica, CausaExcecao, VisNoPortal, Habilitado) values (" & cod & ", 'XXX', 'XX', 'Ocorrência " & cod & "', 0, 0, 0, 0, 0, 0)")
+                incluidas.Add(cod)
+            End If
+        Next
+        Return Sub()
+                   Programa.Sql("delete from CPA_OCORRENCIA where Sindicato = '017'")
+                   If incluidas.Count > 0 Then Programa.Sql("delete from CPA_OCORRENCIA where Sindicato = 'XXX' and TpPessoa = 'XX' and Codigo in (" & String.Join(", ", incluidas) & ")")
+                   Programa.Sql("delete from RUBRICA where rubCodigoRubrica between 1700 and 1799")
+                   Programa.Sql("delete from CPA_MOVIMENTO_APURADO where CodPessoa in (17001, 17002)")
+               End Sub
+    End Function
+
+    ' Apuração do ponto for 2026/11, each badge searched as a user does: the day person's 20 min
+    ' late (0,20), 27 absent days of 8 h (216,00), 2 h overtime (2,00) and 4 h on the DSR (4,00);
+    ' the night person's 7 h of night work (7,00) and 28 absent days of 7 h (196,00). Printing the
+    ' last one hands the report the competence and that person.
+    <Fact>
+    Public Sub Apuracao_lista_as_rubricas_das_duas_pessoas()
+        Dim limpa = Rubricas()
+        Dim antes As Date = Now.AddSeconds(-1)
+        Dim linhas As New List(Of String)
+        Try
+            Menu("mnuOperProcOpc_Click", 0)
+            Dim t As CtrPto.f77ListaApuracao = Nothing
+            Programa.Ui(Sub() t = CtrPto.My.MyProject.Forms.f77ListaApuracao)
+            For Each cracha In New String() {"17001", "17002"}
+                Programa.Ui(Sub()
+                                t.txCompetencia.Text = "202611"
+                                t.txCracha.Text = cracha
+                                Clica(t, "cmdBusca_Click")
+                                For r = 1 To t.grGrid.Rows - 1
+                                    If t.grGrid.TextMatrix(r, 0) <> "" Then linhas.Add(cracha & ":" & t.grGrid.TextMatrix(r, 0) & "=" & t.grGrid.TextMatrix(r, 2))
+                                Next
+                            End Sub)
+            Next
+            Imprime(t)
+            Dim imp As CtrPto.f77ListaApuraImp = Nothing
+            Programa.Ui(Sub() imp = CtrPto.My.MyProject.Forms.f77ListaApuraImp)
+            Imprime(imp)
+            Programa.Ui(Sub()
+                            imp.Close()
+                            t.Close()
+                        End Sub)
+        Finally
+            limpa()
+        End Try
+        Assert.Equal("17001:1702=0,20 17001:1706=216,00 17001:1708=2,00 17001:1736=4,00 17002:1706=196,00 17002:1718=7,00", String.Join(" ", linhas))
+        Dim registro = IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Relatorio_ptoListaApuracao_*.txt").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes).LastOrDefault()
+        Assert.True(registro IsNot Nothing, "nenhum relatório registrado: " & String.Join(" | ", Programa.Mensagens))
+        Assert.Contains("{CPA_MOVIMENTO_APURADO.Competencia} = 202611 and {MATRICULA_EXTERNA.mteCodPessoa} = 17002", IO.File.ReadAllText(registro))
     End Sub
 
     <Fact>
