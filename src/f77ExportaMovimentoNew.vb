@@ -327,9 +327,9 @@ Partial Friend Class f77ExportaMovimentoNew
             For b = 0 To lstEmpresa.Items.Count - 1
                 If lstEmpresa.Selected(b) Then
                     ' Text values are wrapped as "$[value]" and numbers are prefixed with "%". The
-                    ' company code is the first three characters of the item, so "001 - X" gives
-                    ' "$[001]".
-                    sEmp = sEmp & "$[" & Trim(Strings.Left(lstEmpresa.List(b), 3)) & "],"
+                    ' company code is the text before the first "-" of the item, so "0001 - X"
+                    ' gives "$[0001]".
+                    sEmp = sEmp & "$[" & Trim(Strings.Left(lstEmpresa.List(b), InStr(lstEmpresa.List(b), "-") - 1)) & "],"
                 End If
             Next
             ' The trailing comma is dropped. sEmp is not empty here because of the company check

@@ -28,6 +28,22 @@ Public Class FechamentoTests
         Programa.Espera(200)
     End Sub
 
+    ' The user picks the row of this code in the pick list with this title that the next action opens.
+    Private Shared Sub Escolhe(ByVal titulo As String, ByVal codigo As String)
+        Programa.Ui(Sub()
+                        Dim relogio As New Timer With {.Interval = 50}
+                        AddHandler relogio.Tick, Sub()
+                                                     Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Text = titulo AndAlso x.Modal)
+                                                     If f Is Nothing Then Exit Sub
+                                                     relogio.Stop()
+                                                     Dim lista = f.Controls.OfType(Of ListView)().First()
+                                                     lista.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = codigo).Selected = True
+                                                     f.Controls.OfType(Of FlowLayoutPanel)().First().Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                                                 End Sub
+                        relogio.Start()
+                    End Sub)
+    End Sub
+
     ' The payroll items (rubricas 17xx) that pay the occurrences of the two people's union 017 in
     ' the occurrence register: late 2, absence 6, overtime 8, night 18, rest-day work 36; the
     ' generic occurrence the station's table starts from is added where the register lacks it.
@@ -159,6 +175,89 @@ Public Class FechamentoTests
         Assert.True(linhas.Length > 1, String.Join(" | ", Programa.Mensagens))
         Assert.Contains(linhas, Function(l) l.Substring(9, 1) = "3" AndAlso l.Contains("001700000001" & "04112026" & "0800"))
         Assert.Contains(linhas, Function(l) l.Substring(9, 1) = "3" AndAlso l.Contains("001700000002" & "02112026" & "2200"))
+    End Sub
+
+    ' Exportação de dados of company 0001 for 2026/11 as a user does it: the competence open, the
+    ' sheet F17 picked (calculated for 2026/11, its rubricas the 17xx that only the two people's
+    ' union pays), lot L17, no people chosen; muda alters the screen or data before the export.
+    Private Shared Sub Exporta(Optional ByVal muda As Action(Of CtrPto.f77ExportaMovimentoNew) = Nothing)
+        Dim limpa = Rubricas()
+        Dim tira = Sub()
+                       For Each t In New String() {"TIPOFOLHA where tflCodFolha", "PARAMCALC where pclCodFolha", "TIPOFOLHA_RUBRICA where ttrTipoFolha"}
+                           Programa.Sql("delete from " & t & " = 'F17'")
+                       Next
+                       Programa.Sql("delete from CPA_COMPETENCIA where CodEmpresa = '0001' and Competencia = 202611")
+                   End Sub
+        tira()
+        Programa.Sql("delete from MOVIMENTO where movTipoFolhaSecund = 'F17'")
+        Programa.Sql("delete from MOVIMENTO_LOTE where mltTipoFolhaSecund = 'F17'")
+        Programa.Sql("insert into TIPOFOLHA (tflCodEmpresa, tflCodFolha, tflDenominFolha, tflTipoFolha, tflHabilitado) values ('0001', 'F17', 'Folha 17', '1', 0)")
+        Programa.Sql("insert into PARAMCALC (pclCodEmpresa, pclCodFolha, pclDataCompetencia, pclDtInicVigencia, pclDtFimVigencia, pclCaracFolha, pclReserva) values ('0001', 'F17', 202611, '2026-11-01', '2026-11-30', 0, '0F17')")
+        Programa.Sql("insert into TIPOFOLHA_RUBRICA (ttrTipoFolha, ttrCodigoRubrica) select 'F17', rubCodigoRubrica from RUBRICA where rubCodigoRubrica between 1700 and 1799")
+        Programa.Sql("insert into CPA_COMPETENCIA (CodEmpresa, Competencia, Sit) values ('0001', 202611, 1)")
+        Programa.Mensagens.Clear()
+        Try
+            Menu("mnuOperProcOpc_Click", 1)
+            Dim t As CtrPto.f77ExportaMovimentoNew = Nothing
+            Programa.Ui(Sub()
+                            t = CtrPto.My.MyProject.Forms.f77ExportaMovimentoNew
+                            t.txCompetencia.Text = "202611"
+                        End Sub)
+            Escolhe("Folhas de Pagto", "F17")
+            Programa.Ui(Sub()
+                            Clica(t, "cmdFolhas_Click")
+                            t.txIdProc.Text = "L17"
+                            t.txDenomLote.Text = "Lote 17"
+                            Clica(t, "cmdLimpaColab_Click")
+                            If muda IsNot Nothing Then muda(t)
+                            Clica(t, "cmdExporta_Click")
+                            t.Close()
+                        End Sub)
+        Finally
+            limpa()
+            tira()
+        End Try
+    End Sub
+
+    ' The payroll's MOVIMENTO of sheet F17 for 2026/11: person:rubrica=reference.
+    Private Shared Function Movimento() As String
+        Dim rs = Programa.Sql("select movCodPessoa, movCodRubrica, sum(movReferencia) from MOVIMENTO where movTipoFolhaSecund = 'F17' and movDataCompetencia = 202611 group by movCodPessoa, movCodRubrica order by movCodPessoa, movCodRubrica")
+        Dim linhas As New List(Of String)
+        Do Until rs.EOF
+            linhas.Add(rs.Fields(0).Value & ":" & rs.Fields(1).Value & "=" & Format(rs.Fields(2).Value, "0.0000"))
+            rs.MoveNext()
+        Loop
+        Return String.Join(" ", linhas)
+    End Function
+
+    ' The export writes each of the two people's rubricas with its hours in hundredths (20 min
+    ' late 0.3333; 216 h and 196 h absent; 2 h overtime; 4 h on the DSR; 7 h of night work) in one
+    ' lot of six.
+    <Fact>
+    Public Sub Exportacao_grava_o_movimento_da_folha_das_duas_pessoas()
+        Exporta()
+        Assert.Equal("17001:1702=0.3333 17001:1706=216.0000 17001:1708=2.0000 17001:1736=4.0000 17002:1706=196.0000 17002:1718=7.0000", Movimento())
+        Assert.Equal(6, CInt(Programa.Sql("select mltQtdeLancamento from MOVIMENTO_LOTE where mltTipoFolhaSecund = 'F17' and mltCodLote = 'L17'").Fields(0).Value))
+    End Sub
+
+    ' The export is refused, with the screen's message and nothing written, when the competence is
+    ' not open, the lot has no code or the period starts after it ends.
+    <Theory>
+    <InlineData("competência fechada", "Competência encerrada para alterações, para o processamento habilite a competência na listagem de competências.")>
+    <InlineData("lote sem código", "Informe o Código de identificação do lote")>
+    <InlineData("datas invertidas", "Data inicial deve ser menor ou igual a data final.")>
+    Public Sub Exportacao_recusada(ByVal caso As String, ByVal mensagem As String)
+        Exporta(Sub(t)
+                    Select Case caso
+                        Case "competência fechada" : CtrPto.CR77LibLogin.HSIS.BDConexao.Execute("update CPA_COMPETENCIA set Sit = 0 where CodEmpresa = '0001' and Competencia = 202611")
+                        Case "lote sem código" : t.txIdProc.Text = ""
+                        Case "datas invertidas"
+                            t.txDataInicial.Text = "30112026"
+                            t.txDataFinal.Text = "01112026"
+                    End Select
+                End Sub)
+        Assert.Contains(mensagem, Programa.Mensagens)
+        Assert.Equal("", Movimento())
     End Sub
 
 End Class
