@@ -111,6 +111,28 @@ Public Class FechamentoTests
         Assert.Contains("{CPA_MOVIMENTO_APURADO.Competencia} = 202611 and {MATRICULA_EXTERNA.mteCodPessoa} = 17002", IO.File.ReadAllText(registro))
     End Sub
 
+    ' The closing list refuses a search with no competence, or for a badge nobody has, with the
+    ' screen's message, and lists nothing.
+    <Theory>
+    <InlineData("", "17001", "Competência inválida.")>
+    <InlineData("202611", "17999", "Informe o crachá.")>
+    Public Sub Apuracao_recusa_a_busca(ByVal compet As String, ByVal cracha As String, ByVal mensagem As String)
+        ProcessamentoTests.Processa()
+        Programa.Mensagens.Clear()
+        Menu("mnuOperProcOpc_Click", 0)
+        Dim linhas As Integer
+        Programa.Ui(Sub()
+                        Dim t = CtrPto.My.MyProject.Forms.f77ListaApuracao
+                        t.txCompetencia.Text = compet
+                        t.txCracha.Text = cracha
+                        Clica(t, "cmdBusca_Click")
+                        linhas = Enumerable.Range(1, t.grGrid.Rows - 1).Count(Function(r) t.grGrid.TextMatrix(r, 0) <> "")
+                        t.Close()
+                    End Sub)
+        Assert.Contains(mensagem, Programa.Mensagens)
+        Assert.Equal(0, linhas)
+    End Sub
+
     <Fact>
     Public Sub AFDT_grava_as_marcacoes_das_duas_pessoas()
         ProcessamentoTests.Processa()
