@@ -306,7 +306,7 @@ Friend Class F77RelMarcacaoInc
 
     End Sub
 
-    Private Sub CRMATR1_Erro(ByVal CodErro As Integer, ByVal Descricao As String, ByVal Onde As String, ByVal Tipo As Short)
+    Private Sub CRMATR1_Erro(ByVal CodErro As Integer, ByVal Descricao As String, ByVal Onde As String, ByVal Tipo As Short) Handles CRMATR1.Erro
         Dim nResp As Short
         'exibe erro...
         nResp = oErr.CR_ExibeErros(CodErro, Descricao, 16, "Seleção de Matrícula", Tipo)
@@ -316,7 +316,7 @@ Friend Class F77RelMarcacaoInc
     ''' Called by the employee selector. A false Status clears the chosen person, so the list
     ''' filters apply again.
     ''' </summary>
-    Private Sub CRMATR1_Resposta(ByVal Status As Boolean)
+    Private Sub CRMATR1_Resposta(ByVal Status As Boolean) Handles CRMATR1.Resposta
 
         On Error GoTo TrataErro
 
@@ -891,7 +891,7 @@ TrataErro:
 
     End Sub
 
-    Private Sub mskCompet_Change()
+    Private Sub mskCompet_Change() Handles mskCompet.Change
 
         With oModObj
             ' Checks the period only once all 6 digits are typed, so a partial entry raises no
@@ -906,7 +906,7 @@ TrataErro:
 
     End Sub
 
-    Private Sub mskCompet_GotFocus()
+    Private Sub mskCompet_GotFocus() Handles mskCompet.GotFocus
 
         mskCompet.Mask = "####\/##"
 
@@ -915,7 +915,7 @@ TrataErro:
     ''' <summary>
     ''' Recomputes the start and end dates from the period. An empty period clears both dates.
     ''' </summary>
-    Private Sub mskCompet_LostFocus()
+    Private Sub mskCompet_LostFocus() Handles mskCompet.LostFocus
         If CRLib80.CRBiblioteca.GetTextBoxValue(mskCompet) <> "" Then
             Call sMontaPeriodo()
             txDataInicial.Text = Oper.DataInicio
@@ -968,7 +968,7 @@ TrataErro:
 
     End Sub
 
-    Private Sub PL1_TrapError(ByVal Tipo As Short, ByVal CodErro As Integer, ByVal Descricao As String, ByVal OndeOcorreu As String)
+    Private Sub PL1_TrapError(ByVal Tipo As Short, ByVal CodErro As Integer, ByVal Descricao As String, ByVal OndeOcorreu As String) Handles PL1.TrapError
 
         Select Case oErr.CR_TrataErros(CodErro, Descricao, 16, "Picklist")
             Case Else

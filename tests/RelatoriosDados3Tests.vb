@@ -1,0 +1,179 @@
+Option Strict Off
+Option Explicit On
+
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Relatórios 9, 13, 14, 16 and 17 on the two processed people of the processing tests
+''' (17001 day schedule, 17002 night schedule, competence 2026/11): each report opened from its
+''' MDIPonto menu item, its filters filled and printed as a user does; the temporary tables it
+''' fills, read back, and the record of the report stand-in (or the file it writes).
+''' </summary>
+Public Class RelatoriosDados3Tests
+
+    Private Const Dia As Integer = 17001
+    Private Const Noite As Integer = 17002
+    Private Shared ReadOnly Privado As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+
+    Private Shared Sub Processa()
+        GetType(RelatoriosDadosTests).GetMethod("Processa", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+    End Sub
+
+    Private Shared Function Estacao() As Integer
+        Return CtrPto.CR77LibLogin.HSIS.NroEstacao
+    End Function
+
+    ' The rows of a query, each row's fields joined by ":", rows by " ".
+    Private Shared Function Linhas(ByVal sql As String) As String
+        Dim rs = Programa.Sql(sql)
+        Dim l As New List(Of String)
+        Do Until rs.EOF
+            l.Add(String.Join(":", Enumerable.Range(0, rs.Fields.Count).Select(Function(i) "" & rs.Fields(i).Value)))
+            rs.MoveNext()
+        Loop
+        Return String.Join(" ", l)
+    End Function
+
+    ' Occurrences of the predefined range that the register lacks, added (and listed, to be taken away after).
+    Private Shared Function Ocorrencias(ByVal ParamArray codigos As Integer()) As List(Of Integer)
+        Dim incluidas As New List(Of Integer)
+        For Each cod In codigos
+            If Linhas("select 1 from CPA_OCORRENCIA where Codigo = " & cod & " and Sindicato = 'XXX' and TpPessoa = 'XX'") = "" Then
+                Programa.Sql("insert into CPA_OCORRENCIA (Codigo, Sindicato, TpPessoa, Descricao, Opcional, Duracao, CodRubrica, CausaExcecao, VisNoPortal, Habilitado) values (" & cod & ", 'XXX', 'XX', 'Ocorrência " & cod & "', 0, 0, 0, 0, 0, 0)")
+                incluidas.Add(cod)
+            End If
+        Next
+        Return incluidas
+    End Function
+
+    Private Shared Sub TiraOcorrencias(ByVal incluidas As List(Of Integer))
+        If incluidas.Count > 0 Then Programa.Sql("delete from CPA_OCORRENCIA where Sindicato = 'XXX' and TpPessoa = 'XX' and Codigo in (" & String.Join(", ", incluidas) & ")")
+    End Sub
+
+    Private Shared Sub Menu(ByVal arranjo As String, ByVal indice As Integer)
+        Programa.EscolheEmpresa()
+        Dim m As Object = Programa.Principal()
+        Programa.Ui(Sub()
+                        m = CtrPto.My.MyProject.Forms.MDIPonto
+                        If CtrPto.CR77LibLogin.HSIS.CodEmpresa <> "0001" Then
+                            m.cbEmpresa.ListIndex = Enumerable.Range(0, m.cbEmpresa.ListCount).First(Function(i) m.cbEmpresa.List(i).StartsWith("0001 "))
+                        End If
+                    End Sub)
+        Programa.Mensagens.Clear()
+        Programa.Ui(Sub() m.GetType().GetMethod(arranjo & "_Click", Privado).Invoke(m, New Object() {CShort(indice)}))
+        Programa.Espera(200)
+    End Sub
+
+    Private Shared Function Tela(Of T As Form)() As T
+        Dim achada As T = Nothing
+        Programa.Ui(Sub() achada = Application.OpenForms.Cast(Of Form)().Concat(CtrPto.My.MyProject.Forms.MDIPonto.MdiChildren).OfType(Of T)().FirstOrDefault(Function(f) f.Visible))
+        Assert.NotNull(achada)
+        Return achada
+    End Function
+
+    Private Shared Sub Imprime(ByVal tela As Form)
+        Programa.Ui(Sub()
+                        Dim barra As Control = CallByName(tela, "CRTBAR1", CallType.Get)
+                        barra.Controls.OfType(Of ToolStrip)().First().Items.OfType(Of ToolStripButton)().First(Function(i) i.ToolTipText = "Imprimir").PerformClick()
+                    End Sub)
+        Programa.Espera(300)
+    End Sub
+
+    ' The user leaves a field: its LostFocus event, as the form's handlers receive it.
+    Private Shared Sub Sai(ByVal campo As Control)
+        GetType(Control).GetMethod("OnLostFocus", Privado).Invoke(campo, New Object() {EventArgs.Empty})
+    End Sub
+
+    ' The stand-in's record of this program written since antes.
+    Private Shared Function Registro(ByVal antes As Date) As String
+        Dim pasta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Relatorios")
+        Dim a = IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Relatorio_*.txt").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes AndAlso IO.File.ReadAllText(f).Contains(pasta)).OrderBy(Function(f) IO.File.GetLastWriteTime(f)).LastOrDefault()
+        Assert.True(a IsNot Nothing, "nenhum relatório registrado: " & String.Join(" | ", Programa.Mensagens))
+        Return IO.File.ReadAllText(a)
+    End Function
+
+    ' Ocorrências in its second mode (item 9): absences (6) on 3 days in a row from 7/11/2026.
+    ' The night person's 7/11, 9/11 and 10/11 follow each other among his occurrence days (8/11,
+    ' the group's DSR, has none), so CPA_TEMP holds those three days and the formula selects him;
+    ' the day person worked the DSR on 8/11 (36), which breaks his run.
+    <Fact>
+    Public Sub OcorrenciasConsecutivas()
+        Processa()
+        Dim incluidas = Ocorrencias(6, 8)
+        Dim antes As Date = Now.AddSeconds(-1)
+        Try
+            Menu("mnuRelatOpc", 9)
+            Dim t = Tela(Of CtrPto.F77RelOcorrencias)()
+            Programa.Ui(Sub()
+                            t.txDataRetroagida.Text = "07/11/2026"
+                            t.txQtdeDias.Text = "3"
+                            For i = 0 To t.lstOcorrencias.ListCount - 1
+                                t.lstOcorrencias.Selected(i) = t.lstOcorrencias.List(i).StartsWith("0006 ")
+                            Next
+                        End Sub)
+            Imprime(t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            TiraOcorrencias(incluidas)
+        End Try
+        Dim texto = Registro(antes)
+        Assert.Equal("17002:202611:7 17002:202611:9 17002:202611:10", Linhas("select CodPessoa, Competencia, Indice from CPA_TEMP where NroEstacao = " & Estacao() & " and CodPessoa in (" & Dia & ", " & Noite & ") order by CodPessoa, Indice"))
+        Dim pessoas = System.Text.RegularExpressions.Regex.Match(texto, "\{MATRICULA_EXTERNA\.mteCodPessoa\} IN \[([0-9,]*)\]").Groups(1).Value.Split(","c)
+        Assert.Contains(CStr(Noite), pessoas)
+        Assert.DoesNotContain(CStr(Dia), pessoas)
+        Assert.Contains("{CPA_OCORRENCIA_PONTO.Competencia} <= 202611 AND {MATRICULA_EXTERNA.mteCodEmpresa} = '0001' and (({CPA_OCORRENCIA_PONTO.CodOcorrencia} = 6)) and ({CPA_OCORRENCIA_PONTO.CODOCORRENCIA} = 6)", texto)
+        Assert.Contains("ptoOcorrenciaSinteticoOC.rpt", texto)
+    End Sub
+
+    ' Marcações incompletas (item 14): an entry at 08:00 with no exit, included on 5/11 for the day
+    ' person through the timecard, makes 5/11 his only incomplete day of 2026/11 in CPA_REL_MARC.
+    <Fact>
+    Public Sub MarcacaoIncompletaIncluidaNoCartao()
+        Processa()
+        Dim aberta = Linhas("select 1 from CPA_COMPETENCIA where CodEmpresa = '0001' and Competencia = 202611") = ""
+        If aberta Then Programa.Sql("insert into CPA_COMPETENCIA (CodEmpresa, Competencia, Sit) values ('0001', 202611, 1)")
+        Programa.Sql("delete from CPA_AFDT_MOTIVO where Codigo = 918")
+        Programa.Sql("insert into CPA_AFDT_MOTIVO (Codigo, Descricao) values (918, 'Esquecimento 18')")
+        Dim antes As Date = Now.AddSeconds(-1)
+        Try
+            Menu("mnuOperOpc", 7)
+            Dim c = Tela(Of CtrPto.f77ImgCartaoPonto)()
+            Programa.Ui(Sub()
+                            c.txCompetencia.Text = "2026/11"
+                            c.CRMATR1.CR_SetPessoa(Dia)
+                            c.grGrid.Row = 5
+                            c.grGrid.RowSel = 5
+                            c.GetType().GetMethod("grGrid_MouseDown", Privado).Invoke(c, New Object() {c.grGrid, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+                            c.txE1.Text = "08:00"
+                            c.txcodJustMarcacao.Text = "918"
+                            c.GetType().GetMethod("txcodJustMarcacao_KeyPress", Privado).Invoke(c, New Object() {CShort(13)})
+                            c.cmdSalvaMarcacao_Click()
+                            c.Close()
+                        End Sub)
+            Assert.Equal("0800:0000", Linhas("select T1Entrada, T1Saida from CPA_IMAGEM_PONTO where CodPessoa = " & Dia & " and Competencia = 202611 and Indice = 5"))
+
+            Menu("mnuRelatOpc", 14)
+            Dim t = Tela(Of CtrPto.F77RelMarcacaoInc)()
+            Programa.Ui(Sub()
+                            t.mskCompet.Text = "202611"
+                            Sai(t.mskCompet)
+                        End Sub)
+            Imprime(t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            ' The day as processing left it: no punch, an absence of the whole day.
+            Programa.Sql("update CPA_IMAGEM_PONTO set T1Entrada = '0000', T1Saida = '0000', Controle = '000000000000', Editada = 0 where CodPessoa = " & Dia & " and Competencia = 202611 and Indice = 5")
+            Programa.Sql("delete from CPA_OCORRENCIA_PONTO where CodPessoa = " & Dia & " and Competencia = 202611 and Indice = 5")
+            Programa.Sql("insert into CPA_OCORRENCIA_PONTO (CodPessoa, Competencia, Indice, CodOcorrencia, ValorOcorrencia, ValorAbonado, Justificativa, Sindicato, TpPessoa) values (" & Dia & ", 202611, 5, 6, 480, 0, '', '017', '01')")
+            Programa.Sql("delete from CPA_AFDT_TR2 where NroPIS = '1700000001' and DataMarcacao = '2026-11-05'")
+            If aberta Then Programa.Sql("delete from CPA_COMPETENCIA where CodEmpresa = '0001' and Competencia = 202611")
+        End Try
+        Assert.Equal("17001:202611:5", Linhas("select CodPessoa, Competencia, Indice from CPA_REL_MARC where NroEstacao = " & Estacao() & " and CodPessoa in (" & Dia & ", " & Noite & ") order by CodPessoa, Indice"))
+        Dim texto = Registro(antes)
+        Assert.Contains("{CPA_REL_MARC.NROESTACAO} = " & Estacao() & " and {CPA_REL_MARC.Competencia} = 202611", texto)
+        Assert.Contains("ptoMarcInc.rpt", texto)
+    End Sub
+
+End Class
