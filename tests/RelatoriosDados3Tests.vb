@@ -176,4 +176,72 @@ Public Class RelatoriosDados3Tests
         Assert.Contains("ptoMarcInc.rpt", texto)
     End Sub
 
+    ' Jornada de trabalho (item 13) for 2026/11, the night schedule made a two-week cycle that starts
+    ' the month in its 2nd week (from 2026/10): Sunday 1/11 opens week 2, each Saturday turns the
+    ' week, so the rest days of the cycle (Saturday of week 2, Sunday of week 1) fall on 7, 8, 21
+    ' and 22/11. CPA_REL_JORNADA_TRAB holds the 30 days of the night person with those four as
+    ' rest; the day person's plain schedule gives no rows.
+    <Fact>
+    Public Sub JornadaDeTrabalhoEmCiclo()
+        Processa()
+        Dim antes As Date = Now.AddSeconds(-1)
+        Programa.Sql("update CPA_HORARIO set TipoCiclo = 2 where CodEmpHorario = '0001' and CodHorario = 'H17N'")
+        Programa.Sql("insert into CPA_HORARIO_JORNADA (CodEmpHorario, CodHorario, Ciclo, DiaSemana, Folga) values ('0001', 'H17N', 1, 1, 1), ('0001', 'H17N', 2, 7, 1)")
+        Programa.Sql("insert into CPA_HORARIO_INICIO_CICLO (CodEmpHorario, CodHorario, Compet, Ciclo) values ('0001', 'H17N', 202610, 2)")
+        Try
+            Menu("mnuRelatOpc", 13)
+            Dim t = Tela(Of CtrPto.F77RelJornadaTrab)()
+            Programa.Ui(Sub()
+                            t.mskCompetenciaIni.Text = "202611"
+                            t.SSTab.Tab = 2
+                            For i = 0 To t.lstColab.ListCount - 1
+                                t.lstColab.Selected(i) = t.lstColab.List(i).EndsWith(CStr(Dia)) OrElse t.lstColab.List(i).EndsWith(CStr(Noite))
+                            Next
+                        End Sub)
+            Imprime(t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            Programa.Sql("update CPA_HORARIO set TipoCiclo = 0 where CodEmpHorario = '0001' and CodHorario = 'H17N'")
+            Programa.Sql("delete from CPA_HORARIO_JORNADA where CodHorario = 'H17N' and Ciclo in (1, 2) and DiaSemana in (1, 7)")
+            Programa.Sql("delete from CPA_HORARIO_INICIO_CICLO where CodHorario = 'H17N'")
+        End Try
+        Assert.Equal("17002:30:01/11:30/11:7,8,21,22", Linhas("select CodPessoa, count(*), date_format(min(Data), '%d/%m'), date_format(max(Data), '%d/%m'), group_concat(case when Trab = '1' then Indice end order by Indice)" &
+                                                           " from CPA_REL_JORNADA_TRAB where NroEstacao = " & Estacao() & " and Competencia = 202611 and CodPessoa in (" & Dia & ", " & Noite & ") group by CodPessoa"))
+        Dim texto = Registro(antes)
+        Assert.Contains("{CPA_REL_JORNADA_TRAB.NroEstacao} = " & Estacao() & " AND {MATRICULA_EXTERNA.mteCodEmpresa}='0001'", texto)
+        Assert.Contains("TituloSub = 'Competência 2026/11 (01/11/2026 a 30/11/2026)'", texto)
+        Assert.Contains("ptoJornadaTrab.rpt", texto)
+    End Sub
+
+    ' Especiais (item 16): the customer's own report file, in its folder of Relatorios, chosen and
+    ' printed for 2026/11: the record names that file, the competence and the company.
+    <Fact>
+    Public Sub EspecialDoCliente()
+        Dim pasta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Relatorios", "CST1718")
+        IO.Directory.CreateDirectory(pasta)
+        IO.File.WriteAllText(IO.Path.Combine(pasta, "ptoEspecial18.rpt"), "")
+        Programa.EscolheEmpresa()
+        Dim custom = CtrPto.CR77LibLogin.HSIS.CustomID
+        Dim antes As Date = Now.AddSeconds(-1)
+        Try
+            ' The installation of a customer with its own reports.
+            CtrPto.CR77LibLogin.HSIS.CustomID = "CST1718"
+            Menu("mnuRelatOpc", 16)
+            Dim t = Tela(Of CtrPto.f77DlgRelatEspecial)()
+            Programa.Ui(Sub()
+                            t.lstRelat.ListIndex = Enumerable.Range(0, t.lstRelat.ListCount).First(Function(i) t.lstRelat.List(i) = "ptoEspecial18.rpt")
+                            t.mskCompet.Text = "202611"
+                            t.cmdImprime.PerformClick()
+                            t.Close()
+                        End Sub)
+        Finally
+            CtrPto.CR77LibLogin.HSIS.CustomID = custom
+            IO.Directory.Delete(pasta, True)
+        End Try
+        Dim texto = Registro(antes)
+        Assert.Contains(IO.Path.Combine(pasta, "ptoEspecial18.rpt"), texto)
+        Assert.Contains("Competencia = 202611", texto)
+        Assert.Contains("{EMPRESA.empCodEmpresa} = '0001'", texto)
+    End Sub
+
 End Class
