@@ -206,7 +206,7 @@ Partial Friend Class F77RelOcorrenciasRec
                 .FileName = "EXP_" & HSIS.CodEmpresa & "_" & mskCompet.ClipText & "_" & Date.Now.Hour & Date.Now.Minute & ".csv"
                 ' Iniciar a caixa de diálogo
                 .Action = 2 ' cdlACTSave   ' salvar como
-                sArq = UCase(.FileName)
+                sArq = .FileName
             End With
 
             Dim sTitulo As String

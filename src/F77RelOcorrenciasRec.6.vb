@@ -52,12 +52,12 @@ Partial Friend Class F77RelOcorrenciasRec
                 Else
                     iCiclo = ods.Fields("CICLO").Value
                 End If
-                Dim OCADHR As o77HorarioJornada = ListaJornadaDia.Where(Function(PP) PP.DJoOrdem = iCiclo And PP.DsaOrdem = iDsa).FirstOrDefault()
+                Dim OCADHR As o77HorarioJornada = ListaJornadaDia.Where(Function(PP) PP.CodHorario = ods.Fields("CODHORARIO").Value And PP.DJoOrdem = iCiclo And PP.DsaOrdem = iDsa).FirstOrDefault()
                 ' A missing entry or one with an empty CodHorario falls back to cycle 1 for the
                 ' same weekday. If that also fails, a warning is shown and Nothing is returned,
                 ' with iLinhaAnt left unchanged.
                 If OCADHR?.CodHorario = "" Then
-                    OCADHR = ListaJornadaDia.Where(Function(PP) PP.DJoOrdem = 1 And PP.DsaOrdem = iDsa).FirstOrDefault()
+                    OCADHR = ListaJornadaDia.Where(Function(PP) PP.CodHorario = ods.Fields("CODHORARIO").Value And PP.DJoOrdem = 1 And PP.DsaOrdem = iDsa).FirstOrDefault()
                     If OCADHR?.CodHorario = "" Then
                         MsgBox("Horário sem jornada - " & ods.Fields("CODHORARIO").Value & " nca " & iCiclo & " dsa " & iDsa, MsgBoxStyle.Information, "AVISO")
                         Exit Function

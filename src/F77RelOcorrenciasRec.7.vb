@@ -23,7 +23,7 @@ Partial Class F77RelOcorrenciasRec
                 ' Hour and minute are not zero-padded, so 9:05 becomes "95".
                 .FileName = "EXP_" & CR77LibLogin.HSIS.CodEmpresa & "_" & mskCompet.ClipText & "_" & Date.Now.Hour & Date.Now.Minute & ".xlsx"
                 .Action = 2
-                vlArquivo = UCase(.FileName)
+                vlArquivo = .FileName
             End With
 
             CrMsgAviso1.Exibe("Aguarde! Buscando informações...")

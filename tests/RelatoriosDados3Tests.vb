@@ -86,6 +86,22 @@ Public Class RelatoriosDados3Tests
         GetType(Control).GetMethod("OnLostFocus", Privado).Invoke(campo, New Object() {EventArgs.Empty})
     End Sub
 
+    ' The file the next save dialog is answered with, typed in its name box and saved.
+    Private Shared Sub SalvaComo(ByVal arquivo As String)
+        Programa.Ui(Sub()
+                        Dim relogio As New Timer With {.Interval = 50}
+                        AddHandler relogio.Tick, Sub()
+                                                     Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(j) j.GetType().Name = "DialogForm" AndAlso j.Visible)
+                                                     If f Is Nothing Then Return
+                                                     relogio.Stop()
+                                                     Dim d As Object = f.GetType().GetField("owner", Privado).GetValue(f)
+                                                     DirectCast(GetType(FileDialog).GetField("fileNameComboBox", Privado).GetValue(d), ComboBox).Text = arquivo
+                                                     DirectCast(GetType(FileDialog).GetField("openSaveButton", Privado).GetValue(d), Button).PerformClick()
+                                                 End Sub
+                        relogio.Start()
+                    End Sub)
+    End Sub
+
     ' The stand-in's record of this program written since antes.
     Private Shared Function Registro(ByVal antes As Date) As String
         Dim pasta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Relatorios")
@@ -242,6 +258,54 @@ Public Class RelatoriosDados3Tests
         Assert.Contains(IO.Path.Combine(pasta, "ptoEspecial18.rpt"), texto)
         Assert.Contains("Competencia = 202611", texto)
         Assert.Contains("{EMPRESA.empCodEmpresa} = '0001'", texto)
+    End Sub
+
+    ' Ocorrências recebidas (item 17) for 2026/11, late arrival (2) and night work (18) chosen,
+    ' exported as CSV: one line a person and day with those occurrences, the day person's 2/11 with
+    ' 00:20 of lateness, the night person's 2/11 with 07:00 of night work, each beside the day's
+    ' punches and its own schedule.
+    <Fact>
+    Public Sub OcorrenciasRecebidasEmCSV()
+        Processa()
+        Dim incluidas = Ocorrencias(2, 18, 36)
+        Programa.Sql("delete from FILIAL where filCodEmpresa = '0001' and filNroFilial = 17")
+        Programa.Sql("insert into FILIAL (filCodEmpresa, filNroFilial, filNomeFilial, filHabilitado, filCGCCompleto, filCEINumero) values ('0001', 17, 'Filial 17', 0, '17000000000117', '')")
+        Programa.Sql("update MATRICULA_EXTERNA set mteNroFilial = 17 where mteCodPessoa in (" & Dia & ", " & Noite & ")")
+        Programa.Sql("insert into LOTACAO (lotCodEmpresa, lotCodLotacao, lotDenominacao, lotHabilitado) values ('0001', 'L17', 'Lotação 17', 0)")
+        Programa.Sql("insert into CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) values ('0001', 'C17', 'Cargo 17', 0)")
+        Programa.Sql("update PESSOA_FIS_FUNC set pffCodCargo = 'C17' where pffCodPessoa in (" & Dia & ", " & Noite & ")")
+        Dim arquivo = IO.Path.Combine(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "REC18.CSV")
+        If IO.File.Exists(arquivo) Then IO.File.Delete(arquivo)
+        Try
+            ' The station's copy of the occurrences, as the register rebuilds it.
+            Programa.Ui(Sub() CtrPto.L_LIB.sGeraTabDetalhe(0))
+            Menu("mnuRelatOpc", 17)
+            Dim t = Tela(Of CtrPto.F77RelOcorrenciasRec)()
+            Programa.Ui(Sub()
+                            t.mskCompet.Text = "202611"
+                            Sai(t.mskCompet)
+                            For i = 0 To t.lstOcorrencias.ListCount - 1
+                                t.lstOcorrencias.Selected(i) = t.lstOcorrencias.List(i).StartsWith("0002 ") OrElse t.lstOcorrencias.List(i).StartsWith("0018 ")
+                            Next
+                            t.optCSV.Checked = True
+                        End Sub)
+            SalvaComo(arquivo)
+            Imprime(t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            TiraOcorrencias(incluidas)
+            Programa.Sql("update PESSOA_FIS_FUNC set pffCodCargo = null where pffCodPessoa in (" & Dia & ", " & Noite & ")")
+            Programa.Sql("delete from CES_CARGO where CodCargo = 'C17'")
+            Programa.Sql("delete from LOTACAO where lotCodLotacao = 'L17'")
+        End Try
+        Assert.True(IO.File.Exists(arquivo), String.Join(" | ", Programa.Mensagens))
+        Dim linhas = IO.File.ReadAllLines(arquivo)
+        IO.File.Delete(arquivo)
+        Assert.EndsWith(";Valor Abonamento;Ocorrência 2;Ocorrência 18", linhas(0))
+        Dim p = "0001;Empresa Padrão;17;Filial 17;L17;Lotação 17;"
+        Assert.Equal({p & "17001;Pessoa 17001;C17;Cargo 17;;02/11/2026;SEG;Normal;02;11;2026;08:00;12:00;13:00;17:00;08:00;017;01;;;H17D;Horário H17D;0;;;08:20;12:00;13:00;17:00;;;;;;;;;;;;;00:20;;",
+                      p & "17002;Pessoa 17002;C17;Cargo 17;;02/11/2026;SEG;Normal;02;11;2026;22:00;05:00;00:00;00:00;07:00;017;01;;;H17N;Horário H17N;0;;;22:00;05:00;;;;;;;;;;;;;;;;07:00;"},
+                     linhas.Where(Function(l) l.Contains(";Pessoa 17001;") OrElse l.Contains(";Pessoa 17002;")).ToArray())
     End Sub
 
 End Class
