@@ -169,6 +169,9 @@ Public Class RelatoriosDados3Tests
                             c.Close()
                         End Sub)
             Assert.Equal("0800:0000", Linhas("select T1Entrada, T1Saida from CPA_IMAGEM_PONTO where CodPessoa = " & Dia & " and Competencia = 202611 and Indice = 5"))
+            ' The competence closed again: the report's own competence is then another month's.
+            If aberta Then Programa.Sql("delete from CPA_COMPETENCIA where CodEmpresa = '0001' and Competencia = 202611")
+            aberta = False
 
             Menu("mnuRelatOpc", 14)
             Dim t = Tela(Of CtrPto.F77RelMarcacaoInc)()
