@@ -126,7 +126,7 @@ Friend Class F77RelJornadaTrab
         Next
         lstColab.Visible = True
     End Sub
-    Private Sub CRMATR1_Erro(ByVal CodErro As Integer, ByVal Descricao As String, ByVal Onde As String, ByVal Tipo As Short)
+    Private Sub CRMATR1_Erro(ByVal CodErro As Integer, ByVal Descricao As String, ByVal Onde As String, ByVal Tipo As Short) Handles CRMATR1.Erro
 
         'UPGRADE_WARNING: Couldn't resolve default property of object CR77Lib.oErr.CR_ExibeErros(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
         CR77Lib.oErr.CR_ExibeErros(CodErro, Descricao, 16, "Seleção de Matrícula", Tipo)
@@ -437,7 +437,7 @@ L1:
                         CR77Lib.oProgresso.CR_SetProgresso("Gerando Registros", CShort(vNroRegistro * vCont))
 
                         'Busca Data Inicio Ciclo
-                        vCiclo = oCPonto.BuscaUltimoCicloAux(oRsCadPessoa.Fields("CodPessoa").Value, iCompetencia, vCiclo, vDataIniPto)
+                        If oCPonto.BuscaUltimoCicloAux(oRsCadPessoa.Fields("CodPessoa").Value, iCompetencia, vCiclo, vDataIniPto) = -1 Then vCiclo = -1
 
                         ' -1 makes the code fall back to the first cycle-start entry of the
                         ' employee's schedule, counted from the period start.

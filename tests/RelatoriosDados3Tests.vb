@@ -311,4 +311,82 @@ Public Class RelatoriosDados3Tests
                      linhas.Where(Function(l) l.Contains(";Pessoa 17001;") OrElse l.Contains(";Pessoa 17002;")).ToArray())
     End Sub
 
+    ' ---- the rules these reports rest on ----
+
+    ' Ocorrências in a row: a count of days that is none or above 25, or no start date, is
+    ' refused with the screen's message.
+    <Theory>
+    <InlineData("07/11/2026", "0", "Campo obrigatório não informado ou com valor inválido.")>
+    <InlineData("07/11/2026", "26", "Limite máximo é de 25 ocorrências consecutivas")>
+    <InlineData("", "3", "Data inválida.")>
+    Public Sub OcorrenciasConsecutivasRecusaFiltroInvalido(ByVal data As String, ByVal dias As String, ByVal mensagem As String)
+        Menu("mnuRelatOpc", 9)
+        Dim t = Tela(Of CtrPto.F77RelOcorrencias)()
+        Programa.Ui(Sub()
+                        t.txDataRetroagida.Text = data
+                        t.txQtdeDias.Text = dias
+                    End Sub)
+        Imprime(t)
+        Programa.Ui(Sub() t.Close())
+        Assert.Contains(mensagem, Programa.Mensagens)
+    End Sub
+
+    ' Marcações incompletas for the person chosen in the selector, absences included: the night
+    ' person's punches are whole, so his rows are his days of absence (all but 2/11, and 8/11,
+    ' the DSR); the day person is left out.
+    <Fact>
+    Public Sub MarcacoesIncompletasDaPessoaEscolhidaComFaltas()
+        Processa()
+        Menu("mnuRelatOpc", 14)
+        Dim t = Tela(Of CtrPto.F77RelMarcacaoInc)()
+        Programa.Ui(Sub()
+                        t.mskCompet.Text = "202611"
+                        Sai(t.mskCompet)
+                        t.CRMATR1.CR_SetPessoa(Noite)
+                        t.chkIncluiFaltas.Checked = True
+                    End Sub)
+        Imprime(t)
+        Programa.Ui(Sub() t.Close())
+        Dim faltas = String.Join(",", {1, 3, 4, 5, 6, 7}.Concat(Enumerable.Range(9, 22)))
+        Assert.Equal("17002:" & faltas, Linhas("select CodPessoa, group_concat(Indice order by Indice) from CPA_REL_MARC where NroEstacao = " & Estacao() & " and Competencia = 202611 and CodPessoa in (" & Dia & ", " & Noite & ") group by CodPessoa"))
+    End Sub
+
+    ' Jornada de trabalho: a person whose previous month was processed goes on with the cycle of
+    ' its last day, Saturday 31/10/2026 in week 1, so 1/11 opens week 2 and the rest days fall on
+    ' 7, 8, 21 and 22/11 (no cycle start is registered for the schedule).
+    <Fact>
+    Public Sub JornadaContinuaOCicloDoMesAnterior()
+        Processa()
+        Programa.Sql("update CPA_HORARIO set TipoCiclo = 2 where CodEmpHorario = '0001' and CodHorario = 'H17N'")
+        Programa.Sql("insert into CPA_HORARIO_JORNADA (CodEmpHorario, CodHorario, Ciclo, DiaSemana, Folga) values ('0001', 'H17N', 1, 1, 1), ('0001', 'H17N', 2, 7, 1)")
+        Programa.Sql("insert into CPA_IMAGEM_PONTO (CodPessoa, Competencia, Indice, Processado, DataMarcada, CodHorario, Controle, Ciclo, Cracha, Editada) values (" & Noite & ", 202610, 31, 1, '2026-10-31', 'H17N', '000000000000', 1, '" & Noite & "', 0)")
+        Try
+            Menu("mnuRelatOpc", 13)
+            Dim t = Tela(Of CtrPto.F77RelJornadaTrab)()
+            Programa.Ui(Sub() t.mskCompetenciaIni.Text = "202611")
+            Imprime(t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            Programa.Sql("update CPA_HORARIO set TipoCiclo = 0 where CodEmpHorario = '0001' and CodHorario = 'H17N'")
+            Programa.Sql("delete from CPA_HORARIO_JORNADA where CodHorario = 'H17N' and Ciclo in (1, 2) and DiaSemana in (1, 7)")
+            Programa.Sql("delete from CPA_IMAGEM_PONTO where CodPessoa = " & Noite & " and Competencia = 202610")
+        End Try
+        Assert.Equal("17002:7,8,21,22", Linhas("select CodPessoa, group_concat(case when Trab = '1' then Indice end order by Indice) from CPA_REL_JORNADA_TRAB" &
+                                              " where NroEstacao = " & Estacao() & " and Competencia = 202611 and CodPessoa in (" & Dia & ", " & Noite & ") group by CodPessoa"))
+    End Sub
+
+    ' Especiais: printing with no report chosen is refused.
+    <Fact>
+    Public Sub EspecialSemRelatorioEscolhidoRecusa()
+        Menu("mnuRelatOpc", 16)
+        Dim t = Tela(Of CtrPto.f77DlgRelatEspecial)()
+        Programa.Ui(Sub()
+                        t.lstRelat.ListIndex = -1
+                        t.cmdImprime.PerformClick()
+                        t.Close()
+                    End Sub)
+        Programa.Espera(200)
+        Assert.Contains("Selecione um relatório!", Programa.Mensagens)
+    End Sub
+
 End Class
