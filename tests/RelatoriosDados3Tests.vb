@@ -389,4 +389,33 @@ Public Class RelatoriosDados3Tests
         Assert.Contains("Selecione um relatório!", Programa.Mensagens)
     End Sub
 
+    ' Ocorrências recebidas with an occurrence nobody has in 2026/11 chosen: nothing to export,
+    ' the screen says so and writes no file.
+    <Fact>
+    Public Sub OcorrenciasRecebidasSemNinguemNaoExporta()
+        Processa()
+        Dim incluidas = Ocorrencias(2, 549)
+        Dim arquivo = IO.Path.Combine(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "REC18VAZIO.CSV")
+        If IO.File.Exists(arquivo) Then IO.File.Delete(arquivo)
+        Try
+            Menu("mnuRelatOpc", 17)
+            Dim t = Tela(Of CtrPto.F77RelOcorrenciasRec)()
+            Programa.Ui(Sub()
+                            t.mskCompet.Text = "202611"
+                            Sai(t.mskCompet)
+                            For i = 0 To t.lstOcorrencias.ListCount - 1
+                                t.lstOcorrencias.Selected(i) = t.lstOcorrencias.List(i).StartsWith("0549 ")
+                            Next
+                            t.optCSV.Checked = True
+                        End Sub)
+            SalvaComo(arquivo)
+            Imprime(t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            TiraOcorrencias(incluidas)
+        End Try
+        Assert.Contains("Nenhum colaborador selecionado com os filtros informados!", Programa.Mensagens)
+        Assert.False(IO.File.Exists(arquivo))
+    End Sub
+
 End Class
