@@ -302,13 +302,20 @@ Public Class RelatoriosDados3Tests
             Programa.Sql("delete from LOTACAO where lotCodLotacao = 'L17'")
         End Try
         Assert.True(IO.File.Exists(arquivo), String.Join(" | ", Programa.Mensagens))
-        Dim linhas = IO.File.ReadAllLines(arquivo)
+        Dim conteudo = IO.File.ReadAllLines(arquivo)
         IO.File.Delete(arquivo)
-        Assert.EndsWith(";Valor Abonamento;Ocorrência 2;Ocorrência 18", linhas(0))
+        ' 47 columns, then one for each occurrence chosen, named as the station's table names it.
+        Dim titulo = conteudo(0).Split(";"c)
+        Assert.Equal(49, titulo.Length)
+        Dim d2 = Linhas("select Descricao from CPA_OCORRENCIA_TMP where NroEstacao = " & Estacao() & " and Codigo = 2 and Sindicato = '017' and TpPessoa = '01'")
+        Dim d18 = Linhas("select Descricao from CPA_OCORRENCIA_TMP where NroEstacao = " & Estacao() & " and Codigo = 18 and Sindicato = '017' and TpPessoa = '01'")
+        Dim cd = conteudo.Single(Function(l) l.Contains(";Pessoa 17001;")).Split(";"c)
+        Dim cn = conteudo.Single(Function(l) l.Contains(";Pessoa 17002;")).Split(";"c)
         Dim p = "0001;Empresa Padrão;17;Filial 17;L17;Lotação 17;"
-        Assert.Equal({p & "17001;Pessoa 17001;C17;Cargo 17;;02/11/2026;SEG;Normal;02;11;2026;08:00;12:00;13:00;17:00;08:00;017;01;;;H17D;Horário H17D;0;;;08:20;12:00;13:00;17:00;;;;;;;;;;;;;00:20;;",
-                      p & "17002;Pessoa 17002;C17;Cargo 17;;02/11/2026;SEG;Normal;02;11;2026;22:00;05:00;00:00;00:00;07:00;017;01;;;H17N;Horário H17N;0;;;22:00;05:00;;;;;;;;;;;;;;;;07:00;"},
-                     linhas.Where(Function(l) l.Contains(";Pessoa 17001;") OrElse l.Contains(";Pessoa 17002;")).ToArray())
+        Assert.Equal(p & "17001;Pessoa 17001;C17;Cargo 17;;02/11/2026;SEG;Normal;02;11;2026;08:00;12:00;13:00;17:00;08:00;017;01;;;H17D;Horário H17D;0;;;08:20;12:00;13:00;17:00;;;;;;;;;;;;", String.Join(";", cd.Take(47)))
+        Assert.Equal(p & "17002;Pessoa 17002;C17;Cargo 17;;02/11/2026;SEG;Normal;02;11;2026;22:00;05:00;00:00;00:00;07:00;017;01;;;H17N;Horário H17N;0;;;22:00;05:00;;;;;;;;;;;;;;", String.Join(";", cn.Take(47)))
+        Assert.Equal({"00:20", "", ""}, {cd(Array.IndexOf(titulo, d2)), cd(Array.IndexOf(titulo, d18)), cn(Array.IndexOf(titulo, d2))})
+        Assert.Equal("07:00", cn(Array.IndexOf(titulo, d18)))
     End Sub
 
     ' ---- the rules these reports rest on ----
