@@ -204,6 +204,7 @@ Public Class RelatoriosDados3Tests
     Public Sub JornadaDeTrabalhoEmCiclo()
         Processa()
         Dim antes As Date = Now.AddSeconds(-1)
+        Programa.Sql("delete from CPA_REL_JORNADA_TRAB where NroEstacao = " & Estacao())
         Programa.Sql("update CPA_HORARIO set TipoCiclo = 2 where CodEmpHorario = '0001' and CodHorario = 'H17N'")
         Programa.Sql("insert into CPA_HORARIO_JORNADA (CodEmpHorario, CodHorario, Ciclo, DiaSemana, Folga) values ('0001', 'H17N', 1, 1, 1), ('0001', 'H17N', 2, 7, 1)")
         Programa.Sql("insert into CPA_HORARIO_INICIO_CICLO (CodEmpHorario, CodHorario, Compet, Ciclo) values ('0001', 'H17N', 202610, 2)")
@@ -364,6 +365,7 @@ Public Class RelatoriosDados3Tests
     <Fact>
     Public Sub JornadaContinuaOCicloDoMesAnterior()
         Processa()
+        Programa.Sql("delete from CPA_REL_JORNADA_TRAB where NroEstacao = " & Estacao())
         Programa.Sql("update CPA_HORARIO set TipoCiclo = 2 where CodEmpHorario = '0001' and CodHorario = 'H17N'")
         Programa.Sql("insert into CPA_HORARIO_JORNADA (CodEmpHorario, CodHorario, Ciclo, DiaSemana, Folga) values ('0001', 'H17N', 1, 1, 1), ('0001', 'H17N', 2, 7, 1)")
         Programa.Sql("insert into CPA_IMAGEM_PONTO (CodPessoa, Competencia, Indice, Processado, DataMarcada, CodHorario, Controle, Ciclo, Cracha, Editada) values (" & Noite & ", 202610, 31, 1, '2026-10-31', 'H17N', '000000000000', 1, '" & Noite & "', 0)")
