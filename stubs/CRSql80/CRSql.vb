@@ -1,6 +1,6 @@
 ' Stands in for the maker's SQL translator CRSql80 (CRSql): turns the program's neutral SQL into the
-' SQL of the database class. Markers: $[text] a text literal, %number a numeric literal,
-' @date a date literal, column@ the outer side of a join, "in list (...)" an IN list.
+' SQL of the database class. Markers: $[text] a text literal, %number a numeric literal, #number a decimal
+' in the user's form (2,5), @date a date literal, column@ the outer side of a join, "in list (...)" an IN list.
 Imports System.Globalization
 Imports System.Text
 Imports System.Text.RegularExpressions
@@ -18,6 +18,7 @@ Namespace CRSql80
         Public CR_MsgErro As String = ""
 
         Private Shared ReadOnly rxNumero As New Regex("^\s*(-?\d+(?:\.\d+|,\d+(?!\s*,))?)")
+        Private Shared ReadOnly rxDecimal As New Regex("^\s*(-?\d+(?:[.,]\d+)?)")
         Private Shared ReadOnly rxData As New Regex("^(\d{1,4}[/-]\d{1,2}[/-]\d{1,4}(?:\s+\d{1,2}:\d{2}(?::\d{2})?)?)")
 
         ' Returns False, with CR_MsgErro set, when a marker carries no valid value; CR_SQLGerado
@@ -53,6 +54,12 @@ Namespace CRSql80
                     i += 1 + m.Length
                 ElseIf c = "%"c Then
                     Dim m As Match = rxNumero.Match(s.Substring(i + 1))
+                    If Not m.Success Then Return Falha(sb, "Valor numérico inválido na posição " & (i + 1))
+                    sb.Append(m.Groups(1).Value.Replace(","c, "."c))
+                    i += 1 + m.Length
+                ElseIf c = "#"c Then
+                    ' The next value of a list carries its own marker, so "#2,5" is two and a half.
+                    Dim m As Match = rxDecimal.Match(s.Substring(i + 1))
                     If Not m.Success Then Return Falha(sb, "Valor numérico inválido na posição " & (i + 1))
                     sb.Append(m.Groups(1).Value.Replace(","c, "."c))
                     i += 1 + m.Length

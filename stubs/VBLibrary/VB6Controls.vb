@@ -923,7 +923,12 @@ Namespace Global.VBLibrary
             End Get
             Set(ByVal value As String)
                 mMask = If(value, "")
+                ' Mono's box drops its text when given its own mask again, and its TextMaskFormat
+                ' with any new mask: both are kept, as the VB6 control does.
+                If MyBase.Mask = ToNetMask(mMask) Then Return
+                Dim formato As MaskFormat = TextMaskFormat
                 MyBase.Mask = ToNetMask(mMask)
+                TextMaskFormat = formato
             End Set
         End Property
 
