@@ -838,9 +838,10 @@ Namespace Global.VBLibrary
         Public Property AutoRedraw As Boolean
         Public Property ScaleMode As VBRUN.ScaleModeConstants
 
+        ' The designers give the VB6 picture as BackgroundImage.
         Public Property Picture As Image
             Get
-                Return Image
+                Return If(Image, BackgroundImage)
             End Get
             Set(ByVal value As Image)
                 Image = value
