@@ -121,6 +121,7 @@ Public Class BancoHorasTests
 
     Private Shared Sub Menu(ByVal metodo As String, ByVal indice As Short)
         Dim m = Programa.Principal()
+        If CtrPto.CR77LibLogin.HSIS.CodEmpresa <> "0001" Then Empresa()
         Programa.Mensagens.Clear()
         Programa.Ui(Sub() m.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, New Object() {indice}))
         Programa.Espera(200)
@@ -325,6 +326,76 @@ Public Class BancoHorasTests
         End Try
         Assert.Contains("Parâmetro de Ponto 36 (Banco de Horas Folha) não informado!", Programa.Mensagens)
         Assert.Equal(antesDe, Registros())
+    End Sub
+
+    ' ---- Relatórios > Banco de horas for the customizations CST0080 and CST0111 ----
+
+    ' The program's CustomID setting (HSIS.CustomID, read at sign-in) is CST0080 while the screen
+    ' is open; the run of sheet 0917 of 2026/10 (PARAMCALC) and the rubric group 16 (the only ones
+    ' this customization lists, with 23) with its subgroup 1.
+    Private Shared Function Resumos(ByVal fAcao As Action(Of CtrPto.F77ResumosGrupoRubircasPto)) As String
+        Folha()
+        Programa.Sql("delete from PARAMCALC where pclCodFolha = '0917'")
+        Programa.Sql("insert into PARAMCALC (pclCodEmpresa, pclCodFolha, pclDataCompetencia, pclReserva, pclDtInicVigencia, pclDtFimVigencia, pclCaracFolha) values ('0001', '0917', 202610, '', '2026-10-01', '2026-10-31', 0)")
+        Programa.Sql("delete from GRUPO where grpCodEmpresa = '0001' and grpCodGrupo = 16")
+        Programa.Sql("insert into GRUPO (grpCodEmpresa, grpCodGrupo, grpDenominacao) values ('0001', 16, 'Banco de horas 16')")
+        Programa.Sql("delete from GRUPAMENTO where gsgCodGrupo = 16")
+        Programa.Sql("insert into GRUPAMENTO (gsgCodGrupo, gsgCodSubGrupo, gsgDenomGrupamento, gsgCodEmpresa) values (16, 1, 'Saldo', '0001')")
+        Dim inicio As Date = Now
+        Try
+            Programa.Ui(Sub() CtrPto.CR77LibLogin.HSIS.CustomID = "CST0080")
+            Menu("mnuRelatOpc_Click", 5)
+            Dim t = Tela(Of CtrPto.F77ResumosGrupoRubircasPto)()
+            Programa.Mensagens.Clear()
+            Programa.Ui(Sub()
+                            t.txeCompet(0).Text = "2026/10"
+                            t.cmdBuscaFolhas.PerformClick()
+                        End Sub)
+            fAcao(t)
+            Imprime(t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            Programa.Ui(Sub() CtrPto.CR77LibLogin.HSIS.CustomID = "")
+            Programa.Sql("delete from GRUPO where grpCodEmpresa = '0001' and grpCodGrupo = 16")
+            Programa.Sql("delete from GRUPAMENTO where gsgCodGrupo = 16")
+        End Try
+        Dim a = Registros().LastOrDefault(Function(f) IO.File.GetLastWriteTime(f) >= inicio)
+        Return If(a Is Nothing, Nothing, IO.File.ReadAllText(a))
+    End Function
+
+    ' The user ticks the run of sheet 0917 in the grid and picks group 16: the report reads that
+    ' run's payroll (company, group, subgroups below 20, sheet, competence, validity, kind Normal).
+    <Fact>
+    Public Sub ResumoPorGrupo_seleciona_a_folha_marcada_e_o_grupo()
+        Dim texto = Resumos(Sub(t)
+                                Programa.Ui(Sub()
+                                                Assert.Equal("09.17", t.grCot.TextMatrix(1, 0))
+                                                t.grCot.Row = 1
+                                                t.GetType().GetMethod("grCot_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, Nothing)
+                                            End Sub)
+                                NaLista("16", Sub() t.cmdPLst_004.PerformClick())
+                            End Sub)
+        Assert.True(texto IsNot Nothing, "nenhum relatório registrado: " & String.Join(" | ", Programa.Mensagens))
+        Assert.Contains("Fórmula de seleção: {FICHAFINANC_HEADER.fihCodEmpresa} = '0001' AND {GRUPAMENTO_RUBRICA.grrCodGrupo} = 16 and {GRUPAMENTO_RUBRICA.grrCodSubGrupo} < 20 AND " &
+                        " (({FICHAFINANC_HEADER.fihTipoFolhaSecund} = '0917' AND {FICHAFINANC_HEADER.fihDataCompet} = 202610 AND {FICHAFINANC_HEADER.fihDtInicVigencia} = Date(2026,10,1)" &
+                        " AND {FICHAFINANC_HEADER.fihDtFimVigencia} = Date(2026,10,31) AND {FICHAFINANC_HEADER.fihCaracFolha} = 0))", texto)
+        Assert.Contains("DtCompetAux= '2026/10 a 2026/10'", texto)
+        Assert.Contains("Titulo= 'Banco de horas 16'", texto)
+        Assert.Contains("Cabec01= 'Saldo'", texto)
+        Assert.Contains("ptorrgrc.rpt", texto)
+    End Sub
+
+    ' With the run ticked but no group picked, the screen refuses to print with its message.
+    <Fact>
+    Public Sub ResumoPorGrupo_sem_grupo_e_recusado()
+        Dim texto = Resumos(Sub(t)
+                                Programa.Ui(Sub()
+                                                t.grCot.Row = 1
+                                                t.GetType().GetMethod("grCot_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, Nothing)
+                                            End Sub)
+                            End Sub)
+        Assert.Null(texto)
+        Assert.Contains("Campo obrigatório não informado ou com valor inválido.", Programa.Mensagens)
     End Sub
 
 End Class
