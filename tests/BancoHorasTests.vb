@@ -77,7 +77,9 @@ Public Class BancoHorasTests
                     End Sub)
     End Sub
 
+    ' The parameters given back, and the movement of rubric 1704 taken away.
     Private Shared Sub Restaura(ByVal antes As Dictionary(Of Integer, Object))
+        Programa.Sql("delete from CPA_MOVIMENTO_APURADO where CodRubrica = 1704")
         Dim valores As New Dictionary(Of Integer, String)
         For Each par In antes
             valores(par.Key) = If(par.Value Is Nothing, Nothing, CStr(par.Value))
@@ -114,6 +116,8 @@ Public Class BancoHorasTests
             Else
                 Programa.Sql("update CPA_OCORRENCIA set CodRubrica = " & If(antes Is Nothing, "null", antes) & " where Codigo = 8 and Sindicato = 'XXX' and TpPessoa = 'XX'")
             End If
+            ' The station's copy of the register made again without rubric 1704.
+            Programa.Ui(Sub() CtrPto.L_LIB.sGeraTabDetalhe(0))
         End Try
     End Sub
 
@@ -275,6 +279,28 @@ Public Class BancoHorasTests
         Assert.Contains("Fórmula de seleção: {CPA_BANCO_HORAS.NROESTACAO} = " & CtrPto.CR77LibLogin.HSIS.NroEstacao & " and {CPA_BANCO_HORAS.COMPETENCIA} = 202611", texto)
         Assert.Contains("Competencia='2026/11'", texto)
         Assert.Equal("17001:0,330,0,120 17002:75,0,-,-", Banco("SaldoNeg, SaldoPos, AtualNeg, AtualPos"))
+    End Sub
+
+    ' A fifth character 2 in parameter 36 reads the sheet of the competence itself.
+    <Fact>
+    Public Sub RelatorioBancoHoras_parametro_36_terminado_em_2_le_a_folha_da_competencia()
+        ProcessamentoTests.Processa()
+        Dim valores = New Dictionary(Of Integer, String)(Parametros)
+        valores(36) = "09172"
+        Dim antes = DefineParametros(valores)
+        Dim folhaCompet As String = Nothing
+        Try
+            Menu("mnuRelatOpc_Click", 5)
+            Dim t = Tela(Of CtrPto.F77RelBancoHorasNew2)()
+            Programa.Ui(Sub()
+                            t.mskCompet.Text = "202611"
+                            folhaCompet = t.mskCompetFolha.Text
+                            t.Close()
+                        End Sub)
+        Finally
+            Restaura(antes)
+        End Try
+        Assert.Equal("202611", folhaCompet)
     End Sub
 
     ' ---- Relatórios > Espelho de ponto, type 2 (with the time bank) ----
