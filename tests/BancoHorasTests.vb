@@ -53,7 +53,7 @@ Public Class BancoHorasTests
         Return rs.Fields(0).Value
     End Function
 
-    ' Parameters 36 to 40 of company 0001 as the parameter register writes them (or none, with
+    ' Parameters 29 and 36 to 40 of company 0001 as the parameter register writes them (or none, with
     ' Nothing), read anew as the program does when the user picks the company. The values that
     ' were there are given back.
     Private Shared Function DefineParametros(ByVal valores As Dictionary(Of Integer, String)) As Dictionary(Of Integer, Object)
