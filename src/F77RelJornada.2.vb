@@ -209,7 +209,7 @@ Partial Class F77RelJornada
             If iPessoaIni <> oRs.Fields("CodPessoa").Value Then
 
                 sDataIni = CStr(oRs.Fields("DataMarcada").Value)
-                iIndice = oPer.GetIndice(oRs.Fields("Indice").Value)
+                iIndice = oPer.GetIndice(oRs.Fields("DataMarcada").Value)
                 dDtIni = oRs.Fields("Competencia").Value
 
                 sSQLInsertFlex = ""

@@ -75,4 +75,68 @@ Public Class RelatoriosDados2Tests
         Assert.Equal("17001:2=2 17001:4=0 17001:8=0 17002:2=0 17002:8=0", Linhas("select CodPessoa, Indice, CodOcorrencia" & est & " and CodOcorrencia <> 6 order by 1, 2"))
     End Sub
 
+    ' The branch (filial) of the two people and their lotação L17, in the registers where missing;
+    ' the statements that take them away again.
+    Private Shared Function Cadastros() As List(Of String)
+        Dim apaga As New List(Of String)
+        Dim rs = Programa.Sql("select distinct mteNroFilial from MATRICULA_EXTERNA where mteCodPessoa in (" & Dia & ", " & Noite & ")" &
+                              " and not exists (select 1 from FILIAL where filCodEmpresa = '0001' and filNroFilial = mteNroFilial)")
+        Do Until rs.EOF
+            Programa.Sql("insert into FILIAL (filCodEmpresa, filNroFilial, filNomeFilial, filHabilitado) values ('0001', " & rs.Fields(0).Value & ", 'Filial " & rs.Fields(0).Value & "', 0)")
+            apaga.Add("delete from FILIAL where filCodEmpresa = '0001' and filNroFilial = " & rs.Fields(0).Value)
+            rs.MoveNext()
+        Loop
+        If Linhas("select 1 from LOTACAO where lotCodEmpresa = '0001' and lotCodLotacao = 'L17'") = "" Then
+            Programa.Sql("insert into LOTACAO (lotCodEmpresa, lotCodLotacao, lotDenominacao, lotHabilitado, lotTipoLotacao) values ('0001', 'L17', 'Lotação 17', 0, 0)")
+            apaga.Add("delete from LOTACAO where lotCodEmpresa = '0001' and lotCodLotacao = 'L17'")
+        End If
+        Return apaga
+    End Function
+
+    ' Marcações (item 11) for 2026/11 from 2/11 to 4/11, days inside the competence: the record
+    ' selects the image of those days in the competence, for the company chosen.
+    <Fact>
+    Public Sub MarcacoesDeUmPeriodoDaCompetencia()
+        Ajuda("Processa")
+        Dim antes As Date = Now.AddSeconds(-1)
+        Ajuda("Menu", 11)
+        Dim t = Tela(Of CtrPto.F77RelMarcacoes)()
+        Programa.Ui(Sub() t.mskCompet.Text = "202611")
+        Metodo(t, "mskCompet_LostFocus")
+        Programa.Ui(Sub()
+                        Assert.Equal("01/11/2026 30/11/2026", t.txDataInicial.FormattedText & " " & t.txDataFinal.FormattedText)
+                        t.txDataInicial.Text = "02/11/2026"
+                        t.txDataFinal.Text = "04/11/2026"
+                    End Sub)
+        Ajuda("Imprime", t)
+        Programa.Ui(Sub() t.Close())
+        Dim texto As String = Ajuda("Registro", antes)
+        Assert.Contains("Fórmula de seleção: {CPA_IMAGEM_PONTO.Competencia} = 202611 AND  {CPA_IMAGEM_PONTO.DATAMARCADA} In Date(2026,11,2) To Date(2026,11,4)  and {MATRICULA_EXTERNA.MTECODEMPRESA} = '0001'", texto)
+    End Sub
+
+    ' Jornada (item 8) for 2026/11: of the two people's days, the day person's 4/11 ends 2h after
+    ' the schedule (not more than 2h) and the night shift of 2/11 ends on time, no two worked days
+    ' follow each other, so CPA_REL_JORNADA gets no row of them; the record selects the station's
+    ' rows and gets the period, the grouping and the lotação width.
+    <Fact>
+    Public Sub JornadaDasDuasPessoas()
+        Ajuda("Processa")
+        Dim apaga = Cadastros()
+        Dim antes As Date = Now.AddSeconds(-1)
+        Try
+            Ajuda("Menu", 8)
+            Dim t = Tela(Of CtrPto.F77RelJornada)()
+            Programa.Ui(Sub() t.mskCompet.Text = "202611")
+            Ajuda("Imprime", t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            apaga.ForEach(Sub(c) Programa.Sql(c))
+        End Try
+        Dim texto As String = Ajuda("Registro", antes)
+        Assert.Contains("Fórmula de seleção: {CPA_REL_JORNADA.NroEstacao} = " & CtrPto.CR77LibLogin.HSIS.NroEstacao & " AND {EMPRESA_DESCRITOR.dcrCodEmpLotac}={LOTACAO.lotCodEmpresa}", texto)
+        Assert.Contains("Fórmula 1: Compet = 'Período: 01/11/2026 até 30/11/2026'", texto)
+        Assert.Contains("Fórmula 2: NroPosLot = 17", texto)
+        Assert.Equal("", Linhas("select CodPessoa from CPA_REL_JORNADA where NroEstacao = " & CtrPto.CR77LibLogin.HSIS.NroEstacao & " and CodPessoa in (" & Dia & ", " & Noite & ")"))
+    End Sub
+
 End Class
