@@ -590,8 +590,8 @@ TrataErro:
             ' the SQL below.
             sForm2 = Replace(sForm2, "{", "")
             sForm2 = Replace(sForm2, "}", "")
-            sForm2 = Replace(sForm2, "[", "")
-            sForm2 = Replace(sForm2, "]", "")
+            sForm2 = Replace(sForm2, "[", "(")
+            sForm2 = Replace(sForm2, "]", ")")
 
             ' Each audit row is joined to FILIAL and CPA_IMAGEM_PONTO. The join uses company,
             ' filial, person, competência and the approved date, so recorded punches are those of

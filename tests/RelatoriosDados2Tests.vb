@@ -139,4 +139,88 @@ Public Class RelatoriosDados2Tests
         Assert.Equal("", Linhas("select CodPessoa from CPA_REL_JORNADA where NroEstacao = " & CtrPto.CR77LibLogin.HSIS.NroEstacao & " and CodPessoa in (" & Dia & ", " & Noite & ")"))
     End Sub
 
+    ' The excuse of the day person's absence of 3/11 (8h of occurrence 6 turned into 518), as the
+    ' timecard screen records it in the excuse trail with the program's class.
+    Private Shared Sub Abono()
+        Programa.Sql("delete from CPA_AUDITA_ABONO where caaCodPessoa = " & Dia)
+        Programa.Sql("delete from CPA_OCORRENCIA where Codigo in (518, 519)")
+        Programa.Sql("insert into CPA_OCORRENCIA (Codigo, Sindicato, TpPessoa, Descricao, Habilitado) values (518, 'XXX', 'XX', 'Abono 518', 0), (519, 'XXX', 'XX', 'Abono 519', 0)")
+        Dim filial = Linhas("select mteNroFilial from MATRICULA_EXTERNA where mteCodPessoa = " & Dia)
+        Programa.Ui(Sub()
+                        Dim a As New CtrPto.o77AuditaAbono With {
+                            .CodEmpresa = "0001", .Filial = filial,
+                            .DataOper = Today.ToString("dd/MM/yyyy"), .HoraOper = "10:00:00", .DataAbonada = "03/11/2026",
+                            .Estacao = CtrPto.CR77LibLogin.HSIS.NroEstacao, .Competencia = 202611, .CodUser = CtrPto.CR77LibLogin.HSIS.UsrNome,
+                            .Index = CtrPto.CR77Lib.oModObj.f77SequenciaGenerica("CPA_AUDITA_ABONO", "caaIndex"),
+                            .CodPessoa = Dia, .TpPessAbonado = "01", .MatriculaAbonado = "17001", .NomeAbonado = "Pessoa 17001", .CodEmpLotac = "0001", .CodLotacao = "L17",
+                            .CodOcorrOrig = 6, .DescOcorrOrig = "Falta", .CodSindOcorrOrig = "017", .CodTpPessOcorrOrig = "01",
+                            .CodOcorrDest = 518, .DescOcorrDest = "Abono 518", .ValorHora = 480, .ValorHoraTexto = "08:00", .Justificativa = "Atestado"}
+                        CtrPto.CR77LibLogin.SetaConexao(a.BDConexao)
+                        a.BDClasse = CtrPto.CR77LibLogin.HSIS.BDClasse
+                        a.Salva()
+                    End Sub)
+    End Sub
+
+    ' The Audita abono screen (item 10) for 2026/11, its period filled from the competence, the
+    ' user and the excusing occurrence 518 chosen; exporta ticks its export box.
+    Private Shared Function AuditaAbono(ByVal exporta As Boolean) As Date
+        Dim antes As Date = Now.AddSeconds(-1)
+        Ajuda("Menu", 10)
+        Dim t = Tela(Of CtrPto.F77RelAuditaAbono)()
+        Programa.Ui(Sub() t.mskCompet.Text = "202611")
+        Metodo(t, "mskCompet_LostFocus")
+        Programa.Ui(Sub()
+                        t.cboUsers.Text = CtrPto.CR77LibLogin.HSIS.UsrNome
+                        For i = 0 To t.lstOcorrDestino.ListCount - 1
+                            t.lstOcorrDestino.Selected(i) = t.lstOcorrDestino.List(i).StartsWith("0518")
+                        Next
+                        t.chkExportacao.Value = If(exporta, 1, 0)
+                    End Sub)
+        Ajuda("Imprime", t)
+        Programa.Ui(Sub() t.Close())
+        Return antes
+    End Function
+
+    ' Audita abono printed: the record selects the company's excuses of the competence, to 518, by
+    ' the user, abonadas in the period the competence gives.
+    <Fact>
+    Public Sub AuditaAbonoDaFaltaDaPessoaDoDia()
+        Ajuda("Processa")
+        Abono()
+        Dim antes As Date
+        Try
+            antes = AuditaAbono(False)
+        Finally
+            Programa.Sql("delete from CPA_AUDITA_ABONO where caaCodPessoa = " & Dia)
+            Programa.Sql("delete from CPA_OCORRENCIA where Codigo in (518, 519)")
+        End Try
+        Dim texto As String = Ajuda("Registro", antes)
+        Assert.Contains("Fórmula de seleção: {CPA_AUDITA_ABONO.caaCodEmpresa} = '0001' AND {CPA_AUDITA_ABONO.caaCodOcorrDest} IN [518] AND {CPA_AUDITA_ABONO.caaCompetencia} = 202611" &
+                        " AND {CPA_AUDITA_ABONO.caaCodUser} = '" & CtrPto.CR77LibLogin.HSIS.UsrNome & "' AND {CPA_AUDITA_ABONO.caaDataAbonada} >= cdate('01/11/2026') AND {CPA_AUDITA_ABONO.caaDataAbonada} <= cdate('30/11/2026')" & Environment.NewLine, texto)
+    End Sub
+
+    ' Audita abono exported: the file holds the excused day of the day person, its branch, the
+    ' schedule planned (08:00 12:00 13:00 17:00), no punches, 08:00 excused from 6 to 518 and the
+    ' user.
+    <Fact>
+    Public Sub AuditaAbonoExportaOsAbonosDoFiltro()
+        Ajuda("Processa")
+        Abono()
+        Dim apaga = Cadastros()
+        Dim antes As Date
+        Try
+            antes = AuditaAbono(True)
+        Finally
+            apaga.ForEach(Sub(c) Programa.Sql(c))
+            Programa.Sql("delete from CPA_AUDITA_ABONO where caaCodPessoa = " & Dia)
+            Programa.Sql("delete from CPA_OCORRENCIA where Codigo in (518, 519)")
+        End Try
+        Dim arq = IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Abonos_202611_*.csv").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes).SingleOrDefault()
+        Assert.True(arq IsNot Nothing, String.Join(" | ", Programa.Mensagens))
+        Dim conteudo = IO.File.ReadAllLines(arq)
+        Dim filial = "Filial " & Linhas("select mteNroFilial from MATRICULA_EXTERNA where mteCodPessoa = " & Dia)
+        Assert.Equal(New String() {"Relatorio de Ocorrências", "Filial;Matricula;Nome;Data;Jornada Prevista;Jornada Realizada;Total Ocorrência;Ocorrência;Tratativa da Ocorrência;Tratativa efetuada por",
+                                   filial & ";17001;Pessoa 17001;03/11/2026;08:00 12:00 13:00 17:00;;08:00;6 Falta;518 Abono 518;" & CtrPto.CR77LibLogin.HSIS.UsrNome}, conteudo)
+    End Sub
+
 End Class
