@@ -822,7 +822,7 @@ TrataErro:
         SQL = SQL & " From CPA_VALORIZACAO_HORAS"
         SQL = SQL & " Where NroEstacao = " & CR77LibLogin.HSIS.NroEstacao
         SQL = SQL & " and origem = 1"
-        SQL = SQL & " order by CPA_IMAGEM_PONTO.CodPessoa, DataMarcada"
+        SQL = SQL & " order by CodPessoa, DataMarcada"
         rs = CR77LibLogin.HSIS.BDConexao.Execute(sSQLOcorExt & sSQLImagem & SQL, , 0)
 
         With CR77Lib.oProgresso
@@ -965,7 +965,7 @@ TrataErro:
             End While
         End If
         '***********FIM - Carrega usuários com ocorrência
-		SQL = "Select codpessoa, sum(HorasOrig) vHorasOrig, sum(BancoNEG) vBancoNEG, sum(Pagamento) vPagamento, sum (desconto) vdesconto "
+		SQL = "Select codpessoa, sum(HorasOrig) vHorasOrig, sum(BancoNEG) vBancoNEG, sum(Pagamento) vPagamento, sum(desconto) vdesconto "
 		SQL = SQL & " from CPA_VALORIZACAO_HORAS"
 		SQL = SQL & " where NroEstacao = " & CR77LibLogin.HSIS.NroEstacao & " and Origem = 1"
 		SQL = SQL & " group by codpessoa"

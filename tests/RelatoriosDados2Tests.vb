@@ -223,4 +223,74 @@ Public Class RelatoriosDados2Tests
                                    filial & ";17001;Pessoa 17001;03/11/2026;08:00 12:00 13:00 17:00;;08:00;6 Falta;518 Abono 518;" & CtrPto.CR77LibLogin.HSIS.UsrNome}, conteudo)
     End Sub
 
+    ' Company 0001 picked again in the main window, so that its parameters are read anew.
+    Private Shared Sub ReleParametros()
+        Dim m = Programa.Principal()
+        Programa.Ui(Sub()
+                        m.cbEmpresa.ListIndex = Enumerable.Range(0, m.cbEmpresa.Items.Count).First(Function(i) m.cbEmpresa.Items(i).ToString().StartsWith("0001"))
+                        m.GetType().GetMethod("cbEmpresa_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, Nothing)
+                    End Sub)
+    End Sub
+
+    ' Valorização de horas (item 12) for 2026/11, lotação L17 chosen: the union 017 puts
+    ' overtime (8) in the time bank at 50% and takes lateness (2) out of it, as the register of
+    ' Valorização de horas saves them; the payroll of the bank (parameter 36) is open for 2026/11
+    ' and holds no balance. The day person gets a row a day: 2/11 20 min out (-0.3333 h), 4/11
+    ' 120 min in, 180 with the 50% (the balance 2.6667 h); the closing balance is 2h at 50% less
+    ' 20 min, 2.6667 h.
+    <Fact>
+    Public Sub ValorizacaoDeHorasDaPessoaDoDia()
+        Ajuda("Processa")
+        Dim incluidas As List(Of Integer) = Ajuda("Ocorrencias")
+        Dim apaga = Cadastros()
+        Dim antes As Date = Now.AddSeconds(-1)
+        Programa.Sql("delete from CPA_PARAMETRO where CodEmpresa = '0001' and Codigo in (36, 37, 38)")
+        Programa.Sql("insert into CPA_PARAMETRO (CodEmpresa, Codigo, Descricao, Valor) values ('0001', 36, 'Folha do banco', 'BH17'), ('0001', 37, 'Saldo negativo', '9037'), ('0001', 38, 'Saldo positivo', '9038')")
+        Programa.Sql("delete from PARAMCALC where pclCodEmpresa = '0001' and pclCodFolha = 'BH17'")
+        Programa.Sql("insert into PARAMCALC (pclCodEmpresa, pclCodFolha, pclDataCompetencia, pclReserva) values ('0001', 'BH17', 202611, '1')")
+        Programa.Sql("delete from CPA_OCORRENCIA_BH where Sindicato = '017'")
+        Programa.Sql("insert into LOTACAO (lotCodEmpresa, lotCodLotacao, lotDenominacao, lotHabilitado, lotTipoLotacao) values ('0001', 'L18', 'Lotação 18', 0, 0)")
+        Try
+            ReleParametros()
+            Programa.Ui(Sub()
+                            Dim cad As New CtrPto.o77CadValorizacaoHoras With {.BDClasse = CtrPto.CR77LibLogin.HSIS.BDClasse}
+                            CtrPto.CR77LibLogin.SetaConexao(cad.BDConexao)
+                            cad.Salva(New CtrPto.o77ValorizacaoHoras With {.Sindicato = "017", .Codigo = 8, .SindicatoOcor = "017", .TpPessoa = "01", .Quantidade = 50, .Natureza = 1})
+                            cad.Salva(New CtrPto.o77ValorizacaoHoras With {.Sindicato = "017", .Codigo = 2, .SindicatoOcor = "017", .TpPessoa = "01", .Natureza = 2})
+                            ' The station's copy of the occurrences, as the main window builds it.
+                            CtrPto.L_LIB.sGeraTabDetalhe(0)
+                        End Sub)
+            Ajuda("Menu", 12)
+            Dim t = Tela(Of CtrPto.F77RelValorizaHoras)()
+            Metodo(t, "mskCompetIni_GotFocus")
+            Programa.Ui(Sub()
+                            t.mskCompetIni.Text = "202611"
+                            t.mskCompetFim.Text = "202611"
+                            For i = 0 To t.lstLotacao.ListCount - 1
+                                t.lstLotacao.Selected(i) = t.lstLotacao.List(i).StartsWith("L17 ")
+                            Next
+                        End Sub)
+            Ajuda("Imprime", t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            apaga.ForEach(Sub(c) Programa.Sql(c))
+            Programa.Sql("delete from LOTACAO where lotCodEmpresa = '0001' and lotCodLotacao = 'L18'")
+            Programa.Sql("delete from CPA_PARAMETRO where CodEmpresa = '0001' and Codigo in (36, 37, 38)")
+            Programa.Sql("delete from PARAMCALC where pclCodEmpresa = '0001' and pclCodFolha = 'BH17'")
+            Programa.Sql("delete from CPA_OCORRENCIA_BH where Sindicato = '017'")
+            If incluidas.Count > 0 Then Programa.Sql("delete from CPA_OCORRENCIA where Sindicato = 'XXX' and TpPessoa = 'XX' and Codigo in (" & String.Join(", ", incluidas) & ")")
+            ReleParametros()
+        End Try
+        Dim texto As String = Ajuda("Registro", antes)
+        Dim est = CtrPto.CR77LibLogin.HSIS.NroEstacao
+        Assert.Contains("Fórmula de seleção: (isnull({CPA_VALORIZACAO_HORAS.NROESTACAO}) or {CPA_VALORIZACAO_HORAS.NROESTACAO} = " & est & ") and {CPA_VALORIZACAO_HORAS_COMP.NROESTACAO} = " & est &
+                        " AND (isnull({CPA_VALORIZACAO_HORAS_SALDO.NroEstacao}) or {CPA_VALORIZACAO_HORAS_SALDO.NroEstacao} = " & est & ") and {CPA_PESSOA.VIP}=0 and {CPA_PESSOA.CRACHA}<>'0'" &
+                        " and {PESSOA_FUNC.PFUCODLOTACAO} in ['L17']" & Environment.NewLine, texto)
+        Assert.Contains("Fórmula 0: Competencia='2026/11 a 2026/11'", texto)
+        Dim onde = " where NroEstacao = " & est & " and Origem = 1 and CodPessoa in (" & Dia & ", " & Noite & ")"
+        Assert.Equal("17001:2:0:0:20:-0.3333=0.3333 17001:4:120:180:0:2.6667=0", Linhas("select CodPessoa, day(DataMarcada), HorasOrig, BancoPOS, BancoNEG, round(ValorCent, 4), round(BancoNEGCent, 4) from CPA_VALORIZACAO_HORAS" & onde & " order by DataMarcada"))
+        Assert.Equal("17001=2.6667", Linhas("select CodPessoa, round(SaldoFim, 4) from CPA_VALORIZACAO_HORAS_SALDO" & onde))
+        Assert.Equal("17001:0=0 17002:0=0", Linhas("select CodPessoa, Compensacao, CompensacaoCent from CPA_VALORIZACAO_HORAS_COMP" & onde & " order by CodPessoa"))
+    End Sub
+
 End Class
