@@ -293,4 +293,141 @@ Public Class RelatoriosDados2Tests
         Assert.Equal("17001:0=0 17002:0=0", Linhas("select CodPessoa, Compensacao, CompensacaoCent from CPA_VALORIZACAO_HORAS_COMP" & onde & " order by CodPessoa"))
     End Sub
 
+    ' ---- the rules these reports rest on ----
+
+    ' The controls of a window, all levels down.
+    Private Shared Function Controles(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(f) {f}.Concat(Controles(f)))
+    End Function
+
+    ' Jornada grouped by lotação with the sub-division picked in its list (PL1's Change): the
+    ' lotação code is cut at the positions of the levels up to the one picked, 2 + 3.
+    <Fact>
+    Public Sub JornadaPorSubdivisaoDaLotacao()
+        Ajuda("Processa")
+        Dim apaga = Cadastros()
+        Programa.Sql("delete from ESTRUTURA_LOTACAO where eslLotacaoNroSeql in (1, 2)")
+        Programa.Sql("insert into ESTRUTURA_LOTACAO (eslLotacaoNroSeql, eslLotacaoDenominacao, eslLotacaoNroPosicoes) values (1, 'Diretoria 17', 2), (2, 'Gerência 17', 3)")
+        Dim antes As Date = Now.AddSeconds(-1)
+        Try
+            Ajuda("Menu", 8)
+            Dim t = Tela(Of CtrPto.F77RelJornada)()
+            Programa.Ui(Sub()
+                            t.mskCompet.Text = "202611"
+                            t.optQbr(3).Value = True
+                            Dim relogio As New Timer With {.Interval = 50}
+                            AddHandler relogio.Tick, Sub()
+                                                         Dim lista = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Text = "Estrutura Lotação")
+                                                         If lista Is Nothing Then Return
+                                                         relogio.Stop()
+                                                         Controles(lista).OfType(Of TextBox)().First().Text = "Gerência 17"
+                                                         Controles(lista).OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                                                     End Sub
+                            relogio.Start()
+                            t.cmdPLst_000.Value = True
+                            Assert.Equal("Gerência 17", t.txSubDvLot.Text)
+                        End Sub)
+            Ajuda("Imprime", t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            apaga.ForEach(Sub(c) Programa.Sql(c))
+            Programa.Sql("delete from ESTRUTURA_LOTACAO where eslLotacaoNroSeql in (1, 2)")
+        End Try
+        Dim texto As String = Ajuda("Registro", antes)
+        Assert.Contains("Fórmula 0: OptQbr = 3", texto)
+        Assert.Contains("Fórmula 2: NroPosLot = 5", texto)
+    End Sub
+
+    ' Jornada for a branch where nobody works is refused with the screen's message, unprinted.
+    <Fact>
+    Public Sub JornadaDeFilialSemNinguemRecusada()
+        Ajuda("Processa")
+        Dim apaga = Cadastros()
+        Programa.Sql("delete from FILIAL where filCodEmpresa = '0001' and filNroFilial = 18")
+        Programa.Sql("insert into FILIAL (filCodEmpresa, filNroFilial, filNomeFilial, filHabilitado) values ('0001', 18, 'Filial 18', 0)")
+        Dim antes As Date = Now
+        Try
+            Ajuda("Menu", 8)
+            Dim t = Tela(Of CtrPto.F77RelJornada)()
+            Programa.Ui(Sub()
+                            t.mskCompet.Text = "202611"
+                            For i = 0 To t.lstFilial.ListCount - 1
+                                t.lstFilial.Selected(i) = t.lstFilial.List(i).StartsWith("0018")
+                            Next
+                        End Sub)
+            Ajuda("Imprime", t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            apaga.ForEach(Sub(c) Programa.Sql(c))
+            Programa.Sql("delete from FILIAL where filCodEmpresa = '0001' and filNroFilial = 18")
+        End Try
+        Assert.Contains("Nenhum Colaborador selecionado com os filtros Informados", Programa.Mensagens)
+        Assert.Empty(IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Relatorio_ptoExcJor_*.txt").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes))
+    End Sub
+
+    ' Frequência from a later competence to an earlier one is refused with the screen's message.
+    <Fact>
+    Public Sub FrequenciaDeCompetenciasInvertidasRecusada()
+        Dim antes As Date = Now
+        Ajuda("Menu", 7)
+        Dim t = Tela(Of CtrPto.F77RelFreq)()
+        Programa.Ui(Sub()
+                        t.mskCompetenciaIni.Text = "202612"
+                        t.mskCompetenciaFim.Text = "202611"
+                    End Sub)
+        Ajuda("Imprime", t)
+        Programa.Ui(Sub() t.Close())
+        Assert.Contains("Competência Inicial não pode ser maior que a Final.", Programa.Mensagens)
+        Assert.Empty(IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Relatorio_ptoFichaFreq_*.txt").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes))
+    End Sub
+
+    ' Marcações from a day before the competence: the record selects the days alone, of whatever
+    ' competence; a day that is no date is refused with the screen's message.
+    <Fact>
+    Public Sub MarcacoesForaDaCompetenciaEDataInvalida()
+        Dim antes As Date = Now.AddSeconds(-1)
+        Ajuda("Menu", 11)
+        Dim t = Tela(Of CtrPto.F77RelMarcacoes)()
+        Programa.Ui(Sub()
+                        t.mskCompet.Text = "202611"
+                        t.txDataInicial.Text = "25/10/2026"
+                        t.txDataFinal.Text = "04/11/2026"
+                    End Sub)
+        Ajuda("Imprime", t)
+        Dim texto As String = Ajuda("Registro", antes)
+        Assert.Contains("Fórmula de seleção:  {CPA_IMAGEM_PONTO.DATAMARCADA} In Date(2026,10,25) To Date(2026,11,4)  and {MATRICULA_EXTERNA.MTECODEMPRESA} = '0001'", texto)
+        Programa.Mensagens.Clear()
+        Programa.Ui(Sub() t.txDataFinal.Text = "31/11/2026")
+        Ajuda("Imprime", t)
+        Programa.Ui(Sub() t.Close())
+        Assert.Contains("Data inválida.", Programa.Mensagens)
+    End Sub
+
+    ' Valorização de horas with no payroll of the time bank open for the final competence is
+    ' refused with the screen's message, unprinted.
+    <Fact>
+    Public Sub ValorizacaoSemFolhaRecusada()
+        Dim antes As Date = Now
+        Ajuda("Menu", 12)
+        Dim t = Tela(Of CtrPto.F77RelValorizaHoras)()
+        Programa.Ui(Sub()
+                        t.mskCompetIni.Text = "202611"
+                        t.mskCompetFim.Text = "202611"
+                    End Sub)
+        Ajuda("Imprime", t)
+        Programa.Ui(Sub() t.Close())
+        Assert.Contains("Folha não encontrada na Competência Final.", Programa.Mensagens)
+        Assert.Empty(IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Relatorio_ptoValorizacao_*.txt").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes))
+    End Sub
+
+    ' Audita abono exported when no excuse fits the filters: the screen says so and writes no file.
+    <Fact>
+    Public Sub AuditaAbonoSemAbonosNaoExporta()
+        Programa.Sql("delete from CPA_AUDITA_ABONO where caaCodPessoa = " & Dia)
+        Dim antes As Date = Now
+        AuditaAbono(True)
+        Assert.Contains("Não existem registros com os filtros informados", Programa.Mensagens)
+        Assert.Empty(IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Abonos_202611_*.csv").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes))
+    End Sub
+
 End Class
