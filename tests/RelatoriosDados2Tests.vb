@@ -63,6 +63,7 @@ Public Class RelatoriosDados2Tests
                             Dim cod = Val(Strings.Right(t.lstColab.List(i), 8))
                             t.lstColab.Selected(i) = (cod = Dia Or cod = Noite)
                         Next
+                        Assert.Equal(2, CInt(t.lstColab.SelCount))
                         t.optQbr(3).Value = True
                     End Sub)
         Ajuda("Imprime", t)
@@ -114,14 +115,16 @@ Public Class RelatoriosDados2Tests
         Assert.Contains("Fórmula de seleção: {CPA_IMAGEM_PONTO.Competencia} = 202611 AND  {CPA_IMAGEM_PONTO.DATAMARCADA} In Date(2026,11,2) To Date(2026,11,4)  and {MATRICULA_EXTERNA.MTECODEMPRESA} = '0001'", texto)
     End Sub
 
-    ' Jornada (item 8) for 2026/11: of the two people's days, the day person's 4/11 ends 2h after
-    ' the schedule (not more than 2h) and the night shift of 2/11 ends on time, no two worked days
-    ' follow each other, so CPA_REL_JORNADA gets no row of them; the record selects the station's
-    ' rows and gets the period, the grouping and the lotação width.
+    ' Jornada (item 8) for 2026/11, the day schedule's end moved to 16:00 after processing: of the
+    ' two people's days only the day person's 4/11 leaves more than 2h after the schedule (19:00,
+    ' 3h), and the report keeps the hour past those 2h; the night shift ends on time and no two
+    ' worked days follow each other, so no rest is short. The record selects the station's rows
+    ' and gets the period and the lotação width.
     <Fact>
     Public Sub JornadaDasDuasPessoas()
         Ajuda("Processa")
         Dim apaga = Cadastros()
+        Programa.Sql("update CPA_HORARIO_JORNADA set Turno2Fim = 960 where CodHorario = 'H17D'")
         Dim antes As Date = Now.AddSeconds(-1)
         Try
             Ajuda("Menu", 8)
@@ -130,13 +133,15 @@ Public Class RelatoriosDados2Tests
             Ajuda("Imprime", t)
             Programa.Ui(Sub() t.Close())
         Finally
+            Programa.Sql("update CPA_HORARIO_JORNADA set Turno2Fim = 1020 where CodHorario = 'H17D'")
             apaga.ForEach(Sub(c) Programa.Sql(c))
         End Try
         Dim texto As String = Ajuda("Registro", antes)
         Assert.Contains("Fórmula de seleção: {CPA_REL_JORNADA.NroEstacao} = " & CtrPto.CR77LibLogin.HSIS.NroEstacao & " AND {EMPRESA_DESCRITOR.dcrCodEmpLotac}={LOTACAO.lotCodEmpresa}", texto)
         Assert.Contains("Fórmula 1: Compet = 'Período: 01/11/2026 até 30/11/2026'", texto)
         Assert.Contains("Fórmula 2: NroPosLot = 17", texto)
-        Assert.Equal("", Linhas("select CodPessoa from CPA_REL_JORNADA where NroEstacao = " & CtrPto.CR77LibLogin.HSIS.NroEstacao & " and CodPessoa in (" & Dia & ", " & Noite & ")"))
+        Assert.Equal("17001:202611:4:4:08:00:19:00:01:00=00:00", Linhas("select CodPessoa, Competencia, Indice, day(Data), HoraInicio, HoraPonto, Excesso, Jornada from CPA_REL_JORNADA where NroEstacao = " &
+                                                                     CtrPto.CR77LibLogin.HSIS.NroEstacao & " and CodPessoa in (" & Dia & ", " & Noite & ")"))
     End Sub
 
     ' The excuse of the day person's absence of 3/11 (8h of occurrence 6 turned into 518), as the
