@@ -145,7 +145,7 @@ Partial Class F77RelJornada
                     Next
 
                     sFiltro = Strings.Left(sFiltro, VB6Methods.Len6(sFiltro) - 1)
-                    sSQL = sSQL & " AND PESSOA_FIS_FUNC.pffCodCargo IN (" & sFiltro & ")"
+                    sSQL = sSQL & " AND PESSOA_FUNC.pfuCodPessoa IN (SELECT pffCodPessoa FROM PESSOA_FIS_FUNC WHERE pffCodCargo IN (" & sFiltro & "))"
                 End If
             End If
         End If

@@ -143,7 +143,7 @@ Partial Friend Class F77RelJornada
 10335:					End If
 10340:				Next i
 10345:				sFiltro = VB.Left(sFiltro, VB6Methods.Len6(sFiltro) - 1)
-10350:				sSQL = sSQL & " AND PESSOA_FIS_FUNC.pffCodCargo IN (" & sFiltro & ")"
+10350:				sSQL = sSQL & " AND PESSOA_FUNC.pfuCodPessoa IN (SELECT pffCodPessoa FROM PESSOA_FIS_FUNC WHERE pffCodCargo IN (" & sFiltro & "))"
 10355:			End If
 				
 10360:		End If

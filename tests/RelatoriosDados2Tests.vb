@@ -343,21 +343,27 @@ Public Class RelatoriosDados2Tests
         Assert.Contains("Fórmula 2: NroPosLot = 5", texto)
     End Sub
 
-    ' Jornada for a branch where nobody works is refused with the screen's message, unprinted.
-    <Fact>
-    Public Sub JornadaDeFilialSemNinguemRecusada()
+    ' Jornada for a branch, or a job position, that nobody holds is refused with the screen's
+    ' message, unprinted.
+    <Theory>
+    <InlineData("lstFilial", "0018")>
+    <InlineData("LstCargo", "C18 ")>
+    Public Sub JornadaDeFiltroSemNinguemRecusada(ByVal lista As String, ByVal item As String)
         Ajuda("Processa")
         Dim apaga = Cadastros()
         Programa.Sql("delete from FILIAL where filCodEmpresa = '0001' and filNroFilial = 18")
         Programa.Sql("insert into FILIAL (filCodEmpresa, filNroFilial, filNomeFilial, filHabilitado) values ('0001', 18, 'Filial 18', 0)")
+        Programa.Sql("delete from CES_CARGO where CodEmpresa = '0001' and CodCargo in ('C18', 'C19')")
+        Programa.Sql("insert into CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) values ('0001', 'C18', 'Cargo 18', 0), ('0001', 'C19', 'Cargo 19', 0)")
         Dim antes As Date = Now
         Try
             Ajuda("Menu", 8)
             Dim t = Tela(Of CtrPto.F77RelJornada)()
             Programa.Ui(Sub()
                             t.mskCompet.Text = "202611"
-                            For i = 0 To t.lstFilial.ListCount - 1
-                                t.lstFilial.Selected(i) = t.lstFilial.List(i).StartsWith("0018")
+                            Dim l As Object = CallByName(t, lista, CallType.Get)
+                            For i = 0 To l.ListCount - 1
+                                l.Selected(i) = l.List(i).StartsWith(item)
                             Next
                         End Sub)
             Ajuda("Imprime", t)
@@ -365,6 +371,7 @@ Public Class RelatoriosDados2Tests
         Finally
             apaga.ForEach(Sub(c) Programa.Sql(c))
             Programa.Sql("delete from FILIAL where filCodEmpresa = '0001' and filNroFilial = 18")
+            Programa.Sql("delete from CES_CARGO where CodEmpresa = '0001' and CodCargo in ('C18', 'C19')")
         End Try
         Assert.Contains("Nenhum Colaborador selecionado com os filtros Informados", Programa.Mensagens)
         Assert.Empty(IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Relatorio_ptoExcJor_*.txt").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes))
