@@ -216,6 +216,9 @@ Public Class CadastrosOcorrenciasTests
     Public Sub Valorizacao_de_horas_grava_a_natureza_da_ocorrencia()
         CriaSindicato()
         Programa.Sql("delete from CPA_OCORRENCIA_BH where Sindicato = '" & Sindicato & "'")
+        ' The predefined occurrences, as the occurrence register seeds them when it first opens.
+        Menu("mnuCadOpc_010")
+        Botao(Tela(Of CtrPto.f77CadOcorrenciasNew)(), "Sair")
         ' The menu item is shown for CST0003 only; its handler is the one MDIPonto runs.
         MenuOculto("mnuCadOpc", 15)
         Dim f = Tela(Of CtrPto.F77ValorizaHoras)()
