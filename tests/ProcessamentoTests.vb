@@ -131,6 +131,54 @@ Public Class ProcessamentoTests
         Assert.Null(Ocorrencia(Dia, 8, 6))
     End Sub
 
+    ' Customization CST0046: the menu item opens the older processing screen, which processes
+    ' the badge range typed in it, here one person alone.
+    <Fact>
+    Public Sub CST0046_TelaAntigaProcessaAFaixaDeCrachas()
+        Processa()
+        Const Outra As Integer = 17003
+        ' The third person is taken away again: the closing jobs count the two others alone.
+        Dim apaga = Sub()
+                        For Each t In New String() {"PESSOA_FISICA where pfiCodPessoa", "PESSOA_FUNC where pfuCodPessoa", "PESSOA_FIS_FUNC where pffCodPessoa",
+                                                    "PESSOA_PESS where pesCodPessoa", "CPA_PESSOA where CodPessoa", "MATRICULA_EXTERNA where mteCodPessoa",
+                                                    "CPA_OCORRENCIA_PONTO where CodPessoa", "CPA_IMAGEM_PONTO where CodPessoa", "CPA_AFD_TR3 where CodPessoa",
+                                                    "CPA_MOVIMENTO_APURADO where CodPessoa"}
+                            Programa.Sql("delete from " & t & " = " & Outra)
+                        Next
+                    End Sub
+        apaga()
+        Pessoa(Outra, "H17D")
+        ' The badge range becomes a range of registrations of the first badge's grouping.
+        Programa.Sql("update MATRICULA_EXTERNA set mteCodAgrupMatr = '01' where mteCodPessoa = " & Outra)
+        Marca(Outra, "2026-11-02", "0830", "1200", "1300", "1700")
+        Dim m = Programa.Principal()
+        Dim sessao = CtrPto.CR77LibLogin.HSIS
+        Try
+            sessao.CustomID = "CST0046"
+            Programa.Ui(Sub() m.GetType().GetMethod("mnuOperOpc_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, New Object() {CShort(2)}))
+            Programa.Ui(Sub()
+                            Dim t = CtrPto.My.MyProject.Forms.f77ProcessaMarcacao
+                            Assert.True(t.Visible)
+                            t.txCompetencia.Text = "202611"
+                            t.txCompetencia_LostFocus()
+                            t.chkPorMatricula.Value = 0
+                            t.chkPorMatricula_Click()
+                            t.txCrachaI.Text = CStr(Outra)
+                            t.txCrachaF.Text = CStr(Outra)
+                            t.cmdProcessa.PerformClick()
+                            t.Close()
+                        End Sub)
+        Finally
+            sessao.CustomID = ""
+        End Try
+        Try
+            Assert.Equal(30, Ocorrencia(Outra, 2, 2))
+            Assert.Equal(480, Ocorrencia(Outra, 3, 6))
+        Finally
+            apaga()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Jornada_noturna_gera_adicional_noturno()
         Processa()
