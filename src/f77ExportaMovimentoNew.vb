@@ -343,10 +343,10 @@ Partial Friend Class f77ExportaMovimentoNew
                 For b = 0 To lstFilial.Items.Count - 1
 
                     If lstFilial.Selected(b) Then
-                        ' Reads the layout built by sListaFilial: company code in characters 1–3
-                        ' and the zero-padded branch number in 7–10. So "001 - 0012 - X" gives
-                        ' "$[001],%12".
-                        sFil = sFil & "$[" & Trim(Strings.Left(lstFilial.List(b), 3)) & "]," & "%" & Val(Mid(lstFilial.List(b), 7, 4)) & ","
+                        ' Reads the layout built by sListaFilial: company code, then the
+                        ' zero-padded branch number, each before a " - ". So "0001 - 0012 - X"
+                        ' gives "$[0001],%12".
+                        sFil = sFil & "$[" & Trim(Split(lstFilial.List(b), " - ")(0)) & "]," & "%" & Val(Split(lstFilial.List(b), " - ")(1)) & ","
                     End If
                 Next
                 sFil = Strings.Left(sFil, Len(sFil) - 1)
@@ -360,11 +360,10 @@ Partial Friend Class f77ExportaMovimentoNew
                     For b = 0 To lstLotac.Items.Count - 1
 
                         If lstLotac.Selected(b) Then
-                            ' Reads the layout sListaLotacao uses when P_EmpLotac is not "000".
-                            ' The company code is in characters 1–3 and the lotação code, padded
-                            ' to 17, starts at character 7. Together they give a
-                            ' "$[company],$[code]" pair.
-                            sLot = sLot & "$[" & Trim(Strings.Left(lstLotac.List(b), 3)) & "]," & "$[" & Trim(Mid(lstLotac.List(b), 7, 17)) & "],"
+                            ' Reads the layout sListaLotacao uses when P_EmpLotac is not "000":
+                            ' the company code, then the lotação code padded to 17, each before a
+                            ' " - ". Together they give a "$[company],$[code]" pair.
+                            sLot = sLot & "$[" & Trim(Split(lstLotac.List(b), " - ")(0)) & "]," & "$[" & Trim(Split(lstLotac.List(b), " - ")(1)) & "],"
                         End If
                     Next
                     sLot = Strings.Left(sLot, Len(sLot) - 1)

@@ -262,6 +262,32 @@ Public Class FechamentoTests
         Assert.Equal(6, CInt(Programa.Sql("select mltQtdeLancamento from MOVIMENTO_LOTE where mltTipoFolhaSecund = 'F17' and mltCodLote = 'L17'").Fields(0).Value))
     End Sub
 
+    ' With some of the branches ticked, only their people's rubricas are exported: 17002 moved to
+    ' a branch of its own, the branch of 17001 ticked alone.
+    <Fact>
+    Public Sub Exportacao_de_uma_filial_grava_so_as_suas_pessoas()
+        Dim filial = CInt(Programa.Sql("select mteNroFilial from MATRICULA_EXTERNA where mteCodPessoa = 17001").Fields(0).Value)
+        Dim apaga As New List(Of String)
+        For Each f In New Integer() {filial, 18}
+            If Programa.Sql("select 1 from FILIAL where filCodEmpresa = '0001' and filNroFilial = " & f).EOF Then
+                Programa.Sql("insert into FILIAL (filCodEmpresa, filNroFilial, filNomeFilial, filHabilitado) values ('0001', " & f & ", 'Filial " & f & "', 0)")
+                apaga.Add("delete from FILIAL where filCodEmpresa = '0001' and filNroFilial = " & f)
+            End If
+        Next
+        Programa.Sql("update MATRICULA_EXTERNA set mteNroFilial = 18 where mteCodPessoa = 17002")
+        Try
+            Exporta(Sub(t)
+                        For i = 0 To t.lstFilial.Items.Count - 1
+                            t.lstFilial.Selected(i) = CStr(t.lstFilial.Items(i)).StartsWith("0001 - " & Format(filial, "0000") & " - ")
+                        Next
+                    End Sub)
+        Finally
+            Programa.Sql("update MATRICULA_EXTERNA set mteNroFilial = " & filial & " where mteCodPessoa = 17002")
+            apaga.ForEach(Sub(c) Programa.Sql(c))
+        End Try
+        Assert.Equal("17001:1702=0.3333 17001:1706=216.0000 17001:1708=2.0000 17001:1736=4.0000", Movimento())
+    End Sub
+
     ' The export is refused, with the screen's message and nothing written, when the competence is
     ' not open, the lot has no code or the period starts after it ends.
     <Theory>
