@@ -51,7 +51,7 @@ Partial Friend Class F77RelOcorrencias
                 ' so names from different times can repeat.
                 .FileName = "EMP_" & HSIS.CodEmpresa & "_" & mskCompet.ClipText & "_" & Date.Now.Hour & Date.Now.Minute & ".xlsx"
                 .Action = 2
-                sArquivo = UCase(.FileName)
+                sArquivo = .FileName
             End With
 
             ' Excel automation needs Excel installed on the workstation.
