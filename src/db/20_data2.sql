@@ -1,23 +1,11 @@
 -- CtrPto schema, part 2 (schedules, rosters, calendars, bridge days): the tables and columns the
 -- schedule classes (o76Horario*, o77*Horario*, o77*Escala*, o77*IniCiclo, o77*DiaPonte) read and
 -- write. Times and loads are minutes from midnight unless named otherwise; codes as 00_schema.sql.
--- Tables other files may hold get each column again with ADD COLUMN IF NOT EXISTS.
+-- Tables other files create get here only the columns they lack (ADD COLUMN IF NOT EXISTS).
 
-CREATE TABLE IF NOT EXISTS RGL_GRUPO_HORARIO (
-  CodEmpresa VARCHAR(10) NOT NULL, CodGrupo VARCHAR(10) NOT NULL, Descricao VARCHAR(255),
-  IndGrpHorPrincipal INT, Habilitado INT, CodGrpHorPrincipal VARCHAR(10), CHDiaria DOUBLE,
-  PRIMARY KEY (CodEmpresa, CodGrupo)
-);
 ALTER TABLE RGL_GRUPO_HORARIO ADD COLUMN IF NOT EXISTS Descricao VARCHAR(255),
   ADD COLUMN IF NOT EXISTS Habilitado INT, ADD COLUMN IF NOT EXISTS CodGrpHorPrincipal VARCHAR(10),
   ADD COLUMN IF NOT EXISTS CHDiaria DOUBLE;
-
-CREATE TABLE IF NOT EXISTS RGL_HORARIO (
-  CodEmpresa VARCHAR(10) NOT NULL, CodHorario VARCHAR(10) NOT NULL, CodGrupo VARCHAR(10), Descricao VARCHAR(255),
-  Habilitado INT, PRIMARY KEY (CodEmpresa, CodHorario)
-);
-ALTER TABLE RGL_HORARIO ADD COLUMN IF NOT EXISTS CodGrupo VARCHAR(10), ADD COLUMN IF NOT EXISTS Descricao VARCHAR(255),
-  ADD COLUMN IF NOT EXISTS Habilitado INT;
 
 -- Shifts as hhmm numbers; ESTipoIntervalo? 0 none, 1 fixed (ESTpIntervFx?Ini..Fim), 2 variable (ESdurInterv?).
 CREATE TABLE IF NOT EXISTS RGL_HORARIO_DIA (
@@ -61,15 +49,6 @@ ALTER TABLE RGL_HORARIO_DIA_VARIAVEL ADD COLUMN IF NOT EXISTS CodEmpresa VARCHAR
   ADD COLUMN IF NOT EXISTS ESdurInterv6 INT, ADD COLUMN IF NOT EXISTS ESdurInterv7 INT,
   ADD COLUMN IF NOT EXISTS ESdurInterv8 INT;
 
--- TipoOcorrencia: 1 rest (DSR), 2 holiday, 3 compensation, 4 no work, 5 void.
-CREATE TABLE IF NOT EXISTS RGL_HORARIO_CALENDARIO (
-  CodEmpresa VARCHAR(10) NOT NULL, CodGrupo VARCHAR(10) NOT NULL, Dia DATETIME NOT NULL, TipoOcorrencia INT,
-  PRIMARY KEY (CodEmpresa, CodGrupo, Dia)
-);
-ALTER TABLE RGL_HORARIO_CALENDARIO ADD COLUMN IF NOT EXISTS TipoOcorrencia INT;
-
-CREATE TABLE IF NOT EXISTS RGL_CALENDARIO_CORES (TipoDaCor INT NOT NULL PRIMARY KEY, CodigoDaCor INT);
-
 CREATE TABLE IF NOT EXISTS RGL_HORARIO_RUBRICA (
   CodEmpresa VARCHAR(10) NOT NULL, CodGrupo VARCHAR(10) NOT NULL, CodHorario VARCHAR(10) NOT NULL,
   CodFolha VARCHAR(10) NOT NULL, CodEmpresaRubrica VARCHAR(10) NOT NULL, CodRubrica INT NOT NULL,
@@ -82,15 +61,6 @@ CREATE TABLE IF NOT EXISTS RGL_HORARIO_VALES (
   Valor1 DOUBLE, Valor2 DOUBLE, Valor3 DOUBLE, PRIMARY KEY (CodEmpresa, CodGrupo, NroMes)
 );
 
-CREATE TABLE IF NOT EXISTS RUBRICA (rubCodEmpresa VARCHAR(10), rubCodigoRubrica INT, rubDenominacao VARCHAR(255));
-ALTER TABLE RUBRICA ADD COLUMN IF NOT EXISTS rubCodEmpresa VARCHAR(10), ADD COLUMN IF NOT EXISTS rubCodigoRubrica INT,
-  ADD COLUMN IF NOT EXISTS rubDenominacao VARCHAR(255);
-
--- TipoCiclo 0 normal, 1 to 5 a cycle of 7 to 35 days starting on DiaSemanaInicioCiclo (1 Sunday).
-CREATE TABLE IF NOT EXISTS CPA_HORARIO (
-  CodEmpHorario VARCHAR(10) NOT NULL, CodHorario VARCHAR(10) NOT NULL, CodigoCJEF INT, TipoCiclo INT,
-  PRIMARY KEY (CodEmpHorario, CodHorario)
-);
 ALTER TABLE CPA_HORARIO ADD COLUMN IF NOT EXISTS CodigoCJEF INT, ADD COLUMN IF NOT EXISTS TipoCiclo INT,
   ADD COLUMN IF NOT EXISTS TurnoUnico INT, ADD COLUMN IF NOT EXISTS CHDiaria INT, ADD COLUMN IF NOT EXISTS RepousoSemanal INT,
   ADD COLUMN IF NOT EXISTS DiaSemanaInicioCiclo INT, ADD COLUMN IF NOT EXISTS Compensatoria INT,
@@ -99,13 +69,6 @@ ALTER TABLE CPA_HORARIO ADD COLUMN IF NOT EXISTS CodigoCJEF INT, ADD COLUMN IF N
   ADD COLUMN IF NOT EXISTS DescontaIntervaloTunico INT, ADD COLUMN IF NOT EXISTS MudaFlexFixo INT,
   ADD COLUMN IF NOT EXISTS HorarCargaReduzida INT;
 
--- Normal schedules: Ciclo 1, DiaSemana 0; cyclic ones: Ciclo 1..n, DiaSemana 1 (Sunday) to 7.
--- Folga 0 working day, 1 rest, 2 rest and compensated.
-CREATE TABLE IF NOT EXISTS CPA_HORARIO_JORNADA (
-  CodEmpHorario VARCHAR(10) NOT NULL, CodHorario VARCHAR(10) NOT NULL, Ciclo INT NOT NULL, DiaSemana INT NOT NULL,
-  Turno1Inicio INT, Turno1Fim INT, Turno2Inicio INT, Turno2Fim INT,
-  PRIMARY KEY (CodEmpHorario, CodHorario, Ciclo, DiaSemana)
-);
 ALTER TABLE CPA_HORARIO_JORNADA ADD COLUMN IF NOT EXISTS Turno1Inicio INT, ADD COLUMN IF NOT EXISTS Turno1Fim INT,
   ADD COLUMN IF NOT EXISTS Turno2Inicio INT, ADD COLUMN IF NOT EXISTS Turno2Fim INT,
   ADD COLUMN IF NOT EXISTS Folga INT, ADD COLUMN IF NOT EXISTS DispensaCalendario INT,
@@ -126,29 +89,11 @@ CREATE TABLE IF NOT EXISTS CPA_HORARIO_INICIO_CICLO (
   PRIMARY KEY (CodEmpHorario, CodHorario, Compet)
 );
 
--- TipoHorario 0 the plain schedule, 1 the roster.
-CREATE TABLE IF NOT EXISTS RGL_HISTORICO_HORARIO (
-  CodPessoa INT NOT NULL, DataAlteracao DATETIME NOT NULL, CodHorario VARCHAR(10), Observacao VARCHAR(255),
-  TipoHorario INT, PRIMARY KEY (CodPessoa, DataAlteracao)
-);
 ALTER TABLE RGL_HISTORICO_HORARIO ADD COLUMN IF NOT EXISTS CodHorario VARCHAR(10),
   ADD COLUMN IF NOT EXISTS Observacao VARCHAR(255), ADD COLUMN IF NOT EXISTS TipoHorario INT;
 
--- Column order as the first-commit INSERT ... VALUES statements write it.
-CREATE TABLE IF NOT EXISTS CPA_ESCALA (CodEmpresa VARCHAR(10), Competencia INT, CodEscala VARCHAR(10), Descricao VARCHAR(255));
-ALTER TABLE CPA_ESCALA ADD COLUMN IF NOT EXISTS Descricao VARCHAR(255);
-
--- A person let off on DataPte pays the hours back from Inicio to Fim.
-CREATE TABLE IF NOT EXISTS CPA_DIA_PONTE (
-  CodPessoa INT NOT NULL, DataPte DATETIME NOT NULL, Inicio DATETIME, Fim DATETIME
-);
 ALTER TABLE CPA_DIA_PONTE ADD COLUMN IF NOT EXISTS DataPte DATETIME, ADD COLUMN IF NOT EXISTS Inicio DATETIME,
   ADD COLUMN IF NOT EXISTS Fim DATETIME, ADD COLUMN IF NOT EXISTS Horas INT, ADD COLUMN IF NOT EXISTS HorasDebito INT,
   ADD COLUMN IF NOT EXISTS SaldoPago INT, ADD COLUMN IF NOT EXISTS CompetInicio INT, ADD COLUMN IF NOT EXISTS CompetFim INT,
   ADD COLUMN IF NOT EXISTS IndiceInicio INT, ADD COLUMN IF NOT EXISTS IndiceFim INT;
 
-CREATE TABLE IF NOT EXISTS FILIAL_CALENDARIO (CodEmpresa VARCHAR(10), NroFilial INT, Dia DATETIME, TipoOcorrencia INT);
-
-CREATE TABLE IF NOT EXISTS MATRICULA_EXTERNA (mteCodPessoa INT, mteNroMatrExterno VARCHAR(20), mteNomeExtenso VARCHAR(255));
-ALTER TABLE MATRICULA_EXTERNA ADD COLUMN IF NOT EXISTS mteNroMatrExterno VARCHAR(20),
-  ADD COLUMN IF NOT EXISTS mteNomeExtenso VARCHAR(255);
