@@ -157,26 +157,11 @@ Public Class BancoHorasTests
                     End Sub)
     End Sub
 
-    Private Shared Sub Imprime(ByVal tela As Form)
-        Programa.Ui(Sub()
-                        Dim barra As Control = CallByName(tela, "CRTBAR1", CallType.Get)
-                        barra.Controls.OfType(Of ToolStrip)().First().Items.OfType(Of ToolStripButton)().First(Function(i) i.ToolTipText = "Imprimir").PerformClick()
-                    End Sub)
-        Programa.Espera(300)
-    End Sub
-
     ' The report stand-in's records of this program (its report files lie under the program's
     ' folder; other programs share the folder of the records).
     Private Shared Function Registros() As String()
         Dim pasta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Relatorios")
         Return IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Relatorio_*.txt").Where(Function(f) IO.File.ReadAllText(f).Contains(pasta)).OrderBy(Function(f) IO.File.GetLastWriteTime(f)).ToArray()
-    End Function
-
-    ' The last record of this program written since antes.
-    Private Shared Function Registro(ByVal antes As Date) As String
-        Dim a = Registros().LastOrDefault(Function(f) IO.File.GetLastWriteTime(f) >= antes)
-        Assert.True(a IsNot Nothing, "nenhum relatório registrado: " & String.Join(" | ", Programa.Mensagens))
-        Return IO.File.ReadAllText(a)
     End Function
 
     ' The station's CPA_BANCO_HORAS rows of 2026/11 of the two people: person:columns in minutes.

@@ -82,12 +82,6 @@ Public Class CadastrosHorariosTests
         Return lista
     End Function
 
-    Private Shared Function Valor(ByVal sql As String) As Object
-        Dim rs = Programa.Sql(sql)
-        If rs.EOF Then Return Nothing
-        Return rs.Fields(0).Value
-    End Function
-
     ' ---- jobs ----
 
     <Fact>

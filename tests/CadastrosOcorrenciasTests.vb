@@ -75,12 +75,6 @@ Public Class CadastrosOcorrenciasTests
         Programa.Ui(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(botao, New Object() {EventArgs.Empty}))
     End Sub
 
-    Private Shared Function Valor(ByVal sql As String) As Object
-        Dim rs = Programa.Sql(sql)
-        If rs.EOF Then Return Nothing
-        Return rs.Fields(0).Value
-    End Function
-
     Private Shared Sub Escolhe(ByVal combo As VBLibrary.VB6ComboBox, ByVal inicio As String)
         Programa.Ui(Sub() combo.ListIndex = Enumerable.Range(0, combo.Items.Count).First(Function(i) combo.Items(i).ToString().StartsWith(inicio)))
     End Sub

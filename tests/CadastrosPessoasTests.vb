@@ -82,12 +82,6 @@ Public Class CadastrosPessoasTests
         Programa.Ui(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(botao, New Object() {EventArgs.Empty}))
     End Sub
 
-    Private Shared Function Valor(ByVal sql As String) As Object
-        Dim rs = Programa.Sql(sql)
-        If rs.EOF Then Return Nothing
-        Return rs.Fields(0).Value
-    End Function
-
     Private Shared Function Conta(ByVal sql As String) As Integer
         Return CInt(Valor("select count(*) from " & sql))
     End Function

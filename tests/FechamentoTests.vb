@@ -20,14 +20,6 @@ Public Class FechamentoTests
         tela.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(tela, Nothing)
     End Sub
 
-    Private Shared Sub Imprime(ByVal tela As Form)
-        Programa.Ui(Sub()
-                        Dim barra As Control = CallByName(tela, "CRTBAR1", CallType.Get)
-                        barra.Controls.OfType(Of ToolStrip)().First().Items.OfType(Of ToolStripButton)().First(Function(i) i.ToolTipText = "Imprimir").PerformClick()
-                    End Sub)
-        Programa.Espera(200)
-    End Sub
-
     ' The user picks the row of this code in the pick list with this title that the next action opens.
     Private Shared Sub Escolhe(ByVal titulo As String, ByVal codigo As String)
         Programa.Ui(Sub()

@@ -35,11 +35,6 @@ Public Class OperacoesTests
         Programa.Sql("INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteNroFilial, mteNroFilialChave, mteCodAgrupMatr, mteCandidato) VALUES ('0001', " & cod & ", '" & cod & "', 'Pessoa " & cod & "', 1, 1, '01', 0)")
     End Sub
 
-    Private Shared Function Valor(sql As String) As Object
-        Dim rs = Programa.Sql(sql)
-        Return If(rs.EOF, Nothing, rs.Fields(0).Value)
-    End Function
-
     ' The menu array's handler, as a click on its item (e.g. mnuOperOpc, 7) reaches it.
     ' The forms are the UI thread's default instances (My.Forms keeps one set a thread).
     Private Shared Sub Menu(arranjo As String, indice As Short)

@@ -18,12 +18,6 @@ Public Class PrincipalTests
         Return Base * 10 + Seq
     End Function
 
-    Private Shared Function Valor(ByVal sql As String) As Object
-        Dim rs = Programa.Sql(sql)
-        If rs.EOF Then Return Nothing
-        Return rs.Fields(0).Value
-    End Function
-
     ' The main window with company 0001 chosen in its picker, as a user starts the day.
     Private Shared Function Principal() As CtrPto.MDIPonto
         Dim m = Programa.Principal()

@@ -104,6 +104,33 @@ Friend Module Programa
            End Sub)
     End Sub
 
+    ''' <summary>The screen's Imprimir key of its toolbar, pressed.</summary>
+    Public Sub Imprime(ByVal tela As Form)
+        Ui(Sub()
+               Dim barra As Control = CallByName(tela, "CRTBAR1", CallType.Get)
+               barra.Controls.OfType(Of ToolStrip)().First().Items.OfType(Of ToolStripButton)().First(Function(i) i.ToolTipText = "Imprimir").PerformClick()
+           End Sub)
+        Espera(300)
+    End Sub
+
+    ''' <summary>
+    ''' The report stand-in's last record of this program written since antes (its report files lie
+    ''' under the program's folder; other programs share the folder of the records).
+    ''' </summary>
+    Public Function Registro(ByVal antes As Date) As String
+        Dim pasta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Relatorios")
+        Dim a = IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Relatorio_*.txt").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes AndAlso IO.File.ReadAllText(f).Contains(pasta)).OrderBy(Function(f) IO.File.GetLastWriteTime(f)).LastOrDefault()
+        Assert.True(a IsNot Nothing, "nenhum relatório registrado: " & String.Join(" | ", Mensagens))
+        Return IO.File.ReadAllText(a)
+    End Function
+
+    ''' <summary>The first field of the first row of a query, or Nothing when there is no row.</summary>
+    Public Function Valor(ByVal sql As String) As Object
+        Dim rs = Programa.Sql(sql)
+        If rs.EOF Then Return Nothing
+        Return rs.Fields(0).Value
+    End Function
+
     ''' <summary>Runs a SQL statement on the program's own connection (HSIS.BDConexao).</summary>
     Public Function Sql(comando As String) As ADODB.Recordset
         Principal()

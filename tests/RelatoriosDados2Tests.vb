@@ -16,15 +16,6 @@ Public Class RelatoriosDados2Tests
     Private Const Dia As Integer = 17001
     Private Const Noite As Integer = 17002
 
-    ' A private shared helper of RelatoriosDadosTests (Processa, Menu, Imprime, Registro).
-    Private Shared Function Ajuda(ByVal nome As String, ParamArray args As Object()) As Object
-        Return GetType(RelatoriosDadosTests).GetMethod(nome, BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, args)
-    End Function
-
-    Private Shared Function Tela(Of T As Form)() As T
-        Return GetType(RelatoriosDadosTests).GetMethod("Tela", BindingFlags.Static Or BindingFlags.NonPublic).MakeGenericMethod(GetType(T)).Invoke(Nothing, Nothing)
-    End Function
-
     Private Shared Sub Metodo(ByVal tela As Form, ByVal nome As String)
         Programa.Ui(Sub() tela.GetType().GetMethod(nome, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(tela, Nothing))
     End Sub
@@ -51,10 +42,10 @@ Public Class RelatoriosDados2Tests
     ' counted), and the night person's night shift 2/11 and Sunday off 8/11 (0).
     <Fact>
     Public Sub FrequenciaDasDuasPessoas()
-        Ajuda("Processa")
+        RelatoriosDadosTests.Processa()
         Dim antes As Date = Now.AddSeconds(-1)
-        Ajuda("Menu", 7)
-        Dim t = Tela(Of CtrPto.F77RelFreq)()
+        RelatoriosDadosTests.Menu(7)
+        Dim t = RelatoriosDadosTests.Tela(Of CtrPto.F77RelFreq)()
         Programa.Ui(Sub()
                         t.mskCompetenciaIni.Text = "202611"
                         t.mskCompetenciaFim.Text = "202611"
@@ -66,9 +57,9 @@ Public Class RelatoriosDados2Tests
                         Assert.Equal(2, CInt(t.lstColab.SelCount))
                         t.optQbr(3).Value = True
                     End Sub)
-        Ajuda("Imprime", t)
+        Imprime(t)
         Programa.Ui(Sub() t.Close())
-        Dim texto As String = Ajuda("Registro", antes)
+        Dim texto As String = Registro(antes)
         Assert.Contains("Fórmula de seleção: {CPA_REL_FICHAFREQ.NroEstacao} = " & CtrPto.CR77LibLogin.HSIS.NroEstacao, texto)
         Assert.Contains("Fórmula 0: OptQbr = 3", texto)
         Dim est = " from CPA_REL_FICHAFREQ where NroEstacao = " & CtrPto.CR77LibLogin.HSIS.NroEstacao & " and CodPessoa in (" & Dia & ", " & Noite & ")"
@@ -98,10 +89,10 @@ Public Class RelatoriosDados2Tests
     ' selects the image of those days in the competence, for the company chosen.
     <Fact>
     Public Sub MarcacoesDeUmPeriodoDaCompetencia()
-        Ajuda("Processa")
+        RelatoriosDadosTests.Processa()
         Dim antes As Date = Now.AddSeconds(-1)
-        Ajuda("Menu", 11)
-        Dim t = Tela(Of CtrPto.F77RelMarcacoes)()
+        RelatoriosDadosTests.Menu(11)
+        Dim t = RelatoriosDadosTests.Tela(Of CtrPto.F77RelMarcacoes)()
         Programa.Ui(Sub() t.mskCompet.Text = "202611")
         Metodo(t, "mskCompet_LostFocus")
         Programa.Ui(Sub()
@@ -109,9 +100,9 @@ Public Class RelatoriosDados2Tests
                         t.txDataInicial.Text = "02/11/2026"
                         t.txDataFinal.Text = "04/11/2026"
                     End Sub)
-        Ajuda("Imprime", t)
+        Imprime(t)
         Programa.Ui(Sub() t.Close())
-        Dim texto As String = Ajuda("Registro", antes)
+        Dim texto As String = Registro(antes)
         Assert.Contains("Fórmula de seleção: {CPA_IMAGEM_PONTO.Competencia} = 202611 AND  {CPA_IMAGEM_PONTO.DATAMARCADA} In Date(2026,11,2) To Date(2026,11,4)  and {MATRICULA_EXTERNA.MTECODEMPRESA} = '0001'", texto)
     End Sub
 
@@ -122,21 +113,21 @@ Public Class RelatoriosDados2Tests
     ' and gets the period and the lotação width.
     <Fact>
     Public Sub JornadaDasDuasPessoas()
-        Ajuda("Processa")
+        RelatoriosDadosTests.Processa()
         Dim apaga = Cadastros()
         Programa.Sql("update CPA_HORARIO_JORNADA set Turno2Fim = 960 where CodHorario = 'H17D'")
         Dim antes As Date = Now.AddSeconds(-1)
         Try
-            Ajuda("Menu", 8)
-            Dim t = Tela(Of CtrPto.F77RelJornada)()
+            RelatoriosDadosTests.Menu(8)
+            Dim t = RelatoriosDadosTests.Tela(Of CtrPto.F77RelJornada)()
             Programa.Ui(Sub() t.mskCompet.Text = "202611")
-            Ajuda("Imprime", t)
+            Imprime(t)
             Programa.Ui(Sub() t.Close())
         Finally
             Programa.Sql("update CPA_HORARIO_JORNADA set Turno2Fim = 1020 where CodHorario = 'H17D'")
             apaga.ForEach(Sub(c) Programa.Sql(c))
         End Try
-        Dim texto As String = Ajuda("Registro", antes)
+        Dim texto As String = Registro(antes)
         Assert.Contains("Fórmula de seleção: {CPA_REL_JORNADA.NroEstacao} = " & CtrPto.CR77LibLogin.HSIS.NroEstacao & " AND {EMPRESA_DESCRITOR.dcrCodEmpLotac}={LOTACAO.lotCodEmpresa}", texto)
         Assert.Contains("Fórmula 1: Compet = 'Período: 01/11/2026 até 30/11/2026'", texto)
         Assert.Contains("Fórmula 2: NroPosLot = 17", texto)
@@ -170,8 +161,8 @@ Public Class RelatoriosDados2Tests
     ' user and the excusing occurrence 518 chosen; exporta ticks its export box.
     Private Shared Function AuditaAbono(ByVal exporta As Boolean) As Date
         Dim antes As Date = Now.AddSeconds(-1)
-        Ajuda("Menu", 10)
-        Dim t = Tela(Of CtrPto.F77RelAuditaAbono)()
+        RelatoriosDadosTests.Menu(10)
+        Dim t = RelatoriosDadosTests.Tela(Of CtrPto.F77RelAuditaAbono)()
         Programa.Ui(Sub() t.mskCompet.Text = "202611")
         Metodo(t, "mskCompet_LostFocus")
         Programa.Ui(Sub()
@@ -181,7 +172,7 @@ Public Class RelatoriosDados2Tests
                         Next
                         t.chkExportacao.Value = If(exporta, 1, 0)
                     End Sub)
-        Ajuda("Imprime", t)
+        Imprime(t)
         Programa.Ui(Sub() t.Close())
         Return antes
     End Function
@@ -190,7 +181,7 @@ Public Class RelatoriosDados2Tests
     ' the user, abonadas in the period the competence gives.
     <Fact>
     Public Sub AuditaAbonoDaFaltaDaPessoaDoDia()
-        Ajuda("Processa")
+        RelatoriosDadosTests.Processa()
         Abono()
         Dim antes As Date
         Try
@@ -199,7 +190,7 @@ Public Class RelatoriosDados2Tests
             Programa.Sql("delete from CPA_AUDITA_ABONO where caaCodPessoa = " & Dia)
             Programa.Sql("delete from CPA_OCORRENCIA where Codigo in (518, 519)")
         End Try
-        Dim texto As String = Ajuda("Registro", antes)
+        Dim texto As String = Registro(antes)
         Assert.Contains("Fórmula de seleção: {CPA_AUDITA_ABONO.caaCodEmpresa} = '0001' AND {CPA_AUDITA_ABONO.caaCodOcorrDest} IN [518] AND {CPA_AUDITA_ABONO.caaCompetencia} = 202611" &
                         " AND {CPA_AUDITA_ABONO.caaCodUser} = '" & CtrPto.CR77LibLogin.HSIS.UsrNome & "' AND {CPA_AUDITA_ABONO.caaDataAbonada} >= cdate('01/11/2026') AND {CPA_AUDITA_ABONO.caaDataAbonada} <= cdate('30/11/2026')" & Environment.NewLine, texto)
     End Sub
@@ -209,7 +200,7 @@ Public Class RelatoriosDados2Tests
     ' user.
     <Fact>
     Public Sub AuditaAbonoExportaOsAbonosDoFiltro()
-        Ajuda("Processa")
+        RelatoriosDadosTests.Processa()
         Abono()
         Dim apaga = Cadastros()
         Dim antes As Date
@@ -245,8 +236,8 @@ Public Class RelatoriosDados2Tests
     ' 20 min, 2.6667 h.
     <Fact>
     Public Sub ValorizacaoDeHorasDaPessoaDoDia()
-        Ajuda("Processa")
-        Dim incluidas As List(Of Integer) = Ajuda("Ocorrencias")
+        RelatoriosDadosTests.Processa()
+        Dim incluidas As List(Of Integer) = RelatoriosDadosTests.Ocorrencias()
         Dim apaga = Cadastros()
         Dim antes As Date = Now.AddSeconds(-1)
         Programa.Sql("delete from CPA_PARAMETRO where CodEmpresa = '0001' and Codigo in (36, 37, 38)")
@@ -265,8 +256,8 @@ Public Class RelatoriosDados2Tests
                             ' The station's copy of the occurrences, as the main window builds it.
                             CtrPto.L_LIB.sGeraTabDetalhe(0)
                         End Sub)
-            Ajuda("Menu", 12)
-            Dim t = Tela(Of CtrPto.F77RelValorizaHoras)()
+            RelatoriosDadosTests.Menu(12)
+            Dim t = RelatoriosDadosTests.Tela(Of CtrPto.F77RelValorizaHoras)()
             Metodo(t, "mskCompetIni_GotFocus")
             Programa.Ui(Sub()
                             t.mskCompetIni.Text = "202611"
@@ -275,7 +266,7 @@ Public Class RelatoriosDados2Tests
                                 t.lstLotacao.Selected(i) = t.lstLotacao.List(i).StartsWith("L17 ")
                             Next
                         End Sub)
-            Ajuda("Imprime", t)
+            Imprime(t)
             Programa.Ui(Sub() t.Close())
         Finally
             apaga.ForEach(Sub(c) Programa.Sql(c))
@@ -286,7 +277,7 @@ Public Class RelatoriosDados2Tests
             If incluidas.Count > 0 Then Programa.Sql("delete from CPA_OCORRENCIA where Sindicato = 'XXX' and TpPessoa = 'XX' and Codigo in (" & String.Join(", ", incluidas) & ")")
             ReleParametros()
         End Try
-        Dim texto As String = Ajuda("Registro", antes)
+        Dim texto As String = Registro(antes)
         Dim est = CtrPto.CR77LibLogin.HSIS.NroEstacao
         Assert.Contains("Fórmula de seleção: (isnull({CPA_VALORIZACAO_HORAS.NROESTACAO}) or {CPA_VALORIZACAO_HORAS.NROESTACAO} = " & est & ") and {CPA_VALORIZACAO_HORAS_COMP.NROESTACAO} = " & est &
                         " AND (isnull({CPA_VALORIZACAO_HORAS_SALDO.NroEstacao}) or {CPA_VALORIZACAO_HORAS_SALDO.NroEstacao} = " & est & ") and {CPA_PESSOA.VIP}=0 and {CPA_PESSOA.CRACHA}<>'0'" &
@@ -309,14 +300,14 @@ Public Class RelatoriosDados2Tests
     ' lotação code is cut at the positions of the levels up to the one picked, 2 + 3.
     <Fact>
     Public Sub JornadaPorSubdivisaoDaLotacao()
-        Ajuda("Processa")
+        RelatoriosDadosTests.Processa()
         Dim apaga = Cadastros()
         Programa.Sql("delete from ESTRUTURA_LOTACAO where eslLotacaoNroSeql in (1, 2)")
         Programa.Sql("insert into ESTRUTURA_LOTACAO (eslLotacaoNroSeql, eslLotacaoDenominacao, eslLotacaoNroPosicoes) values (1, 'Diretoria 17', 2), (2, 'Gerência 17', 3)")
         Dim antes As Date = Now.AddSeconds(-1)
         Try
-            Ajuda("Menu", 8)
-            Dim t = Tela(Of CtrPto.F77RelJornada)()
+            RelatoriosDadosTests.Menu(8)
+            Dim t = RelatoriosDadosTests.Tela(Of CtrPto.F77RelJornada)()
             Programa.Ui(Sub()
                             t.mskCompet.Text = "202611"
                             t.optQbr(3).Value = True
@@ -332,13 +323,13 @@ Public Class RelatoriosDados2Tests
                             t.cmdPLst_000.Value = True
                             Assert.Equal("Gerência 17", t.txSubDvLot.Text)
                         End Sub)
-            Ajuda("Imprime", t)
+            Imprime(t)
             Programa.Ui(Sub() t.Close())
         Finally
             apaga.ForEach(Sub(c) Programa.Sql(c))
             Programa.Sql("delete from ESTRUTURA_LOTACAO where eslLotacaoNroSeql in (1, 2)")
         End Try
-        Dim texto As String = Ajuda("Registro", antes)
+        Dim texto As String = Registro(antes)
         Assert.Contains("Fórmula 0: OptQbr = 3", texto)
         Assert.Contains("Fórmula 2: NroPosLot = 5", texto)
     End Sub
@@ -349,7 +340,7 @@ Public Class RelatoriosDados2Tests
     <InlineData("lstFilial", "0018")>
     <InlineData("LstCargo", "C18 ")>
     Public Sub JornadaDeFiltroSemNinguemRecusada(ByVal lista As String, ByVal item As String)
-        Ajuda("Processa")
+        RelatoriosDadosTests.Processa()
         Dim apaga = Cadastros()
         Programa.Sql("delete from FILIAL where filCodEmpresa = '0001' and filNroFilial = 18")
         Programa.Sql("insert into FILIAL (filCodEmpresa, filNroFilial, filNomeFilial, filHabilitado) values ('0001', 18, 'Filial 18', 0)")
@@ -357,8 +348,8 @@ Public Class RelatoriosDados2Tests
         Programa.Sql("insert into CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) values ('0001', 'C18', 'Cargo 18', 0), ('0001', 'C19', 'Cargo 19', 0)")
         Dim antes As Date = Now
         Try
-            Ajuda("Menu", 8)
-            Dim t = Tela(Of CtrPto.F77RelJornada)()
+            RelatoriosDadosTests.Menu(8)
+            Dim t = RelatoriosDadosTests.Tela(Of CtrPto.F77RelJornada)()
             Programa.Ui(Sub()
                             t.mskCompet.Text = "202611"
                             Dim l As Object = CallByName(t, lista, CallType.Get)
@@ -366,7 +357,7 @@ Public Class RelatoriosDados2Tests
                                 l.Selected(i) = l.List(i).StartsWith(item)
                             Next
                         End Sub)
-            Ajuda("Imprime", t)
+            Imprime(t)
             Programa.Ui(Sub() t.Close())
         Finally
             apaga.ForEach(Sub(c) Programa.Sql(c))
@@ -381,13 +372,13 @@ Public Class RelatoriosDados2Tests
     <Fact>
     Public Sub FrequenciaDeCompetenciasInvertidasRecusada()
         Dim antes As Date = Now
-        Ajuda("Menu", 7)
-        Dim t = Tela(Of CtrPto.F77RelFreq)()
+        RelatoriosDadosTests.Menu(7)
+        Dim t = RelatoriosDadosTests.Tela(Of CtrPto.F77RelFreq)()
         Programa.Ui(Sub()
                         t.mskCompetenciaIni.Text = "202612"
                         t.mskCompetenciaFim.Text = "202611"
                     End Sub)
-        Ajuda("Imprime", t)
+        Imprime(t)
         Programa.Ui(Sub() t.Close())
         Assert.Contains("Competência Inicial não pode ser maior que a Final.", Programa.Mensagens)
         Assert.Empty(IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Relatorio_ptoFichaFreq_*.txt").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes))
@@ -398,19 +389,19 @@ Public Class RelatoriosDados2Tests
     <Fact>
     Public Sub MarcacoesForaDaCompetenciaEDataInvalida()
         Dim antes As Date = Now.AddSeconds(-1)
-        Ajuda("Menu", 11)
-        Dim t = Tela(Of CtrPto.F77RelMarcacoes)()
+        RelatoriosDadosTests.Menu(11)
+        Dim t = RelatoriosDadosTests.Tela(Of CtrPto.F77RelMarcacoes)()
         Programa.Ui(Sub()
                         t.mskCompet.Text = "202611"
                         t.txDataInicial.Text = "25/10/2026"
                         t.txDataFinal.Text = "04/11/2026"
                     End Sub)
-        Ajuda("Imprime", t)
-        Dim texto As String = Ajuda("Registro", antes)
+        Imprime(t)
+        Dim texto As String = Registro(antes)
         Assert.Contains("Fórmula de seleção:  {CPA_IMAGEM_PONTO.DATAMARCADA} In Date(2026,10,25) To Date(2026,11,4)  and {MATRICULA_EXTERNA.MTECODEMPRESA} = '0001'", texto)
         Programa.Mensagens.Clear()
         Programa.Ui(Sub() t.txDataFinal.Text = "31/11/2026")
-        Ajuda("Imprime", t)
+        Imprime(t)
         Programa.Ui(Sub() t.Close())
         Assert.Contains("Data inválida.", Programa.Mensagens)
     End Sub
@@ -420,13 +411,13 @@ Public Class RelatoriosDados2Tests
     <Fact>
     Public Sub ValorizacaoSemFolhaRecusada()
         Dim antes As Date = Now
-        Ajuda("Menu", 12)
-        Dim t = Tela(Of CtrPto.F77RelValorizaHoras)()
+        RelatoriosDadosTests.Menu(12)
+        Dim t = RelatoriosDadosTests.Tela(Of CtrPto.F77RelValorizaHoras)()
         Programa.Ui(Sub()
                         t.mskCompetIni.Text = "202611"
                         t.mskCompetFim.Text = "202611"
                     End Sub)
-        Ajuda("Imprime", t)
+        Imprime(t)
         Programa.Ui(Sub() t.Close())
         Assert.Contains("Folha não encontrada na Competência Final.", Programa.Mensagens)
         Assert.Empty(IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Relatorio_ptoValorizacao_*.txt").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes))

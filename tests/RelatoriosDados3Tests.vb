@@ -18,7 +18,7 @@ Public Class RelatoriosDados3Tests
     Private Shared ReadOnly Privado As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
     Private Shared Sub Processa()
-        GetType(RelatoriosDadosTests).GetMethod("Processa", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+        RelatoriosDadosTests.Processa()
     End Sub
 
     Private Shared Function Estacao() As Integer
@@ -73,14 +73,6 @@ Public Class RelatoriosDados3Tests
         Return achada
     End Function
 
-    Private Shared Sub Imprime(ByVal tela As Form)
-        Programa.Ui(Sub()
-                        Dim barra As Control = CallByName(tela, "CRTBAR1", CallType.Get)
-                        barra.Controls.OfType(Of ToolStrip)().First().Items.OfType(Of ToolStripButton)().First(Function(i) i.ToolTipText = "Imprimir").PerformClick()
-                    End Sub)
-        Programa.Espera(300)
-    End Sub
-
     ' The user leaves a field: its LostFocus event, as the form's handlers receive it.
     Private Shared Sub Sai(ByVal campo As Control)
         GetType(Control).GetMethod("OnLostFocus", Privado).Invoke(campo, New Object() {EventArgs.Empty})
@@ -101,14 +93,6 @@ Public Class RelatoriosDados3Tests
                         relogio.Start()
                     End Sub)
     End Sub
-
-    ' The stand-in's record of this program written since antes.
-    Private Shared Function Registro(ByVal antes As Date) As String
-        Dim pasta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Relatorios")
-        Dim a = IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Relatorio_*.txt").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes AndAlso IO.File.ReadAllText(f).Contains(pasta)).OrderBy(Function(f) IO.File.GetLastWriteTime(f)).LastOrDefault()
-        Assert.True(a IsNot Nothing, "nenhum relatório registrado: " & String.Join(" | ", Programa.Mensagens))
-        Return IO.File.ReadAllText(a)
-    End Function
 
     ' Ocorrências in its second mode (item 9): absences (6) on 3 days in a row from 7/11/2026.
     ' The night person's 7/11, 9/11 and 10/11 follow each other among his occurrence days (8/11,

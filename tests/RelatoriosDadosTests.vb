@@ -17,8 +17,8 @@ Public Class RelatoriosDadosTests
     Private Const Noite As Integer = 17002
 
     ' The people, schedules and punches of ProcessamentoTests, processed once.
-    Private Shared Sub Processa()
-        GetType(ProcessamentoTests).GetMethod("Processa", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+    Friend Shared Sub Processa()
+        ProcessamentoTests.Processa()
         ' Their union and person type, and the occurrences they got, as the registers hold them.
         Programa.Sql("insert into SINDICATO (sinCodSindicato, sinNomeSindicato, sinHabilitado) select '017', 'Sindicato 017', 1 from dual where not exists (select 1 from SINDICATO where sinCodSindicato = '017')")
         Programa.Sql("insert into TIPO_PESSOA (tppCodTipoPessoa, tppDenominacao) select '01', 'Empregado' from dual where not exists (select 1 from TIPO_PESSOA where tppCodTipoPessoa = '01')")
@@ -26,7 +26,7 @@ Public Class RelatoriosDadosTests
 
     ' The occurrences the two people got, where the register lacks them (the occurrence register
     ' seeds the predefined ones only in an empty table, so they are taken away again after).
-    Private Shared Function Ocorrencias() As List(Of Integer)
+    Friend Shared Function Ocorrencias() As List(Of Integer)
         Dim incluidas As New List(Of Integer)
         For Each cod In New Integer() {2, 8, 18, 36}
             If CInt(Programa.Sql("select count(*) from CPA_OCORRENCIA where Codigo = " & cod & " and Sindicato = 'XXX' and TpPessoa = 'XX'").Fields(0).Value) = 0 Then
@@ -52,7 +52,7 @@ Public Class RelatoriosDadosTests
         Return String.Join(" ", linhas)
     End Function
 
-    Private Shared Sub Menu(ByVal indice As Integer)
+    Friend Shared Sub Menu(ByVal indice As Integer)
         Dim m As Object = Programa.Principal()
         Programa.Ui(Sub()
                         m = CtrPto.My.MyProject.Forms.MDIPonto
@@ -65,28 +65,11 @@ Public Class RelatoriosDadosTests
         Programa.Espera(200)
     End Sub
 
-    Private Shared Function Tela(Of T As Form)() As T
+    Friend Shared Function Tela(Of T As Form)() As T
         Dim achada As T = Nothing
         Programa.Ui(Sub() achada = CtrPto.My.MyProject.Forms.MDIPonto.MdiChildren.OfType(Of T)().FirstOrDefault(Function(f) f.Visible))
         Assert.NotNull(achada)
         Return achada
-    End Function
-
-    Private Shared Sub Imprime(ByVal tela As Form)
-        Programa.Ui(Sub()
-                        Dim barra As Control = CallByName(tela, "CRTBAR1", CallType.Get)
-                        barra.Controls.OfType(Of ToolStrip)().First().Items.OfType(Of ToolStripButton)().First(Function(i) i.ToolTipText = "Imprimir").PerformClick()
-                    End Sub)
-        Programa.Espera(300)
-    End Sub
-
-    ' The stand-in's record of this program written since antes (its report file lies under the
-    ' program's folder).
-    Private Shared Function Registro(ByVal antes As Date) As String
-        Dim pasta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Relatorios")
-        Dim a = IO.Directory.GetFiles(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "Relatorio_*.txt").Where(Function(f) IO.File.GetLastWriteTime(f) >= antes AndAlso IO.File.ReadAllText(f).Contains(pasta)).OrderBy(Function(f) IO.File.GetLastWriteTime(f)).LastOrDefault()
-        Assert.True(a IsNot Nothing, "nenhum relatório registrado: " & String.Join(" | ", Programa.Mensagens))
-        Return IO.File.ReadAllText(a)
     End Function
 
     ' Ocorrências (item 1) for 2026/11: the station's copy of the occurrences in
