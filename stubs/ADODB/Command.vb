@@ -4,8 +4,6 @@ Namespace ADODB
     Public Class Command
         Public Property ActiveConnection As Connection
         Public Property CommandText As String = ""
-        Public Property CommandType As CommandTypeEnum = CommandTypeEnum.adCmdText
-        Public Property CommandTimeout As Integer = 30
         Public ReadOnly Property Parameters As New Parameters
 
         Public Function CreateParameter(Optional Name As String = "", Optional Type As DataTypeEnum = DataTypeEnum.adEmpty, Optional Direction As ParameterDirectionEnum = ParameterDirectionEnum.adParamInput, Optional Size As Integer = 0, Optional Value As Object = Nothing) As Parameter

@@ -5,12 +5,10 @@ Namespace ADODB
 
     Public Class Connection
         Private mCnx As MySqlConnection
-        Private mTrans As MySqlTransaction
 
         Public Property ConnectionString As String = ""
         Public Property CommandTimeout As Integer = 30
         Public Property ConnectionTimeout As Integer = 15
-        Public Property CursorLocation As CursorLocationEnum = CursorLocationEnum.adUseServer
         Public ReadOnly Property Errors As New Errors
 
         Public ReadOnly Property State As ObjectStateEnum
@@ -48,7 +46,6 @@ Namespace ADODB
         Public Sub Close()
             If mCnx IsNot Nothing Then mCnx.Close()
             mCnx = Nothing
-            mTrans = Nothing
         End Sub
 
         Public Function Execute(CommandText As String, Optional ByRef RecordsAffected As Object = Nothing, Optional Options As Integer = -1) As Recordset
@@ -57,28 +54,13 @@ Namespace ADODB
             RecordsAffected = nAfetados
         End Function
 
-        Public Function BeginTrans() As Integer
-            Run(Sub() mTrans = mCnx.BeginTransaction())
-            Return 1
-        End Function
-
-        Public Sub CommitTrans()
-            Run(Sub() mTrans.Commit())
-            mTrans = Nothing
-        End Sub
-
-        Public Sub RollbackTrans()
-            Run(Sub() mTrans.Rollback())
-            mTrans = Nothing
-        End Sub
-
         ' Runs one statement with its positional (?) parameters; a statement that gives rows returns them all
         ' in an open Recordset (so that other statements may run while it is read), any other a closed one.
         Friend Function Query(sSQL As String, oParams As Parameters, ByRef nAfetados As Integer) As Recordset
             Dim rs As New Recordset
             Dim n As Integer
             Run(Sub()
-                    Using cmd As New MySqlCommand(sSQL, mCnx, mTrans)
+                    Using cmd As New MySqlCommand(sSQL, mCnx)
                         cmd.CommandTimeout = CommandTimeout
                         If oParams IsNot Nothing Then
                             For Each p As Parameter In oParams
@@ -103,7 +85,7 @@ Namespace ADODB
                 Errors.Clear()
                 oAcao()
             Catch ex As MySqlException
-                Errors.Add(New [Error] With {.Number = ex.Number, .Description = ex.Message, .NativeError = ex.Number, .SQLState = ex.SqlState, .Source = "MySqlConnector"})
+                Errors.Add(New [Error] With {.Number = ex.Number, .Description = ex.Message, .Source = "MySqlConnector"})
                 Throw
             End Try
         End Sub
@@ -112,8 +94,6 @@ Namespace ADODB
     Public Class [Error]
         Public Property Number As Integer
         Public Property Description As String
-        Public Property NativeError As Integer
-        Public Property SQLState As String
         Public Property Source As String
     End Class
 

@@ -17,11 +17,6 @@ Namespace ADODB
         adLockBatchOptimistic = 4
     End Enum
 
-    Public Enum CursorLocationEnum
-        adUseServer = 2
-        adUseClient = 3
-    End Enum
-
     Public Enum CommandTypeEnum
         adCmdUnspecified = -1
         adCmdText = 1

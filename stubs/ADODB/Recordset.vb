@@ -6,16 +6,12 @@ Namespace ADODB
     Public Class Recordset
         Private mNomes As String() = {}
         Private mTipos As Type() = {}
-        Private mTamanhos As Integer() = {}
         Private mLinhas As New List(Of Object())
         Private mPos As Integer
         Private mState As ObjectStateEnum = ObjectStateEnum.adStateClosed
         Private mFields As Fields
 
         Public Property ActiveConnection As Object
-        Public Property CursorLocation As CursorLocationEnum = CursorLocationEnum.adUseServer
-        Public Property CursorType As CursorTypeEnum = CursorTypeEnum.adOpenForwardOnly
-        Public Property LockType As LockTypeEnum = LockTypeEnum.adLockReadOnly
         Public Property Source As String = ""
 
         Public Sub New()
@@ -24,12 +20,10 @@ Namespace ADODB
 
         Friend Sub Load(rd As MySqlDataReader, oCnx As Connection)
             Dim n As Integer = rd.FieldCount
-            ReDim mNomes(n - 1) : ReDim mTipos(n - 1) : ReDim mTamanhos(n - 1)
-            Dim oEsquema = rd.GetColumnSchema()
+            ReDim mNomes(n - 1) : ReDim mTipos(n - 1)
             For i As Integer = 0 To n - 1
                 mNomes(i) = rd.GetName(i)
                 mTipos(i) = rd.GetFieldType(i)
-                mTamanhos(i) = If(oEsquema(i).ColumnSize, 0)
             Next
             Do While rd.Read()
                 Dim vLinha(n - 1) As Object
@@ -57,13 +51,11 @@ Namespace ADODB
                 rs = oCnx.Execute(CStr(Source))
                 Me.Source = CStr(Source)
             End If
-            mNomes = rs.mNomes : mTipos = rs.mTipos : mTamanhos = rs.mTamanhos : mLinhas = rs.mLinhas
+            mNomes = rs.mNomes : mTipos = rs.mTipos : mLinhas = rs.mLinhas
             mPos = 0
             mState = ObjectStateEnum.adStateOpen
             mFields = New Fields(Me)
             Me.ActiveConnection = rs.ActiveConnection
-            If CursorType <> CursorTypeEnum.adOpenUnspecified Then Me.CursorType = CursorType
-            If LockType <> LockTypeEnum.adLockUnspecified Then Me.LockType = LockType
         End Sub
 
         Public Sub Close()
@@ -97,44 +89,9 @@ Namespace ADODB
             End Get
         End Property
 
-        Public ReadOnly Property BOF As Boolean
-            Get
-                Return mPos < 0 OrElse mLinhas.Count = 0
-            End Get
-        End Property
-
-        Public ReadOnly Property RecordCount As Integer
-            Get
-                Return mLinhas.Count
-            End Get
-        End Property
-
-        Public Property AbsolutePosition As Integer
-            Get
-                If EOF OrElse BOF Then Return -1
-                Return mPos + 1
-            End Get
-            Set(value As Integer)
-                mPos = value - 1
-            End Set
-        End Property
-
-        Public Sub MoveFirst()
-            mPos = 0
-        End Sub
-
-        Public Sub MoveLast()
-            mPos = mLinhas.Count - 1
-        End Sub
-
         Public Sub MoveNext()
             If EOF Then Throw New InvalidOperationException("Either BOF or EOF is True, or the current record has been deleted.")
             mPos += 1
-        End Sub
-
-        Public Sub MovePrevious()
-            If BOF Then Throw New InvalidOperationException("Either BOF or EOF is True, or the current record has been deleted.")
-            mPos -= 1
         End Sub
 
         Friend ReadOnly Property Nomes As String()
@@ -145,10 +102,6 @@ Namespace ADODB
 
         Friend Function Tipo(i As Integer) As Type
             Return mTipos(i)
-        End Function
-
-        Friend Function Tamanho(i As Integer) As Integer
-            Return mTamanhos(i)
         End Function
 
         Friend Function Valor(i As Integer) As Object
@@ -214,12 +167,6 @@ Namespace ADODB
         Public ReadOnly Property Value As Object
             Get
                 Return mRs.Valor(mIdx)
-            End Get
-        End Property
-
-        Public ReadOnly Property DefinedSize As Integer
-            Get
-                Return mRs.Tamanho(mIdx)
             End Get
         End Property
 

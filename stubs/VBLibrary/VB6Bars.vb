@@ -377,9 +377,7 @@ Namespace Global.VBLibrary
         Public Property CancelError As Boolean
         Public Property DialogTitle As String = ""
         Public Property Filter As String = ""
-        Public Property FilterIndex As Integer = 1
         Public Property InitDir As String = ""
-        Public Property DefaultExt As String = ""
         Public Property FileName As String = ""
         Public Property Flags As Integer
 
@@ -408,7 +406,6 @@ Namespace Global.VBLibrary
 
         Public Sub ShowSave()
             Using d As New SaveFileDialog
-                If DefaultExt <> "" Then d.DefaultExt = DefaultExt
                 Run(d)
             End Using
         End Sub
@@ -416,12 +413,10 @@ Namespace Global.VBLibrary
         Private Sub Run(ByVal d As FileDialog)
             d.Title = DialogTitle
             d.Filter = Filter
-            If FilterIndex > 0 Then d.FilterIndex = FilterIndex
             d.InitialDirectory = InitDir
             d.FileName = FileName
             If d.ShowDialog(ParentForm) = DialogResult.OK Then
                 FileName = d.FileName
-                FilterIndex = d.FilterIndex
             ElseIf CancelError Then
                 Err.Raise(32755, "CommonDialog", "Cancel was selected.")
             End If

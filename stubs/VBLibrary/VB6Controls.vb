@@ -159,15 +159,6 @@ Namespace Global.VBLibrary
             End Set
         End Property
 
-        Public Property SelText As String
-            Get
-                Return SelectedText
-            End Get
-            Set(ByVal value As String)
-                SelectedText = value
-            End Set
-        End Property
-
     End Class
 
     Public Class VB6CommandButton

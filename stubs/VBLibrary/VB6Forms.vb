@@ -206,9 +206,6 @@ Namespace Global.VBLibrary
             If Position = 0 Then BringToFront() Else SendToBack()
         End Sub
 
-        Public Sub PrintForm()
-        End Sub
-
         Friend ReadOnly Property IsLoaded6 As Boolean
             Get
                 Return mLoaded
@@ -409,7 +406,6 @@ Namespace Global.VBLibrary
 
         Public Property AutoRedraw As Boolean
         Public Property Name6 As String
-        Public Property ParentForm6 As Form
 
         Public Property Align As VBRUN.AlignConstants
             Get
@@ -473,21 +469,11 @@ Namespace Global.VBLibrary
             End Get
         End Property
 
-        Public ReadOnly Property LBound As Integer
-            Get
-                Return If(mItems.Count = 0, 0, mItems.Keys.First())
-            End Get
-        End Property
-
         Public ReadOnly Property UBound As Integer
             Get
                 Return If(mItems.Count = 0, -1, mItems.Keys.Last())
             End Get
         End Property
-
-        Public Function GetIndex(ByVal item As T) As Short
-            Return mNames(item)
-        End Function
 
         Public Function GetEnumerator() As IEnumerator(Of T) Implements IEnumerable(Of T).GetEnumerator
             Return mItems.Values.GetEnumerator()

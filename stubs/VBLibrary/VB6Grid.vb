@@ -237,15 +237,6 @@ Namespace Global.VBLibrary
             End Set
         End Property
 
-        Public Property CellForeColor As Color
-            Get
-                Return Current.Style.ForeColor
-            End Get
-            Set(ByVal value As Color)
-                Current.Style.ForeColor = value
-            End Set
-        End Property
-
         Public Property CellFontBold As Boolean
             Get
                 Return If(Current.Style.Font, Font).Bold
@@ -298,15 +289,6 @@ Namespace Global.VBLibrary
                 Dim px As Integer = value \ VB6Twips.TwipsPerPixel
                 Columns(Index).Visible = px > 0
                 If px > 0 Then Columns(Index).Width = Math.Max(px, 2)
-            End Set
-        End Property
-
-        Public Property RowHeight(ByVal Index As Integer) As Integer
-            Get
-                Return MyBase.Rows(Index).Height * VB6Twips.TwipsPerPixel
-            End Get
-            Set(ByVal value As Integer)
-                MyBase.Rows(Index).Height = Math.Max(value \ VB6Twips.TwipsPerPixel, 3)
             End Set
         End Property
 
