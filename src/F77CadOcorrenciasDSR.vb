@@ -532,14 +532,17 @@ L1:
             End If
 
             ' The union chosen in the combo counts this occurrence (code, its own union and tipo
-            ' pessoa) for its DSR; clicking it again removes it.
+            ' pessoa, XXX and XX for a general occurrence, as in CPA_OCORRENCIA) for its DSR;
+            ' clicking it again removes it.
             sSindicato = VB.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2)
+            Dim sSindOcor As String = If(txSindicato.Text = "", "XXX", txSindicato.Text)
+            Dim sTpPessoa As String = If(txTpPessoa.Text = "", "XX", txTpPessoa.Text)
             sChave = " WHERE Sindicato = ? AND CodigoOcor = ? AND SindicatoOcor = ? AND TpPessoaOcor = ?"
-            If fBDValor(HSIS.BDConexao, "SELECT COUNT(*) FROM CPA_OCORRENCIA_DSR" & sChave, sSindicato, Val(txCodOcorr.Text), txSindicato.Text, txTpPessoa.Text) > 0 Then
-                sBDExecuta(HSIS.BDConexao, "DELETE FROM CPA_OCORRENCIA_DSR" & sChave, sSindicato, Val(txCodOcorr.Text), txSindicato.Text, txTpPessoa.Text)
+            If fBDValor(HSIS.BDConexao, "SELECT COUNT(*) FROM CPA_OCORRENCIA_DSR" & sChave, sSindicato, Val(txCodOcorr.Text), sSindOcor, sTpPessoa) > 0 Then
+                sBDExecuta(HSIS.BDConexao, "DELETE FROM CPA_OCORRENCIA_DSR" & sChave, sSindicato, Val(txCodOcorr.Text), sSindOcor, sTpPessoa)
             Else
                 sBDExecuta(HSIS.BDConexao, "INSERT INTO CPA_OCORRENCIA_DSR (Sindicato, CodigoOcor, SindicatoOcor, TpPessoaOcor, Quantidade, Proporcional) VALUES (?, ?, ?, ?, ?, ?)",
-                           sSindicato, Val(txCodOcorr.Text), txSindicato.Text, txTpPessoa.Text, Val(txMinutosDSR.Text), CShort(chkProporcional.Value))
+                           sSindicato, Val(txCodOcorr.Text), sSindOcor, sTpPessoa, Val(txMinutosDSR.Text), CShort(chkProporcional.Value))
             End If
 
             .ClearSelection()

@@ -244,7 +244,7 @@ Final:
 				Call mnuCadOpc_Click(5)
 
 			Case "DISPOSITIVO"
-				Call mnuCadOpc_Click(8)
+				Call mnuCadOpc_Click(9)
 
 			Case "OCORRENCIA"
 				Call mnuCadOpc_Click(10)

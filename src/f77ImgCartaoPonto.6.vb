@@ -273,13 +273,13 @@ Partial Class f77ImgCartaoPonto
             sSQL = sSQL & " and Competencia = " & [oF].Competencia
             sSQL = sSQL & " and Indice = " & [oF].Indice
         ElseIf HSIS.BDClasse = 3 Then
-            sSQL = "update CPA_OCORRENCIA_PONTO c set Justificativa = '" & Replace(lblJustifMarcacao.Caption, "'", "''") & "'"
-            sSQL = sSQL & " , ValorAbonado = 1"
-            sSQL = sSQL & " from (select * from CPA_OCORRENCIA_PONTO"
+            sSQL = "update CPA_OCORRENCIA_PONTO c, (select * from CPA_OCORRENCIA_PONTO"
             sSQL = sSQL & " Where Codpessoa = " & [oF].CodPessoa
             sSQL = sSQL & " and Competencia = " & [oF].Competencia
             sSQL = sSQL & " and Indice = " & [oF].Indice
             sSQL = sSQL & " limit 1) sub "
+            sSQL = sSQL & " set c.Justificativa = '" & Replace(lblJustifMarcacao.Caption, "'", "''") & "'"
+            sSQL = sSQL & " , c.ValorAbonado = 1"
             sSQL = sSQL & " Where c.Codpessoa = sub.CodPessoa"
             sSQL = sSQL & " and c.Competencia = sub.Competencia"
             sSQL = sSQL & " and c.Indice = sub.Indice"
@@ -507,13 +507,13 @@ Partial Class f77ImgCartaoPonto
                 sSQL = sSQL & " and Competencia = " & [oF].Competencia
                 sSQL = sSQL & " and Indice = " & [oF].Indice
             ElseIf HSIS.BDClasse = 3 Then
-                sSQL = "update CPA_OCORRENCIA_PONTO c set Justificativa = '" & Replace(lblJustifMarcacao.Caption, "'", "''") & "'"
-                sSQL = sSQL & " , ValorAbonado = 1"
-                sSQL = sSQL & " from (select * from CPA_OCORRENCIA_PONTO"
+                sSQL = "update CPA_OCORRENCIA_PONTO c, (select * from CPA_OCORRENCIA_PONTO"
                 sSQL = sSQL & " Where Codpessoa = " & [oF].CodPessoa
                 sSQL = sSQL & " and Competencia = " & [oF].Competencia
                 sSQL = sSQL & " and Indice = " & [oF].Indice
                 sSQL = sSQL & " limit 1) sub "
+                sSQL = sSQL & " set c.Justificativa = '" & Replace(lblJustifMarcacao.Caption, "'", "''") & "'"
+                sSQL = sSQL & " , c.ValorAbonado = 1"
                 sSQL = sSQL & " Where c.Codpessoa = sub.CodPessoa"
                 sSQL = sSQL & " and c.Competencia = sub.Competencia"
                 sSQL = sSQL & " and c.Indice = sub.Indice"

@@ -284,11 +284,11 @@ Trata:
 	End Sub
 
 	Private Sub VB6CommandButton1_Click() Handles VB6CommandButton1.Click
-		sMarca(ListColab, True)
+		sMarca(ListColab, False)
 	End Sub
 
 	Private Sub VB6CommandButton2_Click() Handles VB6CommandButton2.Click
-		sMarca(ListColab, False)
+		sMarca(ListColab, True)
 	End Sub
 
 	' A aba Colaboradores (6) lista os colaboradores com os filtros das outras abas.

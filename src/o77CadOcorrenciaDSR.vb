@@ -50,8 +50,9 @@ Friend Class o77CadOcorrenciaDSR
             oOcor = New o77OcorrenciaDSR
             With oOcor
                 .Codigo = CShort(0 & oRs.Fields("CodigoOcor").Value)
-                .SindicatoOcor = "" & oRs.Fields("SindicatoOcor").Value
-                .TpPessoa = "" & oRs.Fields("TpPessoaOcor").Value
+                ' A ocorrência geral (sindicato XXX, tipo XX) aparece em branco na tela.
+                .SindicatoOcor = Replace("" & oRs.Fields("SindicatoOcor").Value, "XXX", "")
+                .TpPessoa = Replace("" & oRs.Fields("TpPessoaOcor").Value, "XX", "")
                 .Quantidade = CDbl(0 & oRs.Fields("Quantidade").Value)
                 .Proporcional = CShort(0 & oRs.Fields("Proporcional").Value)
             End With

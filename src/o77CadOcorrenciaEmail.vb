@@ -56,8 +56,9 @@ Friend Class o77CadOcorrenciaEmail
             With oOcor
                 .Sindicato = "" & oRs.Fields("Sindicato").Value
                 .Codigo = CShort(0 & oRs.Fields("CodigoOcor").Value)
-                .SindicatoOcor = "" & oRs.Fields("SindicatoOcor").Value
-                .TpPessoa = "" & oRs.Fields("TpPessoaOcor").Value
+                ' A ocorrência geral (sindicato XXX, tipo XX) aparece em branco na tela.
+                .SindicatoOcor = Replace("" & oRs.Fields("SindicatoOcor").Value, "XXX", "")
+                .TpPessoa = Replace("" & oRs.Fields("TpPessoaOcor").Value, "XX", "")
                 .Quantidade = CDbl(0 & oRs.Fields("Quantidade").Value)
             End With
             mOcorrencias.Add(oOcor)
@@ -72,11 +73,14 @@ Friend Class o77CadOcorrenciaEmail
         Const ctChave As String = " WHERE Sindicato = ? AND CodigoOcor = ? AND SindicatoOcor = ? AND TpPessoaOcor = ?"
         sChecaConexao("Salva")
         With pOcor
-            If fBDValor(mCnx, "SELECT COUNT(*) FROM CPA_OCORRENCIA_EMAIL" & ctChave, .Sindicato, .Codigo, .SindicatoOcor, .TpPessoa) > 0 Then
-                sBDExecuta(mCnx, "DELETE FROM CPA_OCORRENCIA_EMAIL" & ctChave, .Sindicato, .Codigo, .SindicatoOcor, .TpPessoa)
+            ' A ocorrência geral, em branco na tela, é gravada como em CPA_OCORRENCIA: XXX e XX.
+            Dim sSindOcor As String = If(.SindicatoOcor = "", "XXX", .SindicatoOcor)
+            Dim sTpPessoa As String = If(.TpPessoa = "", "XX", .TpPessoa)
+            If fBDValor(mCnx, "SELECT COUNT(*) FROM CPA_OCORRENCIA_EMAIL" & ctChave, .Sindicato, .Codigo, sSindOcor, sTpPessoa) > 0 Then
+                sBDExecuta(mCnx, "DELETE FROM CPA_OCORRENCIA_EMAIL" & ctChave, .Sindicato, .Codigo, sSindOcor, sTpPessoa)
             Else
                 sBDExecuta(mCnx, "INSERT INTO CPA_OCORRENCIA_EMAIL (Sindicato, CodigoOcor, SindicatoOcor, TpPessoaOcor, Quantidade) VALUES (?, ?, ?, ?, ?)",
-                           .Sindicato, .Codigo, .SindicatoOcor, .TpPessoa, .Quantidade)
+                           .Sindicato, .Codigo, sSindOcor, sTpPessoa, .Quantidade)
             End If
         End With
     End Sub

@@ -1300,13 +1300,13 @@ Friend Class o77CartaoPonto
             sCmd.Append(" and Indice = " & pDO.Indice)
         ElseIf HSIS.BDClasse = CR77LibCnx.crSGBDP_MySql Then
             sCmd.Clear()
-            sCmd.Append("update CPA_OCORRENCIA_PONTO c set Justificativa = '" & Replace(pDO.Justificativa, "'", "''") & "'")
-            sCmd.Append(" from (select * from CPA_OCORRENCIA_PONTO")
+            sCmd.Append("update CPA_OCORRENCIA_PONTO c, (select * from CPA_OCORRENCIA_PONTO")
 
             sCmd.Append(" Where Codpessoa = " & pDO.CodPessoa)
             sCmd.Append(" and Competencia = " & pDO.Competencia)
             sCmd.Append(" and Indice = " & pDO.Indice)
             sCmd.Append(" limit 1) sub ")
+            sCmd.Append(" set c.Justificativa = '" & Replace(pDO.Justificativa, "'", "''") & "'")
 
             sCmd.Append(" Where c.Codpessoa = sub.CodPessoa")
             sCmd.Append(" and c.Competencia = sub.Competencia")

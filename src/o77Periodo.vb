@@ -43,7 +43,8 @@ Friend Class o77Periodo
         Else
             iAno = CInt(sComp) \ 100 : iMes = CInt(sComp) Mod 100
         End If
-        dMes = New Date(iAno, iMes, 1)
+        ' Como no VB6, um mês além de 12 passa ao ano seguinte (DateSerial).
+        dMes = DateSerial(iAno, iMes, 1)
 
         If pDiaFechamento <= 0 Then
             mInicio = dMes
@@ -52,7 +53,7 @@ Friend Class o77Periodo
             ' Um fechamento além do fim do mês fica no último dia (fechamento 31 em fevereiro).
             dAnterior = dMes.AddMonths(-1)
             mInicio = New Date(dAnterior.Year, dAnterior.Month, Math.Min(pDiaFechamento, Date.DaysInMonth(dAnterior.Year, dAnterior.Month))).AddDays(1)
-            mTermino = New Date(iAno, iMes, Math.Min(pDiaFechamento, Date.DaysInMonth(iAno, iMes)))
+            mTermino = New Date(dMes.Year, dMes.Month, Math.Min(pDiaFechamento, Date.DaysInMonth(dMes.Year, dMes.Month)))
         End If
 
         DataInicio = mInicio.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)

@@ -1620,12 +1620,12 @@ proximoDia:
                                         sSQL = sSQL & " and Competencia = " & REG.Competencia
                                         sSQL = sSQL & " and Indice = " & oPeriodo.GetIndice(rsTR2!datamarcacao)
                                     ElseIf HSIS.BDClasse = 3 Then
-                                        sSQL = "update CPA_OCORRENCIA_PONTO c set Justificativa = '" & Replace("" & rsTR2!motivo, "'", "''") & "'"
-                                        sSQL = sSQL & " from (select * from CPA_OCORRENCIA_PONTO"
+                                        sSQL = "update CPA_OCORRENCIA_PONTO c, (select * from CPA_OCORRENCIA_PONTO"
                                         sSQL = sSQL & " Where Codpessoa = " & REG.IUP
                                         sSQL = sSQL & " and Competencia = " & REG.Competencia
                                         sSQL = sSQL & " and Indice = " & oPeriodo.GetIndice(rsTR2!datamarcacao)
                                         sSQL = sSQL & " limit 1) sub "
+                                        sSQL = sSQL & " set c.Justificativa = '" & Replace("" & rsTR2!motivo, "'", "''") & "'"
                                         sSQL = sSQL & " Where c.Codpessoa = sub.CodPessoa"
                                         sSQL = sSQL & " and c.Competencia = sub.Competencia"
                                         sSQL = sSQL & " and c.Indice = sub.Indice"

@@ -345,6 +345,19 @@ Public Class CadastrosHorariosTests
         Assert.Equal("Escala S14", Valor("select Descricao from CPA_ESCALA where CodEscala = 'S14E' and Competencia = 202401"))
         Assert.Equal(2, CInt(Valor("select count(*) from CPA_ESCALA_PADRAO where CodEscala = 'S14E' and CodHorario = 'S14E1'")))
         Assert.Equal(2, CInt(Valor("select count(*) from CPA_ESCALA_DETALHE where Cracha = '914001' and CodHorario = 'S14E1' and Competencia = 202401")))
+
+        ' "Escala Padrão Cadastrada" of the roster chosen in the list shows the stored days, locked.
+        Programa.Ui(Sub() t.Close())
+        Botao(f, "Cancelar")
+        ClicaLinha(f.grGrid, "S14E", 1)
+        Botao(f, "Editar")
+        Clica(f.cmdPadrao)
+        Programa.Espera()
+        t = Tela(Of CtrPto.f77EscalaPorTurmaNew)()
+        Programa.Ui(Sub()
+                        Assert.True(t.Visible AndAlso Not t.frEscala.Enabled)
+                        Assert.Equal({True, True, False}, {1, 2, 3}.Select(Function(x) t.lblHorario(x).Caption <> "").ToArray())
+                    End Sub)
     End Sub
 
     <Fact>

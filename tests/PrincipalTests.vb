@@ -334,6 +334,11 @@ Public Class PrincipalTests
         Assert.NotNull(calc)
         Fecha(calc)
 
+        Clica(m.Toolbar.Buttons.Item("DISPOSITIVO").Item)
+        Dim disp = Aberta(Of CtrPto.f77CadDispositivo)()
+        Assert.NotNull(disp)
+        Fecha(disp)
+
         ' CALENDAR returns the day chosen in the calendar window.
         Responde("Calendário")
         Clica(m.Toolbar.Buttons.Item("CALENDAR").Item)

@@ -23,7 +23,7 @@ Public Class ProcessamentoTests
         Programa.Sql("insert into PESSOA_FISICA (pfiCodPessoa, pfiPISNumeroDigito) values (" & cod & ", '" & pis & "')")
         Programa.Sql("insert into PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) values (" & cod & ", 'L17', '2020-01-01')")
         Programa.Sql("insert into PESSOA_FIS_FUNC (pffCodPessoa, pffCodHorario, pffCodSindicato) values (" & cod & ", '" & horario & "', '017')")
-        Programa.Sql("insert into PESSOA_PESS (pesCodPessoa, pesNomeExtenso, pesTipoPessoa) values (" & cod & ", 'Pessoa " & cod & "', '01')")
+        Programa.Sql("insert into PESSOA_PESS (pesCodPessoa, pesNomeExtenso, pesTipoPessoa, pesEmail) values (" & cod & ", 'Pessoa " & cod & "', '01', 'p" & cod & "@empresa.com')")
         Programa.Sql("insert into CPA_PESSOA (CodPessoa, Cracha, VIP, TipoHorario) values (" & cod & ", '" & cod & "', 0, 0)")
         Programa.Sql("insert into MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteNroFilial, mteUltSituacao) values ('0001', " & cod & ", '" & cod & "', 'Pessoa " & cod & "', 1, 1)")
     End Sub
@@ -88,6 +88,8 @@ Public Class ProcessamentoTests
                         t.txCompetencia.Text = "202611"
                         t.txCompetencia_LostFocus()
                         t.SSTab.Tab = 6
+                        t.VB6CommandButton2.PerformClick()
+                        Assert.Equal(t.ListColab.ListCount, t.ListColab.SelCount)
                         For i = 0 To t.ListColab.ListCount - 1
                             Dim cod = Val(Mid(t.ListColab.List(i), 112))
                             t.ListColab.Selected(i) = (cod = Dia Or cod = Noite)
@@ -176,6 +178,45 @@ Public Class ProcessamentoTests
             Assert.Equal(480, Ocorrencia(Outra, 3, 6))
         Finally
             apaga()
+        End Try
+    End Sub
+
+    ' An e-mail alert on a general occurrence (blank union and person type on the screen): the
+    ' 20 minutes late of 2/11 pass the 10 of union 017, and processing queues the message.
+    <Fact>
+    Public Sub Aviso_por_email_de_ocorrencia_geral_entra_na_fila()
+        Processa()
+        Programa.Sql("delete from SINDICATO where sinCodSindicato = '017'")
+        Programa.Sql("insert into SINDICATO (sinCodSindicato, sinNomeSindicato, sinHabilitado) values ('017', 'Sindicato 017', 0)")
+        Programa.Sql("delete from EML_AVISO where emlCodPessoa = " & Dia)
+        Programa.Sql("delete from CPA_PARAMETRO where CodEmpresa = '0001' and Codigo = 75")
+        Programa.Sql("insert into CPA_PARAMETRO (CodEmpresa, Codigo, Descricao, Valor) values ('0001', 75, 'Envia e-mail', '2')")
+        Programa.Sql("replace into EML_CADASTRO_EMAIL (cemTipoEmail, cemCodEmailCorp, cemHabilitado) values (13, 17, 0)")
+        Programa.Sql("replace into EML_SERVIDOR (esvCodigo, esvHabilitado) values (17, 0)")
+        Programa.Sql("replace into EML_EMAIL_CORPOR (ecoCodigo, ecoEmail) values (17, 'ponto@empresa.com')")
+        Dim m = Programa.Principal()
+        Try
+            ' The occurrence register seeds the predefined occurrences when it opens.
+            Programa.Ui(Sub()
+                            m.mnuCadOpc_010.PerformClick()
+                            m.MdiChildren.OfType(Of CtrPto.f77CadOcorrenciasNew)().Single().Close()
+                        End Sub)
+            Programa.Ui(Sub() m.mnuCadOpc_017.PerformClick())
+            Programa.Ui(Sub()
+                            Dim f = m.MdiChildren.OfType(Of CtrPto.F77CadOcorrenciasEmail)().Single()
+                            f.cbSindicato.ListIndex = Enumerable.Range(0, f.cbSindicato.Items.Count).First(Function(i) f.cbSindicato.Items(i).ToString().StartsWith("017 - "))
+                            f.txMinutosEmail.Text = "10"
+                            f.grGrid1.CurrentCell = f.grGrid1.Rows.Cast(Of DataGridViewRow)().First(Function(r) "" & r.Cells(0).Value = "0002" AndAlso "" & r.Cells(2).Value = "" AndAlso "" & r.Cells(3).Value = "").Cells(0)
+                            GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.grGrid1, New Object() {EventArgs.Empty})
+                            f.Close()
+                        End Sub)
+            preparado = False
+            Processa()
+            Assert.Equal(1, CInt(Programa.Valor("select count(*) from EML_AVISO where emlCodAviso = 13 and emlCodPessoa = " & Dia)))
+            Assert.Contains("Limite de Horas", "" & Programa.Valor("select eeeAssunto from EML_EMAIL_ENVIO where eeePara = 'p" & Dia & "@empresa.com'"))
+        Finally
+            Programa.Sql("delete from CPA_OCORRENCIA_EMAIL where Sindicato = '017'")
+            Programa.Sql("delete from CPA_PARAMETRO where CodEmpresa = '0001' and Codigo = 75")
         End Try
     End Sub
 

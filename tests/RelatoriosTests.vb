@@ -88,8 +88,10 @@ Public Class RelatoriosTests
                     End Sub)
     End Sub
 
-    ' A competence that is no month is refused with the screen's message, and nothing is printed.
+    ' A competence that is no month is refused with the screen's message, also on leaving the
+    ' field, and nothing is printed.
     <Theory>
+    <InlineData(1)>
     <InlineData(5)>
     <InlineData(3)>
     Public Sub CompetenciaInvalidaRecusada(ByVal indice As Integer)
@@ -97,12 +99,16 @@ Public Class RelatoriosTests
         Dim tela As Form = Nothing
         Programa.Ui(Sub()
                         For Each f As Form In Application.OpenForms.Cast(Of Form)().Concat(CtrPto.My.MyProject.Forms.MDIPonto.MdiChildren)
-                            If (TypeOf f Is CtrPto.F77RelBancoHorasNew2 OrElse TypeOf f Is CtrPto.F77RelEspelhoPontoNew) AndAlso f.Visible Then tela = f
+                            If (TypeOf f Is CtrPto.F77RelBancoHorasNew2 OrElse TypeOf f Is CtrPto.F77RelEspelhoPontoNew OrElse TypeOf f Is CtrPto.F77RelOcorrencias) AndAlso f.Visible Then tela = f
                         Next
                     End Sub)
         Assert.NotNull(tela)
-        Programa.Ui(Sub() CallByName(tela, "mskCompet", CallType.Get).Text = "202613")
         Programa.Mensagens.Clear()
+        Programa.Ui(Sub()
+                        Dim campo As Control = CallByName(tela, "mskCompet", CallType.Get)
+                        campo.Text = "202613"
+                        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(campo, New Object() {EventArgs.Empty})
+                    End Sub)
         Botao(tela, "Imprimir")
         Programa.Espera(300)
         Fecha(tela)

@@ -168,10 +168,15 @@ Namespace Global.VBLibrary
             Return 0
         End Function
 
-        ''' VB6 Load: creates the form's window state and runs its Load event, without showing it.
+        ''' VB6 Load: creates the form's window state and runs its Load event. As in VB6, an MDI
+        ''' child is shown too, and activated once the calling code is done; any other form stays
+        ''' hidden.
         Public Sub Load6(ByVal Form As Object)
             Dim f As VB6Form = TryCast(Form, VB6Form)
-            If f IsNot Nothing Then f.LoadForm()
+            If f Is Nothing Then Return
+            f.LoadForm()
+            Dim mdi As VB6MdiForm = VB6MdiForm.Current
+            If f.MDIChild AndAlso mdi IsNot Nothing AndAlso mdi.IsHandleCreated Then mdi.BeginInvoke(New Action(AddressOf f.Show))
         End Sub
 
         ''' VB6 Unload: QueryUnload and Unload (either may cancel), then the form is closed and freed.
