@@ -74,12 +74,23 @@ Public Class ProcessamentoTests
         Marca(Noite, "2026-11-02", "2200")
         Marca(Noite, "2026-11-03", "0500")
 
+        Empresa()
+        ProcessaTela(Dia, Noite)
+        preparado = True
+    End Sub
+
+    ' The user picks company 0001 again: its parameters are read anew.
+    Private Shared Sub Empresa()
         Dim m = Programa.Principal()
-        ' The user picks company 0001 again: its parameters are read anew.
         Programa.Ui(Sub()
                         m.cbEmpresa.ListIndex = Enumerable.Range(0, m.cbEmpresa.Items.Count).First(Function(i) m.cbEmpresa.Items(i).ToString().StartsWith("0001"))
                         m.GetType().GetMethod("cbEmpresa_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, Nothing)
                     End Sub)
+    End Sub
+
+    ' Apontamentos > Processa Marcações for 2026/11, these people chosen in its Colaboradores tab.
+    Private Shared Sub ProcessaTela(ByVal ParamArray pessoas As Integer())
+        Dim m = Programa.Principal()
         Programa.Ui(Sub() m.GetType().GetMethod("mnuOperOpc_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, New Object() {CShort(2)}))
         Programa.Ui(Sub()
                         Dim t = CtrPto.My.MyProject.Forms.f77ProcessaMarcacaoNew
@@ -91,12 +102,20 @@ Public Class ProcessamentoTests
                         t.VB6CommandButton2.PerformClick()
                         Assert.Equal(t.ListColab.ListCount, t.ListColab.SelCount)
                         For i = 0 To t.ListColab.ListCount - 1
-                            Dim cod = Val(Mid(t.ListColab.List(i), 112))
-                            t.ListColab.Selected(i) = (cod = Dia Or cod = Noite)
+                            t.ListColab.Selected(i) = pessoas.Contains(CInt(Val(Mid(t.ListColab.List(i), 112))))
                         Next
                         t.cmdProcessa_Click()
                     End Sub)
-        preparado = True
+    End Sub
+
+    ' A third person, taken away again: the closing jobs count the two others alone.
+    Private Shared Sub Apaga(ByVal cod As Integer)
+        For Each t In New String() {"PESSOA_FISICA where pfiCodPessoa", "PESSOA_FUNC where pfuCodPessoa", "PESSOA_FIS_FUNC where pffCodPessoa",
+                                    "PESSOA_PESS where pesCodPessoa", "CPA_PESSOA where CodPessoa", "MATRICULA_EXTERNA where mteCodPessoa",
+                                    "CPA_OCORRENCIA_PONTO where CodPessoa", "CPA_IMAGEM_PONTO where CodPessoa", "CPA_AFD_TR3 where CodPessoa",
+                                    "CPA_MOVIMENTO_APURADO where CodPessoa"}
+            Programa.Sql("delete from " & t & " = " & cod)
+        Next
     End Sub
 
     <Fact>
@@ -139,16 +158,7 @@ Public Class ProcessamentoTests
     Public Sub CST0046_TelaAntigaProcessaAFaixaDeCrachas()
         Processa()
         Const Outra As Integer = 17003
-        ' The third person is taken away again: the closing jobs count the two others alone.
-        Dim apaga = Sub()
-                        For Each t In New String() {"PESSOA_FISICA where pfiCodPessoa", "PESSOA_FUNC where pfuCodPessoa", "PESSOA_FIS_FUNC where pffCodPessoa",
-                                                    "PESSOA_PESS where pesCodPessoa", "CPA_PESSOA where CodPessoa", "MATRICULA_EXTERNA where mteCodPessoa",
-                                                    "CPA_OCORRENCIA_PONTO where CodPessoa", "CPA_IMAGEM_PONTO where CodPessoa", "CPA_AFD_TR3 where CodPessoa",
-                                                    "CPA_MOVIMENTO_APURADO where CodPessoa"}
-                            Programa.Sql("delete from " & t & " = " & Outra)
-                        Next
-                    End Sub
-        apaga()
+        Apaga(Outra)
         Pessoa(Outra, "H17D")
         ' The badge range becomes a range of registrations of the first badge's grouping.
         Programa.Sql("update MATRICULA_EXTERNA set mteCodAgrupMatr = '01' where mteCodPessoa = " & Outra)
@@ -177,30 +187,32 @@ Public Class ProcessamentoTests
             Assert.Equal(30, Ocorrencia(Outra, 2, 2))
             Assert.Equal(480, Ocorrencia(Outra, 3, 6))
         Finally
-            apaga()
+            Apaga(Outra)
         End Try
     End Sub
 
-    ' An e-mail alert on a general occurrence (blank union and person type on the screen): the
-    ' 20 minutes late of 2/11 pass the 10 of union 017, and processing queues the message.
+    ' An e-mail alert on a general occurrence (blank union and person type on the screen): a third
+    ' person of union 017, 30 minutes late on 2/11, passes the 10 minutes, and processing queues
+    ' the message.
     <Fact>
     Public Sub Aviso_por_email_de_ocorrencia_geral_entra_na_fila()
         Processa()
+        Const Outra As Integer = 17004
+        Apaga(Outra)
+        Pessoa(Outra, "H17D")
+        Marca(Outra, "2026-11-02", "0830", "1200", "1300", "1700")
         Programa.Sql("delete from SINDICATO where sinCodSindicato = '017'")
         Programa.Sql("insert into SINDICATO (sinCodSindicato, sinNomeSindicato, sinHabilitado) values ('017', 'Sindicato 017', 0)")
-        Programa.Sql("delete from EML_AVISO where emlCodPessoa = " & Dia)
+        Programa.Sql("delete from EML_AVISO where emlCodPessoa = " & Outra)
         Programa.Sql("delete from CPA_PARAMETRO where CodEmpresa = '0001' and Codigo = 75")
         Programa.Sql("insert into CPA_PARAMETRO (CodEmpresa, Codigo, Descricao, Valor) values ('0001', 75, 'Envia e-mail', '2')")
         Programa.Sql("replace into EML_CADASTRO_EMAIL (cemTipoEmail, cemCodEmailCorp, cemHabilitado) values (13, 17, 0)")
         Programa.Sql("replace into EML_SERVIDOR (esvCodigo, esvHabilitado) values (17, 0)")
         Programa.Sql("replace into EML_EMAIL_CORPOR (ecoCodigo, ecoEmail) values (17, 'ponto@empresa.com')")
+        Dim incluidas = RelatoriosDadosTests.Ocorrencias()
         Dim m = Programa.Principal()
         Try
-            ' The occurrence register seeds the predefined occurrences when it opens.
-            Programa.Ui(Sub()
-                            m.mnuCadOpc_010.PerformClick()
-                            m.MdiChildren.OfType(Of CtrPto.f77CadOcorrenciasNew)().Single().Close()
-                        End Sub)
+            Empresa()
             Programa.Ui(Sub() m.mnuCadOpc_017.PerformClick())
             Programa.Ui(Sub()
                             Dim f = m.MdiChildren.OfType(Of CtrPto.F77CadOcorrenciasEmail)().Single()
@@ -210,13 +222,15 @@ Public Class ProcessamentoTests
                             GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.grGrid1, New Object() {EventArgs.Empty})
                             f.Close()
                         End Sub)
-            preparado = False
-            Processa()
-            Assert.Equal(1, CInt(Programa.Valor("select count(*) from EML_AVISO where emlCodAviso = 13 and emlCodPessoa = " & Dia)))
-            Assert.Contains("Limite de Horas", "" & Programa.Valor("select eeeAssunto from EML_EMAIL_ENVIO where eeePara = 'p" & Dia & "@empresa.com'"))
+            ProcessaTela(Outra)
+            Assert.Equal(1, CInt(Programa.Valor("select count(*) from EML_AVISO where emlCodAviso = 13 and emlCodPessoa = " & Outra)))
+            Assert.Contains("Limite de Horas", "" & Programa.Valor("select eeeAssunto from EML_EMAIL_ENVIO where eeePara = 'p" & Outra & "@empresa.com'"))
         Finally
             Programa.Sql("delete from CPA_OCORRENCIA_EMAIL where Sindicato = '017'")
             Programa.Sql("delete from CPA_PARAMETRO where CodEmpresa = '0001' and Codigo = 75")
+            If incluidas.Count > 0 Then Programa.Sql("delete from CPA_OCORRENCIA where Sindicato = 'XXX' and TpPessoa = 'XX' and Codigo in (" & String.Join(", ", incluidas) & ")")
+            Apaga(Outra)
+            Empresa()
         End Try
     End Sub
 
