@@ -74,18 +74,14 @@ Public Class ProcessamentoTests
         Marca(Noite, "2026-11-02", "2200")
         Marca(Noite, "2026-11-03", "0500")
 
-        Empresa()
-        ProcessaTela(Dia, Noite)
-        preparado = True
-    End Sub
-
-    ' The user picks company 0001 again: its parameters are read anew.
-    Private Shared Sub Empresa()
         Dim m = Programa.Principal()
+        ' The user picks company 0001 again: its parameters are read anew.
         Programa.Ui(Sub()
                         m.cbEmpresa.ListIndex = Enumerable.Range(0, m.cbEmpresa.Items.Count).First(Function(i) m.cbEmpresa.Items(i).ToString().StartsWith("0001"))
                         m.GetType().GetMethod("cbEmpresa_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, Nothing)
                     End Sub)
+        ProcessaTela(Dia, Noite)
+        preparado = True
     End Sub
 
     ' Apontamentos > Processa Marcações for 2026/11, these people chosen in its Colaboradores tab.
@@ -204,15 +200,16 @@ Public Class ProcessamentoTests
         Programa.Sql("delete from SINDICATO where sinCodSindicato = '017'")
         Programa.Sql("insert into SINDICATO (sinCodSindicato, sinNomeSindicato, sinHabilitado) values ('017', 'Sindicato 017', 0)")
         Programa.Sql("delete from EML_AVISO where emlCodPessoa = " & Outra)
-        Programa.Sql("delete from CPA_PARAMETRO where CodEmpresa = '0001' and Codigo = 75")
-        Programa.Sql("insert into CPA_PARAMETRO (CodEmpresa, Codigo, Descricao, Valor) values ('0001', 75, 'Envia e-mail', '2')")
         Programa.Sql("replace into EML_CADASTRO_EMAIL (cemTipoEmail, cemCodEmailCorp, cemHabilitado) values (13, 17, 0)")
         Programa.Sql("replace into EML_SERVIDOR (esvCodigo, esvHabilitado) values (17, 0)")
         Programa.Sql("replace into EML_EMAIL_CORPOR (ecoCodigo, ecoEmail) values (17, 'ponto@empresa.com')")
+        ' The register lists code 2 (taken away again after); the parameter 75 (e-mail to the
+        ' employee) as the company's pick reads it, without rebuilding the station's occurrences.
         Dim incluidas = RelatoriosDadosTests.Ocorrencias()
         Dim m = Programa.Principal()
+        Dim envia = CtrPto.L_LIB.oRegParam.EnviaEmail
         Try
-            Empresa()
+            CtrPto.L_LIB.oRegParam.EnviaEmail = 2
             Programa.Ui(Sub() m.mnuCadOpc_017.PerformClick())
             Programa.Ui(Sub()
                             Dim f = m.MdiChildren.OfType(Of CtrPto.F77CadOcorrenciasEmail)().Single()
@@ -227,10 +224,9 @@ Public Class ProcessamentoTests
             Assert.Contains("Limite de Horas", "" & Programa.Valor("select eeeAssunto from EML_EMAIL_ENVIO where eeePara = 'p" & Outra & "@empresa.com'"))
         Finally
             Programa.Sql("delete from CPA_OCORRENCIA_EMAIL where Sindicato = '017'")
-            Programa.Sql("delete from CPA_PARAMETRO where CodEmpresa = '0001' and Codigo = 75")
+            CtrPto.L_LIB.oRegParam.EnviaEmail = envia
             If incluidas.Count > 0 Then Programa.Sql("delete from CPA_OCORRENCIA where Sindicato = 'XXX' and TpPessoa = 'XX' and Codigo in (" & String.Join(", ", incluidas) & ")")
             Apaga(Outra)
-            Empresa()
         End Try
     End Sub
 
