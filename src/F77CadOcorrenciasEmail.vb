@@ -403,7 +403,7 @@ Err_Rotina:
                         sSindicato = ""
                     End If
                     ' A row matches on code, its own union and person type. Rows blanked for "XXX"
-                    ' or "XX" match the alerts stored as XXX or XX, which load blank. Each match overwrites
+                    ' or "XX" match the stored XXX or XX, which load blank. Each match overwrites
                     ' txMinutosEmail, so the single box ends up showing the last match's minutes.
                     If Val(oRow.Cells(0).Value) = oOcorEmail.Codigo And sSindicato = oOcorEmail.SindicatoOcor _
                     And oRow.Cells(3).Value = oOcorEmail.TpPessoa Then

@@ -179,29 +179,36 @@ Public Class OperacoesTests
         Fecha(f)
     End Sub
 
-    <Fact>
-    Public Sub CartaoPonto_MarcacaoIncluidaESalvaComJustificativa()
-        Pessoa(916004, "91600000044", "S16")
-        CartaoProcessado(916004)
+    ' The timecard of 2025/11 opened from its menu on the person, day 3 clicked in the grid, what
+    ' the user types there, then the code of reason 916 and Enter.
+    Private Shared Function CartaoDia3Justificado(cod As Integer, digita As Action(Of CtrPto.f77ImgCartaoPonto)) As CtrPto.f77ImgCartaoPonto
         Programa.Sql("DELETE FROM CPA_AFDT_MOTIVO WHERE Codigo = 916")
         Programa.Sql("INSERT INTO CPA_AFDT_MOTIVO (Codigo, Descricao) VALUES (916, 'Esquecimento S16')")
-        Programa.Sql("DELETE FROM CPA_AFDT_TR2 WHERE NroPIS = '91600000044'")
-
         Menu("mnuOperOpc", 7)
         Dim f = Tela(Of CtrPto.f77ImgCartaoPonto)("f77ImgCartaoPonto")
         Dim privado = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Programa.Ui(Sub()
                         f.txCompetencia.Text = "2025/11"
-                        f.CRMATR1.CR_SetPessoa(916004)
-                        ' A click on day 3 of the grid, an extra entry typed, the reason's code and Enter.
+                        f.CRMATR1.CR_SetPessoa(cod)
                         f.grGrid.Row = 3
                         f.grGrid.RowSel = 3
                         f.GetType().GetMethod("grGrid_MouseDown", privado).Invoke(f, New Object() {f.grGrid, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
-                        f.txE3.Text = "18:00"
+                        digita(f)
                         f.txcodJustMarcacao.Text = "916"
                         f.GetType().GetMethod("txcodJustMarcacao_KeyPress", privado).Invoke(f, New Object() {CShort(13)})
-                        f.cmdSalvaMarcacao_Click()
                     End Sub)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub CartaoPonto_MarcacaoIncluidaESalvaComJustificativa()
+        Pessoa(916004, "91600000044", "S16")
+        CartaoProcessado(916004)
+        Programa.Sql("DELETE FROM CPA_AFDT_TR2 WHERE NroPIS = '91600000044'")
+
+        ' An extra entry typed on day 3, then the reason.
+        Dim f = CartaoDia3Justificado(916004, Sub(c) c.txE3.Text = "18:00")
+        Programa.Ui(Sub() f.cmdSalvaMarcacao_Click())
         Assert.Equal("1800", CStr(Valor("SELECT TEEntrada FROM CPA_IMAGEM_PONTO WHERE CodPessoa = 916004 AND Competencia = " & Compet & " AND Indice = 3")))
         Assert.Equal("Esquecimento S16", CStr(Valor("SELECT Motivo FROM CPA_AFDT_TR2 WHERE NroPIS = '91600000044' AND HoraMarcacao = '1800'")))
         Fecha(f)
@@ -218,25 +225,14 @@ Public Class OperacoesTests
         Programa.Sql("INSERT INTO CPA_HORARIO_JORNADA (CodEmpHorario, CodHorario, Ciclo, DiaSemana, Turno1Inicio, Turno1Fim, Turno2Inicio, Turno2Fim, Folga) VALUES ('0001', 'S16', 1, 0, 480, 720, 780, 1020, 0)")
         Programa.Sql("UPDATE CPA_IMAGEM_PONTO SET Sindicato = '017', TEEntrada = IF(Indice = 3, '0750', '0'), Controle = IF(Indice = 3, '111110000000', Controle) WHERE CodPessoa = 916005")
         Programa.Sql("UPDATE CPA_IMAGEM_PONTO SET T1Entrada = '1200', T1Saida = '1300', T2Entrada = '1900', Controle = '111000000000' WHERE CodPessoa = 916005 AND Indice = 4")
-        Programa.Sql("DELETE FROM CPA_AFDT_MOTIVO WHERE Codigo = 916")
-        Programa.Sql("INSERT INTO CPA_AFDT_MOTIVO (Codigo, Descricao) VALUES (916, 'Esquecimento S16')")
         For Each m In {"03 0800", "03 1200", "03 1300", "03 1700", "04 0750", "04 1200", "04 1300", "04 1900"}
             Programa.Sql("INSERT INTO CPA_AFD_TR3 (Competencia, NroPIS, DataMarcacao, HoraMarcacao, Desconsidera, NroFabricaREP, PontoWEB, CodPessoa) VALUES (" & Compet & ", '91600000055', '2025-11-" & m.Substring(0, 2) & "', '" & m.Substring(3) & "', 0, '00000000000000001', 0, 916005)")
         Next
 
-        Menu("mnuOperOpc", 7)
-        Dim f = Tela(Of CtrPto.f77ImgCartaoPonto)("f77ImgCartaoPonto")
-        Dim privado = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim f = CartaoDia3Justificado(916005, Sub(c) Return)
         Programa.Ui(Sub()
-                        f.txCompetencia.Text = "2025/11"
-                        f.CRMATR1.CR_SetPessoa(916005)
-                        f.grGrid.Row = 3
-                        f.grGrid.RowSel = 3
-                        f.GetType().GetMethod("grGrid_MouseDown", privado).Invoke(f, New Object() {f.grGrid, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
-                        f.txcodJustMarcacao.Text = "916"
-                        f.GetType().GetMethod("txcodJustMarcacao_KeyPress", privado).Invoke(f, New Object() {CShort(13)})
                         Dim m = CtrPto.My.MyProject.Forms.MDIPonto
-                        m.GetType().GetMethod("mnuHorarioAlt_Click", privado).Invoke(m, New Object() {CShort(2)})
+                        m.GetType().GetMethod("mnuHorarioAlt_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m, New Object() {CShort(2)})
                     End Sub)
         Assert.True(Programa.Mensagens.Count = 0, String.Join(" | ", Programa.Mensagens))
         Assert.Equal("111100000000", CStr(Valor("SELECT Controle FROM CPA_IMAGEM_PONTO WHERE CodPessoa = 916005 AND Competencia = " & Compet & " AND Indice = 3")))
