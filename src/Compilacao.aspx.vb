@@ -172,7 +172,9 @@ Partial Class F77RelOcorrenciasRec
                     vlArrayExpXLS(pLinha, 46) = "" & ConvMin2Hora(CShort(Abon.ValorHora))
                     ListaAbonamento.Remove(Abon)
                 End If
-                iLinhaAnt = CShort(pLinha)
+                iLinhaAnt = CShort(pLinha + 1)
+            Else
+                pLinha -= 1
             End If
 
             ' Each call writes one occurrence column, while the fixed columns above are filled
@@ -202,6 +204,10 @@ Partial Class F77RelOcorrenciasRec
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         ' RunWorkerCompleted is raised on the thread that started the worker, so the recordset is
         ' handed over here for the rest of the form to use.
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical, "AVISO")
+            Exit Sub
+        End If
         dset = CType(e.Result, ADODB.Recordset)
     End Sub
 End Class
