@@ -252,6 +252,7 @@ Err_Rotina:
             cbSindicato.AddItem(RegS.Fields("sinCodSindicato").Value & " - " & RegS.Fields("sinNomeSindicato").Value, -1)
             RegS.MoveNext()
         End While
+        RegS.Close()
         cbSindicato.ListIndex = 0
 
         Me.Show(0, Nothing)
@@ -425,7 +426,7 @@ Err_Rotina:
         With grGrid1
             Dim DefaultBack As Drawing.Image()
 
-            If .CurrentRow.Cells(0).Value.Equals("") Then
+            If .CurrentRow Is Nothing OrElse .CurrentRow.Cells(0).Value Is Nothing OrElse .CurrentRow.Cells(0).Value.Equals("") Then
                 txCodOcorr.Text = ""
                 Exit Sub
             End If
