@@ -443,12 +443,14 @@ L1:
             ' An empty result leaves the list empty and only warns.
             If RS.EOF = True Then
                 VB6Methods.MsgBox6("Nenhum colaborador selecionado", MsgBoxStyle.Information, "AVISO")
+                RS.Close()
                 Exit Sub
             End If
             While RS.EOF = False
                 lstColab.AddItem(VB.Left((RS.Fields("mteNroMatrExterno").Value & Space(8)), 8) & " - " & VB.Left((RS.Fields("mteNomeExtenso").Value & Space(100)), 100) & RS.Fields("CodPessoa").Value)
                 RS.MoveNext()
             End While
+            RS.Close()
 
         End If
     End Sub
@@ -579,8 +581,10 @@ L1:
                 RS = CR77LibLogin.HSIS.BDConexao.Execute(sSQL)
                 If RS.EOF = False Then
                     nCiclo1 = RS.Fields("TipoCiclo").Value
+                    RS.Close()
 
                 Else
+                    RS.Close()
                     VB6Methods.MsgBox6("Horário " & sHorario & " não cadastrado no ponto, Processo cancelado.", MsgBoxStyle.Information, "AVISO")
                     ' A schedule missing from CPA_HORARIO stops the whole run, leaving the
                     ' remaining selected people unsaved. A missing punch history or an overlapping
@@ -618,10 +622,10 @@ L1:
 
 
                     Else
-                        sSQL = "select DataMarcada, Ciclo From CPA_IMAGEM_PONTO Where CodPessoa = " & lCodPessoa
+                        sSQL = "select DataMarcada, Ciclo From (select DataMarcada, Ciclo From CPA_IMAGEM_PONTO Where CodPessoa = " & lCodPessoa
                         sSQL = sSQL & " and DataMarcada <= " & CR77Lib.oLib.CR_fFormatData(VB6VariantMethods.DateAdd6("d", -1, txDiaPonte.FormattedText), CR77LibLogin.HSIS.BDClasse)
-                        sSQL = sSQL & " and rownum = 1"
-                        sSQL = sSQL & " order by DataMarcada desc"
+                        sSQL = sSQL & " order by DataMarcada desc)"
+                        sSQL = sSQL & " where rownum = 1"
                     End If
                     RS1 = CR77LibLogin.HSIS.BDConexao.Execute(sSQL)
                     If RS1.EOF = False Then
@@ -629,6 +633,8 @@ L1:
                         dData1 = RS1.Fields("DataMarcada").Value
                         'obtém o ciclo
                         nCiclo = RS1.Fields("Ciclo").Value
+                        RS1.Close()
+                        nDia = nCiclo
 
                         ' Marks that the next Sunday is the first one in the range, so it takes
                         ' the stored cycle instead of advancing it.
@@ -654,6 +660,7 @@ L1:
                             nDiaSem = VB6Support.Weekday6(dData, 1)
                         Next i
                     Else
+                        RS1.Close()
                         VB6Methods.MsgBox6("Colaborador sem nenhum período processado. Crachá(" & oCadCPess.GetCracha(lCodPessoa) & ")", MsgBoxStyle.Information, "AVISO")
                         Continue For
 
