@@ -411,6 +411,8 @@ L1:
             ' An empty result leaves the list cleared and shows a message.
             If rst.EOF Then
                 VB6Methods.MsgBox6("Nenhum colaborador selecionado", MsgBoxStyle.Information, "AVISO")
+                rst.Close()
+                rst = Nothing
                 Exit Sub
             End If
             Do While rst.EOF = 0
@@ -420,6 +422,8 @@ L1:
                 Me.lstColab.AddItem(VB.Left(rst.Fields("mteNroMatrExterno").Value & Space(8), 8) & " - " & VB.Left(rst.Fields("mteNomeExtenso").Value & Space(100), 100) & rst.Fields("CodPessoa").Value)
                 rst.MoveNext()
             Loop
+            rst.Close()
+            rst = Nothing
         End If
     End Sub
 
