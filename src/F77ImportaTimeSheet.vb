@@ -149,6 +149,7 @@ Erro_Importa:
         End If
 
         intCodPessoa = 0
+        If Acumula > 0 Then IPrLim1 = 100 / Acumula
         intArquivo = CShort(VBLibrary.VB6FileMethods.FreeFile6(0))
         VBLibrary.VB6FileMethods.FileOpen6(intArquivo, sArquivo, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
 
@@ -237,6 +238,7 @@ Fim_Importa:
 Erro_Trata:
 
         CR77Lib.CR_s77ExibeMsg(Err, "Importação")
+        If intArquivo <> 0 Then VBLibrary.VB6FileMethods.FileClose6(intArquivo)
         Resume Fim_Importa
         Resume
     End Sub
@@ -311,6 +313,7 @@ Erro_Barra:
         Dim strSetor As String
         Dim sCodEvento As String
         Dim dblValor As Double
+        Dim colLimpa As New Collection
 
         oCadPes = New o77CadPessoa
         ' Reset here because cmdImporta_Click reads this count for its "n/total" title.
@@ -401,12 +404,12 @@ Erro_Barra:
                     fValidaArquivo = False
                 Else
 
-                    ' Clearing happens here, line by line, before the whole-file result is known.
+                    ' Clearing is queued here, line by line, and runs only once the whole file is valid.
                     ' It runs once for each line that has a valid PIS, so a person with several
                     ' lines is cleared again each time.
                     If chkLimpaTudo.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
                         ' Clears indices 1 through 31 for that person and competência.
-                        oCPonto.LimpaOcorrencias(CInt(strMatr), lngMatr, 1, 31)
+                        colLimpa.Add(New Object() {CInt(strMatr), lngMatr})
                     End If
 
                 End If
@@ -414,6 +417,13 @@ Erro_Barra:
         End While
 
         VBLibrary.VB6FileMethods.FileClose6(CInt(cData))
+
+        If fValidaArquivo Then
+            For Each vItem As Object In colLimpa
+                oCPonto.LimpaOcorrencias(CInt(vItem(0)), CInt(vItem(1)), 1, 31)
+            Next
+        End If
+
         oProgresso.CR_Termina()
 
         Exit Function
