@@ -263,6 +263,7 @@ L1:
 
         If Not CRLibMatric.CR_fStartMATRIC(Me.CRMATR1) Then
             VB6Methods.Unload6(Me)
+            Exit Sub
         End If
 
         sListaFilial()
@@ -660,48 +661,47 @@ L1:
                 ' or at EOF. The EOF exit is needed because Fields cannot be read once EOF is
                 ' reached.
                 Do While sColab = rsImprime.Fields.Item("finCodPessoa").Value
-                    ' A rubric counts toward a total when its code occurs anywhere in the
-                    ' parameter text, so a code found in several lists adds to each of them. An
-                    ' empty optional list never matches, because InStr on an empty string returns
-                    ' 0.
-                    If InStr(L_LIB.oRegParam.BcoHorasSaldoNeg, rsImprime.Fields.Item("finCodigoRubrica").Value) <> 0 Then
+                    ' A rubric counts toward a total when its code equals one of the
+                    ' comma-separated codes in the parameter, so a code found in several lists
+                    ' adds to each of them. An empty optional list never matches.
+                    If fRubricaNaLista(L_LIB.oRegParam.BcoHorasSaldoNeg, rsImprime.Fields.Item("finCodigoRubrica").Value) Then
                         a = a + fConvCents2Min(CR77Lib.oLib.CR_fFormataValor(rsImprime.Fields.Item("finValorReferencia").Value))
                     End If
 
-                    If InStr(L_LIB.oRegParam.BcoHorasSaldoPos, rsImprime.Fields.Item("finCodigoRubrica").Value) <> 0 Then
+                    If fRubricaNaLista(L_LIB.oRegParam.BcoHorasSaldoPos, rsImprime.Fields.Item("finCodigoRubrica").Value) Then
                         p1 = p1 + fConvCents2Min(CR77Lib.oLib.CR_fFormataValor(rsImprime.Fields.Item("finValorReferencia").Value))
                     End If
 
-                    If InStr(L_LIB.oRegParam.BcoHorasPagoNeg, rsImprime.Fields.Item("finCodigoRubrica").Value) <> 0 Then
+                    If fRubricaNaLista(L_LIB.oRegParam.BcoHorasPagoNeg, rsImprime.Fields.Item("finCodigoRubrica").Value) Then
                         p2 = p2 + fConvCents2Min(CR77Lib.oLib.CR_fFormataValor(rsImprime.Fields.Item("finValorReferencia").Value))
                     End If
 
-                    If InStr(L_LIB.oRegParam.BcoHorasPagoPos, rsImprime.Fields.Item("finCodigoRubrica").Value) <> 0 Then
+                    If fRubricaNaLista(L_LIB.oRegParam.BcoHorasPagoPos, rsImprime.Fields.Item("finCodigoRubrica").Value) Then
                         p3 = p3 + fConvCents2Min(CR77Lib.oLib.CR_fFormataValor(rsImprime.Fields.Item("finValorReferencia").Value))
                     End If
 
-                    If InStr(L_LIB.oRegParam.HorasCompSaldoNeg, rsImprime.Fields.Item("finCodigoRubrica").Value) <> 0 Then
+                    If fRubricaNaLista(L_LIB.oRegParam.HorasCompSaldoNeg, rsImprime.Fields.Item("finCodigoRubrica").Value) Then
                         p4 = p4 + fConvCents2Min(CR77Lib.oLib.CR_fFormataValor(rsImprime.Fields.Item("finValorReferencia").Value))
                     End If
 
-                    If InStr(L_LIB.oRegParam.HorasCompSaldoPos, rsImprime.Fields.Item("finCodigoRubrica").Value) <> 0 Then
+                    If fRubricaNaLista(L_LIB.oRegParam.HorasCompSaldoPos, rsImprime.Fields.Item("finCodigoRubrica").Value) Then
                         p5 = p5 + fConvCents2Min(CR77Lib.oLib.CR_fFormataValor(rsImprime.Fields.Item("finValorReferencia").Value))
                     End If
 
-                    If InStr(L_LIB.oRegParam.HorasCompPagoNeg, rsImprime.Fields.Item("finCodigoRubrica").Value) <> 0 Then
+                    If fRubricaNaLista(L_LIB.oRegParam.HorasCompPagoNeg, rsImprime.Fields.Item("finCodigoRubrica").Value) Then
                         p6 = p6 + fConvCents2Min(CR77Lib.oLib.CR_fFormataValor(rsImprime.Fields.Item("finValorReferencia").Value))
                     End If
 
-                    If InStr(L_LIB.oRegParam.HorasCompPagoPos, rsImprime.Fields.Item("finCodigoRubrica").Value) <> 0 Then
+                    If fRubricaNaLista(L_LIB.oRegParam.HorasCompPagoPos, rsImprime.Fields.Item("finCodigoRubrica").Value) Then
                         p7 = p7 + fConvCents2Min(CR77Lib.oLib.CR_fFormataValor(rsImprime.Fields.Item("finValorReferencia").Value))
                     End If
 
                     If HSIS.CustomID = "CST0211" Then
-                        If InStr(L_LIB.oRegParam.BcoHorasAtualNeg, rsImprime.Fields.Item("finCodigoRubrica").Value) <> 0 Then
+                        If fRubricaNaLista(L_LIB.oRegParam.BcoHorasAtualNeg, rsImprime.Fields.Item("finCodigoRubrica").Value) Then
                             p8 = p8 + fConvCents2Min(CR77Lib.oLib.CR_fFormataValor(rsImprime.Fields.Item("finValorReferencia").Value))
                         End If
 
-                        If InStr(L_LIB.oRegParam.BcoHorasAtualPos, rsImprime.Fields.Item("finCodigoRubrica").Value) <> 0 Then
+                        If fRubricaNaLista(L_LIB.oRegParam.BcoHorasAtualPos, rsImprime.Fields.Item("finCodigoRubrica").Value) Then
                             p9 = p9 + fConvCents2Min(CR77Lib.oLib.CR_fFormataValor(rsImprime.Fields.Item("finValorReferencia").Value))
                         End If
                     End If
@@ -883,19 +883,19 @@ L1:
 
                 Do While sColab = rsImprime.Fields.Item("CodPessoa").Value
                     If L_LIB.oRegParam.GrupoRubricaBH = 0 Then
-                        If InStr(L_LIB.oRegParam.BcoHorasAtualNeg, rsImprime.Fields.Item("CodRubrica").Value) > 0 Then
+                        If fRubricaNaLista(L_LIB.oRegParam.BcoHorasAtualNeg, rsImprime.Fields.Item("CodRubrica").Value) Then
                             a = a + fConvHoras2Min(CR77Lib.oLib.CR_fFormataValor(rsImprime.Fields.Item("Referencia").Value))
                         End If
 
-                        If InStr(L_LIB.oRegParam.BcoHorasAtualPos, rsImprime.Fields.Item("CodRubrica").Value) > 0 Then
+                        If fRubricaNaLista(L_LIB.oRegParam.BcoHorasAtualPos, rsImprime.Fields.Item("CodRubrica").Value) Then
                             p1 = p1 + fConvHoras2Min(CR77Lib.oLib.CR_fFormataValor(rsImprime.Fields.Item("Referencia").Value))
                         End If
 
-                        If InStr(L_LIB.oRegParam.HorasCompAtualNeg, rsImprime.Fields.Item("CodRubrica").Value) > 0 Then
+                        If fRubricaNaLista(L_LIB.oRegParam.HorasCompAtualNeg, rsImprime.Fields.Item("CodRubrica").Value) Then
                             b = b + fConvHoras2Min(CR77Lib.oLib.CR_fFormataValor(rsImprime.Fields.Item("Referencia").Value))
                         End If
 
-                        If InStr(L_LIB.oRegParam.HorasCompAtualPos, rsImprime.Fields.Item("CodRubrica").Value) > 0 Then
+                        If fRubricaNaLista(L_LIB.oRegParam.HorasCompAtualPos, rsImprime.Fields.Item("CodRubrica").Value) Then
                             p2 = p2 + fConvHoras2Min(CR77Lib.oLib.CR_fFormataValor(rsImprime.Fields.Item("Referencia").Value))
                         End If
                     Else
@@ -946,6 +946,7 @@ salvar:
                     Sql = Sql & " and Competencia = " & mskCompet.Text
                     Sql = Sql & " and CodPessoa = " & sColab
                 End If
+                rsUpdate.Close()
                 HSIS.BDConexao.Execute(Sql)
 
             Loop
@@ -1034,13 +1035,21 @@ ErrorHandler:
         Dim i As Short
         Dim j As Short
 
-        i = Int(pValor)
+        i = Fix(pValor)
         j = 100 * VB6Methods.Format6(pValor - i, "##0.00")
 
         fConvHoras2Min = (i * 60) + j
 
     End Function
 
+
+    Private Function fRubricaNaLista(ByVal sLista As String, ByVal vCodigo As Object) As Boolean
+        Dim sItem As String
+        For Each sItem In Split(sLista, ",")
+            If Replace(Trim(sItem), "'", "") = Trim(CStr(vCodigo)) Then Return True
+        Next
+        Return False
+    End Function
 
     Private Sub opOrdem_Click(ByRef Index As Short)
 
@@ -1145,6 +1154,7 @@ ErrorHandler:
 
 71000:      If oQ.EOF Then
 72000:          VB6Methods.MsgBox6("Nenhum colaborador selecionado", MsgBoxStyle.Information, "AVISO")
+                oQ.Close()
 73000:          Exit Sub
 74000:
             End If
@@ -1154,6 +1164,7 @@ ErrorHandler:
 78000:          oQ.MoveNext()
 79000:
             Loop
+            oQ.Close()
 L2:
 80000:      Exit Sub
 81000:
@@ -1182,6 +1193,8 @@ ErrorHandler:
         Dim y As Integer
         Dim z As Integer
         Dim rs As ADODB.Recordset
+        Dim rsExiste As ADODB.Recordset
+        Dim bNovo As Boolean
 
         sFilial = ""
         sColab = ""
@@ -1289,7 +1302,10 @@ ErrorHandler:
 
                 ' Inserts when the person has no row for this station and competence, otherwise
                 ' updates.
-                If HSIS.BDConexao.Execute(sSql, , 0).EOF Then
+                rsExiste = HSIS.BDConexao.Execute(sSql, , 0)
+                bNovo = rsExiste.EOF
+                rsExiste.Close()
+                If bNovo Then
                     sSql = "Insert into CPA_BANCO_HORAS (NroEstacao,CodPessoa,Competencia,AtualNeg,AtualPos)"
                     sSql = sSql & " values (" & HSIS.NroEstacao & "," & z & "," & mskCompet.Text & "," & x & "," & y & ")"
                 Else
@@ -1303,6 +1319,7 @@ ErrorHandler:
 
             Loop
         End If
+        rs.Close()
 
     End Sub
 
@@ -1327,6 +1344,7 @@ ErrorHandler:
             LstSuperv.AddItem(Strings.Left(rsListaSuperv.Fields.Item("mteNroMatrExterno").Value & Space(8), 8) & " - " & Strings.Left(rsListaSuperv.Fields.Item("mteNomeExtenso").Value & Space(100), 100) & rsListaSuperv.Fields.Item("pfuCodPessoaSuperv").Value)
             rsListaSuperv.MoveNext()
         Loop
+        rsListaSuperv.Close()
 
     End Sub
 End Class
