@@ -278,6 +278,7 @@ Erro_CRMATR1_Resposta:
         ' Selection control settings must be set on MATRIC before CR_fStartMATRIC.
         If CRLibMatric.CR_fStartMATRIC(CRMATR1) = False Then
             VBLibrary.VB6Methods.Unload6(Me)
+            Exit Sub
         End If
 
         sListaFilial()
@@ -350,6 +351,8 @@ Erro_CRMATR1_Resposta:
             LstSuperv.AddItem(Strings.Left(rs.Fields("mteNroMatrExterno").Value & Space(8), 8) & " - " & Strings.Left(rs.Fields("mteNomeExtenso").Value & Space(100), 100) & rs.Fields("pfuCodPessoaSuperv").Value)
             rs.MoveNext()
         Loop
+        rs.Close()
+        rs = Nothing
     End Sub
 
     Private Sub sListaLotacao()
