@@ -253,6 +253,9 @@ Partial Friend Class F77RelEspelhoPontoNew
 		CR77LibRelats.CR_s77SetRPreviewDim(rep, "Relatório de Imagem do Ponto")
         rep.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
 		
+		If UCase(Strings.Left(LTrim(sSelect), 4)) = "AND " Then
+			sSelect = Mid(LTrim(sSelect), 5)
+		End If
 		rep.SelectionFormula = sSelect
 		
 		' iQuebra is the index of the first checked break option. It stays 0 if none is checked.
@@ -346,36 +349,37 @@ Partial Friend Class F77RelEspelhoPontoNew
 				Do While Not oRs.EOF
 					Select Case oRs.Fields("gsgCodSubGrupo").Value
 						Case 1
-							rep.SetFormula("Col 1 = '" & oRs.Fields("gsgDenomGrupamento").Value & "'", 4)
+							rep.SetFormula("Col 1 = '" & Replace("" & oRs.Fields("gsgDenomGrupamento").Value, "'", "''") & "'", 4)
 						Case 2
-							rep.SetFormula("Col 2 = '" & oRs.Fields("gsgDenomGrupamento").Value & "'", 5)
+							rep.SetFormula("Col 2 = '" & Replace("" & oRs.Fields("gsgDenomGrupamento").Value, "'", "''") & "'", 5)
 						Case 3
-							rep.SetFormula("Col 3 = '" & oRs.Fields("gsgDenomGrupamento").Value & "'", 6)
+							rep.SetFormula("Col 3 = '" & Replace("" & oRs.Fields("gsgDenomGrupamento").Value, "'", "''") & "'", 6)
 						Case 4
-							rep.SetFormula("Col 4 = '" & oRs.Fields("gsgDenomGrupamento").Value & "'", 7)
+							rep.SetFormula("Col 4 = '" & Replace("" & oRs.Fields("gsgDenomGrupamento").Value, "'", "''") & "'", 7)
 						Case 5
-							rep.SetFormula("Col 5 = '" & oRs.Fields("gsgDenomGrupamento").Value & "'", 8)
+							rep.SetFormula("Col 5 = '" & Replace("" & oRs.Fields("gsgDenomGrupamento").Value, "'", "''") & "'", 8)
 						Case 6
-							rep.SetFormula("Col 6 = '" & oRs.Fields("gsgDenomGrupamento").Value & "'", 9)
+							rep.SetFormula("Col 6 = '" & Replace("" & oRs.Fields("gsgDenomGrupamento").Value, "'", "''") & "'", 9)
 						Case 7
-							rep.SetFormula("Col 7 = '" & oRs.Fields("gsgDenomGrupamento").Value & "'", 10)
+							rep.SetFormula("Col 7 = '" & Replace("" & oRs.Fields("gsgDenomGrupamento").Value, "'", "''") & "'", 10)
 						Case 8
-							rep.SetFormula("Col 8 = '" & oRs.Fields("gsgDenomGrupamento").Value & "'", 11)
+							rep.SetFormula("Col 8 = '" & Replace("" & oRs.Fields("gsgDenomGrupamento").Value, "'", "''") & "'", 11)
 						Case 9
-							rep.SetFormula("Col 9 = '" & oRs.Fields("gsgDenomGrupamento").Value & "'", 12)
+							rep.SetFormula("Col 9 = '" & Replace("" & oRs.Fields("gsgDenomGrupamento").Value, "'", "''") & "'", 12)
 						Case 10
-							rep.SetFormula("Col 10 = '" & oRs.Fields("gsgDenomGrupamento").Value & "'", 13)
+							rep.SetFormula("Col 10 = '" & Replace("" & oRs.Fields("gsgDenomGrupamento").Value, "'", "''") & "'", 13)
 						Case 11
-							rep.SetFormula("Col 11 = '" & oRs.Fields("gsgDenomGrupamento").Value & "'", 14)
+							rep.SetFormula("Col 11 = '" & Replace("" & oRs.Fields("gsgDenomGrupamento").Value, "'", "''") & "'", 14)
 						Case 12
-							rep.SetFormula("Col 12 = '" & oRs.Fields("gsgDenomGrupamento").Value & "'", 15)
+							rep.SetFormula("Col 12 = '" & Replace("" & oRs.Fields("gsgDenomGrupamento").Value, "'", "''") & "'", 15)
 						Case 13
-							rep.SetFormula("Col 13 = '" & oRs.Fields("gsgDenomGrupamento").Value & "'", 16)
+							rep.SetFormula("Col 13 = '" & Replace("" & oRs.Fields("gsgDenomGrupamento").Value, "'", "''") & "'", 16)
 						Case 14
-							rep.SetFormula("Col 14 = '" & oRs.Fields("gsgDenomGrupamento").Value & "'", 17)
+							rep.SetFormula("Col 14 = '" & Replace("" & oRs.Fields("gsgDenomGrupamento").Value, "'", "''") & "'", 17)
 					End Select
 					oRs.MoveNext()
 				Loop 
+				oRs.Close()
 				oSubRelat = New CRRelMgr80.CRSubRelatorio
 				' The ocor subreport gets the station filter plus the configured rubric group.
 				oSubRelat.SeletionFormula = sSelAdicional & " and {GRUPAMENTO_RUBRICA.grrCodGrupo} = " & L_LIB.oRegParam.GrupodeRubricasEspelhoPto
@@ -477,7 +481,7 @@ Partial Friend Class F77RelEspelhoPontoNew
 					ElseIf Me.opApuracao(0).Value Then 
 						rep.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("ptoCtrlHs_Lot.rpt", True, 0)
 					Else
-						rep.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("ptoCtrlHs2_o.rpt", True, 0)
+						rep.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("ptoCtrlHs2_Lot.rpt", True, 0)
 					End If
 				End If
 			End If
