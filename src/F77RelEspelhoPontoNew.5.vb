@@ -57,9 +57,9 @@ Partial Friend Class F77RelEspelhoPontoNew
 			sSQL1 = sSQL1 & "PESSOA_FISICA.pfiCodPessoa = %" & lCodPessoa
 		End If
 		sSQL1 = sSQL1 & " ORDER BY "
-		' Rows must be ordered by date so that one date's punches are consecutive; the loop below
-		' relies on this.
-		sSQL1 = sSQL1 & "Competencia ASC, DataMarcacao ASC, HoraMarcacao ASC"
+		' Rows must be ordered by person and date so that one person's punches on a date are
+		' consecutive; the loop below relies on this.
+		sSQL1 = sSQL1 & "Competencia ASC, pfiCodPessoa ASC, DataMarcacao ASC, HoraMarcacao ASC"
 		
 		objSql = CR77Lib.oSQL
 		If objSql.CR_Traduz(sSQL1, False) Then
@@ -76,11 +76,11 @@ Partial Friend Class F77RelEspelhoPontoNew
 			
 			Do While Not hRs.EOF
 				
-				' sControlaData is called only when the date changes, so it runs once per run of
-				' rows sharing a date, not once per punch.
-				If Format6(hRs.Fields("DataMarcacao").Value, "yyyymmdd") <> sDataAnterior Then
+				' sControlaData is called only when the person or date changes, so it runs once per
+				' run of rows sharing a person and date, not once per punch.
+				If Format6(hRs.Fields("DataMarcacao").Value, "yyyymmdd") & "|" & CStr(hRs.Fields("pfiCodPessoa").Value) <> sDataAnterior Then
 					sControlaData(CInt(Int((hRs.Fields("Competencia").Value))), CStr(hRs.Fields("NroPIS").Value), CStr(hRs.Fields("DataMarcacao").Value), CInt(hRs.Fields("pfiCodPessoa").Value))
-					sDataAnterior = Format6(hRs.Fields("DataMarcacao").Value, "yyyymmdd")
+					sDataAnterior = Format6(hRs.Fields("DataMarcacao").Value, "yyyymmdd") & "|" & CStr(hRs.Fields("pfiCodPessoa").Value)
 				End If
 				
 				hRs.MoveNext()
@@ -310,6 +310,7 @@ Rotinterr:
 			
 			If hRs.EOF = True Then
 				MsgBox6("Nenhum colaborador selecionado", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "AVISO")
+				hRs.Close()
 				Exit Sub
 			End If
 			
@@ -319,6 +320,7 @@ Rotinterr:
 				Call lstColab.AddItem(Strings.Left(hRs.Fields("mteNroMatrExterno").Value & Space(8), 8) & " - " & Strings.Left(hRs.Fields("mteNomeExtenso").Value & Space(100), 100) & hRs.Fields("CodPessoa").Value)
 				hRs.MoveNext()
 			Loop 
+			hRs.Close()
 			
 		End If
 	End Sub
