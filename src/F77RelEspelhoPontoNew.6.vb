@@ -17,7 +17,7 @@ Partial Friend Class F77RelEspelhoPontoNew
 
     Public Function fConvHoras2Min(ByVal pValor As Double) As Short
         Dim VHora, VMin As Short
-        VHora = Int(pValor)
+        VHora = Fix(pValor)
         VMin = VB6.Format6(100 * CDbl(VB6.Format6((pValor - VHora), "##0.00", 0, 0)), "##0", 0, 0)
         ' The two digits after the point are already minutes: 8.30 gives 8*60 + 30 = 510.
         VHora = (VHora * 60) + VMin
@@ -62,7 +62,7 @@ Partial Friend Class F77RelEspelhoPontoNew
             oRs = CR77LibLogin.HSIS.BDConexao.Execute(sSql)
             Do While Not oRs.EOF
                 For i As Integer = 0 To 3
-                    If InStr(vListas(i), oRs.Fields("finCodigoRubrica").Value) <> 0 Then
+                    If InStr("," & Replace(vListas(i), " ", "") & ",", "," & oRs.Fields("finCodigoRubrica").Value & ",") <> 0 Then
                         fTotais(oTotais, oRs.Fields("finCodPessoa").Value)(i) += fConvCents2Min(CR77Lib.oLib.CR_fFormataValor(oRs.Fields("finValorReferencia").Value))
                     End If
                 Next
@@ -81,7 +81,7 @@ Partial Friend Class F77RelEspelhoPontoNew
             oRs = CR77LibLogin.HSIS.BDConexao.Execute(sSql)
             Do While Not oRs.EOF
                 For i As Integer = 4 To 5
-                    If InStr(vListas(i), oRs.Fields("CodRubrica").Value) <> 0 Then
+                    If InStr("," & Replace(vListas(i), " ", "") & ",", "," & oRs.Fields("CodRubrica").Value & ",") <> 0 Then
                         fTotais(oTotais, oRs.Fields("CodPessoa").Value)(i) += fConvHoras2Min(CR77Lib.oLib.CR_fFormataValor(oRs.Fields("Referencia").Value))
                     End If
                 Next
