@@ -75,7 +75,7 @@ TrataErro:
 			.Situacao = CRSelMat80.crEnumUltimaSituacao.Todos
 			.PermiteSelecao = True
 		End With
-		If CRLibMatric.CR_fStartMATRIC(CRMATR1) = False Then VBLibrary.VB6Methods.Unload6(Me)
+		If CRLibMatric.CR_fStartMATRIC(CRMATR1) = False Then VBLibrary.VB6Methods.Unload6(Me) : Exit Sub
 		
 		
 		With oCadAus
@@ -440,6 +440,7 @@ TrataErro:
 			'Delay para carregar a Visao (mais seguro)
 			tTime = VBLibrary.VB6Methods.Timer6()
 			Do 
+				If VBLibrary.VB6Methods.Timer6() < tTime Then tTime = tTime - 86400
 				If VBLibrary.VB6Methods.Timer6() > tTime + 5 Then Exit Do
 			Loop 
 			If .Action(1) = False Then
