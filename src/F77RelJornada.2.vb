@@ -214,6 +214,7 @@ Partial Class F77RelJornada
 
                 sSQLInsertFlex = ""
                 iPessoaIni = oRs.Fields("CodPessoa").Value
+                iOpt = 0
 
                 ' Busca o Horário do Func para pegar o rigor da entrada
                 iHorIni = oCadHor.ConvHora2Inteiro(oRs.Fields("T1Entrada").Value)
@@ -426,10 +427,12 @@ ProxLinha:
                             sSQLInsertFlex = sSQLInsertFlex & " and Competencia = " & oRs.Fields("Competencia").Value
                             sSQLInsertFlex = sSQLInsertFlex & " and INDICE = " & iIndice
                         End If
+                        oRsTot.Close()
 
                         HSis.BDConexao.Execute(sSQLInsertFlex, , -1)
                     End If
                 End If
+                If iHorPonto >= 1440 Then iHorPonto = iHorPonto - 1440
             End If
 
 ProxReg:
@@ -448,6 +451,7 @@ GeraFlex:
         ' The MDI load path emits its own listing and skips the printed report.
         If pLoadMDI Then
             sEmiteRelacaoExcesso()
+            VisualBasic6_Support.Screen6.MousePointer = VBRUN.MousePointerConstants.vbArrow
             Exit Sub
         End If
 
