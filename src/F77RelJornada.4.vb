@@ -100,7 +100,7 @@ Partial Class F77RelJornada
             ' division cannot be by zero. Connection.Execute gives a forward-only recordset, so
             ' after counting, the same SQL runs again to start from the first row. For example, 4
             ' rows give a step of 25, and progress goes 25, 50, 75, 100. With 3 rows the step is
-            ' 33 and progress stops at 99.
+            ' 33 and progress goes 33, 66, 100.
             bAchou = True
 10395:      oContar = 0
 10400:      Do While Not rsTMP.EOF
@@ -109,11 +109,12 @@ Partial Class F77RelJornada
 10415:      Loop
 10420:      iPasso = CInt(100 / oContar)
 10425:      Z = 0
+10428:      rsTMP.Close()
 10430:      rsTMP = CR77LibLogin.hsis.BDConexao.Execute(sSQL, , 0)
 10435:      Do While Not rsTMP.EOF
 10440:          Z = Z + 1
                 ' processado
-10445:          CR77Lib.oProgresso.CR_SetProgresso("Processando...", Z * iPasso)
+10445:          CR77Lib.oProgresso.CR_SetProgresso("Processando...", Z * 100 \ oContar)
 
 10450:          EHCLT = 0
 10455:          If rsTMP.Fields("T6Saida").Value <> "0000" Then
@@ -153,11 +154,13 @@ Partial Class F77RelJornada
 10620:              sSQLTMP = sSQLTMP & " and Competencia = " & rsTMP.Fields("Competencia").Value
 10625:              sSQLTMP = sSQLTMP & " and INDICE = " & rsTMP.Fields("Indice").Value
 10630:          End If
+10632:          rsRel.Close()
 10635:          CR77LibLogin.hsis.BDConexao.Execute(sSQLTMP)
 10640:          rsTMP.MoveNext()
 
 
 10645:      Loop
+10648:      rsTMP.Close()
 10650:  End If
 
 10655:  sSQL = "SELECT CPA_IMAGEM_PONTO.CODPESSOA, mtenomeextenso, CPA_IMAGEM_PONTO.cracha, DataMarcada,"
@@ -265,9 +268,11 @@ Partial Class F77RelJornada
 11115:          sSQLTMP = sSQLTMP & " and Competencia = " & rsTMP.Fields("Competencia").Value
 11120:          sSQLTMP = sSQLTMP & " and INDICE = " & rsTMP.Fields("Indice").Value
 11125:      End If
+11127:      rsRel.Close()
 11130:      CR77LibLogin.hsis.BDConexao.Execute(sSQLTMP)
 11135:      rsTMP.MoveNext()
 11140:  Loop
+11142:  rsTMP.Close()
 11145:
 ' Single exit point, reached after the second loop, by the jump on an empty absence query, or by
 ' Resume TrataFim from the handler.
