@@ -158,6 +158,7 @@ Partial Friend Class F77RelJornada
 10385:	rs = HSIS.BDConexao.Execute(sSQL, , 0)
 10390:	If rs.EOF Then
 			' No qualifying rows writes nothing and leaves bAchou at its previous value.
+			rs.Close()
 			Exit Sub
 		Else
 			' This is the only place bAchou is set, and nothing here sets it back to False.
@@ -180,14 +181,15 @@ Partial Friend Class F77RelJornada
 				.CR_iTituloProcesso = "Excesso de Jornada"
 			End With
 		End If
+		rs.Close()
 10430:	rs = HSIS.BDConexao.Execute(sSQL, , 0)
 10435:	Do While Not rs.EOF
 10440:		lReg = lReg + 1
 10445:		If Not pLoadMDI Then
-				' lCont is 100 / lNumRegs rounded to Integer. For 4 rows it is 25, so the progress
+				' The progress is lReg * 100 / lNumRegs rounded to Integer. For 4 rows the progress
 				' shows 25, 50, 75 and 100. The query runs once to count rows and again to process
 				' them.
-				Call oProgresso.CR_SetProgresso("Processando Flexível...", lReg * lCont)
+				Call oProgresso.CR_SetProgresso("Processando Flexível...", CInt(lReg * 100 / lNumRegs))
 			End If
 			
 10450:		vHoraSaida = 0
@@ -232,10 +234,12 @@ Partial Friend Class F77RelJornada
 10620:			sWhere = sWhere & " and Competencia = " & rs.Fields("Competencia").Value
 10625:			sWhere = sWhere & " and INDICE = " & rs.Fields("Indice").Value
 10630:		End If
+			rs2.Close()
 			
 10635:		HSIS.BDConexao.Execute(sWhere)
 10640:		rs.MoveNext()
 10645:	Loop 
+		rs.Close()
 10650:	Exit Sub
 		
 11155:
@@ -302,7 +306,7 @@ SAIDA:
 		
 ERRO: 
 		Call oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Relação de excesso de jornadas MDI")
-		Resume
+		Exit Sub
 	End Sub
 	
 #Region "Windows Form Designer generated code"
