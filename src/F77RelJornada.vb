@@ -231,6 +231,7 @@ L1:
 		' The form is unloaded when the employee selector cannot be started.
 		If Not CR_fStartMATRIC(CRMATR1) Then
 			VBLibrary.VB6Methods.Unload6(Me)
+			Exit Sub
 		End If
 
 		' When fVerificaParametros returns True, the first scope option cannot be chosen.
