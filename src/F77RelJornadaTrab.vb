@@ -233,7 +233,7 @@ L1:
 
         ' CR_fStartMATRIC must succeed before the employee selector can answer through
         ' CRMATR1_Resposta.
-        If Not CRLibMatric.CR_fStartMATRIC(CRMATR1) Then VBLibrary.VB6Methods.Unload6(Me)
+        If Not CRLibMatric.CR_fStartMATRIC(CRMATR1) Then VBLibrary.VB6Methods.Unload6(Me) : Exit Sub
 
         With oCadIniCiclo
             .BDClasse = CR77LibLogin.HSIS.BDClasse
@@ -461,7 +461,7 @@ L1:
                         oHorario = fBuscaJornada(CStr(oRsCadPessoa.Fields("pffCodHorario").Value))
                         ' Schedules with TipoCiclo 0 produce no rows, which matches the on-screen
                         ' note that only cycle schedules are printed.
-                        If oHorario.TipoCiclo <> 0 Then
+                        If Not oHorario Is Nothing AndAlso oHorario.TipoCiclo <> 0 Then
                             ' vDiaAux counts the week of the cycle from 1 to vQtdeDiasCiclo and
                             ' moves forward after each Saturday (weekday 7 with Sunday as 1).
                             vQtdeDiasCiclo = oHorario.TipoCiclo
