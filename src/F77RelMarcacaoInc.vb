@@ -380,7 +380,7 @@ TrataErro:
             Case "SALVA"
                 ' In edit mode every row of the query is deleted before saving again, so items
                 ' deselected since the last save do not remain in the stored query.
-                If vTpOper = 2 Then
+                If vTpOper = 2 And TxNome.Text <> "" Then
                     With oSalvaFil
                         .NomeTela = "F77RelMarcacaoInc"
                         .CodConsulta = TxCodigo.Text
@@ -626,7 +626,7 @@ TrataErro:
                     Next
                 ElseIf .CampoFiltro = "LstCentroCusto" Then
                     For n = 0 To LstCentroCusto.ListCount - 1
-                        If Trim(VB.Right(LstCentroCusto.List(n), 17)) = Trim(VB.Right(.ConteudoFiltro, 17)) Then
+                        If Trim(VB.Left(LstCentroCusto.List(n), 17)) = Trim(VB.Left(.ConteudoFiltro, 17)) Then
                             LstCentroCusto.Selected(n) = True
                         End If
                     Next
@@ -728,11 +728,14 @@ TrataErro:
                 rs.MoveNext()
             End While
         End With
+        rs.Close()
+        rs = Nothing
 
         'seleciona pessoas fisicas...
         If Not CR_fStartMATRIC(CRMATR1) Then
-            ' If the employee selector cannot start, the form is unloaded.
+            ' If the employee selector cannot start, the form is unloaded and loading stops.
             VB6Methods.Unload6(Me)
+            Exit Sub
         End If
 
         'seleciona os supervisores...
@@ -1154,6 +1157,8 @@ TrataErro:
             HSIS.BDConexao.Execute(sSql, , -1)
             Rst.MoveNext()
         Loop
+        Rst.Close()
+        Rst = Nothing
 
         ' Absences are collected by a second query. Its filter blocks copy the ones above and must
         ' be kept the same.
@@ -1280,6 +1285,8 @@ TrataErro:
                 Rst_Reg = Nothing
                 Rst.MoveNext()
             Loop
+            Rst.Close()
+            Rst = Nothing
         End If
 
         ' --- Prepara impressao
@@ -1371,6 +1378,8 @@ TrataErro:
             LstSuperv.AddItem((VB.Left(rs.Fields("mteNroMatrExterno").Value & Space(8), 8)) & " - " & VB.Left(rs.Fields("mteNomeExtenso").Value & Space(100), 100) & rs.Fields("pfuCodPessoaSuperv").Value)
             rs.MoveNext()
         Loop
+        rs.Close()
+        rs = Nothing
 
     End Sub
 
