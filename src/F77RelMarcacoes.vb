@@ -150,6 +150,7 @@ TrataErro:
 		' The form unloads if the employee selector cannot be started.
 		If Not CR_fStartMATRIC(CRMATR1) Then
 			VB6Methods.Unload6(Me)
+			Exit Sub
 		End If
 		
 		mskCompet.Text = VB6Methods.Format6(fBuscaCompAtiva(), "@@@@/@@", 0, 0)
@@ -161,7 +162,7 @@ TrataErro:
 	
 	Private Sub Form_Unload(ByRef Cancel As Short) Handles MyBase.Unload
 		On Error Resume Next
-		My.Forms.F77RelJornada = Nothing
+		My.Forms.F77RelMarcacoes = Nothing
 	End Sub
 	
 	Private Sub sImprime()
