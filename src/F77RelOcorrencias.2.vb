@@ -95,7 +95,7 @@ L1:
       Case "SALVA"
         ' Saving only writes the items that are selected. In edit mode the old rows are deleted
         ' first, so items deselected since the last save do not come back on reload.
-        If vTpOper = 2 Then
+        If vTpOper = 2 And TxNome.Text <> "" Then
           With oSalvaFil
             .NomeTela = "F77RelOcorrencias"
             .CodConsulta = Me.TxCodigo.Text
