@@ -63,6 +63,7 @@ Partial Friend Class F77RelOcorrencias
                         rs.MoveNext()
                     End While
                 End With
+                rs.Close()
             Else
                 Me.SSTab.TabVisible(6) = False
             End If
@@ -151,10 +152,12 @@ Partial Friend Class F77RelOcorrencias
                 rs.MoveNext()
             End While
         End With
+        rs.Close()
 
         ' If the registration selector cannot start, the form is unloaded.
         If CRLibMatric.CR_fStartMATRIC(CRMATR1) = False Then
             VBLibrary.VB6Methods.Unload6(Me)
+            Exit Sub
         End If
 
         'COLOCA OS Centro de Custos NO LIST DE CENTROS DE CUSTOS
