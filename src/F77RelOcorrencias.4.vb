@@ -216,7 +216,7 @@ Partial Friend Class F77RelOcorrencias
                     ' A selected general row for a code includes the code and excludes each
                     ' unselected specific row of that code. For example, code 12 with a row
                     ' for union '001' and type '02' left unselected gives ({Codigo} = 12 and (
-                    ' ({Sindicato} <> '001' and {TpPessoa} <> '02'))). With no unselected rows
+                    ' ({Sindicato} <> '001' or {TpPessoa} <> '02'))). With no unselected rows
                     ' it gives just ({Codigo} = 12).
                     If Trim(Mid(lstOcorrencias.List(iSel), 108, 3)) = "XXX" And Strings.Right(lstOcorrencias.List(iSel), 2) = "XX" Then
                         For i = iSel To lstOcorrencias.ListCount - 1
@@ -239,7 +239,7 @@ Partial Friend Class F77RelOcorrencias
                                         If Trim(Mid(lstOcorrencias.List(i), 108, 3)) <> "XXX" And Strings.Right(lstOcorrencias.List(i), 2) <> "XX" Then
                                             'Todas
                                             sSelOcorr = sSelOcorr & " ({CPA_OCORRENCIA_TMP.Sindicato} <> '" & Trim(Mid(lstOcorrencias.List(i), 108, 3)) & "'"
-                                            sSelOcorr = sSelOcorr & " and {CPA_OCORRENCIA_TMP.TpPessoa} <> '" & Strings.Right(lstOcorrencias.List(i), 2) & "')"
+                                            sSelOcorr = sSelOcorr & " or {CPA_OCORRENCIA_TMP.TpPessoa} <> '" & Strings.Right(lstOcorrencias.List(i), 2) & "')"
                                         ElseIf Trim(Mid(lstOcorrencias.List(i), 108, 3)) <> "XXX" Then
                                             'Somente sindicato
                                             sSelOcorr = sSelOcorr & " {CPA_OCORRENCIA_TMP.Sindicato} <> '" & Trim(Mid(lstOcorrencias.List(i), 108, 3)) & "'"
@@ -466,6 +466,7 @@ Partial Friend Class F77RelOcorrencias
                 sOcor = Strings.Left(sOcor, VB6Methods.Len6(sOcor) - 1)
                 sSelFml = sSelFml & " AND {MATRICULA_EXTERNA.mteCodPessoa} in [" & sOcor & "]"
             End If
+            rsTmp.Close()
         End If
 
         ' A chosen employee replaces the situation filter, so that employee's occurrences
