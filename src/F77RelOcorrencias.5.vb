@@ -20,6 +20,8 @@ Partial Class F77RelOcorrencias
         End If
         If VB6Methods.Len6(pHora) = 1 Then
             vHoraAlterada = "0" & pHora & ":" & "00"
+        ElseIf VB6Methods.Len6(pHora) = 2 Then
+            vHoraAlterada = pHora & ":" & "00"
         ElseIf VB6Methods.Len6(pHora) < 5 Then
             ' A 3- or 4-character value with the colon already in place is rejected rather than
             ' padded.
@@ -113,7 +115,7 @@ Partial Class F77RelOcorrencias
                 Sql = Sql & " Where (Competencia >= " & vCompAnterior
                 Sql = Sql & " and Competencia <= " & vCompetencia & ")"
                 Sql &= " and CodPessoa = " & RsOcorre.Fields("CodPessoa").Value
-                Sql &= " order by Competencia desc, INDICE "
+                Sql &= " order by Competencia desc, INDICE desc "
                 RsFaltas = HSIS.BDConexao.Execute(Sql, , 0)
 
                 If RsFaltas.EOF = False Then
@@ -123,7 +125,7 @@ Partial Class F77RelOcorrencias
                     vInserir = ""
                     While RsFaltas.EOF = False
 
-                        ' Rows before the chosen day are skipped; counting starts at the first row
+                        ' Rows after the chosen day are skipped; counting starts at the first row
                         ' with its index.
                         If Indice = RsFaltas.Fields("Indice").Value Then
                             vAchouPessoa = True
@@ -138,7 +140,7 @@ Partial Class F77RelOcorrencias
                                 If RsFaltas.Fields("CodOcorrencia").Value = pOcor Then
                                     vQuantOcorre = CShort(vQuantOcorre + 1)
                                     vInseri = True
-                                    vInserir = vInserir & "Insert into CPA_TEMP VALUES (" & HSIS.NroEstacao & "," & RsOcorre.Fields("CodPessoa").Value & "," & RsOcorre.Fields("Competencia").Value & "," & RsFaltas.Fields("Indice").Value & ");"
+                                    vInserir = vInserir & "Insert into CPA_TEMP VALUES (" & HSIS.NroEstacao & "," & RsOcorre.Fields("CodPessoa").Value & "," & RsFaltas.Fields("Competencia").Value & "," & RsFaltas.Fields("Indice").Value & ");"
                                 End If
                                 RsFaltas.MoveNext()
                                 If RsFaltas.EOF = True Then
@@ -168,9 +170,11 @@ Partial Class F77RelOcorrencias
                         If vAchouPessoa = False Then RsFaltas.MoveNext()
                     End While
                 End If
+                RsFaltas.Close()
                 RsOcorre.MoveNext()
             End While
         End If
+        RsOcorre.Close()
         Return vRetorno
     End Function
 

@@ -94,10 +94,9 @@ Public Class RelatoriosDados3Tests
                     End Sub)
     End Sub
 
-    ' Ocorrências in its second mode (item 9): absences (6) on 3 days in a row from 7/11/2026.
-    ' The night person's 7/11, 9/11 and 10/11 follow each other among his occurrence days (8/11,
-    ' the group's DSR, has none), so CPA_TEMP holds those three days and the formula selects him;
-    ' the day person worked the DSR on 8/11 (36), which breaks his run.
+    ' Ocorrências in its second mode (item 9): absences (6) on 3 days in a row back from 5/11/2026.
+    ' The night person was absent on 5/11, 4/11 and 3/11, so CPA_TEMP holds those three days and
+    ' the formula selects him; the day person's overtime on 4/11 (8) breaks his run.
     <Fact>
     Public Sub OcorrenciasConsecutivas()
         Processa()
@@ -107,7 +106,7 @@ Public Class RelatoriosDados3Tests
             Menu("mnuRelatOpc", 9)
             Dim t = Tela(Of CtrPto.F77RelOcorrencias)()
             Programa.Ui(Sub()
-                            t.txDataRetroagida.Text = "07/11/2026"
+                            t.txDataRetroagida.Text = "05/11/2026"
                             t.txQtdeDias.Text = "3"
                             For i = 0 To t.lstOcorrencias.ListCount - 1
                                 t.lstOcorrencias.Selected(i) = t.lstOcorrencias.List(i).StartsWith("0006 ")
@@ -119,7 +118,7 @@ Public Class RelatoriosDados3Tests
             TiraOcorrencias(incluidas)
         End Try
         Dim texto = Registro(antes)
-        Assert.Equal("17002:202611:7 17002:202611:9 17002:202611:10", Linhas("select CodPessoa, Competencia, Indice from CPA_TEMP where NroEstacao = " & Estacao() & " and CodPessoa in (" & Dia & ", " & Noite & ") order by CodPessoa, Indice"))
+        Assert.Equal("17002:202611:3 17002:202611:4 17002:202611:5", Linhas("select CodPessoa, Competencia, Indice from CPA_TEMP where NroEstacao = " & Estacao() & " and CodPessoa in (" & Dia & ", " & Noite & ") order by CodPessoa, Indice"))
         Dim pessoas = System.Text.RegularExpressions.Regex.Match(texto, "\{MATRICULA_EXTERNA\.mteCodPessoa\} IN \[([0-9,]*)\]").Groups(1).Value.Split(","c)
         Assert.Contains(CStr(Noite), pessoas)
         Assert.DoesNotContain(CStr(Dia), pessoas)
