@@ -35,10 +35,11 @@ Partial Friend Class F77RelOcorrencias
         Dim ifinal As Integer
         Dim fPorc As Single
 
+        Dim oXlApp As New Object
+        Dim oXlBook As New Object
+        Dim oXlSheet As New Object
+
         Try
-            Dim oXlApp As New Object
-            Dim oXlBook As New Object
-            Dim oXlSheet As New Object
 
             With CR77LibConfig.oCmdDialog
                 .DialogTitle = "Salvar arquivo de exportação como"
@@ -239,7 +240,7 @@ Partial Friend Class F77RelOcorrencias
                                         If Trim(Mid(lstOcorrencias.List(j), 108, 3)) <> "XXX" And Strings.Right(lstOcorrencias.List(j), 2) <> "XX" Then
 
                                             sAux = sAux & " (CPA_OCORRENCIA_TMP.Sindicato <> '" & Replace(Trim(Mid(lstOcorrencias.List(j), 108, 3)), "'", "''") & "'"
-                                            sAux = sAux & " and CPA_OCORRENCIA_TMP.TpPessoa <> '" & Replace(Strings.Right(lstOcorrencias.List(j), 2), "'", "''") & "')"
+                                            sAux = sAux & " or CPA_OCORRENCIA_TMP.TpPessoa <> '" & Replace(Strings.Right(lstOcorrencias.List(j), 2), "'", "''") & "')"
 
                                         ElseIf Trim(Mid(lstOcorrencias.List(j), 108, 3)) <> "XXX" Then
 
@@ -257,7 +258,7 @@ Partial Friend Class F77RelOcorrencias
 
                             'fecha o parenteses se b for verdadeiro
                             sAux = sAux & ")"
-                            ' Example: "(Codigo = 12 and ( Sindicato <> 'A' and TpPessoa <>
+                            ' Example: "(Codigo = 12 and ( Sindicato <> 'A' or TpPessoa <>
                             ' 'B'))". Without exclusions it is just "(Codigo = 12)".
                             If b = True Then
                                 sAux = sAux & ")"
@@ -535,6 +536,7 @@ Partial Friend Class F77RelOcorrencias
                 ' The loop stops once i passes 120000, before that row is added.
                 If i > 120000 Then
                     MsgBox6("Rotina restrita a 120000 linhas, informe um intervalo menor para a geração completa!", vbInformation, "Exportação")
+                    i = i - 1
                     Exit Do
                 End If
 
@@ -562,11 +564,24 @@ Partial Friend Class F77RelOcorrencias
             'Termina o progresso
             CR77Lib.oProgresso.CR_Termina()
 
+            Call sFechaExcel(oXlApp, oXlBook)
+
             ' Any error, including cancelling the save dialog, ends here with the message text.
             MsgBox(ex.Message, vbCritical, "AVISO - sGeraExcelNovo")
 
         End Try
 
+    End Sub
+
+    Private Sub sFechaExcel(ByVal oXlApp As Object, ByVal oXlBook As Object)
+        Try
+            oXlBook.Close(False)
+        Catch
+        End Try
+        Try
+            oXlApp.Quit()
+        Catch
+        End Try
     End Sub
 
 #End Region
