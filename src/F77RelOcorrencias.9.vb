@@ -135,9 +135,10 @@ Partial Friend Class F77RelOcorrencias
             vlArrayExpXLS(pLinha, 37) = ConvMin2Hora(ods("VALOROCORRENCIA").Value) & ""
 
         Catch e As Exception
-            ' Any failure is shown and then swallowed, so the caller keeps going with a partly
+            ' Any failure is shown and then passed on, so the caller does not go on with a partly
             ' filled row.
             MsgBox(e.Message, MsgBoxStyle.Critical, "AVISO - AdicionaLinhaXLSNovo")
+            Throw
         End Try
     End Sub
 
