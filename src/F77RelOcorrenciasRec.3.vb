@@ -102,6 +102,8 @@ L1:
 		If Trim(pHora) <> "" Then
 			If Len6(pHora) = 1 Then
 				vHora = "0" & pHora & ":00"
+			ElseIf Len6(pHora) = 2 Then
+				vHora = pHora & ":00"
 			ElseIf Len6(pHora) < 5 Then
 				If Mid(pHora, 3, 1) = ":" Then
 					Return Nothing
