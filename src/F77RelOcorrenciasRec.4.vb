@@ -49,6 +49,7 @@ Partial Class F77RelOcorrenciasRec
             DoEvents6()
         End If
 
+        rsSindicato.Close()
         Return Sindicatos
 
     End Function
@@ -211,6 +212,7 @@ Exit_Function:
         End If
 
 
+        rsEscala.Close()
         Return Escalas
 
     End Function
@@ -293,8 +295,8 @@ Exit_Function:
                                     End If
 
                                     If Trim(Mid(Me.lstOcorrencias.List(iCont2), 108, 3)) <> "XXX" And Microsoft.VisualBasic.Right(Me.lstOcorrencias.List(iCont2), 2) <> "XX" Then
-                                        sAux = sAux & " (CPA_OCORRENCIA_TMP.Sindicato <> '" & Replace(Trim(Mid(Me.lstOcorrencias.List(iCont2), 108, 3)), "'", "''") & "'"
-                                        sAux = sAux & " and CPA_OCORRENCIA_TMP.TpPessoa <> '" & Replace(Microsoft.VisualBasic.Right(Me.lstOcorrencias.List(iCont2), 2), "'", "''") & "')"
+                                        sAux = sAux & " NOT (CPA_OCORRENCIA_TMP.Sindicato = '" & Replace(Trim(Mid(Me.lstOcorrencias.List(iCont2), 108, 3)), "'", "''") & "'"
+                                        sAux = sAux & " and CPA_OCORRENCIA_TMP.TpPessoa = '" & Replace(Microsoft.VisualBasic.Right(Me.lstOcorrencias.List(iCont2), 2), "'", "''") & "')"
                                     Else
                                         If Trim(Mid(Me.lstOcorrencias.List(iCont2), 108, 3)) <> "XXX" Then
                                             sAux = sAux & " CPA_OCORRENCIA_TMP.Sindicato <> '" & Replace(Trim(Mid(Me.lstOcorrencias.List(iCont2), 108, 3)), "'", "''") & "'"
@@ -473,6 +475,7 @@ Exit_Function:
             End While
             DoEvents6()
         End If
+        rsHorasTrab.Close()
         Return HorasTrab
     End Function
 
