@@ -182,7 +182,7 @@ Partial Friend Class F77RelOcorrenciasRec
 
     Private Sub sGeraCSV()
 
-        Dim oTabela As Recordset
+        Dim oTabela As Recordset = Nothing
         Dim oPeriodo As New o77Periodo
         Dim sArq As String
         Dim iLinha As Integer
@@ -308,6 +308,7 @@ Partial Friend Class F77RelOcorrenciasRec
 
             ListaFeriado = fListaFeriado()
 
+            oTabela.Close()
             oTabela = HSIS.BDConexao.Execute(SqlCount & Sql, Nothing)
 
             If oTabela.EOF Then Exit Sub
@@ -336,6 +337,7 @@ Partial Friend Class F77RelOcorrenciasRec
                 Sql = Sql & " CPA_OCORRENCIA_PONTO.CODOCORRENCIA, MTENOMEEXTENSO, CPA_IMAGEM_PONTO.DATAMARCADA"
             End If
 
+            oTabela.Close()
             oTabela = HSIS.BDConexao.Execute(SqlCampos & Sql, Nothing)
 
             Dim sLM As String
@@ -445,6 +447,9 @@ Partial Friend Class F77RelOcorrenciasRec
         Catch ex As Exception
             CR77Lib.oProgresso.CR_Termina()
             MsgBox(ex.Message, MsgBoxStyle.Critical, "AVISO - sGeraCSV")
+        Finally
+            If iLinha > 0 Then lCodPessoa = 0
+            If oTabela IsNot Nothing AndAlso oTabela.State <> ObjectStateEnum.adStateClosed Then oTabela.Close()
         End Try
 
 
