@@ -99,7 +99,7 @@ Partial Friend Class F77RelOcorrenciasRec
                         ' If the first selected row of a code is the any-union, any-type row, the
                         ' code is taken whole, minus its unselected rows. Example: code 0042 with
                         ' row ABC/01 unselected gives "(CPA_OCORRENCIA_TMP.Codigo = 42 and (
-                        ' (CPA_OCORRENCIA_TMP.Sindicato <> 'ABC' and CPA_OCORRENCIA_TMP.TpPessoa
+                        ' (CPA_OCORRENCIA_TMP.Sindicato <> 'ABC' or CPA_OCORRENCIA_TMP.TpPessoa
                         ' <> '01')))".
                         If Trim(Mid(lstOcorrencias.List(i), 108, 3)) = "XXX" And Microsoft.VisualBasic.Right(lstOcorrencias.List(i), 2) = "XX" Then
                             For j = i To lstOcorrencias.ListCount - 1
@@ -121,7 +121,7 @@ Partial Friend Class F77RelOcorrenciasRec
                                             End If
                                             If Trim(Mid(lstOcorrencias.List(j), 108, 3)) <> "XXX" And Microsoft.VisualBasic.Right(lstOcorrencias.List(j), 2) <> "XX" Then
                                                 sAux = sAux & " (CPA_OCORRENCIA_TMP.Sindicato <> '" & Trim(Mid(lstOcorrencias.List(j), 108, 3)) & "'"
-                                                sAux = sAux & " and CPA_OCORRENCIA_TMP.TpPessoa <> '" & Microsoft.VisualBasic.Right(lstOcorrencias.List(j), 2) & "')"
+                                                sAux = sAux & " or CPA_OCORRENCIA_TMP.TpPessoa <> '" & Microsoft.VisualBasic.Right(lstOcorrencias.List(j), 2) & "')"
                                             ElseIf Trim(Mid(lstOcorrencias.List(j), 108, 3)) <> "XXX" Then
                                                 sAux = sAux & " CPA_OCORRENCIA_TMP.Sindicato <> '" & Trim(Mid(lstOcorrencias.List(j), 108, 3)) & "'"
                                             Else
