@@ -358,8 +358,11 @@ Partial Friend Class F77RelOcorrenciasRec
                 DoEvents6()
             End While
         End With
+        r.Close()
+        r = Nothing
         If Not CRLibMatric.CR_fStartMATRIC(CRMATR1) Then
             Unload6(Me)
+            Exit Sub
         End If
 
         With oCCusto
