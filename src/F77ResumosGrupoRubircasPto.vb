@@ -468,6 +468,8 @@ TrataErros:
             Else
                 chkPagNova.Enabled = False
             End If
+        Else
+            chkPagNova.Enabled = False
         End If
     End Sub
     Private Sub OptAb_Click(ByRef Index As Short)
@@ -976,7 +978,7 @@ TrataErro:
 
         'Passagem de formulas para o Cristal , relacao das formulas abaixo no arquivo ptorr
         '----------------------------------------------------------------------------------
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0) '0
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0) '0
         Report1.SetFormula("DtCompetAux= '" & txeCompet(0).Text & " a " & txeCompet(1).Text & "'", 1) '1
         Report1.SetFormula("Cotacao= 1", 2) '2
         Report1.SetFormula("FlUnic= " & CStr(iRes), 3) '3
@@ -1034,7 +1036,7 @@ TrataErro:
             Report1.SetFormula("OrdemQuebra= 4", 12) '12
         End If
 
-        Report1.SetFormula("Titulo= '" & Trim(txDenomGrupo.Text) & "'", 13) '13
+        Report1.SetFormula("Titulo= '" & Replace(Trim(txDenomGrupo.Text), "'", "''") & "'", 13) '13
 
         With oGrupam
             .CodEmpresa = CR77Lib.P_EmpRubrica
@@ -1053,7 +1055,7 @@ TrataErro:
                 ' subgroup 20 to 33. Reading stops at the first code above 20, so no later
                 ' subgroup is read.
                 If .CodSubGrupo <= 20 Then
-                    Report1.SetFormula("Cabec" & Strings.Right("00" & CStr(.CodSubGrupo), 2) & "= '" & Trim(.DenomGrupamento) & "'", .CodSubGrupo + 13) '14 - 33
+                    Report1.SetFormula("Cabec" & Strings.Right("00" & CStr(.CodSubGrupo), 2) & "= '" & Replace(Trim(.DenomGrupamento), "'", "''") & "'", .CodSubGrupo + 13) '14 - 33
                 Else
                     Exit Do
                 End If
@@ -1061,7 +1063,7 @@ TrataErro:
             Loop
         End With
 
-        Report1.SetFormula("subTitulo= '" & sTit & "'", 74) '74
+        Report1.SetFormula("subTitulo= '" & Replace(sTit, "'", "''") & "'", 74) '74
 
         If opCriQbr(0).Value Then 'por lotação
             Report1.SetFormula("P_CstGlb = '" & CR77LibLogin.HSIS.CustomID & "'", 75) '75
