@@ -691,6 +691,7 @@ L1:
 			' message.
 			If RsPess.EOF = True Then
 				MsgBox6("Nenhum colaborador selecionado", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "AVISO")
+				RsPess.Close()
 				Exit Sub
 			End If 
 			
@@ -702,6 +703,7 @@ L1:
 				lstColab.AddItem(Microsoft.VisualBasic.Left(RsPess.Fields("mteNroMatrExterno").Value & Space(8), 8) & " - " & Microsoft.VisualBasic.Left(RsPess.Fields("mteNomeExtenso").Value & Space(100), 100) & RsPess.Fields("CodPessoa").Value)
 				RsPess.MoveNext()
 			Loop 
+			RsPess.Close()
 		End If 
 		
 	End Sub
@@ -862,6 +864,8 @@ L1:
 							End With 
 							RsHorarios.MoveNext()
 						Loop 
+						RsHorarios.Close()
+						RsHorarios = Nothing
 						
 					Else
 						' Switching back to Cadastro clears the rotation only if the person is
@@ -893,6 +897,8 @@ L1:
 		MsgBox6("Alteração Coletiva de horário realizada com sucesso.", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "AVISO")
 		
 L0: 
+		If Not RsHorarios Is Nothing Then RsHorarios.Close()
+		RsHorarios = Nothing
 		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbArrow
 		Exit Sub
 L1: 
