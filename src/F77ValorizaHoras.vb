@@ -288,6 +288,7 @@ TrataErro:
             cbSindicato.AddItem(ADODBRS77.Fields("sinCodSindicato").Value & " - " & ADODBRS77.Fields("sinNomeSindicato").Value)
             ADODBRS77.MoveNext()
         End While
+        ADODBRS77.Close()
         cbSindicato.ListIndex = 0
 
         Me.Show(0, Nothing)
