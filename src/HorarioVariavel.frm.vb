@@ -65,8 +65,6 @@ Partial Friend Class f76HorarioVariavel
 				SSTab1.Tab = 0
 				grCot.HighLight = MSFlexGridLib.HighLightSettings.flexHighlightNever
 			Case "EDITA" 'edicao
-				grCot.Enabled = False
-				CRTBAR1.CR_SetBarra(("2222102"))
 				iModoEdicao = 0
 				With oHorarDia
 					.CodEmpresa = P_EmpHorar
@@ -75,6 +73,8 @@ Partial Friend Class f76HorarioVariavel
 					.TotalSet = False
 					.MontaSet()
 					If .Retorno = 0 Then
+						grCot.Enabled = False
+						CRTBAR1.CR_SetBarra(("2222102"))
 						frEdicao.Caption = "Edição"
 						frEdicao.Visible = True
 						frEdicao.ZOrder(0)
@@ -662,6 +662,7 @@ Partial Friend Class f76HorarioVariavel
                             Else
                                 sOpercao = "'U'"
                             End If
+                            rsDbAccess.Close()
 
                             'Insert
                             sSql = "Insert into " & sOwner & "ADO_INT_TURNO_TRABALHO"
