@@ -499,8 +499,8 @@ trata:
                     End If
                 Case "MOTIVOAFDT"
                     If Modo = 0 Then
-                        A_Priv.CadOcorrPonto = A_Rec(i).Privilegio
-                        If Not CR_f76ChecaUsrPriv(A_Priv.CadOcorrPonto, CRSegMgr80.crEnumPrivilegios.crConsultaPermitida, 1) Then
+                        A_Priv.CadAFDTMotivo = A_Rec(i).Privilegio
+                        If Not CR_f76ChecaUsrPriv(A_Priv.CadAFDTMotivo, CRSegMgr80.crEnumPrivilegios.crConsultaPermitida, 1) Then
                             FMDI.mnuCadOpc_011.Enabled = False
                         End If
                     End If
@@ -841,7 +841,7 @@ trata:
                         Verificada = False
                         Exit Do
                     End If
-                    If CShort(vaVetor(Inicio)) < 0 Or CShort(vaVetor(Inicio)) > 255 Then
+                    If CDbl(vaVetor(Inicio)) < 0 Or CDbl(vaVetor(Inicio)) > 255 Then
                         Verificada = False
                         Exit Do
                     End If
@@ -1100,11 +1100,8 @@ trata:
                     Case 70
                         R_Param.UsaQuadroBHComp = CShort(parametro.Valor)
                     Case 71
-                        ' Code 71 also overwrites UsaRateio, so the result depends on whether code
-                        ' 25 or code 71 comes later in the collection. Codes 35 and 72 are
-                        ' ignored.
+                        ' Codes 35 and 72 are ignored.
                         R_Param.UsaGpsPWEB = CShort(parametro.Valor)
-                        R_Param.UsaRateio = CShort(parametro.Valor)
                     Case 73
                         R_Param.PermiteProcFuturo = CShort(parametro.Valor)
                     Case 74
@@ -1215,8 +1212,8 @@ trata:
             Exit Function
         End If
 
-        If VB6Methods.Len6(pData) > 8 Then
-            vData = Left(pData, 8)
+        If VB6Methods.Len6(vData) > 8 Then
+            vData = Left(vData, 8)
         End If
         dia = VB6Methods.Format6(Left(vData, 2), "0#", 0, 0)
         If VB6Methods.IsNumeric6(dia) Then
@@ -1658,8 +1655,9 @@ Fim:
     Exit Sub
 
 trata:
-    ' Any failure, including oRegParam not being loaded, ends the routine with no message. The
+    ' Any failure, including oRegParam not being loaded, shows a message and ends the routine. The
     ' temporary table may then hold only part of its rows.
+    CR_s77ExibeMsg(Err, "Gera Tabela de Ocorrências")
     Resume Fim
 
   End Sub
