@@ -122,6 +122,7 @@ Partial Friend Class MDIPonto
 
         Dim lstDias As New List(Of TD_DiasProc)
         Dim itDias As TD_DiasProc
+        Dim lstComp As New List(Of Integer)
 
         'Testar o arquivo e obter a competência
 
@@ -257,14 +258,15 @@ Partial Friend Class MDIPonto
 
             dDataMarcacao = CR_f77FormataData(Mid(sLinha, 11, 8))
 
-            ' A malformed date is only logged. The record still goes on to be saved.
+            ' A malformed date is logged and the record is skipped.
             If Not CR77Lib.oLib.CR_fIsDate(dDataMarcacao) Then
                 oResumo.CR_GravaTexto("* Data mal formada: " & dDataMarcacao & "  (" & sLinha & ")")
+                GoTo ProxLinha
             End If
 
             sHoraMarcacao = Mid(sLinha, 19, 4)
 
-            ' A malformed time is only logged, the same way as a date.
+            ' A malformed time is only logged.
             If Not oCadHorario.ValidaHora(sHoraMarcacao) Then
                 oResumo.CR_GravaTexto("* Hora mal formada: " & sHoraMarcacao & "  (" & sLinha & ")")
             End If
@@ -280,6 +282,7 @@ Partial Friend Class MDIPonto
                 End If
                 sTir1 = sPIS
             End If
+            If oPessoa Is Nothing Then GoTo ProxLinha
 
             With oAFD3
                 .Competencia = iCompAtual
@@ -314,6 +317,7 @@ Partial Friend Class MDIPonto
             itDias.Data = dDataMarcacao
 
             lstDias.Add(itDias)
+            lstComp.Add(oAFD3.Competencia)
 ProxLinha:
         Loop
 
@@ -338,13 +342,14 @@ ProxLinha:
                     iIndice = itDias.Indice
                     'Verificando se já existe essa pendência na tabela
                     sSQL.Clear()
-                    sSQL.Append(String.Format("Select indice FROM CPA_PROC_PENDENTE WHERE CodPessoa = {0} And Competencia = {1} And Indice = {2}", itDias.CodPes, oAFD3.Competencia, itDias.Indice))
+                    sSQL.Append(String.Format("Select indice FROM CPA_PROC_PENDENTE WHERE CodPessoa = {0} And Competencia = {1} And Indice = {2}", itDias.CodPes, lstComp.Item(i), itDias.Indice))
                     rRS = HSIS.BDConexao.Execute(sSQL.ToString, , 0)
                     If rRS.EOF Then
                         sSQL.Clear()
-                        sSQL.Append(String.Format("INSERT INTO CPA_PROC_PENDENTE (Competencia, CodPessoa, Indice, DiaPendente, Origem) VALUES ({0}, {1},{2}, {3}, 3)", oAFD3.Competencia, itDias.CodPes, itDias.Indice, CR77Lib.oLib.CR_fFormatData(itDias.Data, HSIS.BDClasse)))
+                        sSQL.Append(String.Format("INSERT INTO CPA_PROC_PENDENTE (Competencia, CodPessoa, Indice, DiaPendente, Origem) VALUES ({0}, {1},{2}, {3}, 3)", lstComp.Item(i), itDias.CodPes, itDias.Indice, CR77Lib.oLib.CR_fFormatData(itDias.Data, HSIS.BDClasse)))
                         Call HSIS.BDConexao.Execute(sSQL.ToString)
                     End If
+                    rRS.Close()
                 End If
             Next
         End If
@@ -358,10 +363,11 @@ SAIDA:
         'genérica de erro
         'SCC0029
 ERRO:
+        fImporta = False
         CR_s77ExibeMsg(Err, "Importação")
         ' Logs the last PIS, date and time read, so the line being handled when the error happened
         ' can be found in the log.
-        oResumo.CR_GravaTexto("*  Seq: " & iSeq & ", PIS: " & sPIS & ", DataMarcacao: " & dDataMarcacao & ", Hora: " & sHoraMarcacao)
+        If Not oResumo Is Nothing Then oResumo.CR_GravaTexto("*  Seq: " & iSeq & ", PIS: " & sPIS & ", DataMarcacao: " & dDataMarcacao & ", Hora: " & sHoraMarcacao)
         Resume SAIDA
         Resume
     End Function
