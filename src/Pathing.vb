@@ -28,7 +28,7 @@ Module Pathing
         Dim size As Integer = sb.Capacity
 
         ' Check to see if the path starts with a drive (i.e. - "C:")
-        If originalPath(1) = ":"c Then
+        If originalPath.Length >= 2 AndAlso originalPath(1) = ":"c Then
 
             Dim lp As Char = originalPath(0)
             ' Check to see if the drive is a letter
@@ -40,9 +40,9 @@ Module Pathing
                     Dim di As New DirectoryInfo(originalPath)
 
                     ' Get the full path and remove the drive root
-                    Dim dir As String = Path.GetFullPath(originalPath).Substring(Path.GetPathRoot(originalPath).Length)
+                    Dim dir As String = Path.GetFullPath(originalPath).Substring(Path.GetPathRoot(Path.GetFullPath(originalPath)).Length)
                     ' Combine the parent path with the local path.
-                    Return (sb.ToString().Trim() & dir)
+                    Return Path.Combine(sb.ToString().Trim(), dir)
                 End If
             End If
         End If
