@@ -878,7 +878,7 @@ ApagaOcor:
                                             ' the next check brings back to 90.
                                             iCHDN = DPP(i).Marcacao.T1Entrada + (((60 * 24) - DPP(i).Marcacao.T1Entrada + DPP(i).Marcacao.T2Saida) / 2) - (iTotNoturnas / 2)
                                         End If
-                                        If iCHDN + iTotNoturnas > (60 * 24) Then
+                                        If iCHDN > (60 * 24) Then
                                             iCHDN = iCHDN - (60 * 24)
                                         End If
                                         ' TipoInterPreAssinalado = 0 uses the centred interval;
@@ -886,7 +886,7 @@ ApagaOcor:
                                         ' centred start is computed in both cases.
                                         If L_LIB.oRegParam.TipoInterPreAssinalado = 0 Then
                                             DPP(i).Marcacao.T1Saida = iCHDN
-                                            DPP(i).Marcacao.T2Entrada = iCHDN + iTotNoturnas
+                                            DPP(i).Marcacao.T2Entrada = If(iCHDN + iTotNoturnas > (60 * 24), iCHDN + iTotNoturnas - (60 * 24), iCHDN + iTotNoturnas)
                                         Else
                                             DPP(i).Marcacao.T1Saida = DPP(i).S1
                                             DPP(i).Marcacao.T2Entrada = DPP(i).E2
