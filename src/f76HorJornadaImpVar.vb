@@ -20,7 +20,7 @@ Partial Friend Class f76HorJornadaImpVar
             Report1.SelectionFormula = "{RGL_HORARIO.CodEmpresa} = '" & P_EmpHorar & "' and {RGL_HORARIO.CodHorario} = '" & P_horCodHorario & "'"
         End If
         'Nome da Empresa
-        Call Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+        Call Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
         Report1.ReportFileName = CR_f76MontaNomeExterno("raHrva", False, 0)
         If Report1.Action(1) = False Then
             ' A failed run reports the report manager's own error code and message, not Err.
@@ -60,7 +60,7 @@ End Sub
         Call CR_s77SetRPreviewDim(Report1, "Jornadas do Horário Variável")
     End Sub
     Private Sub Form_Unload(ByRef Cancel As Short) Handles MyBase.Unload
-        My.Forms.f76HorJornadaImp = Nothing
+        My.Forms.f76HorJornadaImpVar = Nothing
     End Sub
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
