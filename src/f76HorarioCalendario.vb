@@ -100,6 +100,10 @@ L1:
 
 		' Holidays outside the year range are rejected, because generation only writes inside
 		' that range.
+		If Not VBLibrary.VB6Methods.IsNumeric6(txAnoInicial.Text) Or Not VBLibrary.VB6Methods.IsNumeric6(txAnoFinal.Text) Then
+			Call CR77Lib.oErr.CR_ExibeErros(168, "", 16, "Inclusão de Data", 1)
+			Exit Sub
+		End If
 		If Year(CDate(lData)) < txAnoInicial.Text Or Year(CDate(lData)) > txAnoFinal.Text Then
 			Call CR77Lib.oErr.CR_ExibeErros(22, "", 16, "Inclusão de Data", 1)
 			Exit Sub
@@ -271,6 +275,7 @@ L1:
 						' Holidays are kept as yyyy/mm/dd, so characters 9-10 are the day and
 						' 6-7 the month; the stored year is replaced by each year in the
 						' range.
+						If CShort(Mid(List1.List(i), 9, 2)) > CR77Lib.oLib.CR_fUltimoDiaMes(CShort(Mid(List1.List(i), 6, 2)), Ano) Then Continue For
 						lData = VBLibrary.VB6Methods.Format6(Mid(List1.List(i), 9, 2) & "/" & Mid(List1.List(i), 6, 2) & "/" & Ano, "dd/mm/yyyy", 0, 0)
 
 						With oHorarCal
