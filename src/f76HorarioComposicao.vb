@@ -525,6 +525,10 @@ Trata_Erro:
     Private Sub txCodRub_KeyPress(ByRef KeyAscii As Short) Handles txCodRub.KeyPress
 
         If KeyAscii = 13 Then
+            If Not VB6Methods.IsNumeric6(Me.txCodRub.Text) Then
+                Call oErr.CR_Msg(47, 16, "Crítica")
+                Exit Sub
+            End If
             Me.lblRubrica.Caption = CR77Lib.oModObj.CR_fGetRubNome(CR77Lib.P_EmpRubrica, CShort(Me.txCodRub.Text))
             If Me.lblRubrica.Caption = "" Then
                 Call oErr.CR_Msg(93, 16, "Crítica")
