@@ -79,8 +79,6 @@ Partial Friend Class f76HorarioJornadas
         'Edita
       Case "EDITA"
         '
-        grCot.Enabled = False
-        CRTBAR1.CR_SetBarra("2222102")
         ' Mode 0 is set before the record is read, so a later save updates even if MontaSet fails.
         iModoEdicao = 0
         '
@@ -92,6 +90,8 @@ Partial Friend Class f76HorarioJornadas
           .MontaSet()
           
           If .Retorno = 0 Then
+            grCot.Enabled = False
+            CRTBAR1.CR_SetBarra("2222102")
             frEdicao.Caption = "Edição"
             frEdicao.Visible = True
             frEdicao.ZOrder(0)
@@ -759,6 +759,7 @@ GravaddmTurnoTrabalho:
     Else
       lsSQLOpe = "'U'"
     End If
+    lRsSQL.Close()
 
     lsSQL = "Insert into " & sOwner & "ADO_INT_TURNO_TRABALHO(INT_ST_OPERACAO,INT_DT_OPERACAO,INT_DT_PROCESSAMENTO,"
     lsSQL = lsSQL & "TUR_DT_INICIO_PERIODO_1,TUR_DT_FIM_PERIODO_1,TUR_DT_INICIO_PERIODO_2,TUR_DT_FIM_PERIODO_2,TUR_ST_ALTERNATIVO) values("
