@@ -170,6 +170,7 @@ Partial Friend Class f76HorarioJornadas
                 cmdVariavel.Visible = True
                 lblmsg.Visible = True
             End If
+            .Close()
         End With
 
         ' This check runs after the query above, so a False result hides the variable-day
