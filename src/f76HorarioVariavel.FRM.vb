@@ -184,7 +184,7 @@ Partial Friend Class f76HorarioVariavel
         On Error Resume Next
 
         Me.MousePointer = 11
-        f76HorarioJornadas = Nothing
+        My.Forms.f76HorarioVariavel = Nothing
         Me.MousePointer = 0
 
     End Sub
