@@ -239,6 +239,14 @@ Partial Friend Class f77AbonoColetivoNew
 
 10990:
 SaiNaHora:
+        If Len6(mIF) > 0 Then
+            mSQL = mIF
+            mIF = ""
+            If HSIS.BDClasse = 1 Then
+                mSQL = "BEGIN " & mSQL & " END;"
+            End If
+            HSIS.BDConexao.Execute(mSQL)
+        End If
 10995:  CR77Lib.oProgresso.CR_Termina()
 
 11000:  MousePointer = VBRUN.MousePointerConstants.vbArrow
@@ -365,6 +373,7 @@ LeErro:
                         .CodSindOcorrOrig = "XXX"
                         .CodTpPessOcorrOrig = "XX"
                     End If
+                    vRs.Close()
                     .Salva()
                 End If
             End If
