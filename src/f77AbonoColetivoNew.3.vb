@@ -20,8 +20,11 @@ Partial Friend Class f77AbonoColetivoNew
 		End With
 		
 		' Returns an empty string when the schedule is not found.
-		If Not rs.EOF Then
+		If Not rs Is Nothing AndAlso Not rs.EOF Then
 			BuscaGrupoHorario = BuscaGrupoHorario & rs.Fields("CodGrupo").Value()
+		End If
+		If Not rs Is Nothing Then
+			rs.Close()
 		End If
 	End Function
 
@@ -79,7 +82,7 @@ Partial Friend Class f77AbonoColetivoNew
 		' With no absence codes set for the union, nothing is recorded or removed for this
 		' employee.
 		If rs.EOF Then
-			Exit Sub
+			GoTo Erro
 		Else
 			Do While Not rs.EOF
 				sListaCodOcorreciae = sListaCodOcorreciae & rs.Fields("CodigoOcor").Value() & ","
@@ -215,6 +218,7 @@ erro_Renamed:
 					rs1.MoveNext()
 				Loop 
 				
+				rs1.Close()
 				'Verificação se a ocorrencia existe no cálculo.
 				sSQL = "select a.* from CPA_OCORRENCIA a left join cpa_ocorrencia_dsr b"
 				sSQL = sSQL & " on a.Codigo=b.CodigoOcor"
@@ -246,6 +250,7 @@ erro_Renamed:
 					rs1.MoveNext()
 				Loop 
 Prox: 
+				rs1.Close()
 				' The flag is cleared after each counted absence so the next row starts unmatched.
 				If bAchou = True Then
 					bAchou = False
@@ -255,6 +260,7 @@ Prox:
 			Loop 
 		End If
 		
+		rs.Close()
 		' Only a total strictly above the union's limit forfeits the rest day. A total equal to
 		' the limit removes any earlier loss.
 		If Valor > iMinutos Then
@@ -293,6 +299,7 @@ Prox:
 						End If
 					End If
 
+					rs.Close()
 					'CÁLCULO DAS OCORRENCIAS PAGAS EM FERIADO
 					sSQL = "SELECT Count(HC.Dia) AS Soma FROM RGL_HORARIO_CALENDARIO HC,RGL_HORARIO H,EMPRESA_DESCRITOR"
 					sSQL = sSQL & " WHERE HC.CodEmpresa=H.CodEmpresa"
@@ -310,6 +317,7 @@ Prox:
 						End If
 					End If
 
+					rs.Close()
 					'DEVEMOS OLHAR TMB A TABELA DE FILIAL_CALENDÁRIO. O DIA PODE ESTAR EM UMA OU NA OUTRA TABELA.
 					sSQL = "select COUNT(CodEmpresa) as Tot from FILIAL_CALENDARIO"
 					sSQL = sSQL & " where CodEmpresa = '" & Replace(CR77LibLogin.HSIS.CodEmpresa, "'", "''") & "'"
@@ -326,6 +334,7 @@ Prox:
 							iQteDias = iQteDias + Val(rs.Fields("Tot").Value)
 						End If
 					End If
+					rs.Close()
 					' Example: with a flat value of 480 minutes and 2 holidays, 960 is recorded
 					' under the holiday code.
 					If iQteDias > 0 Then
@@ -345,10 +354,9 @@ Prox:
 					GoTo Exit_Sub
 				End If
 				
-				' Daily hours are turned into a number by swapping ":" for ",", which depends on a
-				' comma decimal separator. Example: ValorDSR 100, Valor 120 and "8:00" give 100 *
-				' (120 / 8) = 1500.
-				iOcorParc = oHor.ValorDSR * (Valor / CDbl(Replace(oCadHor.ConvInt2Hora(iOcorHrs, ":"), ":", ",")))
+				' Daily minutes are turned into decimal hours. Example: ValorDSR 100, Valor 120 and
+				' 480 minutes (8:00) give 100 * (120 / 8) = 1500.
+				iOcorParc = oHor.ValorDSR * (Valor / (iOcorHrs / 60))
 				
 				oDO.Indice = oPeriodo.GetIndice(VBLibrary.VB6VariantMethods.DateAdd6("d", 1, dtOcrF))
 				oDO.ValorOcorrencia = iOcorParc
