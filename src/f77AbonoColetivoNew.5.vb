@@ -125,7 +125,7 @@ Partial Class f77AbonoColetivoNew
 
 10380:  If indice1 = 0 Or indice2 = 0 Then
 10385:      MsgBox6("Informe o periodo para a pesquisa", vbInformation, "AVISO")
-10390:      Exit Sub
+10390:      GoTo Trata_Erro
 10395:  End If
 
 
@@ -337,6 +337,9 @@ Trata_Erro2:
 
         If Len6(pHora) = 1 Then
             sRes = "0" + pHora + ":00"
+
+        ElseIf Len6(pHora) = 2 Then
+            sRes = pHora + ":00"
 
         ElseIf (Len6(pHora) < 5) Then
             ' A 4-char value with ":" at position 3, such as "08:3", is rejected with 0.
