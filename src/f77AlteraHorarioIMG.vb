@@ -258,6 +258,7 @@ Friend Class f77AlteraHorarioIMG
             Case "CANCELA"
                     txObservacao.Text = ""
                     CRTBAR1.CR_SetBarra("000220")
+                    Exit Sub
         End Select
 
         Unload6(Me)
