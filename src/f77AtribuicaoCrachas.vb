@@ -92,6 +92,8 @@ Friend Class f77AtribuicaoCrachas
                 PL1.Campo1 = "CodHorario"
                 PL1.Campo2 = "Descricao"
                 PL1.Sql = "RGL_HORARIO WHERE CodEmpresa='" & Replace(CR77Lib.P_EmpHorar, "'", "''") & "' AND (Habilitado = 0 OR Habilitado Is Null)"
+                PL1.SqlOrdCod = "ORDER BY CodHorario ASC"
+                PL1.SqlOrdAlfa = "ORDER BY Descricao ASC"
 			End If 
             .Ativa()
         End With
