@@ -109,7 +109,7 @@ Friend Class f77BancoHoras
 
                     .Col = 1
                     ' This replaces the center alignment set for the column in Form_Load.
-                    .ColAlignment(1) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignLeftBottom
+                    .ColAlignment(1) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignLeftCenter
                     .Text = oRubrica.Descricao
 
                     .Col = 2
