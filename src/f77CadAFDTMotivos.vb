@@ -316,9 +316,9 @@ Trata_Erro:
         g = grGrid
 
         g.Col = 0
-        ' An empty code cell, such as the header or a row left over from an earlier load, counts
-        ' as no selection.
-        If g.Text = "" Then
+        ' The header row, or an empty code cell such as a row left over from an earlier load,
+        ' counts as no selection.
+        If g.Row = 0 OrElse g.Text = "" Then
             lblCodigo.Text = ""
             CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancela)
         Else
@@ -338,7 +338,7 @@ Trata_Erro:
         g = grGrid
 
         g.Col = 0
-        If g.Text = "" Then
+        If g.Row = 0 OrElse g.Text = "" Then
             lblCodigo.Text = ""
             CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancela)
         Else
