@@ -255,7 +255,7 @@ Trata_Erro:
         Dim sDesc As String
         Dim sUso As String
 
-        Dim i As Short
+        Dim i As Short = -1
 
         Dim sZeros As String
 
@@ -310,7 +310,7 @@ Trata_Erro:
 
                 List1.AddItem((sCodigo & " [" & sHabil & sUso & "]"), -1)
 
-                ' i stays 0 when no listed badge matches iCodigo; then the edit frame stays
+                ' i stays -1 when no listed badge matches iCodigo; then the edit frame stays
                 ' disabled and nothing is selected.
                 If oCracha.Codigo = Me.iCodigo Then
                     i = List1.NewIndex
@@ -320,7 +320,7 @@ Trata_Erro:
 
         If Me.List1.ListCount > 0 Then
 
-            If Me.fModoExibe And i > 0 Then
+            If Me.fModoExibe And i >= 0 Then
                 Me.frEdicao.Enabled = True
                 sCarregaObjeto()
                 Me.List1.ListIndex = i
