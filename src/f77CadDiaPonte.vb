@@ -396,6 +396,7 @@ ErrorHandler:
 
 				CRTBAR1.CR_SetBarra("2112110")
                 ' The whole row is selected, not only the date cell.
+                .Col = 0
                 .ColSel = .Cols - 1
             End If
 			
@@ -430,6 +431,7 @@ ErrorHandler:
 
                 ' Going through the toolbar means the EDITA privilege check still applies.
                 CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crtbEdita)
+                .Col = 0
                 .ColSel = .Cols - 1
             End If
 			
