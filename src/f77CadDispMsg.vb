@@ -208,7 +208,7 @@ Friend Class f77CadDispMsg
                     oAudit.CR_Registra("Msg. Dispositivos/" & _
                                         If(fInclusao, "Inclui/", "Edita/") & _
                                         "Disp.:" & CStr(mCodDisp) & "/" & _
-                                        "Código: " & CStr(iCodigo))
+                                        "Código: " & CStr(.TipoMensagem))
 
 
                 End With
@@ -444,7 +444,7 @@ TrataErro:
         With grGrid
             .Col = 0
             ' Padding rows have an empty column 0.
-            If .Text = "" Then
+            If .Row = 0 OrElse .Text = "" Then
                 iCodigo = -1
                 CRTBAR1.CR_SetBarra("1222221")
             Else
@@ -461,7 +461,7 @@ TrataErro:
 
         With grGrid
             .Col = 0
-            If .Text = "" Then
+            If .Row = 0 OrElse .Text = "" Then
                 iCodigo = -1
                 CRTBAR1.CR_SetBarra("1222221")
             Else
