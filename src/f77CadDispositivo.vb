@@ -222,7 +222,7 @@ Friend Class f77CadDispositivo
 
             ' Col 0 holds the code. A blank cell is one of the padding rows, so iCodigo becomes -1
             ' and no record is loaded.
-            If Me.grGrid.Text = "" Then
+            If .Row = 0 OrElse Me.grGrid.Text = "" Then
                 iCodigo = -1
                 CRTBAR1.CR_SetBarra("1222220")
             Else
@@ -539,6 +539,7 @@ LTrata:
                     txCodigo.Text = .Codigo
                     txDenominacao.Text = .Denominacao
                     cbTipoComunicacao.ListIndex = .TipoComunicacao
+                    sSetSerial(.TipoComunicacao = 0)
                     cbModoComunicacao.ListIndex = .ModoComunicacao
                     chkCatraca.Value = .Catraca
                     txCOMNroDispositivo.Text = .COMNroDispositivo
@@ -620,7 +621,10 @@ LTrata:
         chkSituacao.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked
         txCodLocal.Text = ""
         lblLocal.Caption = ""
+        txCodFabricante.Text = ""
         lblFabricante.Caption = ""
+        txNroFabricacao.Text = ""
+        sSetSerial(False)
 
         txCodLotacao.Text = ""
         lblLotacao.Caption = ""
