@@ -766,6 +766,8 @@ L_Erro:
 
         End If
 
+        RsAux.Close()
+
     End Sub
 
     Private Sub Form_Unload(ByRef Cancel As Short) Handles Me.Unload
