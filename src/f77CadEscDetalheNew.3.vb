@@ -348,6 +348,10 @@ Trata_Erro:
 10100:		Relat(z).CodHorario = ""
 10105:		lcdtDiaEscala = VBLibrary.VB6VariantMethods.DateAdd6("d", 1, lcdtDiaEscala)
 10110:	Next 
+		For z = lnDias + 2 To VBLibrary.VB6ArrayMethods.UBound6(Relat, 1)
+			Relat(z).Data = ""
+			Relat(z).CodHorario = ""
+		Next
 10115:	lCodPessoa = 0
 10120:	scdtDiaEscala = ""
 10125:	sTextoSql = "select codEmpresa, Competencia, CodPessoa, CPA_PESSOA.Cracha, DataEscalada, CodHorario"
@@ -425,6 +429,9 @@ L2:
 10450:	End If
 10455:	
 Termina: 
+		If Not oPTP Is Nothing Then
+			If oPTP.State <> ADODB.ObjectStateEnum.adStateClosed Then oPTP.Close()
+		End If
 10460:	Call CR77Lib.oProgresso.CR_Termina()
 10465:	VisualBasic6_Support.Screen6.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbArrow
 10470:	Exit Sub
