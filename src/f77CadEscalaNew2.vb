@@ -175,11 +175,13 @@ ExibeErr:
                 If (VBLibrary.VB6ArrayMethods.UBound6(sParts, 1) <> 5) Then
                     oResumo.CR_GravaTexto("Layout incorreto linha " & iCont)
                     bErro = True
+                    Continue Do
                 End If
             Else
                 If (VBLibrary.VB6ArrayMethods.UBound6(sParts, 1) <> 6) Then
                     oResumo.CR_GravaTexto("Layout incorreto linha " & iCont)
                     bErro = True
+                    Continue Do
                 End If
             End If
 
@@ -190,6 +192,7 @@ ExibeErr:
                 oResumo.CR_GravaTexto("Cod Empresa inválido linha " & iCont)
                 bErro = True
             End If
+            oADORec.Close()
 
             If (Trim(sParts(1)) = "") Then
                 oResumo.CR_GravaTexto("Cod Escala não informado linha " & iCont)
@@ -202,7 +205,7 @@ ExibeErr:
             End If
             ' Competence is YYYYMM and is rebuilt as 01/MM/YYYY, so IsDate6 rejects a month such
             ' as 13.
-            If Not (VBLibrary.VB6Methods.IsDate6("01/" & VB.Right(Trim(sParts(2)), 2) & "/" & VB.Left(Trim(sParts(2)), 4))) Then
+            If Not VB.IsNumeric(Trim(sParts(2))) OrElse Not (VBLibrary.VB6Methods.IsDate6("01/" & VB.Right(Trim(sParts(2)), 2) & "/" & VB.Left(Trim(sParts(2)), 4))) Then
                 oResumo.CR_GravaTexto("Competência inválida linha " & iCont)
                 bErro = True
             End If
@@ -225,6 +228,7 @@ ExibeErr:
                 oResumo.CR_GravaTexto("Cod Horário inválido linha " & iCont)
                 bErro = True
             End If
+            oADORec.Close()
 
             If (Trim(sParts(5)) = "") Then
                 oResumo.CR_GravaTexto("Descrição não informada linha " & iCont)
@@ -238,6 +242,7 @@ ExibeErr:
                     oResumo.CR_GravaTexto("Crachá não encontrado linha " & iCont)
                     bErro = True
                 End If
+                oADORec.Close()
             End If
         Loop
 
@@ -313,6 +318,7 @@ ExibeErr:
                         oADORec.MoveNext()
                     Loop
                 End If
+                oADORec.Close()
             Loop
             VBLibrary.VB6FileMethods.FileClose6(iFile)
             CR77Lib.oProgresso.CR_Termina()
@@ -348,6 +354,7 @@ ExibeErr:
 
                 CR77LibLogin.HSIS.BDConexao.Execute(sSQL)
             End If
+            oADORec.Close()
 
 
             ' A day is inserted once per company, code, competence and date. A later line for the
@@ -364,6 +371,7 @@ ExibeErr:
 
                 CR77LibLogin.HSIS.BDConexao.Execute(sSQL)
             End If
+            oADORec.Close()
             ' A standard import writes each day for every person currently assigned this schedule
             ' code in that company. An individual import writes only for the badge on the line.
             If (CBool(opTipoImp(0).Value)) Then
@@ -388,6 +396,7 @@ ExibeErr:
                         oADORec.MoveNext()
                     Loop
                 End If
+                oADORec.Close()
             Else
                 ' sCracha holds the previous line's badge, so consecutive lines for one badge look
                 ' the person up once. Only a person still at TipoHorario 0 is switched to 1 with
@@ -716,6 +725,7 @@ ExecCarrega:
 		Exit Sub
 		
 ExibeErr: 
+		grGrid.Visible = True
 		Call CR77Lib.CR_s77ExibeMsg(Err, "Carga da Tela")
 		Resume ExecCarrega
 		Resume
