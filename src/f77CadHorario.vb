@@ -152,6 +152,7 @@ Partial Friend Class f77CadHorario
             Txt.Append(" and mteCodEmpresa='" & SqlTexto(CR77LibLogin.HSIS.CodEmpresa) & "'")
             Txt.Append(" and mteUltSituacao <>'3'")
             Txt.Append(" and cracha <>'0'") 'Nao é terminal??
+            FechaDset(Rs)
             Rs = CR77LibLogin.HSIS.BDConexao.Execute(sSql & Txt.ToString, , 0)
             If Rs.Fields("Tot").Value > 0 Then
                 ' PDone is the percentage per employee. For example, 400 employees gives 0.25
@@ -161,6 +162,7 @@ Partial Friend Class f77CadHorario
                 i = 0
             End If
             sSql = "Select * "
+            FechaDset(Rs)
             Rs = CR77LibLogin.HSIS.BDConexao.Execute(sSql & Txt.ToString, , 0)
             With CR77Lib.oProgresso
                 .CR_iPermiteInterromper = False
@@ -287,6 +289,7 @@ Partial Friend Class f77CadHorario
             oGeraResumo.CR_MostraTitTBar = CR77LibLogin.HSIS.MostraTituloTBar
             oGeraResumo.CR_ExibeResumo(True)
         Catch Exc As Exception
+            CR77Lib.oProgresso.CR_Termina()
             CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Verifica Cadastro Horário", 0)
         Finally
             ' Rs stays open after the loop reaches EOF, so all three recordsets are closed here on
@@ -390,7 +393,7 @@ Partial Friend Class f77CadHorario
         Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
 
         Report1.SelectionFormula = ""
-        Report1.SetFormula("Empresa = '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("Empresa = '" & SqlTexto(CR77LibLogin.HSIS.NomeEmpresa) & "'", 0)
         Report1.SetFormula("CodEmpresa = '" & CR77LibLogin.HSIS.CodEmpresa & "'", 1)
 
         ' define o relatorio a ser rodado
@@ -563,6 +566,7 @@ Erro:
     Private Sub sCarregaGrade()
         On Error GoTo Erro
         Dim i As Short
+        Dim oHorario As o77Horario
 
         MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
         fLoading = True
@@ -597,8 +601,8 @@ Erro:
         With oCadJor
             .Carrega(CR77Lib.P_EmpHorar, "", VBLibrary.VB6SpecialMethods.ByVal6(cbFiltroCiclos.ListIndex))
             If Not .Horarios Is Nothing Then
-                ' The loop reuses the form-level oHorario, which afterwards points to the last
-                ' schedule listed. sCarregaObjeto assigns it again before cmdJornadas is enabled.
+                ' The loop uses a local oHorario, so the form-level schedule loaded by
+                ' sCarregaObjeto is kept for cmdJornadas.
                 For Each oHorario In .Horarios
                     With grGrid
                         i += 1
