@@ -66,6 +66,8 @@ Friend Class f77CadLotacaoPonto
                 Rst = HSIS.BDConexao.Execute(.CR_SQLGerado, , 0)
             Else
                 Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbCrLf & .CR_SQLGerado, vbCritical, vRecs, 0)
+                fLoading = False
+                Exit Sub
             End If
         End With
 
@@ -110,6 +112,7 @@ Friend Class f77CadLotacaoPonto
 
             Rst.MoveNext()
         Loop
+        Rst.Close()
 
         ' Blank filler rows keep the grid at 22 rows; their empty first column is what Grid_Click
         ' skips.
@@ -180,7 +183,7 @@ TrapErro:
             ' form still closes.
             For i = 1 To .Rows - 1
                 .Row = i
-                If .Text = "" Then
+                If .Text = "" AndAlso .TextMatrix(i, 0) <> "" Then
                     VBLibrary.VB6Methods.MsgBox6("AVISO: Todas as lotações devem ser identificadas com seu código ID", MsgBoxStyle.Information, "AVISO")
                     Exit Sub
                 End If
