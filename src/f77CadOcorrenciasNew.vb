@@ -245,7 +245,7 @@ L1:
 		Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
 		Report1.SelectionFormula = ""
 		
-		Report1.SetFormula("Empresa = '" & HSIS.NomeEmpresa & "'", 0)
+		Report1.SetFormula("Empresa = '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		Report1.SetFormula("CodEmpresa = '" & HSIS.CodEmpresa & "'", 1)
 		Report1.ReportFileName = CR_f76MontaNomeExterno("ptoCadOcor.rpt", True, 0)
 		' When Action(1) returns False, the report's own error code and message are shown, since
@@ -799,11 +799,11 @@ Err_Imprime:
             If Not .Ocorrencias Is Nothing Then
                 oOcor = .Ocorrencias.Item(1)
                 With oOcor
-                    ' Codes below 50 or from 551 up are treated here as system occurrences, which
+                    ' Codes below 50 or from 550 up are treated here as system occurrences, which
                     ' get the generation frame and both pick lists. Every other code is a user
                     ' occurrence, and its sindicato and tipo pessoa are cleared. The grid's T
-                    ' column starts the upper range at 550 instead.
-                    If .Codigo < 50 Or .Codigo >= 551 Then
+                    ' column uses the same ranges.
+                    If .Codigo < 50 Or .Codigo >= 550 Then
                         frGeracao.Visible = True
                         lblTipo.Caption = "Sistema"
                         Me.cmdPList.Item(1).Enabled = True
