@@ -94,6 +94,10 @@ Friend Class f77CadParametroNew
         Dim Sql As String = ""
         Dim ctrleControles
 
+        If CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.vbPrivGravar, 0) = False Then
+            Exit Sub
+        End If
+
         If Frame2.Enabled = False Then
             VBLibrary.VB6Methods.MsgBox6("Selecione um sindicato", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "AVISO")
             Exit Sub
@@ -318,6 +322,7 @@ Friend Class f77CadParametroNew
                         Rs.MoveNext()
                     Loop
                 End If
+                Rs.Close()
             End With
 
         End If
@@ -820,10 +825,11 @@ MI_ERR:
                 ' as for user input and set the toolbar state.
                 fLoading = False
                 Select Case Val(lblNumero.Caption)
-                    Case 1, 3, 4, 5, 7, 8, 9, 10, 11, 12, 14, 20, 23, 24, 26, 29, 32, 33, 43, 44, 48, 49, 62, 66, 67, 69, 75, 78
+                    Case 1, 3, 4, 5, 7, 8, 9, 10, 11, 12, 14, 20, 21, 23, 24, 26, 29, 32, 33, 43, 44, 48, 49, 62, 66, 67, 69, 75, 78
+                        txValor.Visible = True
                         frVlrTexto.ZOrder(0)
                         txValor.Text = vParam(Val(lblNumero.Caption)).ValorPadrao
-                    Case 2, 6, 15, 16, 17, 18, 19, 21, 22, 25, 27, 28, 34, 35, 41, 42, 47, 50, 51, 52, 59, 60, 61, 63, 64, 65, 68, 70, 71, 72, 73, 74, 76, 77
+                    Case 2, 6, 15, 16, 17, 18, 19, 22, 25, 27, 28, 34, 35, 41, 42, 47, 50, 51, 52, 59, 60, 61, 63, 64, 65, 68, 70, 71, 72, 73, 74, 76, 77
                         frVlrCheck.ZOrder(0)
                         chkValor.Value = vParam(Val(lblNumero.Caption)).ValorPadrao
                     Case 13, 30, 31, 37, 38, 39, 40, 45, 46, 53, 54, 55, 56, 57, 58
@@ -1362,6 +1368,7 @@ MI_ERR:
         ' With no rows the boxes stay empty, and a later save fills them with the defaults from
         ' cmdSalva_Click.
         If Rs.EOF Then
+            Rs.Close()
             Exit Sub
         End If
 
@@ -1375,6 +1382,7 @@ MI_ERR:
             End If
             Rs.MoveNext()
         End While
+        Rs.Close()
 
 
     End Sub
