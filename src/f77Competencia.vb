@@ -93,9 +93,11 @@ TrataErro:
         ' Doubled quotes keep a company code with an apostrophe from breaking the SQL text.
         sSql = "Select * from cpa_competencia where codempresa ='" & Replace(HSIS.CodEmpresa, "'", "''") & "' order by competencia desc"
 
+        MDIPonto.stBar.Panels.Item(3).Text = ""
         RStemp = HSIS.BDConexao.Execute(sSql, , 0)
         ' With no rows the tree keeps only the root node.
         If RStemp.EOF = True Then
+            RStemp.Close()
             Exit Sub
         End If
 
@@ -121,6 +123,7 @@ TrataErro:
 
             RStemp.MoveNext()
         End While
+        RStemp.Close()
 
     End Sub
 
@@ -153,9 +156,11 @@ TrataErro:
                 If MDIPonto.stBar.Panels.Item(3).Text <> "" Then
                     ' Removing the slash turns "2024/03" back into 202403.
                     sSql = "Select * from CPA_PROC_PENDENTE where Competencia =" & Val(MDIPonto.stBar.Panels.Item(3).Text.Replace("/", ""))
-                    If HSIS.BDConexao.Execute(sSql, , 0).EOF = False Then
+                    Dim rsPend As ADODB.Recordset = HSIS.BDConexao.Execute(sSql, , 0)
+                    If rsPend.EOF = False Then
                         MessageBox.Show("Existem processamentos pendentes para a competência atual, revise o cadastro.", "AVISO", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
+                    rsPend.Close()
                 End If
 
                 ' Setting every period of the company to 0 before raising the chosen one keeps at
