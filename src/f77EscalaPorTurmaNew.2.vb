@@ -229,6 +229,7 @@ Trata_Erro:
             End While
         End If
 
+        vRsTemp.Close()
         vDataEscala = VB6Methods.CDate6(mDataInicio)
         ' PTO.UBound is at least 1 here, since with no columns no shift is found and the method
         ' has already returned.
@@ -292,6 +293,7 @@ Trata_Erro:
                         vRsTemp.MoveNext()
                     End While
                 End If
+                vRsTemp.Close()
             End If
 
             vDataEscala = VB6VariantMethods.DateAdd6("D", 1, vDataEscala)
@@ -397,6 +399,7 @@ Trata_Erro:
                                 vRsTemp.MoveNext()
                             End While
                         End If
+                        vRsTemp.Close()
                     End If
 
                     vColuna = vColuna + 1
