@@ -147,7 +147,7 @@ Partial Friend Class f77EscalaPorTurmaNew
 
 10425:	qHorario = HSIS.BDConexao.Execute(sSql)
 		
-10430:	If qHorario.EOF Then Exit Sub
+10430:	If qHorario.EOF Then qHorario.Close() : Exit Sub
 		
 10435:	With GridHorario
 10440:		.Clear()
@@ -196,6 +196,7 @@ Partial Friend Class f77EscalaPorTurmaNew
 
 10575:			qHorario.MoveNext()
 10580:		Loop
+			qHorario.Close()
 
 10585:		cbHorario(0).ListIndex = 0
 10590:		cbHorario(1).ListIndex = 0
@@ -423,6 +424,7 @@ Form_Error:
 			
 			' The start-day list takes every labelled slot in display order, so entry 0 is the
 			' period's first day.
+			CbDiaInicio.Clear()
 			For I = 1 To 31
 				If lblDia(I).Caption <> "" Then
 					CbDiaInicio.AddItem(Val(lblDia(I).Caption))
@@ -636,6 +638,7 @@ Form_Error:
 			Next X
 			rsConsulta.MoveNext()
 		End While
+		rsConsulta.Close()
 		' Once loaded, the roster and competence frames are locked.
 		frEscala.Enabled = False
 		frCompet.Enabled = False
