@@ -654,6 +654,7 @@ Partial Friend Class f77ExportaMovimentoNew
                                     oDsetaux.MoveNext()
                                 Loop
                             End If
+                            oDsetaux.Close()
                         Else
                             .DtLancamento = Format6(Now, "dd/mm/yyyy", 0, 0)
                             oMovimApurAux.Referencia = CR77Lib.oLib.CR_fConvMinParaCents(oMovimApurAux.Referencia)
@@ -1396,13 +1397,15 @@ L_Recomeça:
             TxCompFolha.Text = CR77Lib.oModObj.GetTextBoxValue(txCompetencia)
             '--Verifica se existe PP pendente no periodo
             Sql = "Select * from CPA_PROC_PENDENTE where Competencia =" & CRBiblioteca.GetTextBoxValue(Me.txCompetencia)
-            If Not CR77LibLogin.HSIS.BDConexao.Execute(Sql, , 0).EOF Then
+            Dim rsPend As ADODB.Recordset = CR77LibLogin.HSIS.BDConexao.Execute(Sql, , 0)
+            If Not rsPend.EOF Then
                 LnkProcPendente.Visible = True
                 LnkProcPendente.Text = "Existem colaboradores com processamento pendente! Clique aqui para visualizar."
             Else
                 LnkProcPendente.Visible = False
                 LnkProcPendente.Text = ""
             End If
+            rsPend.Close()
         Else
             txDataInicial.Text = ""
             txDataFinal.Text = ""
