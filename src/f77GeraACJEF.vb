@@ -29,10 +29,10 @@ Friend Class f77GeraACJEF
             .Filter = "Texto (*.txt)|*.txt"
             .FileName = "ACJEF_" & CRLib80.CRBiblioteca.GetTextBoxValue(txDataInicial)
             .ShowSave()
-            ' Drops the last four characters (the ".txt" extension) so the company and branch
+            ' Drops the ".txt" extension, when present, so the company and branch
             ' codes can be added before the extension, e.g. "C:\ACJEF_01012024.txt" becomes
             ' "C:\ACJEF_01012024".
-            .FileName = VB.Left(.FileName, VBLibrary.VB6Methods.Len6(.FileName) - 4)
+            If LCase(VB.Right(.FileName, 4)) = ".txt" Then .FileName = VB.Left(.FileName, VBLibrary.VB6Methods.Len6(.FileName) - 4)
             sArquivo = .FileName
             lblArquivo.Caption = sArquivo
             cmdGera.Enabled = True
@@ -119,6 +119,7 @@ L0:
 ' After an error, branches already written keep their files and the remaining ones are skipped.
 L1:
         CR77Lib.CR_s77ExibeMsg(Err(), "Processamento")
+        CR77Lib.oProgresso.CR_Termina()
         stBar.Panels.Item(1).Text = "Geração interrompida por erro!"
         Resume L0
         Resume
@@ -215,7 +216,7 @@ L1:
         On Error Resume Next
         CR77Lib.CR_s77SetLeftPos(Me, 1)
         oAFDMgr = Nothing
-        My.Forms.f77GeraAFDT = Nothing
+        My.Forms.f77GeraACJEF = Nothing
 
     End Sub
 
