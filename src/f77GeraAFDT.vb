@@ -80,6 +80,7 @@ L0:
 
 L1:
         Call CR_s77ExibeMsg(Err, "Processamento")
+        Call oProgresso.CR_Termina()
         stBar.Panels.Item(1).Text = "Geração interrompida por erro!"
         Resume L0
     End Sub
@@ -144,10 +145,10 @@ L1:
             .Filter = "Texto (*.txt)|*.txt"
             .FileName = "AFD-T_" & CRLib80.CRBiblioteca.GetTextBoxValue(txDataInicial)
             .ShowSave()
-            ' Drops the last four characters, expected to be ".txt", so each branch file can add
+            ' Drops the ".txt" extension when present, so each branch file can add
             ' its own suffix. For example, "AFD-T.txt" becomes "AFD-T", and branch "0012" later
             ' gets "AFD-T_<company>_0012.txt".
-            .FileName = Strings.Left(.FileName, VB6Methods.Len6(.FileName) - 4)
+            If .FileName.EndsWith(".txt", StringComparison.OrdinalIgnoreCase) Then .FileName = Strings.Left(.FileName, VB6Methods.Len6(.FileName) - 4)
             sArquivo = .FileName
             lblArquivo.Caption = sArquivo
             cmdGera.Enabled = True
