@@ -48,7 +48,7 @@ Friend Class f77GeradorCrachas
 
     Private Sub cmdGera_Click() Handles cmdGera.Click
         Dim oCache As o77Cracha
-        Dim i As Integer
+        Dim i As Long
         Dim fator As Double
         Dim percent As Integer
         
@@ -89,8 +89,8 @@ Friend Class f77GeradorCrachas
             .CR_iTituloProcesso = "Gerando..."
         End With
         
-        ' Progress is i * fator, with i being the badge number itself. For 200 badges from 1,
-        ' fator is 0.5, so badge 100 shows 50%.
+        ' Progress is the position of i in the range times fator. For 200 badges, fator is 0.5,
+        ' so the 100th badge shows 50%.
         fator = 100 / Val(txNroCrachas.Text)
         
         For i = Val(txNroInicial.Text) To CrachaFinal
@@ -101,9 +101,9 @@ Friend Class f77GeradorCrachas
             oCache.Via = 1
             oCadCrc.Inclui(oCache)
             
-            ' Starting above 1 makes i * fator pass 100 before the loop ends, so the value is held
+            ' Rounding can take the value past 100 before the loop ends, so the value is held
             ' at 100.
-            percent = If(i * fator > 100.0, 100, i * fator)
+            percent = If((i - Val(txNroInicial.Text) + 1) * fator > 100.0, 100, (i - Val(txNroInicial.Text) + 1) * fator)
             If percent > 100 Then percent = 100
             
             ' A True return is treated as a cancel request. Error 952 is shown and the loop stops.
@@ -138,9 +138,9 @@ Erro:
     Private Sub cmdLimpa_Click() Handles cmdLimpa.Click
         On Error GoTo Erro
         
-        ' Runs even for the whole-register option, because LimpaCadastro below takes the range
+        ' Runs only for the range option, because LimpaCadastro below takes the range
         ' values.
-        If Not CriticaIntervalo Then Exit Sub
+        If Not optLimpeza(0).Value AndAlso Not CriticaIntervalo Then Exit Sub
         
         If optLimpeza(0).Value Then
             If oCadCrc.CrachaEmUso(CStr(0), CStr(0)) Then
@@ -157,7 +157,11 @@ Erro:
         ' DefaultButton2 makes No the default, so pressing Enter does not clear the register.
         If MsgBox6("Tem certeza de que quer limpar o Cadastro de Crachás?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Confirmação") = MsgBoxResult.No Then Exit Sub
         
-        oCadCrc.LimpaCadastro(CrachaInicial, CrachaFinal)
+        If optLimpeza(0).Value Then
+            oCadCrc.LimpaCadastro(0, 0)
+        Else
+            oCadCrc.LimpaCadastro(CrachaInicial, CrachaFinal)
+        End If
         
 Fim:
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbArrow
@@ -268,6 +272,7 @@ Erro:
     ''' A zero count becomes 50 and still passes.
     ''' </summary>
     Private Function CriticaIntervalo() As Boolean
+        Dim dFinal As Double
         
         CriticaIntervalo = False
         
@@ -296,15 +301,16 @@ Erro:
             If Val(txNroCrachas.Text) > 1 Then
                 ' A start of 10 and a count of 5 give 14. A count of 1 or less gives a single
                 ' badge.
-                CrachaFinal = Val(txNroInicial.Text) + Val(txNroCrachas.Text) - 1
+                dFinal = Val(txNroInicial.Text) + Val(txNroCrachas.Text) - 1
             Else
-                CrachaFinal = Val(txNroInicial.Text)
+                dFinal = Val(txNroInicial.Text)
             End If
             
-            If CrachaFinal > Integer.MaxValue Then
+            If dFinal > Integer.MaxValue Then
                 oErr.CR_ExibeErros(969, "", 16, "Crítica", 1)
-                CrachaFinal = Integer.MaxValue
+                dFinal = Integer.MaxValue
             End If
+            CrachaFinal = dFinal
             
             lblCrachaI.Caption = CStr(CrachaInicial)
             lblCrachaF.Caption = CStr(CrachaFinal)
