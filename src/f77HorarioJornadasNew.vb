@@ -596,7 +596,7 @@ TrataErro:
         opTpIntervaloAdc1(Index).Value = False
         txFixoIni1.Enabled = False
         txFixoFim1.Enabled = False
-        txIntervVariavelDurAdc1.Enabled = True
+        txIntervVariavelDurAdc1.Enabled = False
     End Sub
     Private Sub opTpIntervaloAdc2_Click(ByRef Index As Short)
 
