@@ -193,6 +193,8 @@ LabelSaida:
 L1: 
         ' After the message, execution resumes at LabelSaida to restore the cursor.
         CR_s77ExibeMsg(Err, "Salva abono")
+        cmdSalvaOcor.Enabled = True
+        grGrid.Visible = True
         
         Resume LabelSaida
         Resume
