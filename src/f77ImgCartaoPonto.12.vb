@@ -31,7 +31,7 @@ Partial Friend Class f77ImgCartaoPonto
         cmdSetaS5E.Enabled = CRBiblioteca.GetTextBoxValue(txS5) <> "0000" AndAlso CRBiblioteca.GetTextBoxValue(txE5) = "0000"
         cmdSetaS5D.Enabled = CRBiblioteca.GetTextBoxValue(txS5) <> "0000" AndAlso CRBiblioteca.GetTextBoxValue(txE6) = "0000"
         cmdSetaE6E.Enabled = CRBiblioteca.GetTextBoxValue(txE6) <> "0000" AndAlso CRBiblioteca.GetTextBoxValue(txS5) = "0000"
-        cmdSetaE6D.Enabled = CRBiblioteca.GetTextBoxValue(txE6) <> "0000" AndAlso CRBiblioteca.GetTextBoxValue(txS5) = "0000"
+        cmdSetaE6D.Enabled = CRBiblioteca.GetTextBoxValue(txE6) <> "0000" AndAlso CRBiblioteca.GetTextBoxValue(txS6) = "0000"
         ' S6 is the last slot, so it has only a move to the preceding slot.
         cmdSetaS6E.Enabled = CRBiblioteca.GetTextBoxValue(txS6) <> "0000" AndAlso CRBiblioteca.GetTextBoxValue(txE6) = "0000"
 
