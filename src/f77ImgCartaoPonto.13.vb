@@ -212,6 +212,8 @@ Partial Friend Class f77ImgCartaoPonto
 
 ' The normal path and the error handler both release the two calendar objects here.
 Saida_Renamed:
+        If Not rs Is Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
+        rs = Nothing
         oHFE = Nothing
         oDetalhe = Nothing
         Exit Sub
@@ -332,7 +334,7 @@ Erro_Renamed:
                             txS3.Text = VB6Methods.Format6(oDia.TESaida, "0#:0#", 0, 0)
                             If txS3.Enabled Then
                                 cmdSetaE3D.Enabled = Not isHabilitado(txE3)
-                                cmdSetaS4E.Enabled = Not isHabilitado(txS4)
+                                cmdSetaE4E.Enabled = Not isHabilitado(txE4)
                             End If
 
                             txE4.Text = VB6Methods.Format6(oDia.T4Entrada, "0#:0#", 0, 0)
