@@ -160,11 +160,11 @@ Partial Friend Class f77ImgCartaoPonto
 				sSQL = sSQL & " AND DataAlteracao <= @" & Data
 				sSQL = sSQL & " Order By DataAlteracao desc"
 			Case 1
-				sSQL = "SELECT TipoHorario FROM RGL_HISTORICO_HORARIO "
+				sSQL = "SELECT TipoHorario FROM (SELECT TipoHorario FROM RGL_HISTORICO_HORARIO "
 				sSQL = sSQL & " WHERE CodPessoa = %" & oPessoa.CodPessoa
 				sSQL = sSQL & " AND DataAlteracao <= @" & Data
-				sSQL = sSQL & " and rownum < 2"
-				sSQL = sSQL & " order by DataAlteracao desc"
+				sSQL = sSQL & " order by DataAlteracao desc)"
+				sSQL = sSQL & " WHERE rownum < 2"
 			Case 3
 				sSQL = "SELECT TipoHorario FROM RGL_HISTORICO_HORARIO "
 				sSQL = sSQL & " WHERE CodPessoa = %" & oPessoa.CodPessoa
@@ -185,6 +185,7 @@ Partial Friend Class f77ImgCartaoPonto
 		' Prefixing "0" lets an empty or null TipoHorario convert to 0 instead of failing the
 		' conversion.
 		If rs.EOF = False Then TipoHorarioPessoa = "0" & rs.Fields("TipoHorario").Value
+		rs.Close()
 
 		' Only TipoHorario 1 is checked against the scale table. A row for that date makes it
 		' a scheduled working day; no row returns False as a day off. Any other type returns
@@ -211,6 +212,7 @@ Partial Friend Class f77ImgCartaoPonto
 				fVerificaDiaUtilEscala = False
 				lblDiaEscalado.Text = "Dia de folga da escala"
 			End If
+			rs.Close()
 		Else
 			fVerificaDiaUtilEscala = True
 		End If
@@ -439,7 +441,7 @@ Err_Begin:
 
 		If KeyAscii = 13 Then
 			' Only codes 50 to 549 are accepted; non-numeric text has Val 0 and is rejected.
-			If Val(lblCodOA.Text) < 50 Or Val(lblCodOA.Text) >= 550 Then
+			If Not IsNumeric(lblCodOA.Text) Or Val(lblCodOA.Text) < 50 Or Val(lblCodOA.Text) >= 550 Then
 				VB6Methods.MsgBox6("Código de ocorrência inválido", MsgBoxStyle.Information, "AVISO")
 				lblCodOA.Text = ""
 				cmdSalvaOcor.Enabled = False
