@@ -156,6 +156,7 @@ Partial Friend Class f77ImgCartaoPonto
             strSQL = strSQL & " And CPA_IMAGEM_PONTO.Indice = CPA_OCORRENCIA_PONTO.Indice "
             strSQL = strSQL & " And CPA_OCORRENCIA_PONTO.CodOcorrencia=6"
             strSQL = strSQL & " And CPA_IMAGEM_PONTO.CodPessoa=" & oPessoa.CodPessoa
+            rs.Close()
             rs = HSIS.BDConexao.Execute(strSQL)
             If Not rs.EOF Then
                 bExistemMarc = True
@@ -173,6 +174,8 @@ Partial Friend Class f77ImgCartaoPonto
                     rs.MoveNext()
                 Loop
             End If
+
+            rs.Close()
 
             lstMarcacoes.Items.Clear()
 
@@ -234,6 +237,8 @@ Partial Friend Class f77ImgCartaoPonto
                     rs.MoveNext()
                 Loop
 
+                rs.Close()
+
                 'Preenche grid abonamento
                 For Each oMarc As TD_Abonamento In oListaMarc
                     Dim sCiclo As Short
@@ -248,7 +253,7 @@ Partial Friend Class f77ImgCartaoPonto
                         sDiaSemana = VBLibrary.VB6Support.Weekday6(CDate(oMarc.Data), 1)
                     End If
 
-                    Dim horario As TD_Horario = (From h As TD_Horario In oListaHorarios Where h.Ciclo = sCiclo And h.DiaSemana = sDiaSemana).FirstOrDefault
+                    Dim horario As TD_Horario = (From h As TD_Horario In oListaHorarios Where h.CodHorario = oMarc.CodHorario And h.Ciclo = sCiclo And h.DiaSemana = sDiaSemana).FirstOrDefault
                     ' No first-shift start means no scheduled work, so nothing is listed for that
                     ' day, including the second shift.
                     If CDbl(horario.Turno1Inicio) > 0 Then
@@ -312,9 +317,11 @@ Partial Friend Class f77ImgCartaoPonto
 
         If KeyAscii = 13 Then
             If txCodJustificativa.Text <> "" Then
-                ' CShort raises an exception for non-numeric text or values outside the Short
-                ' range.
-                oColecaoMotivos = oAFDMgr.AFDTMotivos(CShort(txCodJustificativa.Text))
+                ' Non-numeric text or values outside the Short range leave the collection empty,
+                ' so they are reported as an invalid code.
+                Dim iCodJust As Short
+                oColecaoMotivos = Nothing
+                If Short.TryParse(txCodJustificativa.Text, iCodJust) Then oColecaoMotivos = oAFDMgr.AFDTMotivos(iCodJust)
                 If Not oColecaoMotivos Is Nothing Then
                     ' Only the first reason in the returned collection is used. The collection
                     ' index starts at 1.
@@ -346,7 +353,9 @@ Partial Friend Class f77ImgCartaoPonto
 
         If KeyAscii = 13 Then
             If txcodJustMarcacao.Text <> "" Then
-                oColecaoMotivos = oAFDMgr.AFDTMotivos(CShort(txcodJustMarcacao.Text))
+                Dim iCodJust As Short
+                oColecaoMotivos = Nothing
+                If Short.TryParse(txcodJustMarcacao.Text, iCodJust) Then oColecaoMotivos = oAFDMgr.AFDTMotivos(iCodJust)
                 If Not oColecaoMotivos Is Nothing Then
                     oMotivo = oColecaoMotivos.Item(1)
                     txcodJustMarcacao.Text = oMotivo.Codigo
