@@ -436,6 +436,10 @@ Partial Friend Class f77ImgCartaoPonto
             oProcessor.AcmH3 = A3
             oProcessor.AcmH4 = A4
         Else
+            oProcessor.AcmH1 = A5
+            oProcessor.AcmH2 = A6
+            oProcessor.AcmH3 = A3
+            oProcessor.AcmH4 = A4
             'do-while pegando os saldos e guardando em variaveis
             While Not rs.EOF
                 ' Each code adds its current-period sum to the previous-period part. Example: code
