@@ -73,7 +73,7 @@ Partial Friend Class f77ImgCartaoPonto
 
 		' With no rows, nothing is written or removed.
 		If rs.EOF Then
-			Exit Sub
+			GoTo Sair
 		End If
 
         cIndiceInterjornada = 0
@@ -89,56 +89,6 @@ Partial Friend Class f77ImgCartaoPonto
         End With
 
 		Do While Not rs.EOF
-            ' bT1E, bHoraEsco and the checked date keep their values from the most recent code-3
-            ' row until another one is read.
-            If rs.Fields("CodOcorrencia").Value = 3 Then
-                bT1E = rs.Fields("ValorOcorrencia").Value
-                dDataInterjornada = rs.Fields("DataMarcada").Value
-                cIndiceInterjornada = rs.Fields("Indice").Value
-                Competencia = rs.Fields("Competencia").Value
-                oOco.Competencia = rs.Fields("Competencia").Value
-                ' These checks overwrite each other, so T1Entrada wins when set, then T1Saida,
-                ' then T2Entrada. "0000" means no punch.
-                If rs.Fields("T2Entrada").Value <> "0000" Then
-                    bHoraEsco = oCadHor.ConvHora2Inteiro(rs.Fields("T2Entrada").Value)
-                End If
-                If rs.Fields("T1Saida").Value <> "0000" Then
-                    bHoraEsco = oCadHor.ConvHora2Inteiro(rs.Fields("T1Saida").Value)
-                End If
-                If rs.Fields("T1Entrada").Value <> "0000" Then
-                    bHoraEsco = oCadHor.ConvHora2Inteiro(rs.Fields("T1Entrada").Value)
-                End If
-                cTEInt = 0
-                ' Takes the latest exit of the day, trying T6 down to T1. It stays 0 when there is
-                ' no exit.
-                If rs.Fields("T6Saida").Value <> "0000" Then
-                    cTEInt = oCadHor.ConvHora2Inteiro(rs.Fields("T6Saida").Value)
-                Else
-                    If rs.Fields("T5Saida").Value <> "0000" Then
-                        cTEInt = oCadHor.ConvHora2Inteiro(rs.Fields("T5Saida").Value)
-                    Else
-                        If rs.Fields("T4Saida").Value <> "0000" Then
-                            cTEInt = oCadHor.ConvHora2Inteiro(rs.Fields("T4Saida").Value)
-                        Else
-                            If rs.Fields("TESaida").Value <> "0000" Then
-                                cTEInt = oCadHor.ConvHora2Inteiro(rs.Fields("TESaida").Value)
-                            Else
-                                If rs.Fields("T2Saida").Value <> "0000" Then
-                                    cTEInt = oCadHor.ConvHora2Inteiro(rs.Fields("T2Saida").Value)
-                                Else
-                                    If rs.Fields("T1Saida").Value <> "0000" Then
-                                        cTEInt = oCadHor.ConvHora2Inteiro(rs.Fields("T1Saida").Value)
-                                    End If
-                                End If
-                            End If
-                        End If
-                    End If
-                End If
-                ' -------------------------------------------
-                '  INTERJORNADA
-                ' -------------------------------------------
-                hhmm = 0
-            End If
             dData1 = CStr(CDate(rs.Fields("DataMarcada").Value).AddDays(1).ToShortDateString)
             ' The previous day's row matches only when its date plus one day equals the date taken
             ' from the code-3 row. Both sides are compared as short date strings, so they must
@@ -203,10 +153,62 @@ Partial Friend Class f77ImgCartaoPonto
                 End If
             End If
 SeguinteIJ:
+            ' bT1E, bHoraEsco and the checked date keep their values from the most recent code-3
+            ' row until another one is read.
+            If rs.Fields("CodOcorrencia").Value = 3 Then
+                bT1E = rs.Fields("ValorOcorrencia").Value
+                dDataInterjornada = rs.Fields("DataMarcada").Value
+                cIndiceInterjornada = rs.Fields("Indice").Value
+                Competencia = rs.Fields("Competencia").Value
+                oOco.Competencia = rs.Fields("Competencia").Value
+                bHoraEsco = 0
+                ' These checks overwrite each other, so T1Entrada wins when set, then T1Saida,
+                ' then T2Entrada. "0000" means no punch.
+                If rs.Fields("T2Entrada").Value <> "0000" Then
+                    bHoraEsco = oCadHor.ConvHora2Inteiro(rs.Fields("T2Entrada").Value)
+                End If
+                If rs.Fields("T1Saida").Value <> "0000" Then
+                    bHoraEsco = oCadHor.ConvHora2Inteiro(rs.Fields("T1Saida").Value)
+                End If
+                If rs.Fields("T1Entrada").Value <> "0000" Then
+                    bHoraEsco = oCadHor.ConvHora2Inteiro(rs.Fields("T1Entrada").Value)
+                End If
+                cTEInt = 0
+                ' Takes the latest exit of the day, trying T6 down to T1. It stays 0 when there is
+                ' no exit.
+                If rs.Fields("T6Saida").Value <> "0000" Then
+                    cTEInt = oCadHor.ConvHora2Inteiro(rs.Fields("T6Saida").Value)
+                Else
+                    If rs.Fields("T5Saida").Value <> "0000" Then
+                        cTEInt = oCadHor.ConvHora2Inteiro(rs.Fields("T5Saida").Value)
+                    Else
+                        If rs.Fields("T4Saida").Value <> "0000" Then
+                            cTEInt = oCadHor.ConvHora2Inteiro(rs.Fields("T4Saida").Value)
+                        Else
+                            If rs.Fields("TESaida").Value <> "0000" Then
+                                cTEInt = oCadHor.ConvHora2Inteiro(rs.Fields("TESaida").Value)
+                            Else
+                                If rs.Fields("T2Saida").Value <> "0000" Then
+                                    cTEInt = oCadHor.ConvHora2Inteiro(rs.Fields("T2Saida").Value)
+                                Else
+                                    If rs.Fields("T1Saida").Value <> "0000" Then
+                                        cTEInt = oCadHor.ConvHora2Inteiro(rs.Fields("T1Saida").Value)
+                                    End If
+                                End If
+                            End If
+                        End If
+                    End If
+                End If
+                ' -------------------------------------------
+                '  INTERJORNADA
+                ' -------------------------------------------
+                hhmm = 0
+            End If
 			rs.MoveNext()
 		Loop 
 		
 Sair:
+		If Not rs Is Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
 		Exit Sub
 		
 erro: 
