@@ -93,7 +93,7 @@ Partial Friend Class f77ImgCartaoPonto
         rstMarc = HSIS.BDConexao.Execute(Sql & sSql)
 
         If rstMarc.EOF Then
-            Exit Sub
+            GoTo Sair_sGeraInterjornada_Dig
         End If
         CodPess = 0
         HE = 0
@@ -285,6 +285,10 @@ proximo:
 
         Loop
 Sair_sGeraInterjornada_Dig:
+        If Not (rstMarc Is Nothing) Then
+            rstMarc.Close()
+        End If
+        rstMarc = Nothing
         Exit Sub
 Erro_sGeraInterjornada_Dig:
         Dim iResp As Short
@@ -436,7 +440,7 @@ Erro_sGeraInterjornada_Dig:
 
         ' With no codes configured for the union, nothing is gathered.
         If rstOcor.EOF Then
-            Exit Sub
+            GoTo Sair_sGeraEmail_Dig
         End If
 
         Do While Not rstOcor.EOF
