@@ -235,6 +235,7 @@ VerificaAviso:
         psql = "SELECT pfuCodPessoaSuperv FROM PESSOA_FUNC where pfuCodPessoa=" & pcodpes
         ors = HSIS.BDConexao.Execute(psql)
         If Not ors.EOF Then
+            If IsDBNull(ors.Fields("pfuCodPessoaSuperv").Value) Then Return ""
             scod = ors.Fields("pfuCodPessoaSuperv").Value
         Else
             Return ""
@@ -242,7 +243,7 @@ VerificaAviso:
         psql = "select pesemail from pessoa_pess where pescodpessoa=" & scod
         ors = HSIS.BDConexao.Execute(psql)
         If Not ors.EOF Then
-            Return ors.Fields("pesemail").Value
+            Return "" & ors.Fields("pesemail").Value
         Else
             Return ""
         End If
