@@ -77,7 +77,7 @@ Partial Friend Class f77ImgCartaoPonto
             ' TipoAbragOcor picks the fallback: 0 tries the union with XX, 1 tries XXX with the
             ' person type, and any other value tries the person's time-keeping lotação code with
             ' XX. Every chain ends at XXX/XX.
-            If HSIS.BDConexao.Execute(sSQL).EOF = False Then
+            If fExisteRegistro(sSQL) Then
 
                 .CodSindOcorrOrig = sCodSind
                 .CodTpPessOcorrOrig = sTpPess
@@ -91,7 +91,7 @@ Partial Friend Class f77ImgCartaoPonto
                 sSQL = sSQL & " AND Sindicato = '" & Replace(sCodSind, "'", "''") & "'"
                 sSQL = sSQL & " AND TpPessoa = 'XX'"
 
-                If HSIS.BDConexao.Execute(sSQL).EOF = False Then
+                If fExisteRegistro(sSQL) Then
 
                     .CodSindOcorrOrig = sCodSind
                     .CodTpPessOcorrOrig = "XX"
@@ -113,7 +113,7 @@ Partial Friend Class f77ImgCartaoPonto
                 sSQL = sSQL & " AND Sindicato = 'XXX'"
                 sSQL = sSQL & " AND TpPessoa = '" & Replace(sTpPess, "'", "''") & "'"
 
-                If HSIS.BDConexao.Execute(sSQL).EOF = False Then
+                If fExisteRegistro(sSQL) Then
 
                     .CodSindOcorrOrig = "XXX"
                     .CodTpPessOcorrOrig = sTpPess
@@ -136,7 +136,7 @@ Partial Friend Class f77ImgCartaoPonto
                 sSQL = sSQL & " AND Sindicato = '" & Replace(CR77LIB.oModObj.CR_fBuscaLotPonto(CR77LIB.oModObj.CR_fGetCodLotPessoa(pCodPessoaAbonada)), "'", "''") & "'"
                 sSQL = sSQL & " AND TpPessoa = 'XX'"
 
-                If HSIS.BDConexao.Execute(sSQL).EOF = False Then
+                If fExisteRegistro(sSQL) Then
 
                     .CodSindOcorrOrig = CR77LIB.oModObj.CR_fBuscaLotPonto(CR77LIB.oModObj.CR_fGetCodLotPessoa(pCodPessoaAbonada))
                     .CodTpPessOcorrOrig = "XX"
@@ -161,6 +161,14 @@ TrataErro:
     Resume TrataFim
 
 End Sub
+
+    Private Function fExisteRegistro(ByVal pSQL As String) As Boolean
+        Dim rsAux As Recordset
+        rsAux = HSIS.BDConexao.Execute(pSQL)
+        fExisteRegistro = (rsAux.EOF = False)
+        rsAux.Close()
+        rsAux = Nothing
+    End Function
 
     Public Function fSeJaExisteTabela(ByVal pTabela As String) As Boolean
 
@@ -240,7 +248,7 @@ TrataErro:
         ' With no DSR rule for the union there is nothing to compute. This also guarantees sObjId
         ' is non-empty before its last character is cut.
         If rs.EOF Then
-            Exit Sub
+            GoTo Fim
         End If
 
         Do While rs.EOF = False
