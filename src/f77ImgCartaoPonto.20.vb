@@ -146,9 +146,14 @@ Partial Class f77ImgCartaoPonto
 
     Private Sub LnkProcPendente_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LnkProcPendente.LinkClicked
 
+        If Not IsNumeric(txCompetencia.Text) Then
+            Call oErr.CR_ExibeErros(535, "", 16, "Crítica", 1)
+            Exit Sub
+        End If
+
         f77ListaProcPend.Form_Load()
 
-        ' CLng throws on an empty or non-numeric period, and this handler catches nothing.
+        ' CLng throws on an empty or non-numeric period, so the period is checked above.
         f77ListaProcPend.Compentencia = CLng(txCompetencia.Text)
         ' oPessoa is not created with the form, so it must already be assigned when the link is
         ' clicked.
