@@ -78,6 +78,7 @@ Partial Friend Class f77ImgCartaoPonto
                 sSql &= " Where b.CodigoOcor Is Null"
                 sSql &= " and a.Codigo in (" & sOcor & ")"
 
+                rs.Close()
                 rs = HSIS.BDConexao.Execute(sSql, , 0)
 
                 While Not rs.EOF
@@ -100,6 +101,7 @@ Partial Friend Class f77ImgCartaoPonto
                 End While
 
 ProximaOcorrencia:
+                If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
                 ' The flag is reset here so a match does not carry over to the next occurrence.
                 If Atenderegra Then
                     Atenderegra = False
@@ -218,10 +220,11 @@ ProximaOcorrencia:
                 End If
 
 
-                ' The daily load becomes "H:MM" and then "H,MM", and that string is converted
-                ' under the current culture, so it relies on a comma decimal separator. For
+                ' The daily load becomes "H:MM", which is split into hours and minutes and
+                ' turned into decimal hours. For
                 ' example, ValorDSR 120, Valor 240 and "8:00" give 120 × 240 / 8 = 3600.
-                Dim Total As Double = (oH.ValorDSR) * (Valor / (Replace(oCadHor.ConvInt2Hora(CShort(CHDiaria), ":"), ":", ",")))
+                Dim sCH() As String = Split(oCadHor.ConvInt2Hora(CShort(CHDiaria), ":"), ":")
+                Dim Total As Double = (oH.ValorDSR) * (Valor / (Val(sCH(0)) + Val(sCH(1)) / 60))
 
                 oDO.Indice = oPeriodo.GetIndice(VB6VariantMethods.DateAdd6("d", 1, dtOcrF))
                 oDO.ValorOcorrencia = CShort(Total)
