@@ -104,10 +104,10 @@ Partial Friend Class f77ImgCartaoPonto
             End If
         End If
         If HE2B > 0 Then
-            ' A CHDia of 0 means the allowance was used up, either by HE2 or by C1A exactly. All
+            ' A CHDia of 0 or less means the allowance was used up, either by HE2 or by C1A. All
             ' of HE2B then goes to TipoII and the TipoI night record is removed. When HE2B fits
             ' inside CHDia nothing is written.
-            If CHDia = 0 Then
+            If CHDia <= 0 Then
                 oOcor.ValorOcorrencia = HE2B
                 oOcor.CodOcorrencia = crEnumOcorrenciaPonto.crHorasExtrasNoturnaTipoII
                 oCart.GravaOcorrencia(oOcor, 1)
@@ -144,6 +144,7 @@ Partial Friend Class f77ImgCartaoPonto
             strSQL = strSQL & " and CodPessoa= " & oPessoa.CodPessoa
             strSQL = strSQL & " and indice = " & oDia.Indice
             strSQL = strSQL & " order by CodOcorrencia"
+            objRec.Close()
             objRec = HSIS.BDConexao.Execute(strSQL, , 0)
             C1A = 0
             ' These are Short, like C1A, so fractional values from valor are rounded on
@@ -253,6 +254,7 @@ Partial Friend Class f77ImgCartaoPonto
             strSQL = strSQL & " and CodPessoa= " & oPessoa.CodPessoa
             strSQL = strSQL & " and indice = " & oDia.Indice
             strSQL = strSQL & " order by CodOcorrencia"
+            objRec.Close()
             objRec = HSIS.BDConexao.Execute(strSQL, , 0)
             C1A = 0
             Dim TFFD As Short = 0
@@ -346,9 +348,9 @@ Partial Friend Class f77ImgCartaoPonto
         End If
 
 L0:
-        ' objRec is reused by every query, so this closes only the last recordset opened. The
-        ' error path also resumes here.
-        If Not objRec Is Nothing Then objRec.Close()
+        ' objRec is reused by every query and earlier recordsets are closed before reuse, so this
+        ' closes the last recordset opened. The error path also resumes here.
+        If Not objRec Is Nothing AndAlso objRec.State = ADODB.ObjectStateEnum.adStateOpen Then objRec.Close()
         objRec = Nothing
         Exit Sub
 
