@@ -155,6 +155,7 @@ Partial Class f77ImgCartaoPonto
                 ' date where the record was found and tData returns to the screen date. On a miss,
                 ' the method stops before anything is written.
                 If rstemp.EOF Then
+                    rstemp.Close()
                     If OpDiaAjuste(0).Value = True Then
                         tData = VB6VariantMethods.DateAdd6("d", -1, tData)
                         sSQL = "select * from CPA_AFD_TR3 Where NroPIS = '" & Replace(oPessoa.NroPIS, "'", "''") & "'"
@@ -166,6 +167,7 @@ Partial Class f77ImgCartaoPonto
                             NumRep = tData
                             tData = lblData.Caption
                         Else
+                            rstemp.Close()
                             MsgBox6("Marcação não encontrada no dia " & tData, vbInformation, "AVISO")
                             Exit Sub
                         End If
@@ -180,6 +182,7 @@ Partial Class f77ImgCartaoPonto
                             NumRep = tData
                             tData = lblData.Caption
                         Else
+                            rstemp.Close()
                             MsgBox6("Marcação não encontrada no dia " & tData, vbInformation, "AVISO")
                             Exit Sub
                         End If
@@ -187,6 +190,7 @@ Partial Class f77ImgCartaoPonto
                 Else
                     ContaMarc = "" & rstemp.Fields("NroFabricaREP").Value
                 End If
+                rstemp.Close()
 
                 txHoraAjuste(A).Text = "0000"
                 ' This clears only the flag of the removed slot. Example with A=3: "111100000000"
@@ -300,7 +304,7 @@ Partial Class f77ImgCartaoPonto
         oAFDTTR2.NroPIS = Me.oPessoa.NroPIS
         ' This deletes the record of the moved punch at the date and time it had on the source
         ' day. That date is already advanced by one day for a punch after midnight.
-        oAFDMgr.AFDTExcluiTR2(tData, sMarcacao, Me.oPessoa.NroPIS)
+        oAFDMgr.AFDTExcluiTR2(If(NumRep <> "", NumRep, tData), sMarcacao, Me.oPessoa.NroPIS)
 
         ' The target day is written only when info_grid returns True. Fields are then read again
         ' from oDia.
@@ -620,6 +624,7 @@ Exit_Procedure:
         Exit Sub
 
 Trata_Erro:
+        grGrid.Visible = True
         CR_s77ExibeMsg(Err, "Posiciona Marcação Lin.: " & Erl)
         Resume Exit_Procedure
         Resume
