@@ -66,7 +66,10 @@ Partial Class f77ImgCartaoPonto
             cSQL = String.Format("Select * from CPA_PROC_PENDENTE where Competencia = {0} and codpessoa = {1}", CInt(CRBiblioteca.GetTextBoxValue(txCompetencia)), IUP)
 
             ' Any row at all marks pending processing; the row contents are not read.
-            If HSIS.BDConexao.Execute(cSQL, , 0).EOF = False Then
+            Dim rsPend As Recordset = HSIS.BDConexao.Execute(cSQL, , 0)
+            Dim fPend As Boolean = (rsPend.EOF = False)
+            rsPend.Close()
+            If fPend Then
               LnkProcPendente.Visible = True
               LnkProcPendente.Text = "Colaborador(a) com processamento pendente! Clique aqui para visualizar."
             Else
@@ -325,7 +328,8 @@ L1:
       ' DPP(0).Cont holds the number of days, and days are stored from index 1.
       For vl As Short = 1 To DPP(0).Cont
         If DPP(vl).CodHorario <> vsCodHorario Then
-          vlHorario = auxListH.Where(Function(x) x.CodHorario = oPessoa.Horario.CodHorario).FirstOrDefault
+          vsCodHorario = DPP(vl).CodHorario
+          vlHorario = auxListH.Where(Function(x) x.CodHorario = vsCodHorario).FirstOrDefault
 
           If vlHorario Is Nothing Then
             MsgBox6("* [Matrícula: " & oPessoa.Matricula & "], [Horário: " & DPP(vl).CodHorario & "] não encontrado", MsgBoxStyle.Critical, "Crítica")
