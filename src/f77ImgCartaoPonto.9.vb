@@ -41,9 +41,11 @@ Partial Friend Class f77ImgCartaoPonto
         'Verificar se esta competência esta com processamento pendente
         rsPend = ZENTATRA.BDConexao.Execute(sSql, , 0)
         If Not rsPend.EOF Then
+            rsPend.Close()
             MsgBox6("Colaborador com processamento pendente nesse dia, reprocesse o dia para futuras alterações!", MsgBoxStyle.Information, "AVISO")
             GoTo Sair
         End If
+        rsPend.Close()
         ' Prefix shared by every audit entry written below.
         sEventoAud = "Crachá/Competência : " & txCracha.Text & " / " & txCompetencia.Text
 
@@ -421,8 +423,7 @@ Partial Friend Class f77ImgCartaoPonto
                 .HoraMarcacao = oAux.T4Saida
                 If oAux.T4Saida < oAux.T1Entrada Then
                     oAFDTTR2.DataMarcacao = DateAdd6("d", 1, oAFDTTR2.DataMarcacao)
-                End If
-                If oAux.T4Saida < oAux.T4Entrada Then
+                ElseIf oAux.T4Saida < oAux.T4Entrada Then
                     oAFDTTR2.DataMarcacao = DateAdd6("d", 1, oAFDTTR2.DataMarcacao)
                 End If
                 'Escreve o arquivo TR2 com a nova marcação
@@ -526,11 +527,12 @@ Partial Friend Class f77ImgCartaoPonto
         grGrid.Visible = True
         cmdSalvaMarcacao.Enabled = True
 
-' Every exit after validation passes here, including the error handler, so the arrow cursor and
-' the grid are always restored.
+' Every exit after validation passes here, including the error handler, so the arrow cursor,
+' the grid and the save button are always restored.
 Sair:
         MyBase.MousePointer = VBRUN.MousePointerConstants.vbArrow
         grGrid.Visible = True
+        cmdSalvaMarcacao.Enabled = True
         Exit Sub
 ' The error is shown to the user and execution continues at Sair, so the form is left usable.
 Erro:
