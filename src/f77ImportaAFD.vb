@@ -61,6 +61,8 @@ Partial Friend Class f77ImportaAFD
             If lTamArq = 0 Then
                 oErr.CR_ExibeErros(974, "", 16, "Crítica", 1)
                 cmdImporta.Enabled = False
+            Else
+                cmdImporta.Enabled = True
             End If
         End With
 
@@ -362,6 +364,7 @@ ProximoRegistro:
                         sSQL.Append(String.Format("INSERT INTO CPA_PROC_PENDENTE (Competencia, CodPessoa, Indice, DiaPendente, Origem) VALUES ({0}, {1},{2}, {3}, 3)", oAFD3.Competencia, AA.CodPes, AA.Indice, oLib.CR_fFormatData(AA.Data, HSIS.BDClasse)))
                         HSIS.BDConexao.Execute(sSQL.ToString())
                     End If
+                    rs.Close()
                 End If
             Next
         End If
@@ -573,6 +576,8 @@ TrataErro:
                         If chkInterrompe.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
                             lProcessamento = True
                             Exit Do
+                        Else
+                            GoTo ProximoRegistro
                         End If
                     End If
                     If VB6VariantMethods.DateDiff6("d", sDataMarcacao, sDataInicio, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) > 0 Or VB6VariantMethods.DateDiff6("d", sDataMarcacao, sDataTermino, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then
