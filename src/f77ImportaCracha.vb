@@ -186,8 +186,12 @@ TrataErro:
                     If chkEscala.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
                         ' Single quotes are doubled so the badge fits inside a SQL string literal.
                         strsql = "select * from CPA_ESCALA_DETALHE where Cracha=" & "'" & Replace(sCracha1, "'", "''") & "'"
-                        ' Rows are only moved when the old badge has schedule detail rows.
-                        If CR77LibLogin.HSIS.BDConexao.Execute(strsql, , 0).EOF = False Then
+                        ' Rows are only moved when the old badge has schedule detail rows and
+                        ' differs from the new badge.
+                        Dim rsEscala As Object = CR77LibLogin.HSIS.BDConexao.Execute(strsql, , 0)
+                        Dim bTemEscala As Boolean = (rsEscala.EOF = False)
+                        rsEscala.Close()
+                        If bTemEscala AndAlso sCracha1 <> oPessoaPto.Cracha Then
                             ' New rows are copied under the new badge before the old ones are
                             ' deleted. Reversing the order would lose the schedule rows.
                             strsql = "Insert into CPA_ESCALA_DETALHE (CodEmpresa,Competencia,CodLotacao,CodHorario,Cracha,DataEscalada,Cumprida) "
