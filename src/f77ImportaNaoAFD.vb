@@ -325,14 +325,14 @@ DeuErro:
                         If sItem <> sTexto1 Then
                             '2008-2-12 - Coloca zeros à esquerda para "esticar" o tamanho do PIS a 11 dígitos.
                             sPIS = L_LIB.CR_f77TrataPIS(sItem)
-                            sTexto1 = sItem
                             oCadPto = oCadPes.BuscaPIS(sPIS)
-                            If oCadPto.CodPessoa = 0 Then
+                            If oCadPto Is Nothing OrElse oCadPto.CodPessoa = 0 Then
                                 oResumo.CR_GravaTexto("PIS inexistente: " & sPIS & "  (" & sTexto & ")")
                                 If chkInterrompe.Value = 1 Then bCriticou = True
                                 bInterrompe = False
                                 GoTo Proxima
                             End If
+                            sTexto1 = sItem
                         End If
 
                     Case 5, 6
@@ -531,6 +531,7 @@ Proxima:
 ' is shown in every case.
 SAI:
 
+        If Not oResumo Is Nothing Then
         With oResumo
             .CR_DirTemp = CR77LibLogin.HSIS.DiretorioTemp
             .CR_NomeArquivo = "ImpREPLog_" & CRLib80.CRBiblioteca.GetTextBoxValue(txCompetencia)
@@ -540,6 +541,7 @@ SAI:
             .CR_MostraTitTBar = CR77LibLogin.HSIS.MostraTituloTBar
             .CR_ExibeResumo(True)
         End With
+        End If
 
         If iArqOrig > 0 Then VBLibrary.VB6FileMethods.FileClose6(iArqOrig)
         'Libera os objetos da memória.
@@ -555,7 +557,7 @@ SAI:
 DeuErro:
         CR77Lib.CR_s77ExibeMsg(Err, "Importação")
         Me.stBar.Panels.Item(1).Text = "Conversão interrompido por erro!"
-        oResumo.CR_GravaTexto("** Conversão interrompido por erro!")
+        If Not oResumo Is Nothing Then oResumo.CR_GravaTexto("** Conversão interrompido por erro!")
         Resume SAI
         Resume
 		
