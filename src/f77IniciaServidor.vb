@@ -24,6 +24,7 @@ Friend Class f77IniciaServidor
 
         If Not fExecutando Then
             Shell((sServidor), AppWinStyle.NormalFocus)
+            If Err.Number <> 0 Then Call CR_s77ExibeMsg(Err, "Operação") : Exit Sub
             lblStatus.Caption = "EXECUTANDO"
             cmdInicia.Enabled = False
             cmdPara.Enabled = True
@@ -38,6 +39,7 @@ Friend Class f77IniciaServidor
         ' The same CT_SERVIDOR text drives this stop and the running check at load, so both must
         ' match the server.
         Call CR_sFechaModulo((CT_SERVIDOR))
+        If Err.Number <> 0 Then Call CR_s77ExibeMsg(Err, "Operação") : Exit Sub
         lblStatus.Caption = "PARADO"
         cmdInicia.Enabled = True
         cmdPara.Enabled = False
@@ -117,6 +119,7 @@ L1:
 ' buttons disabled as set in the designer.
 Trata_Erro:
         Call CR_s77ExibeMsg(Err, "Carga da Tela")
+        If Loop_Renamed <> 0 Then VBLibrary.VB6FileMethods.FileClose6(Loop_Renamed)
         Exit Sub
         Resume
     End Sub

@@ -365,6 +365,14 @@ Public Class CadastrosOcorrenciasTests
         Dim f = Tela(Of CtrPto.f77IniciaServidor)()
         Assert.EndsWith("PtoSvr81.exe", f.lblServerPath.Caption)
         Assert.Equal("PARADO", f.lblStatus.Caption)
+        ' With no server program in the folder, the start is refused.
+        Dim servidor = IO.Path.Combine(IO.Path.GetTempPath(), "PtoSvr81.exe")
+        IO.File.Delete(servidor)
+        Clica(f.cmdInicia)
+        Assert.Equal("PARADO", f.lblStatus.Caption)
+        ' The server program there: one that starts and ends.
+        IO.File.WriteAllText(servidor, "#!/bin/sh" & vbLf)
+        Process.Start("chmod", "+x " & servidor).WaitForExit()
         Clica(f.cmdInicia)
         Assert.Equal("EXECUTANDO", f.lblStatus.Caption)
         Clica(f.cmdPara)
