@@ -207,7 +207,7 @@ Friend Class f77ListaApuracao
                 .Competencia = CRLib80.CRBiblioteca.GetTextBoxValue(txCompetencia)
                 .CodPessoa = oPessoa.CodPessoa
                 .CodRubrica = lblCodRub.Caption
-                .Referencia = Val(txRubReferencia.Text)
+                .Referencia = CDbl(txRubReferencia.Text)
                 ' Value is always saved as 0 here; only the reference is entered.
                 .Valor = 0
             End With
@@ -372,7 +372,7 @@ JN_ERR:
         With oCadMov
             ' Totals are rebuilt for the person before the rows are read, so oPessoa must be set.
             .SomaMovimentosNovo(CRLib80.CRBiblioteca.GetTextBoxValue(txCompetencia), oPessoa.CodPessoa, "", "")
-            oColMov = .Carrega(CRLib80.CRBiblioteca.GetTextBoxValue(txCompetencia), txCracha.Text, "", "", "", "", False)
+            oColMov = .Carrega(CRLib80.CRBiblioteca.GetTextBoxValue(txCompetencia), oPessoa.Cracha, "", "", "", "", False)
             ' The no-occurrence message goes in column 1 only; column 0 stays empty, so clicking
             ' it cancels.
             If oColMov.Count = 0 Then
@@ -444,7 +444,7 @@ JN_ERR:
         With Me.grGrid
             .Col = 0
             ' A blank or message row has no code in column 0 and resets the edit panel.
-            If .Text = "" Then
+            If .Row = 0 OrElse .Text = "" Then
                 CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancela)
                 Exit Sub
             End If
