@@ -92,6 +92,7 @@ Friend Class f77ListaMarcacao
 				txCracha.Text = oPessoa.Cracha
 				fPessoa = True
 				cmdBusca_Click()
+				fPessoa = False
 			End If
 		Else
 			'Pessoa indisponivel
