@@ -289,6 +289,7 @@ Friend Class f77ListaMarcacaoPend
                 ' CRMATR1.
                 fPessoa = True
                 cmdBusca_Click()
+                fPessoa = False
             End If
         Else
             txCracha.Text = ""
@@ -318,7 +319,7 @@ Friend Class f77ListaMarcacaoPend
                 'Realiza o logon do relatório 
                 Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
 
-                sSQL = "{WEB_CPA_AFD_TR3.COMPETENCIA} = " & txCompetencia.Text
+                sSQL = "{WEB_CPA_AFD_TR3.COMPETENCIA} = " & GetTextBoxValue(txCompetencia)
                 sSQL &= " and {EMPRESA.EMPCODEMPRESA} = '" & HSIS.CodEmpresa & "'"
 
 
@@ -326,7 +327,7 @@ Friend Class f77ListaMarcacaoPend
 
                 'Envia campos fórmula 
 
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
                 Report1.SetFormula("Compet= '" & txCompetencia.Text & "'", 2)
 
                 Report1.ReportFileName = CR_f76MontaNomeExterno("ptoListaApWEB.rpt", True, 0)
@@ -562,6 +563,7 @@ ERRO_Renamed:
             rBDF.MoveNext()
 
         Loop
+        rBDF.Close()
 
 
     End Sub
