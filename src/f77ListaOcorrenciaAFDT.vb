@@ -15,10 +15,9 @@ Class f77ListaOcorrenciaAFDT
             Exit Sub
         End If
 
-        ' The period is built only while the label is empty, so Di and Df keep the dates of the
-        ' first build. Pressing Enter in the competence box is the only path that rebuilds them
-        ' for a new competence.
-        If lblPeriodo.Caption = "" Then sMontaPeriodo()
+        ' The period is rebuilt on every search, so Di and Df always follow the current
+        ' competence.
+        sMontaPeriodo()
 
         ' A blank badge does nothing and shows no message.
         If Trim(txCracha.Text) <> "" Then
@@ -187,6 +186,7 @@ Trata_Erro:
         Dim sPIS As String = ""
 
         MousePointer = MousePointerConstants.vbHourglass
+        cmdBusca.Enabled = False
 
         Dim iIndexTpMarcacao As Short
 
@@ -295,6 +295,7 @@ Trata_Erro:
         End With
 
 Fim:
+        cmdBusca.Enabled = True
         MousePointer = MousePointerConstants.vbArrow
 
         Exit Sub
