@@ -106,6 +106,7 @@ Friend Class f77ListaProcPend
                 ' the person back into CRMATR1.
                 fPessoa = True
                 Call cmdBusca_Click()
+                fPessoa = False
             End If
         Else
             txCracha.Text = ""
@@ -298,6 +299,7 @@ TrataErro:
                     mRs.MoveNext()
                 End While
             End If
+            mRs.Close()
             ' A row is preselected only when exactly one employee is listed.
             If ListCol.ListCount = 1 Then
                 ListCol.SelectedIndex = 0
