@@ -290,7 +290,7 @@ Trata:
         lblRubFaltas.Caption = CStr(L_LIB.oRegParam.RubricaContFaltas)
 
         ' A zero or negative digit count keeps the designer limit of 20 characters.
-        If L_LIB.oRegParam.CrachaNumDigitos > 0 Then txCrachaI.MaxLength = L_LIB.oRegParam.CrachaNumDigitos
+        If L_LIB.oRegParam.CrachaNumDigitos > 0 Then txCrachaI.MaxLength = L_LIB.oRegParam.CrachaNumDigitos : txCrachaF.MaxLength = L_LIB.oRegParam.CrachaNumDigitos
 
         With CRFILIAL1
             .CR_DBClasse = CR77LibLogin.HSIS.BDClasse
