@@ -196,6 +196,7 @@ Bar_Erro:
 		' A digit count of 0 or less leaves the default MaxLength.
 		If oRegParam.CrachaNumDigitos > 0 Then
 			txCrachaI.MaxLength = oRegParam.CrachaNumDigitos
+			txCrachaF.MaxLength = oRegParam.CrachaNumDigitos
 		End If
 		
 		With oCadPes
@@ -385,5 +386,6 @@ Bar_Erro:
 				r2.MoveNext()
 			Loop 
 		End With
+		r2.Close()
 	End Sub
 End Class
