@@ -17,6 +17,11 @@ Partial Friend Class f77ProcessaMarcacaoNew
                 FrameProcessamento.Enabled = True
                 Me.frmConsulta.Enabled = True
             Case "SALVA"
+                If Me.TxNome.Text = "" Then
+                    VB6Methods.MsgBox6("Informe o nome da Consulta!", MsgBoxStyle.Information + MsgBoxStyle.OKOnly)
+                    Me.TxNome.SetFocus()
+                    Exit Sub
+                End If
                 ' When editing, the stored rows of this query are deleted first, so that filters
                 ' the user has since deselected are not left behind when the current selection is
                 ' written again.
