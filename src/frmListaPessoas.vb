@@ -90,7 +90,7 @@ Friend Class frmListaPessoas
         oRS = HSIS.BDConexao.Execute(sSQL)
         ' An empty result returns before clearing, so the current list and search text stay as
         ' they were.
-        If oRS.EOF Then Exit Sub
+        If oRS.EOF Then oRS.Close() : Exit Sub
         List.Clear()
         lstPessoas.Clear()
         txFiltroPessoa.Text = ""
@@ -100,10 +100,15 @@ Friend Class frmListaPessoas
 
             oRS.MoveNext()
         End While
+        oRS.Close()
 
     End Sub
 
     Private Sub chkDesabilitadas_Click() Handles chkDesabilitadas.Click
+        If HSIS.UsrNivel > 0 And oModObj.CR_TipoRestricao = 3 Then
+            Call sListaLotacao()
+            Exit Sub
+        End If
         With oLot
             .CodEmpresa = P_EmpLotac
             .TotalSet = True
@@ -185,8 +190,12 @@ Friend Class frmListaPessoas
             End If
 
             ' corta a virgula final
-            sFil = Strings.Left(sFil, VB6Methods.Len6(sFil) - 1)
-            sSQL = sSQL & " AND MATRICULA_EXTERNA.mteNroFilial IN (" & sFil & ")"
+            If sFil = "" Then
+                sSQL = sSQL & " AND 1 = 0"
+            Else
+                sFil = Strings.Left(sFil, VB6Methods.Len6(sFil) - 1)
+                sSQL = sSQL & " AND MATRICULA_EXTERNA.mteNroFilial IN (" & sFil & ")"
+            End If
         Else
             ' For other users, none or all selected adds no branch condition.
             If lstFilial.SelCount > 0 And Not lstFilial.SelCount = lstFilial.ListCount Then
@@ -277,7 +286,7 @@ Friend Class frmListaPessoas
         List.Clear()
         lstPessoas.Clear()
         txFiltroPessoa.Text = ""
-        If oRS.EOF Then Exit Sub
+        If oRS.EOF Then GoTo Exit_cmdFiltrar_Click
         While Not oRS.EOF
             List.AddItem(Strings.Left(oRS.Fields("mteNomeExtenso").Value & Space(100), 100) & Strings.Right(Space(20) & oRS.Fields("Cracha").Value, 20) & Space(15) & oRS.Fields("CodPessoa").Value, -1)
             lstPessoas.Add(Strings.Left(oRS.Fields("mteNomeExtenso").Value & Space(100), 100) & Strings.Right(Space(20) & oRS.Fields("Cracha").Value, 20) & Space(15) & oRS.Fields("CodPessoa").Value)
@@ -286,6 +295,10 @@ Friend Class frmListaPessoas
 
 Exit_cmdFiltrar_Click:
         Me.MousePointer = VBRUN.MousePointerConstants.vbArrow
+        If Not oRS Is Nothing Then
+            oRS.Close()
+        End If
+        oRS = Nothing
         Exit Sub
 
 ' Errors show a message and go through the exit label, which restores the mouse pointer.
@@ -436,7 +449,7 @@ Err_cmdFiltrar_Click:
         oRS = HSIS.BDConexao.Execute(sSQL)
         ' With no employees the load ends here, so the branch, lotação, cargo and horário lists
         ' are never filled.
-        If oRS.EOF Then Exit Sub
+        If oRS.EOF Then oRS.Close() : Exit Sub
         List.Clear()
         lstPessoas.Clear()
         While Not oRS.EOF
@@ -444,6 +457,7 @@ Err_cmdFiltrar_Click:
             lstPessoas.Add(Strings.Left(oRS.Fields("mteNomeExtenso").Value & Space(100), 100) & Strings.Right(Space(20) & oRS.Fields("Cracha").Value, 20) & Space(15) & oRS.Fields("CodPessoa").Value)
             oRS.MoveNext()
         End While
+        oRS.Close()
 
         Call sListaFilial()
         Call sListaLotacao()
@@ -654,7 +668,7 @@ Err_Carrega_Filial:
         sSQL &= " order by mteNomeExtenso"
         oRS = HSIS.BDConexao.Execute(sSQL)
         ' An empty result keeps the current list, as in chkColabs_Click.
-        If oRS.EOF Then Exit Sub
+        If oRS.EOF Then oRS.Close() : Exit Sub
         List.Clear()
         lstPessoas.Clear()
         txFiltroPessoa.Text = ""
@@ -663,6 +677,7 @@ Err_Carrega_Filial:
             lstPessoas.Add(Strings.Left(oRS.Fields("mteNomeExtenso").Value & Space(100), 100) & Strings.Right(Space(20) & oRS.Fields("Cracha").Value, 20) & Space(15) & oRS.Fields("CodPessoa").Value)
             oRS.MoveNext()
         End While
+        oRS.Close()
     End Sub
 
     Private Sub txFiltroPessoa_KeyUp(sender As Object, e As KeyEventArgs) Handles txFiltroPessoa.KeyUp
