@@ -163,6 +163,7 @@ Friend Class o77AFDGerenciador
             End If
         End With
 
+        mDset.Close()
         mDset = Nothing
 
     End Sub
@@ -207,6 +208,7 @@ Friend Class o77AFDGerenciador
         Else
             mSQL = mSQL & Right(String6(12, "0") & mFilial.Fields("filCEINumero").Value, 12)
         End If
+        mFilial.Close()
         'Tem que informar o nome da empresa com no maximo 150 caracteres
         'Caso seja menor do que 150, deve-se completar com espacoes em branco
         'Tratamento deve ser dado ao campo: Razão social/Nome do empregador
@@ -241,6 +243,7 @@ Friend Class o77AFDGerenciador
         If Val("" & mDset.Fields("Total").Value) > 0 Then
             FatorAtzPrc = 100 / mDset.Fields("Total").Value
         End If
+        mDset.Close()
         ' o que faz TR3
         ' joga na variavel todo o conteudo do registro tr2
         mSQL = "select c.* from cpa_afdt_tr2 c, pessoa_fisica p, matricula_externa m"
@@ -371,6 +374,7 @@ GeraArquivoTrata_Err:
         Else
             mSQL = mSQL & Right(String6(12, "0") & mFilial.Fields("filCEINumero").Value, 12)
         End If
+        mFilial.Close()
         'Tem que informar o nome da empresa com no maximo 150 caracteres
         'Caso seja menor do que 150, deve-se completar com espacoes em branco
         'Tratamento deve ser dado ao campo: Razão social/Nome do empregador
@@ -518,7 +522,15 @@ GeraArquivoTrata_Err:
             mSQL = mSQL & "  WHERE P.CodPessoa=pfiCodPessoa"
             mSQL = mSQL & "  AND P.Cracha = '" & Replace(pCracha, "'", "''") & "'"
 
-            wPIS = CR77LibLogin.HSIS.BDConexao.Execute(mSQL, , 0).Fields("pfiPISNumeroDigito").Value
+            mDset = CR77LibLogin.HSIS.BDConexao.Execute(mSQL, , 0)
+            If mDset.EOF Then
+                mDset.Close()
+                mDset = Nothing
+                BuscaMarcacoes = mColecao
+                Exit Function
+            End If
+            wPIS = "" & mDset.Fields("pfiPISNumeroDigito").Value
+            mDset.Close()
 
             mSQL = "SELECT * FROM CPA_AFD_TR3"
             mSQL = mSQL & " WHERE Competencia =%" & mCompetencia
@@ -600,7 +612,15 @@ GeraArquivoTrata_Err:
             mSQL = mSQL & "  WHERE P.CodPessoa=pfiCodPessoa"
             mSQL = mSQL & "  AND P.Cracha = '" & Replace(pCracha, "'", "''") & "'"
 
-            wPIS = CR77LibLogin.HSIS.BDConexao.Execute(mSQL, , 0).Fields("pfiPISNumeroDigito").Value
+            mDset = CR77LibLogin.HSIS.BDConexao.Execute(mSQL, , 0)
+            If mDset.EOF Then
+                mDset.Close()
+                mDset = Nothing
+                BuscaMarcacoesPendentes = mColecao
+                Exit Function
+            End If
+            wPIS = "" & mDset.Fields("pfiPISNumeroDigito").Value
+            mDset.Close()
 
             mSQL = "SELECT * FROM WEB_CPA_AFD_TR3"
             mSQL = mSQL & " WHERE Competencia =%" & mCompetencia
@@ -698,7 +718,15 @@ GeraArquivoTrata_Err:
             mSQL = mSQL & "  WHERE P.CodPessoa=pfiCodPessoa"
             mSQL = mSQL & "  AND P.Cracha = '" & Replace(pCracha, "'", "''") & "'"
 
-            wCodPessoa = CR77LibLogin.HSIS.BDConexao.Execute(mSQL, , 0).Fields("CodPessoa").Value
+            mDset = CR77LibLogin.HSIS.BDConexao.Execute(mSQL, , 0)
+            If mDset.EOF Then
+                mDset.Close()
+                mDset = Nothing
+                BuscaProcessamentosPendentes = mColecao
+                Exit Function
+            End If
+            wCodPessoa = mDset.Fields("CodPessoa").Value
+            mDset.Close()
 
             mSQL = "SELECT * FROM CPA_PROC_PENDENTE"
             mSQL = mSQL & " WHERE Competencia =%" & mCompetencia
@@ -933,6 +961,7 @@ GeraArquivoTrata_Err:
                 Err.Raise(1019, ctObj & "AFDGravaTR1", .CR_MsgErro & vbNewLine & .CR_SQLGerado & vbNewLine & mSQL, ctErr)
             End If
         End With
+        mDset.Close()
 
     End Sub
 
@@ -982,6 +1011,7 @@ GeraArquivoTrata_Err:
                 End If
             End With
         End If
+        mDset.Close()
 
     End Sub
 
@@ -1009,6 +1039,7 @@ GeraArquivoTrata_Err:
                     mDset = mCnx.Execute(.CR_SQLGerado, , 0)
                 Else
                     MsgBox6(mSQL, MsgBoxStyle.OkOnly, Nothing)
+                    Err.Raise(1019, ctObj & "AFDTGravaTR2", .CR_MsgErro & vbNewLine & .CR_SQLGerado, ctErr)
                     Exit Sub
                 End If
             End With
@@ -1018,7 +1049,10 @@ GeraArquivoTrata_Err:
             Else
                 'Caso de alteracao... remove a marcacao anterior
                 If oAFDTTR2.Motivo <> "" Then
+                    Dim mCompetenciaAnt As Integer = mCompetencia
+                    mCompetencia = oAFDTTR2.Competencia
                     AFDTExcluiTR2(oAFDTTR2.DataMarcacao, oAFDTTR2.HoraMarcacao, oAFDTTR2.NroPIS)
+                    mCompetencia = mCompetenciaAnt
                     GoTo NovoMotivo
                 End If
             End If
@@ -1044,6 +1078,7 @@ NovoMotivo:
                 mCnx.Execute(.CR_SQLGerado, , -1)
             Else
                 MsgBox6(mSQL, MsgBoxStyle.OkOnly, Nothing)
+                Err.Raise(1019, ctObj & "AFDTGravaTR2", .CR_MsgErro & vbNewLine & .CR_SQLGerado, ctErr)
             End If
         End With
     End Sub
@@ -1303,6 +1338,7 @@ NovoMotivo:
                 End If
             End With
         End If
+        mDset.Close()
 
     End Sub
 
@@ -1376,6 +1412,7 @@ NovoMotivo:
             End With
 
         End If
+        mDset.Close()
 
     End Sub
 
@@ -1426,6 +1463,7 @@ NovoMotivo:
             End With
 
         End If
+        mDset.Close()
 
     End Sub
 
@@ -1475,6 +1513,7 @@ NovoMotivo:
             End With
 
         End If
+        mDset.Close()
 
     End Sub
 
@@ -1858,6 +1897,7 @@ NovoMotivo:
                 End With
 
             End If
+            mDset_AUX.Close()
 
             mDset.MoveNext()
             DoEvents6()
@@ -1920,6 +1960,7 @@ NovoMotivo:
         If Val(mDset.Fields("Total").Value) > 0 Then
             mFatorAtzPrc = 100 / mDset.Fields("Total").Value
         End If
+        mDset.Close()
 
         mSQL = "SELECT I.*, H.CodigoCJEF,P.pfiPISNumeroDigito "
         mSQL = mSQL & " FROM CPA_IMAGEM_PONTO I, CPA_HORARIO H," & " PESSOA_FISICA P,EMPRESA_DESCRITOR ED, MATRICULA_EXTERNA M"
@@ -2019,6 +2060,7 @@ NovoMotivo:
                 mACJEFTR3.HorasFaltas = mCadHorario.ConvInt2Hora(mFaltas, "")
                 ACJEFGravaTR3(mACJEFTR3)
             End If
+            mDset_OC.Close()
 
             mDset.MoveNext()
             DoEvents6()
