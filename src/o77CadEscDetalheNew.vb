@@ -364,6 +364,7 @@ Friend Class o77CadEscDetalheNew
 
 		mvarSQL = "SELECT CPA_ESCALA_DETALHE.*, Descricao FROM CPA_ESCALA_DETALHE, RGL_HORARIO"
 		mvarSQL = mvarSQL & " where CPA_ESCALA_DETALHE.CodHorario = RGL_HORARIO.CodHorario"
+		mvarSQL = mvarSQL & " AND CPA_ESCALA_DETALHE.CodEmpresa = $[" & mCodEmpresa & "]"
 		mvarSQL = mvarSQL & " AND RGL_HORARIO.CodEmpresa = $[" & CR77Lib.P_EmpHorar & "]"
 		mvarSQL = mvarSQL & " AND DataEscalada >= @" & pDataInicio
 		mvarSQL = mvarSQL & " AND DataEscalada <= @" & pDataFim
@@ -392,6 +393,8 @@ Friend Class o77CadEscDetalheNew
 			TLista.Add(TObj)
 			mDset.MoveNext()
 		Loop 
+		mDset.Close()
+		mDset = Nothing
 		CarregaLista = TLista
 
 	End Function
@@ -587,6 +590,7 @@ Friend Class o77CadEscDetalheNew
 		BuscaCalendario = TCol
 
 L0:
+		If Not TRs Is Nothing AndAlso (TRs.State And ObjectStateEnum.adStateOpen) <> 0 Then TRs.Close()
 		TRs = Nothing
 		Exit Function
 
