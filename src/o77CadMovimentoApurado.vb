@@ -107,6 +107,7 @@ Friend Class o77CadMovimentoApurado
 			End If
 			mSql = mSql & " WHERE CodPessoa =%" & pMovim.CodPessoa & " AND Competencia =%" & pMovim.Competencia & " AND CodRubrica =%" & pMovim.CodRubrica & " AND CodLotacao =$[" & pMovim.CodLotacao & "]"
 		End If
+		mRs.Close()
 		With oSQL
 			If .CR_Traduz(mSql, False) Then
 				mCnx.Execute(.CR_SQLGerado)
@@ -733,6 +734,7 @@ Friend Class o77CadMovimentoApurado
 			Else
 				mLot = 0
 			End If
+			mRs.Close()
 		End If
 		
 		'Carrega movimentação devida
@@ -836,6 +838,7 @@ Friend Class o77CadMovimentoApurado
 		mMovim = Nothing
 		mHorario = Nothing
 		mInfoOcorr = Nothing
+		mRs.Close()
 		mRs = Nothing
 		mOcorr = Nothing
 		mCartao = Nothing
@@ -870,6 +873,7 @@ Friend Class o77CadMovimentoApurado
 		Loop 
 
 L1:
+		If Not mRs Is Nothing AndAlso mRs.State <> 0 Then mRs.Close()
 		mRs = Nothing
 		Exit Function
 
