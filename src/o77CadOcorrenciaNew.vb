@@ -143,7 +143,10 @@ Friend Class o77CadOcorrenciaNew
                 ' This existence check runs on the session connection from CR77LibLogin.HSIS, not
                 ' on mCnx, and its SQL is not passed through CR_Traduz.
                 With CR77LibLogin.HSIS
-                    If .BDConexao.Execute(sSQL, , 0).EOF Then
+                    Dim oSetExiste As ADODB.Recordset = .BDConexao.Execute(sSQL, , 0)
+                    Dim bNaoExiste As Boolean = oSetExiste.EOF
+                    oSetExiste.Close()
+                    If bNaoExiste Then
                         objOcorr = New o77Ocorrencia
                         objOcorr.Codigo = I
                         ' The description is cut to 40 characters before it is trimmed.
@@ -621,6 +624,7 @@ Friend Class o77CadOcorrenciaNew
                 sDescrAfast2 = oSet.Fields("Descricao").Value
             End If
         End If
+        oSet.Close()
         oSet = Nothing
     End Function
 
@@ -659,6 +663,7 @@ Friend Class o77CadOcorrenciaNew
                 If iCodigo < 50 Then iCodigo = 50
             End If
         End If
+        oSet.Close()
         oSet = Nothing
         Proximo = iCodigo
     End Function
@@ -696,6 +701,7 @@ Friend Class o77CadOcorrenciaNew
         Else
             TemOcorrenciaSemRubrica = False
         End If
+        oSet.Close()
         oSet = Nothing
     End Function
 
@@ -742,6 +748,7 @@ Friend Class o77CadOcorrenciaNew
             oSet.MoveNext()
             VBLibrary.VB6Methods.DoEvents6()
         End While
+        oSet.Close()
         oSet = Nothing
         OcorrenciasAssociadas = oCollection
     End Function
@@ -800,6 +807,7 @@ Friend Class o77CadOcorrenciaNew
             oSet.MoveNext()
             VBLibrary.VB6Methods.DoEvents6()
         End While
+        oSet.Close()
         oSet = Nothing
         OcorrenciasRubricas = oCollection
     End Function
