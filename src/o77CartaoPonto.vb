@@ -579,6 +579,9 @@ Friend Class o77CartaoPonto
             End With ' oDP
         End If
 
+        rs.Close()
+        rs = Nothing
+
         BuscaJornada = oDP
     End Function
 
@@ -697,12 +700,23 @@ Friend Class o77CartaoPonto
                             Call Err.Raise(1019, ctObj & "GravaOcorrencia", .CR_MsgErro & vbNewLine & .CR_SQLGerado, "HUMANUS")
                         End If
                     End With ' oSQL
+                    rs.Close()
                     rs = Nothing
                 End If
             End With ' pDO
         End If '-- IF L_Main.bImportacaoAutomatica
 
     End Sub
+
+    Private Function GravacaoBloqueada(ByVal pCodPessoa As Integer) As Boolean
+        Dim cTela As String = ""
+        If L_Main.bImportacaoAutomatica Then Return True
+        If HSIS.CustomID = "CST0027" Then
+            Call oFAD.CR_fGetParametrosSistema(crEnumFAD_TipoGEF.crEnumGEF, HSIS.CodEmpresa, oModObj.CR_fGetFilialPessoa(pCodPessoa), 5000, cTela)
+            If Left(Trim(UCase(cTela)), 1) = "S" Then Return True
+        End If
+        Return False
+    End Function
 
     Public Sub AtualizaCodOcorrencia(ByRef pDO As o77DiaOcorrencia)
         Dim rs As Recordset
@@ -729,12 +743,14 @@ Friend Class o77CartaoPonto
                 rs = HSIS.BDConexao.Execute(sComando.ToString)
                 If rs.EOF Then
                     i = 0
+                    rs.Close()
                     Exit Sub
                 Else
                     i = Val(0 & rs.Fields("Soma").Value)
+                    rs.Close()
                 End If
 
-                If i Then
+                If i <> 0 AndAlso Not GravacaoBloqueada(.CodPessoa) Then
                     pDO.ValorOcorrencia = i
                     pDO.CodOcorrencia = 53 'Atrasos Anteriores
 
@@ -1152,6 +1168,7 @@ Friend Class o77CartaoPonto
         Else
             BuscaChave = True
         End If
+        rs.Close()
         rs = Nothing
 
     End Function
