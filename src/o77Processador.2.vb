@@ -123,8 +123,8 @@ Partial Friend Class o77Processador
                             oDO.CodOcorrencia = CodAfast
                             '1016 02/05/97 pra Gravadora
                             oCPonto.GravaOcorrencia(oDO, 0)
+                            HorasAfast = HorasAfast - Faltas
                             Faltas = 0
-                            HorasAfast = Faltas - (HorasAfast - HorasAfast_2)
                             HrsAfast = HorasAfast - HorasAfast_2
                         Else
                             Faltas = Faltas - (HorasAfast - HorasAfast_2)
@@ -166,8 +166,8 @@ Partial Friend Class o77Processador
                                 oDO.CodOcorrencia = CodAfast_2
                                 '1016 02/05/97 pra Gravadora
                                 oCPonto.GravaOcorrencia(oDO, 0)
-                                Faltas = 0
                                 HorasAfast_2 = HorasAfast_2 - Faltas
+                                Faltas = 0
                                 HrsAfast = HrsAfast + HorasAfast_2
                             Else
                                 Faltas = Faltas - HorasAfast_2
@@ -296,8 +296,12 @@ Partial Friend Class o77Processador
                         pVet(vIdx) = 2
                         IntMaxRedonda = IntMaxRedonda - 1
                     ElseIf IntMaxRedonda < 0 Then
-                        pVet(vIdx) = 1
-                        IntMaxRedonda = IntMaxRedonda + 1
+                        ' The last cells of the kept break are turned back into work until the
+                        ' excess is used up.
+                        For c As Short = vIdx + IntMaxRedonda To vIdx - 1
+                            pVet(c) = 1
+                        Next
+                        IntMaxRedonda = 0
                     Else
                         oldinseq = False
                     End If
