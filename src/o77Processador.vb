@@ -269,12 +269,12 @@ Partial Class o77Processador : Implements IDisposable
                     ' night start, so only the part from the night start onward is counted.
                     If Me.mT1Entrada > vNot7 Then
                         If Me.mT1Entrada >= vAux Then
-                            fExtraiNoturnasNova = (1440 - Me.mT1Entrada + Me.mT2Saida)
+                            fExtraiNoturnasNova = (1440 - Me.mT1Entrada + If(Me.mT2Saida = 0, Me.mT1Saida, Me.mT2Saida))
                         Else
-                            fExtraiNoturnasNova = (1440 - (vAux) + Me.mT2Saida)
+                            fExtraiNoturnasNova = (1440 - (vAux) + If(Me.mT2Saida = 0, Me.mT1Saida, Me.mT2Saida))
                         End If
                     Else
-                        fExtraiNoturnasNova = Me.mT2Saida - Me.mT1Entrada
+                        fExtraiNoturnasNova = If(Me.mT2Saida = 0, Me.mT1Saida, Me.mT2Saida) - Me.mT1Entrada
                     End If
                     Exit Function
 
@@ -303,7 +303,7 @@ Partial Class o77Processador : Implements IDisposable
 
                 vNotE = Me.mT1Saida - Me.mT1Entrada
 
-            ElseIf (Me.mT1Entrada >= 1 And Me.mT1Entrada < vNot7 And Me.mT1Saida > vNot7) Then
+            ElseIf (Me.mT1Entrada >= 0 And Me.mT1Entrada < vNot7 And Me.mT1Saida > vNot7) Then
 
                 vNotE = (vNot7 - Me.mT1Entrada)
 
@@ -330,7 +330,7 @@ Partial Class o77Processador : Implements IDisposable
                 vNotE = (Me.mT1Saida - vAux)
 
             ElseIf Me.mT1Entrada < (vAux) And Me.mT1Saida <= vNot7 And Me.mT1Saida > 0 Then
-                vNotE = ((60 * 2) + Me.mT1Saida)
+                vNotE = ((1440 - vAux) + Me.mT1Saida)
 
             ElseIf Me.mT1Entrada < (vAux) And Me.mT1Saida > vNot7 And Me.mT1Entrada > Me.mT1Saida Then
                 ' For CST0078 a pair that spans the whole window counts a fixed 480 instead of the
@@ -371,7 +371,7 @@ Partial Class o77Processador : Implements IDisposable
                 vNot1 = (Me.mT2Saida - vAux)
 
             ElseIf Me.mT2Entrada < (vAux) And Me.mT2Saida <= vNot7 Then
-                vNot1 = ((60 * 2) + Me.mT2Saida)
+                vNot1 = ((1440 - vAux) + Me.mT2Saida)
 
             ElseIf Me.mT2Entrada < (vAux) And Me.mT2Saida > vNot7 And Me.mT2Entrada > Me.mT2Saida Then
                 If CR77LibLogin.HSIS.CustomID = "CST0078" Then
@@ -415,7 +415,7 @@ Partial Class o77Processador : Implements IDisposable
                 vNot2 = (Me.mTESaida - vAux)
 
             ElseIf Me.mTEEntrada < (vAux) And Me.mTESaida <= vNot7 Then
-                vNot2 = ((60 * 2) + Me.mTESaida)
+                vNot2 = ((1440 - vAux) + Me.mTESaida)
 
             ElseIf Me.mTEEntrada < (vAux) And Me.mTESaida > vNot7 And Me.mTEEntrada > Me.mTESaida Then
                 If CR77LibLogin.HSIS.CustomID = "CST0078" Then
@@ -456,7 +456,7 @@ Partial Class o77Processador : Implements IDisposable
                 vNot4 = (Me.mT4Saida - vAux)
 
             ElseIf Me.mT4Entrada < (vAux) And Me.mT4Saida <= vNot7 Then
-                vNot4 = ((60 * 2) + Me.mT4Saida)
+                vNot4 = ((1440 - vAux) + Me.mT4Saida)
 
             ElseIf Me.mT4Entrada < (vAux) And Me.mT4Saida > vNot7 And Me.mT4Entrada > Me.mT4Saida Then
                 If CR77LibLogin.HSIS.CustomID = "CST0078" Then
@@ -491,7 +491,7 @@ Partial Class o77Processador : Implements IDisposable
                 vNot5 = (Me.mT5Saida - vAux)
 
             ElseIf Me.mT5Entrada < (vAux) And Me.mT5Saida <= vNot7 Then
-                vNot5 = ((60 * 2) + Me.mT5Saida)
+                vNot5 = ((1440 - vAux) + Me.mT5Saida)
 
             ElseIf Me.mT5Entrada < (vAux) And Me.mT5Saida > vNot7 And Me.mT5Entrada > Me.mT5Saida Then
                 If CR77LibLogin.HSIS.CustomID = "CST0078" Then
@@ -526,7 +526,7 @@ Partial Class o77Processador : Implements IDisposable
                 vNot6 = (Me.mT6Saida - vAux)
 
             ElseIf Me.mT6Entrada < (vAux) And Me.mT6Saida <= vNot7 Then
-                vNot6 = ((60 * 2) + Me.mT6Saida)
+                vNot6 = ((1440 - vAux) + Me.mT6Saida)
 
             ElseIf Me.mT6Entrada < (vAux) And Me.mT6Saida > vNot7 And Me.mT6Entrada > Me.mT6Saida Then
                 If CR77LibLogin.HSIS.CustomID = "CST0078" Then
