@@ -268,6 +268,9 @@ Erro:
         If InStr(gsCommand, "/S") = 0 Then
             oResPto.CR_GravaTexto("Erro: " & Err.Number & " - " & Err.Description)
         End If
+        If Not RR Is Nothing Then
+            If RR.State = ADODB.ObjectStateEnum.adStateOpen Then RR.Close()
+        End If
         Resume Sair
     End Sub
 
@@ -312,6 +315,8 @@ Erro:
                     VB6Methods.MsgBox6("Erro na carga do histórico de lotação, data de referência: " & RR.Fields("hltCodLotacao").Value & vbCrLf & "Matricula: " & REG.Matricula, MsgBoxStyle.OkOnly, Nothing)
                 End If
                 mInterrompe = 1
+                RR.Close()
+                RR = Nothing
 
                 Exit Sub
             ElseIf iOcorrencia <= 0 Then
@@ -383,6 +388,7 @@ Erro:
         Else
             fTemMarcacaoWEB = True
         End If
+        RR.Close()
     End Function
 
     Private Function fTemMarcacaoAFDTR3(ByVal pCompet As Integer, ByVal pNroPis As String, ByVal pData As String, ByVal pHora As String) As Boolean
@@ -402,6 +408,7 @@ Erro:
         Else
             fTemMarcacaoAFDTR3 = True
         End If
+        RR.Close()
     End Function
 
     Private Function fBuscaJustificativaAFDTTR2(ByVal pCompet As Integer, ByVal pNroPis As String, ByVal pData As String, ByVal pHora As String) As String
@@ -421,6 +428,7 @@ Erro:
         Else
             fBuscaJustificativaAFDTTR2 = ""
         End If
+        RR.Close()
     End Function
 
     ''' <summary>
@@ -439,19 +447,21 @@ Erro:
         RR = HSIS.BDConexao.Execute(sSql)
         If RR.EOF Then
             fVerificaDiaAnterior = False
+            RR.Close()
         Else
             'Achou
             sSql = "select Turno1Inicio, Turno1Fim, Turno2Inicio, Turno2Fim from CPA_HORARIO_JORNADA where CodHorario='" & RR.Fields("codhorario").Value & "'"
             If RR.Fields("ciclo").Value = 0 Then
                 ' Cycle 0 reads cycle 1 with no weekday filter. Other cycles also filter by
                 ' weekday, with Sunday as 1.
-                sSql = sSql & "And Ciclo = 1"
+                sSql = sSql & " And Ciclo = 1"
             Else
-                sSql += "And Ciclo = " & RR.Fields("ciclo").Value
+                sSql += " And Ciclo = " & RR.Fields("ciclo").Value
                 dDataTmp = VB6VariantMethods.DateAdd6("d", -1, DPP(DPPPtr).Data)
-                sSql = sSql + "And DiaSemana = " & CStr(VB6Support.Weekday6(dDataTmp, FirstDayOfWeek.Sunday))
+                sSql = sSql + " And DiaSemana = " & CStr(VB6Support.Weekday6(dDataTmp, FirstDayOfWeek.Sunday))
             End If
 
+            RR.Close()
             RR = HSIS.BDConexao.Execute(sSql)
             If RR.EOF Then
                 fVerificaDiaAnterior = False
@@ -472,6 +482,7 @@ Erro:
                     fVerificaDiaAnterior = False
                 End If
             End If
+            RR.Close()
         End If
     End Function
 
