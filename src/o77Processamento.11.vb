@@ -156,6 +156,8 @@ Partial Friend Class o77Processamento
 			VBLibrary.VB6Methods.DoEvents6()
 		End If
 		
+		rs1.Close()
+		
 		' Returns an empty list when no day has Editada 1 or 2.
 		Return z1
 	End Function
