@@ -45,6 +45,7 @@ Partial Friend Class o77Processamento
         Dim lPtr2 As Short
         Dim bVerificouDiaAnterior As Boolean
         Dim bJaTrocouAbs As Boolean
+        Dim bRecuouInicio As Boolean
         Dim TextoUnir As String = ""
         Dim lRef As Short
         Dim iOper As Short
@@ -263,6 +264,7 @@ Partial Friend Class o77Processamento
             If InStr(gsCommand, "/S") = 0 Then
                 oResPto.CR_GravaTexto("* Nenhum colaborador selecionado")
             End If
+            rs.Close()
 
         Else
 
@@ -499,6 +501,7 @@ Partial Friend Class o77Processamento
 
                         End If
                         '
+                        bRecuouInicio = False
                         If CDate6(REG.DataAdmin) > CDate6(mDataInicio) Then
                             ' An employee admitted after the period start gets no punches from
                             ' before the admission date.
@@ -507,8 +510,9 @@ Partial Friend Class o77Processamento
                             If (HSIS.CustomID = "CST0114") Or (HSIS.CustomID = "CST0288" And (DPP(3).E1 = 1 Or DPP(1).E1 = 1)) Then
                                 ' Under the same condition, the lower date bound opens one day
                                 ' earlier by changing mDataInicio itself. After the query runs,
-                                ' one day is added back under the identical condition.
+                                ' that day is added back.
                                 mDataInicio = DateAdd6("d", -1, mDataInicio)
+                                bRecuouInicio = True
                             End If
                             strSQL = strSQL & " AND M.DataMarcacao >= @" & mDataInicio
                         End If
@@ -532,7 +536,7 @@ Partial Friend Class o77Processamento
                             Err.Raise(1019, "o77Processamento:ProcessaReg", oSQL.CR_MsgErro & vbCrLf & oSQL.CR_SQLGerado, ctErr)
                         End If
 
-                        If (HSIS.CustomID = "CST0114") Or (HSIS.CustomID = "CST0288" And (DPP(3).E1 = 1 Or DPP(1).E1 = 1)) Then
+                        If bRecuouInicio Then
                             mDataInicio = DateAdd6("d", 1, mDataInicio)
                         End If
 
@@ -715,6 +719,7 @@ Partial Friend Class o77Processamento
                                     If DPP(1).Cruzada = True Then
                                         sSQL = "Select T1Saida, T2Entrada, T2Saida, TEEntrada, TESaida, T4Entrada, T4Saida, T5Entrada, T5Saida, T6Entrada, T6Saida from CPA_IMAGEM_PONTO Where CodPessoa = " & REG.IUP
                                         sSQL = sSQL & " And DATAMARCADA = " & oLib.CR_fFormatData(DateAdd6("d", -1, DPP(DPPPtr).Data), HSIS.BDClasse)
+                                        If Not IsNothing(rs1) Then rs1.Close()
                                         rs1 = HSIS.BDConexao.Execute(sSQL, , 0)
                                         If Not rs1.EOF And bJaTrocouAbs = False Then
                                             If rs1.Fields("T1Saida").Value = fldHora.Value Then
@@ -925,6 +930,8 @@ Partial Friend Class o77Processamento
 proximo:
                         ' lMinutos keeps this punch's minute count for the next duplicate check,
                         ' e.g. 23:59 on day 2 gives 1439 + 1440 = 2879.
+                        If Not IsNothing(rs1) Then rs1.Close()
+                        rs1 = Nothing
                         If lC = 1440 Then lC = 0
                         lMinutos = lC + 1440 * (DPPPtr - 1)
 
@@ -1045,7 +1052,7 @@ proximo:
                                 DPP(i).Marcacao.Ctrl(2) = 2
                             End If
 
-                        ElseIf Left(strCtrl, 6) = "120210" Or Left(strCtrl, 6) = "000220" Then
+                        ElseIf Left(strCtrl, 6) = "120210" Then
                             'somente marcação na saida interv, duplicar uma
                             oAFDMgr.AFDTAlteraMarcacaoTR2(oPessoa.NroPIS, DPP(i).Data, oCadHor.ConvInt2Hora(DPP(i).Marcacao.T2Saida, ""), "E", 2)
                             oAFDMgr.AFDTAlteraMarcacaoTR2(oPessoa.NroPIS, DPP(i).Data, oCadHor.ConvInt2Hora(DPP(i).Marcacao.TEEntrada, ""), "S", 2)
@@ -1644,6 +1651,7 @@ proximoDia:
                                 rsTR2.MoveNext()
                             Loop
                         End If
+                        rsTR2.Close()
 
                         ' This must run after the justification copy above, which reads these
                         ' rows. The delete covers the whole competence for this PIS, with no date
