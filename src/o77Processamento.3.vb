@@ -37,7 +37,7 @@ Partial Friend Class o77Processamento
             If vUsaS2 > DPP(pPtr).E1 Then
                 vInterjornada = ((1440 - vUsaS2) + DPP(pPtr).E1) / 2
             Else
-                vInterjornada = (vUsaS2 - DPP(pPtr).E1) / 2
+                vInterjornada = (DPP(pPtr).E1 - vUsaS2) / 2
             End If
         Else
             ' A configured Interjornada replaces the computed gap. "/" yields a Double, and
@@ -164,9 +164,12 @@ Partial Friend Class o77Processamento
         Exit Sub
 
 TrataErro:
-        MsgBox6(Err.Description)
-        ' Resume runs the failing statement again after the message is closed.
-        Resume
+        If (L_Main.bProcessamentoAutomatico = False) Then
+            MsgBox6(Err.Description)
+        End If
+        ' After the message is closed, processing stops for all records.
+        mInterrompe = 1
+        Exit Sub
 
     End Sub
 
@@ -254,8 +257,11 @@ TrataErro:
         Exit Sub
 
 TrataErro:
-        MsgBox6(Err.Description)
-        Resume
+        If (L_Main.bProcessamentoAutomatico = False) Then
+            MsgBox6(Err.Description)
+        End If
+        mInterrompe = 1
+        Exit Sub
 
     End Sub
 
@@ -305,6 +311,7 @@ TrataErro:
         Dim mT6Saida As Field : mT6Saida = rs.Fields(13)
 
         If rs.EOF Then
+            rs.Close()
             Exit Sub
         End If
 
@@ -466,6 +473,10 @@ TrataErro:
         ' Punches written before the error remain.
         If InStr(CR77Lib.gsCommand, "/S") = 0 Then
             oResPto.CR_GravaTexto("Erro:   " & Err.Number & " - " & Err.Description)
+        End If
+
+        If Not rs Is Nothing Then
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
         End If
 
         Resume Sair
