@@ -47,7 +47,7 @@ Partial Friend Class o77Processamento
         ElseIf E1 < inicio And (S1 >= inicio And S1 <= 1440) And E1 < S1 Then
             qNot1 = S1 - inicio
         ElseIf E1 < inicio And S1 <= fim And S1 > 0 Then
-            qNot1 = 120 + S1
+            qNot1 = 1440 - inicio + S1
         ElseIf E1 < inicio And S1 > fim And E1 > S1 Then
             qNot1 = 1440 - inicio + fim
         End If
@@ -68,7 +68,7 @@ Partial Friend Class o77Processamento
         ElseIf E2 < inicio And (S2 >= inicio And S2 <= 1440) And E2 < S2 Then
             qNot2 = S2 - inicio
         ElseIf E2 < inicio And S2 <= fim Then
-            qNot2 = 120 + S2
+            qNot2 = 1440 - inicio + S2
         ElseIf E2 < inicio And S2 > fim And E2 > S2 Then
             qNot2 = 1440 - inicio + fim
         End If
@@ -119,7 +119,7 @@ Partial Friend Class o77Processamento
 
         ' se tiver ocorrências de DSR cadastradas, ler todas, 
         '       nesta primeira leitura montar string de ocorrências a considerar  com coma para o Select
-        If oRsOcor.EOF Then Exit Sub
+        If oRsOcor.EOF Then GoTo sGeraDSR_Exit
 
         cruColuna1 = oRsOcor.Fields(0)
         cruColuna2 = oRsOcor.Fields(1)
@@ -258,6 +258,7 @@ sGeraDSR_Error:
                 Sql.Append(" and a.TpPessoa=b.TpPessoaOcor")
                 Sql.Append(" Where b.CodigoOcor Is Null")
                 Sql.Append(" and a.Codigo in (" & sOcor & ")")
+                rsTemp.Close()
                 rsTemp = HSIS.BDConexao.Execute(Sql.ToString)
                 Do While Not rsTemp.EOF
                     'Verifica se encontra o Sindicato exceção, se o encontrar e o campo Governadora tiver como não verifica se o sindirato é igual a 
@@ -288,6 +289,7 @@ sGeraDSR_Error:
                 Loop
 
 continuap:
+                rsTemp.Close()
                 ' The flag is cleared after use so each occurrence row is judged on its own.
                 If bGovernadora Then
                     bGovernadora = False
@@ -296,6 +298,7 @@ continuap:
                 rs.MoveNext()
             Loop
         End If
+        rs.Close()
 
         ' Losing the rest needs more than the threshold; a total equal to it records nothing.
         If Valor > iMinutos Then
@@ -346,6 +349,7 @@ continuap:
                     Sql.Append(" AND HC.Dia BETWEEN " & oLib.CR_FormatData(dtOcrI, HSIS.BDClasse))
                     Sql.Append(" AND " & oLib.CR_FormatData(dtOcrF, HSIS.BDClasse))
                     Sql.Append(" AND HC.TipoOcorrencia=2")
+                    rs.Close()
                     rs = HSIS.BDConexao.Execute(Sql.ToString)
                     If Not rs.EOF Then
                         If Not IsDBNull(rs.Fields("soma").Value) Then
@@ -363,6 +367,7 @@ continuap:
                     ' schedule calendar count is not.
                     Sql.Append(" AND Dia <= " & oLib.CR_FormatData(dtFinalApur, HSIS.BDClasse))
                     Sql.Append(" AND TipoOcorrencia = 2")
+                    rs.Close()
                     rs = HSIS.BDConexao.Execute(Sql.ToString)
 
                     If Not rs.EOF Then
@@ -370,6 +375,7 @@ continuap:
                             iVal = iVal + Val(rs.Fields("Tot").Value)
                         End If
                     End If
+                    rs.Close()
 
                     If iVal > 0 Then
                         ' Each counted day costs one full DSR value, e.g. 440 minutes and 2 days
@@ -394,7 +400,8 @@ continuap:
                     GoTo ContinuaFor
                 End If
                 ' calculo DSR
-                diasCorrespondentes = oH.ValorDSR * (Valor / Replace(oCadHor.ConvInt2Hora(DiasSemana, ":"), ":", ","))
+                Dim sCH() As String = Split(oCadHor.ConvInt2Hora(DiasSemana, ":"), ":")
+                diasCorrespondentes = oH.ValorDSR * (Valor / (Val(sCH(0)) + Val(sCH(1)) / 60))
 
                 oDO.Indice = oPeriodo.GetIndice(VB6VariantMethods.DateAdd6("d", 1, dtOcrF)) ' indice ocorrencia
 
