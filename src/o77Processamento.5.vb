@@ -56,7 +56,7 @@ Friend Partial Class o77Processamento
         Else
             ' With no codes configured for the union there is nothing to total, and this guard
             ' also keeps the trim below from running on an empty string.
-            Exit Sub
+            GoTo erro_GeraEmail_Fim
         End If
 
         sOcor = Left(sOcor, Len6(sOcor) - 1)
@@ -197,6 +197,7 @@ erro_GeraEmail:
                     End If
                     rsPar.MoveNext()
                 End While
+                rsPar.Close()
 
                 ' Lists occurrence definitions whose exact code, union and person type have no row
                 ' in cpa_ocorrencia_Email. Matching one of them turns Enviar back off, so this
@@ -244,6 +245,7 @@ erro_GeraEmail:
 
 ' Enviar is cleared here before the next occurrence row, so each row's decision starts from False.
 VerificaEnvio:
+                rsPar.Close()
                 If Enviar = True Then
                     Enviar = False
                     Valor = Valor + rsOcor.Fields("ValorOcorrencia").Value
@@ -251,6 +253,7 @@ VerificaEnvio:
                 rsOcor.MoveNext()
             End While
         End If
+        rsOcor.Close()
 
 
         ' Valor and iMinutos are compared with no conversion, so ValorOcorrencia and Quantidade
@@ -332,6 +335,7 @@ VerificaEnvio:
                 End If
 
             End If
+            rs.Close()
         End If
 
         ' Valor is ByRef, so this zeroes the caller's total. The early exits above skip this
@@ -355,7 +359,9 @@ VerificaEnvio:
         rsEmail = HSIS.BDConexao.Execute(SQLEmail)
         If rsEmail.EOF = False Then
             iCodPess = rsEmail.Fields("pfuCodPessoaSuperv").Value
+            rsEmail.Close()
         Else
+            rsEmail.Close()
             Exit Function
         End If
 
@@ -366,6 +372,7 @@ VerificaEnvio:
         Else
             fBuscaEmailSuperv = ""
         End If
+        rsEmail.Close()
 
     End Function
 
