@@ -81,7 +81,7 @@ Partial Class o77Processamento
         rsOcor = CR77LibLogin.HSIS.BDConexao.Execute(strSELECT & strFROM, , 0)
 
         ' With no clock rows in the window, there is nothing to check or write.
-        If rsOcor.EOF = True Then Exit Sub
+        If rsOcor.EOF = True Then GoTo Sai
 
         intIndice = 0
 
@@ -96,55 +96,6 @@ Partial Class o77Processamento
         oDiaOcorrencia.TpPessoa = REG.TpPes
 
         Do While rsOcor.EOF = False
-
-            ' Only rows with occurrence code 3 start a check. Their entry time, value and index
-            ' are held until the previous day's row is reached, and a later code 3 row replaces
-            ' them.
-            If rsOcor.Fields("CodOcorrencia").Value = 3 Then
-                intValorOcor = CShort(rsOcor.Fields("ValorOcorrencia").Value)
-                strDtAtual = CStr(rsOcor.Fields("DataMarcada").Value)
-                intIndice = rsOcor.Fields("Indice").Value
-                lngCompAnterior = rsOcor.Fields("Competencia").Value
-                lngMesAnoAnterior = rsOcor.Fields("CodPessoa").Value
-                oDiaOcorrencia.CodPessoa = rsOcor.Fields("CodPessoa").Value
-                oDiaOcorrencia.Competencia = rsOcor.Fields("Competencia").Value
-
-                ' Later checks overwrite earlier ones, so T1Entrada takes precedence, then
-                ' T1Saida, then T2Entrada. If all are "0000", the value kept from an earlier row
-                ' stays.
-                If rsOcor.Fields("T2Entrada").Value <> "0000" Then
-                    intMinEntrada = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T2Entrada").Value)
-                End If
-                If rsOcor.Fields("T1Saida").Value <> "0000" Then
-                    intMinEntrada = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T1Saida").Value)
-                End If
-
-                If rsOcor.Fields("T1Entrada").Value <> "0000" Then
-                    intMinEntrada = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T1Entrada").Value)
-                End If
-
-                'Pegar a última batida de saída do dia
-                'Se não teve batida de saída, ignore o 0000
-                intMinSaida = 0
-                ' The last exit of the day is the first non-"0000" slot in the order T6, T5, T4,
-                ' TE, T2, T1. Zero means no exit, and the rest check is skipped.
-                If rsOcor.Fields("T6Saida").Value <> "0000" Then
-                    intMinSaida = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T6Saida").Value)
-                ElseIf rsOcor.Fields("T5Saida").Value <> "0000" Then
-                    intMinSaida = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T5Saida").Value)
-                ElseIf rsOcor.Fields("T4Saida").Value <> "0000" Then
-                    intMinSaida = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T4Saida").Value)
-                ElseIf rsOcor.Fields("TESaida").Value <> "0000" Then
-                    intMinSaida = oCadHor.ConvHora2Inteiro(rsOcor.Fields("TESaida").Value)
-                ElseIf rsOcor.Fields("T2Saida").Value <> "0000" Then
-                    intMinSaida = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T2Saida").Value)
-                ElseIf rsOcor.Fields("T1Saida").Value <> "0000" Then
-                    intMinSaida = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T1Saida").Value)
-                End If
-
-                'ZERA CONTADOR DE MINUTOS DA INTERJORNADA
-                intIntervalo = 0
-            End If
 
             ' Rows arrive newest first, so the day before the stored code 3 day comes after it.
             ' Adding one day to this row's date and matching the stored date finds that previous
@@ -205,10 +156,64 @@ Partial Class o77Processamento
 
             End If
 
+            ' Only rows with occurrence code 3 start a check. Their entry time, value and index
+            ' are held until the previous day's row is reached, and a later code 3 row replaces
+            ' them.
+            If rsOcor.Fields("CodOcorrencia").Value = 3 Then
+                intValorOcor = CShort(rsOcor.Fields("ValorOcorrencia").Value)
+                strDtAtual = CStr(rsOcor.Fields("DataMarcada").Value)
+                intIndice = rsOcor.Fields("Indice").Value
+                lngCompAnterior = rsOcor.Fields("Competencia").Value
+                lngMesAnoAnterior = rsOcor.Fields("CodPessoa").Value
+                oDiaOcorrencia.CodPessoa = rsOcor.Fields("CodPessoa").Value
+                oDiaOcorrencia.Competencia = rsOcor.Fields("Competencia").Value
+
+                ' Later checks overwrite earlier ones, so T1Entrada takes precedence, then
+                ' T1Saida, then T2Entrada. If all are "0000", the entry stays zero and the rest
+                ' check is skipped.
+                intMinEntrada = 0
+                If rsOcor.Fields("T2Entrada").Value <> "0000" Then
+                    intMinEntrada = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T2Entrada").Value)
+                End If
+                If rsOcor.Fields("T1Saida").Value <> "0000" Then
+                    intMinEntrada = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T1Saida").Value)
+                End If
+
+                If rsOcor.Fields("T1Entrada").Value <> "0000" Then
+                    intMinEntrada = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T1Entrada").Value)
+                End If
+
+                'Pegar a última batida de saída do dia
+                'Se não teve batida de saída, ignore o 0000
+                intMinSaida = 0
+                ' The last exit of the day is the first non-"0000" slot in the order T6, T5, T4,
+                ' TE, T2, T1. Zero means no exit, and the rest check is skipped.
+                If rsOcor.Fields("T6Saida").Value <> "0000" Then
+                    intMinSaida = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T6Saida").Value)
+                ElseIf rsOcor.Fields("T5Saida").Value <> "0000" Then
+                    intMinSaida = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T5Saida").Value)
+                ElseIf rsOcor.Fields("T4Saida").Value <> "0000" Then
+                    intMinSaida = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T4Saida").Value)
+                ElseIf rsOcor.Fields("TESaida").Value <> "0000" Then
+                    intMinSaida = oCadHor.ConvHora2Inteiro(rsOcor.Fields("TESaida").Value)
+                ElseIf rsOcor.Fields("T2Saida").Value <> "0000" Then
+                    intMinSaida = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T2Saida").Value)
+                ElseIf rsOcor.Fields("T1Saida").Value <> "0000" Then
+                    intMinSaida = oCadHor.ConvHora2Inteiro(rsOcor.Fields("T1Saida").Value)
+                End If
+
+                'ZERA CONTADOR DE MINUTOS DA INTERJORNADA
+                intIntervalo = 0
+            End If
+
             rsOcor.MoveNext()
         Loop
 
 Sai:
+        On Error Resume Next
+        If Not rsOcor Is Nothing Then
+            If rsOcor.State <> ADODB.ObjectStateEnum.adStateClosed Then rsOcor.Close()
+        End If
         Exit Sub
 
 Trata_Erro:
@@ -292,7 +297,7 @@ Trata_Erro:
 
         rsOcor = CR77LibLogin.HSIS.BDConexao.Execute(strSELECT & strFROM, , 0)
 
-        If rsOcor.EOF = True Then Exit Sub
+        If rsOcor.EOF = True Then GoTo Sai
 
         w = 0
         lngCodPessoa = 0
@@ -429,6 +434,10 @@ Trata_Erro:
         Loop
 
 Sai:
+        On Error Resume Next
+        If Not rsOcor Is Nothing Then
+            If rsOcor.State <> ADODB.ObjectStateEnum.adStateClosed Then rsOcor.Close()
+        End If
         Exit Sub
 
 Trata_Erro:
