@@ -65,6 +65,7 @@ Partial Friend Class o77Processamento
                 strSQL = strSQL & ") and CodPessoa= " & oPessoa.CodPessoa
                 strSQL = strSQL & " and indice = " & rsPessoa!Indice
                 strSQL = strSQL & " order by CodOcorrencia"
+                If Not rs Is Nothing Then rs.Close() : rs = Nothing
                 rs = HSIS.BDConexao.Execute(strSQL, , 0)
                 ' Counters are reset for each day so amounts from the previous indice do not carry
                 ' over.
@@ -123,7 +124,7 @@ Partial Friend Class o77Processamento
                 '*******************************************
                 'Verifica se existe horas extras Tipo I Noturna
                 If lHoraExtraNoturnaTipoII > 0 Then
-                    If lSaldoCH = 0 Then
+                    If lSaldoCH <= 0 Then
                         'Se não existe saldo então exclui a Ocorrencia normal 
                         oDiaOc.ValorOcorrencia = lHoraExtraNoturnaTipoII
                         oDiaOc.CodOcorrencia = crEnumOcorrenciaPonto.crHorasExtrasNoturnaTipoII
@@ -166,6 +167,7 @@ Partial Friend Class o77Processamento
             strSQL = strSQL & " and CodPessoa= " & oPessoa.CodPessoa
             strSQL = strSQL & " group by codpessoa, indice"
             strSQL = strSQL & " Having Sum(ValorOcorrencia) > 600"
+            If Not rsPessoa Is Nothing Then rsPessoa.Close() : rsPessoa = Nothing
             rsPessoa = HSIS.BDConexao.Execute(strSQL, , 0)
 
             If Not rsPessoa.EOF Then
@@ -183,6 +185,7 @@ Partial Friend Class o77Processamento
                     strSQL = strSQL & " and CodPessoa= " & oPessoa.CodPessoa
                     strSQL = strSQL & " and indice = " & rsPessoa!Indice
                     strSQL = strSQL & " order by CodOcorrencia"
+                    If Not rs Is Nothing Then rs.Close() : rs = Nothing
                     rs = HSIS.BDConexao.Execute(strSQL, , 0)
                     lFolgaCompensado = 0
                     lFolgaCompensadoNoturnaTipoII = 0
@@ -293,6 +296,7 @@ Partial Friend Class o77Processamento
             strSQL = strSQL & " group by codpessoa, indice"
             ' Holiday work uses a fixed 480 minute limit, with code 17 scaled like code 28 above.
             strSQL = strSQL & " Having Sum(ValorOcorrencia) > 480"
+            If Not rsPessoa Is Nothing Then rsPessoa.Close() : rsPessoa = Nothing
             rsPessoa = HSIS.BDConexao.Execute(strSQL, , 0)
             If Not rsPessoa.EOF Then
                 Dim lTrabalhoFolga As Short
@@ -310,6 +314,7 @@ Partial Friend Class o77Processamento
                     strSQL = strSQL & " and CodPessoa= " & oPessoa.CodPessoa
                     strSQL = strSQL & " and indice = " & rsPessoa!Indice
                     strSQL = strSQL & " order by CodOcorrencia"
+                    If Not rs Is Nothing Then rs.Close() : rs = Nothing
                     rs = HSIS.BDConexao.Execute(strSQL, , 0)
                     lTrabalhoFolga = 0
                     lTrabalhoFolgaNoturnaTipoII = 0
@@ -405,10 +410,10 @@ Partial Friend Class o77Processamento
             End If
         End If
 
-' Cleanup runs on both the normal path and the error path. Only rs is closed; rsPessoa is left as
-' it stands.
+' Cleanup runs on both the normal path and the error path. Both rs and rsPessoa are closed here.
 ERRO:
         If Not rs Is Nothing Then rs.Close()
+        If Not rsPessoa Is Nothing Then rsPessoa.Close() : rsPessoa = Nothing
         rs = Nothing
         Exit Sub
 Err:
@@ -456,6 +461,7 @@ Err:
 ' rs is never assigned in this Sub, so the close is skipped here.
 ERRO:
         If Not rs Is Nothing Then rs.Close()
+        If Not rsPessoa Is Nothing Then rsPessoa.Close() : rsPessoa = Nothing
         rs = Nothing
         Exit Sub
 Err:
