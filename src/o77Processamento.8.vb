@@ -63,10 +63,10 @@ Partial Friend Class o77Processamento
         End If
 
 ExitHere:
-        If Not lRS Is Nothing Then
-            lRS.Close()
+        If Not xRS Is Nothing Then
+            xRS.Close()
         End If
-        lRS = Nothing
+        xRS = Nothing
         Exit Sub
 
 Err_Renamed:
@@ -319,7 +319,7 @@ Err_Renamed:
         End With
 
         d = 0
-        If Not xRs.EOF Then
+        If Not xRs Is Nothing Then
             Do While Not xRs.EOF
                 d = d + 1
                 ReDim Preserve Calendario(d)
@@ -571,6 +571,7 @@ Err_IndexOutOfRangeException:
             End If
 
             d = oPeriodo.GetIndice(lDet.DataEscalada)
+            If d <= 0 And d <> -9999 Then d = 1
             DPP(d).HHsPtr = H
             DPP(d).Escalado = True
             DPP(d).E1 = HJ.T1Inicio
@@ -627,7 +628,8 @@ Err_IndexOutOfRangeException:
         Exit Sub
 
     Sair:
-        MsgBox6(Err.Description & " - " & Err.Description, MsgBoxStyle.Critical, "sMontaEscalaNew")
+        mInterrompe = 1
+        MsgBox6(Err.Number & " - " & Err.Description, MsgBoxStyle.Critical, "sMontaEscalaNew")
 
     End Sub
 	
