@@ -253,7 +253,7 @@ Partial Friend Class o77Processamento
                             End If
                         End If
                     Else
-                        If DPP(hh).WDay > DS Then
+                        If DPP(k).WDay > DS Then
                             NroCicloAtual = 1
                         Else
                             NroCicloAtual = Ciclo
@@ -560,11 +560,11 @@ Err_sMontaJornadasNew:
 
             Loop
 
-            RSDisc.Close()
-
-            RSDisc = Nothing
-
         End If
+
+        RSDisc.Close()
+
+        RSDisc = Nothing
 
 L0:
 
@@ -574,6 +574,10 @@ Err_sGeraHistDisciplinares:
 
         ' On error the flags set so far remain, and the message is logged unless /S is given.
         If InStr(gsCommand, "/S") = 0 Then oResPto.CR_GravaTexto("Erro: " & Err.Number & " - " & Err.Description)
+
+        If Not RSDisc Is Nothing Then
+            If RSDisc.State = ADODB.ObjectStateEnum.adStateOpen Then RSDisc.Close()
+        End If
 
         Resume L0
         Resume
