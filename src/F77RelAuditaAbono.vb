@@ -381,7 +381,7 @@ TrataErro:
 	
 	Private Sub Form_Unload(ByRef Cancel As Short) Handles MyBase.Unload
         On Error Resume Next
-        My.Forms.F77RelJornada = Nothing
+        My.Forms.F77RelAuditaAbono = Nothing
 	End Sub
 	
 	Private Sub sImprime()
