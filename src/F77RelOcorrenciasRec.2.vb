@@ -459,7 +459,7 @@ L1:
 
                 ' vTpOper 2 marks an edit. The preset's stored rows are removed first, so
                 ' pSalvaFiltros writes them again under the same code.
-                If vTpOper = 2 Then
+                If vTpOper = 2 And TxNome.Text <> "" Then
                     With oSalvaFil
                         .NomeTela = "F77RelOcorrenciasRec"
                         .CodConsulta = TxCodigo.Text
