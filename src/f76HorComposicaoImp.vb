@@ -22,7 +22,7 @@ Friend Class f76HorComposicaoImp
             Report1.SelectionFormula = "{RGL_HORARIO.CodEmpresa} = '" & P_EmpHorar & "' and " & "{RGL_HORARIO.CodHorario} = '" & P_horCodHorario & "'"
         End If
 
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
         Report1.ReportFileName = CR_f76MontaNomeExterno("raHrrb", False, 0)
 
         ' A false return from Action(1) raises no error, so it is reported here with the manager's

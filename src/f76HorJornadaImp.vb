@@ -32,7 +32,7 @@ Friend Class f76HorJornadaImp
                                        "{RGL_HORARIO.CodHorario} = '" & L_LIB.P_horCodHorario & "'"
         End If
 
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
 
         Report1.ReportFileName = CR_f76MontaNomeExterno("raHrdi", False, 0)
 

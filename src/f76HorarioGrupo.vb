@@ -488,7 +488,7 @@ Partial Friend Class f76HorarioGrupo
             Case "IMPRIME"
                 Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
                 Report1.SelectionFormula = "{RGL_GRUPO_HORARIO.CodEmpresa} = '" & CR77Lib.P_EmpHorar & "'"
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
                 Report1.ReportFileName = CR_f76MontaNomeExterno("raHrgr", False, 0)
                 If Not Report1.Action(1) Then
                     CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)

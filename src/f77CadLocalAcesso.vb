@@ -146,7 +146,7 @@ Friend Class f77CadLocalAcesso
 			Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
 			' The report is limited to the current company's locations.
 			Report1.SelectionFormula = "{CPA_LOCAL.CodEmpresa} = '" & HSIS.CodEmpresa & "'"
-			Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+			Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
 			Report1.ReportFileName = CR_f76MontaNomeExterno("ptolocaisacesso", False, 0)
 
 			If Not Report1.Action(1) Then

@@ -51,7 +51,7 @@ Partial Friend Class f77ColabsPontoImp
 
                 'Seleção final
                 Report1.SelectionFormula = StrSQL
-                Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 1)
+                Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 1)
                 ' The by-schedule layout takes precedence, so chkDetalhado is ignored when
                 ' optOpc(2) is chosen.
                 If optOpc(2).Value = True Then

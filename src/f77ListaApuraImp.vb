@@ -131,7 +131,7 @@ Partial Friend Class f77ListaApuraImp
         'PREENCHE PARAMETROS
 
         Report1.SelectionFormula = Condicao
-        Report1.SetFormula("NomEmpr= " & "'" & HSIS.NomeEmpresa & "'", 1)
+        Report1.SetFormula("NomEmpr= " & "'" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
         Report1.SetFormula("Compet= " & "'" & mVarCompet & "'", 2)
 
 

@@ -31,7 +31,7 @@ Partial Friend Class f77MarcacaoImprime
 				Report1.SelectionFormula = ""
                 Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
                 If optOpc(1).Value Then Report1.SelectionFormula = "{MATRICULAEXTERNA.mteCodEmpresa} = '" & CR77LibLogin.HSIS.CodEmpresa & "'"
-                Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 1)
+                Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 1)
 				Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("ptomarcacoes", False, 0)
                 ' A failed report run comes back as False rather than raising, so it is shown here
                 ' with the manager's own code and message.
