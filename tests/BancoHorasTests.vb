@@ -266,6 +266,32 @@ Public Class BancoHorasTests
         Assert.Equal("17001:0,330,0,120 17002:75,0,-,-", Banco("SaldoNeg, SaldoPos, AtualNeg, AtualPos"))
     End Sub
 
+    ' A rubric counts only in the lists that name it: 1702 is not part of "11702".
+    <Fact>
+    Public Sub RelatorioBancoHoras_rubrica_conta_so_na_lista_que_a_contem()
+        Apura()
+        Folha()
+        Dim valores = New Dictionary(Of Integer, String)(Parametros)
+        valores(37) = "11702"
+        Dim antes = DefineParametros(valores)
+        Try
+            Menu("mnuRelatOpc_Click", 5)
+            Dim t = Tela(Of CtrPto.F77RelBancoHorasNew2)()
+            Programa.Ui(Sub()
+                            t.mskCompet.Text = "202611"
+                            t.SSTab.Tab = 4
+                            For i = 0 To t.lstColab.ListCount - 1
+                                t.lstColab.Selected(i) = (Val(Trim(Strings.Right(t.lstColab.List(i), 8))) = Dia)
+                            Next
+                        End Sub)
+            Imprime(t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            Restaura(antes)
+        End Try
+        Assert.Equal("17001:0,330", Banco("SaldoNeg, SaldoPos"))
+    End Sub
+
     ' A fifth character 2 in parameter 36 reads the sheet of the competence itself.
     <Fact>
     Public Sub RelatorioBancoHoras_parametro_36_terminado_em_2_le_a_folha_da_competencia()

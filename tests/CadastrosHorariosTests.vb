@@ -633,7 +633,9 @@ Public Class CadastrosHorariosTests
         Clica(f.cmdJornadas)
         Dim j = Tela(Of CtrPto.f76HorarioJornadas)()
         Clica(j.cmdVariavel)
-        Tela(Of CtrPto.f76HorarioVariavel)()
+        ' Leaving the variable-day screen keeps the schedule-days screen open.
+        Botao(Tela(Of CtrPto.f76HorarioVariavel)(), "Sair")
+        Programa.Ui(Sub() Assert.False(j.IsDisposed))
         Botao(j, "Imprimir")
         Tela(Of CtrPto.f76HorJornadaImp)()
 

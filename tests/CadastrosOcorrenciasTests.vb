@@ -146,6 +146,9 @@ Public Class CadastrosOcorrenciasTests
         Programa.Ui(Sub() f.txDescricao.Text = "Motivo S15")
         Botao(f, "Salvar")
         Assert.Equal("Motivo S15", Valor("select Descricao from CPA_AFDT_MOTIVO where Codigo = " & codigo))
+        ' The header row is no motive.
+        ClicaLinha(f.grGrid, "Cód.")
+        Assert.Equal("", f.lblCodigo.Text)
 
         ClicaLinha(f.grGrid, Format(codigo, "0000"))
         Programa.Resposta = DialogResult.Yes

@@ -214,6 +214,21 @@ Public Class OperacoesTests
         Fecha(f)
     End Sub
 
+    ' A fourth pair typed on day 3, 23:00 to 01:00: the exit is recorded on the 4th.
+    <Fact>
+    Public Sub CartaoPonto_SaidaAposMeiaNoiteGravadaNoDiaSeguinte()
+        Pessoa(916009, "91600000099", "S16")
+        CartaoProcessado(916009)
+        Programa.Sql("DELETE FROM CPA_AFDT_TR2 WHERE NroPIS = '91600000099'")
+        Dim f = CartaoDia3Justificado(916009, Sub(c)
+                                                  c.txE4.Text = "23:00"
+                                                  c.txS4.Text = "01:00"
+                                              End Sub)
+        Programa.Ui(Sub() f.cmdSalvaMarcacao_Click())
+        Assert.Equal(#11/4/2025#, CDate(Valor("SELECT DataMarcacao FROM CPA_AFDT_TR2 WHERE NroPIS = '91600000099' AND HoraMarcacao = '0100'")))
+        Fecha(f)
+    End Sub
+
     ' The timecard's popup item 2 moves day 3's last punch (07:50 of the 4th, read as after
     ' midnight) with its reason to day 4 (12:00 13:00 19:00), whose overtime gets the reason.
     <Fact>
@@ -274,6 +289,16 @@ Public Class OperacoesTests
                     End Sub)
         Assert.Equal(150L, CLng(Valor("SELECT ValorOcorrencia FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = 916005 AND Competencia = " & Compet & " AND Indice = 5 AND CodOcorrencia = 250")))
         Assert.Equal(60L, CLng(Valor("SELECT ValorOcorrencia FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = 916006 AND Competencia = " & Compet & " AND Indice = 6 AND CodOcorrencia = 250")))
+
+        ' A file refused for an unknown registration on its second line clears nothing.
+        IO.File.WriteAllLines(arq, {"916005;S16;0001;1;" & Compet & ";07/11/2025;250;1", "916999;S16;0001;1;" & Compet & ";06/11/2025;250;1"})
+        FechaJanela("Log da Importação TimeSheet")
+        Programa.Ui(Sub()
+                        f.chkLimpaTudo.Value = 1
+                        f.cmdImporta.Value = True
+                    End Sub)
+        Assert.Contains("Erro na estrutura do arquivo, verifique o arquivo de Log", Programa.Mensagens)
+        Assert.Equal(150L, CLng(Valor("SELECT ValorOcorrencia FROM CPA_OCORRENCIA_PONTO WHERE CodPessoa = 916005 AND Competencia = " & Compet & " AND Indice = 5 AND CodOcorrencia = 250")))
         Fecha(f)
     End Sub
 

@@ -230,6 +230,28 @@ Public Class ProcessamentoTests
         End Try
     End Sub
 
+    ' A saved query edited, its name cleared and saved: the save is refused, its filters stay.
+    <Fact>
+    Public Sub Consulta_salva_sem_nome_mantem_os_filtros()
+        Const Filtros As String = " from CPA_SALVA_FILTROS where csfNomeTela = 'f77ProcessaMarcacaoNew' and csfCodConsulta = 9917"
+        Programa.Sql("delete" & Filtros)
+        Programa.Sql("insert into CPA_SALVA_FILTROS (csfNomeTela, csfCodConsulta, csfNomeConsulta, csfCampoFiltro, csfCampoIndex, csfConteudoFiltro) values ('f77ProcessaMarcacaoNew', 9917, 'Consulta 17', 'Check1', 1, '1')")
+        Dim m = Programa.Principal()
+        Programa.Ui(Sub() m.GetType().GetMethod("mnuOperOpc_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, New Object() {CShort(2)}))
+        Programa.Ui(Sub()
+                        Dim t = CtrPto.My.MyProject.Forms.f77ProcessaMarcacaoNew
+                        Dim clica = t.GetType().GetMethod("CRTBAR2_Clicado", BindingFlags.Instance Or BindingFlags.NonPublic)
+                        t.TxCodigo.Text = "9917"
+                        t.TxNome.Text = "Consulta 17"
+                        clica.Invoke(t, New Object() {New VBLibrary.VB6Button("EDITA", 4)})
+                        t.TxNome.Text = ""
+                        clica.Invoke(t, New Object() {New VBLibrary.VB6Button("SALVA", 5)})
+                        t.Close()
+                    End Sub)
+        Assert.Equal(1, CInt(Programa.Valor("select count(*)" & Filtros)))
+        Programa.Sql("delete" & Filtros)
+    End Sub
+
     <Fact>
     Public Sub Jornada_noturna_gera_adicional_noturno()
         Processa()
