@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Time bank (issues 17 and 18) on the two people of ProcessamentoTests (17001 day schedule, 17002
+''' Time bank on the two people of ProcessamentoTests (17001 day schedule, 17002
 ''' night schedule, competence 2026/11 processed from the processing screen). The balances come
 ''' from the payroll sheet 0917 (FICHAFINANC, which no part of this program writes: the test makes
 ''' it) and the realized hours from the competence's movement, which the Apuração do ponto counts

@@ -5,7 +5,7 @@ Imports Xunit
 
 ''' <summary>
 ''' The access restriction the program's own CR77Lib adds to the screens' SQL and to the reports'
-''' selection formulas (issue 7): what the signed-in user's profiles let through.
+''' selection formulas: what the signed-in user's profiles let through.
 ''' </summary>
 Public Class BibliotecaTests
 

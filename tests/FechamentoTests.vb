@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Closing jobs (issue 17) on the competence ProcessamentoTests processes for its two people
+''' Closing jobs on the competence ProcessamentoTests processes for its two people
 ''' (17001 day schedule, 17002 night schedule), each from its menu item in MDIPonto.
 ''' </summary>
 Public Class FechamentoTests

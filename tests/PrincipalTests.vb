@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' The main window's own jobs (issue 12) and the start (issue 2): company picker, lock, password,
+''' The main window's own jobs and the start: company picker, lock, password,
 ''' toolbar title, help, toolbar keys, the timers, pending processes and Sair.
 ''' </summary>
 Public Class PrincipalTests

@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Processing and closing (issue 17): two people with a day schedule (08:00-12:00, 13:00-17:00)
+''' Processing and closing: two people with a day schedule (08:00-12:00, 13:00-17:00)
 ''' and a night schedule (22:00-05:00), their punches imported into CPA_AFD_TR3, processed for
 ''' the competence 2026/11 from Operações > Processamento do ponto as a user does.
 ''' </summary>

@@ -1,6 +1,6 @@
 -- Tabelas das classes de pessoas, crachás, dispositivos, locais de acesso, fabricantes,
 -- estruturas (lotação, filial, cargo, centro de custo, grupamento), histórico de
--- sindicatos e e-mails de aviso (issue 8). Uma tabela que outro arquivo também cria
+-- sindicatos e e-mails de aviso. Uma tabela que outro arquivo também cria
 -- recebe aqui só as colunas que faltam.
 
 ALTER TABLE CPA_PESSOA ADD COLUMN IF NOT EXISTS TipoMarcacao SMALLINT DEFAULT 0;

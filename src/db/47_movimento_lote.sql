@@ -1,4 +1,4 @@
--- Processing and closing (issue 17): the payroll lots the export writes (oMovimLote).
+-- Processing and closing: the payroll lots the export writes (oMovimLote).
 CREATE TABLE IF NOT EXISTS MOVIMENTO_LOTE (
   mltCodEmpresa VARCHAR(10), mltTipoFolha VARCHAR(10), mltTipoFolhaSecund VARCHAR(10), mltDataCompetencia INT,
   mltDtInicVigencia DATETIME, mltDtFimVigencia DATETIME, mltCodLote VARCHAR(20), mltDenomLote VARCHAR(100),

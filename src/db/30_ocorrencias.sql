@@ -1,5 +1,5 @@
 -- Tabelas das classes de ocorrências, dias processados, banco de horas, parâmetros e
--- consultas salvas (issue 10). Uma tabela que outro arquivo também cria recebe aqui só as
+-- consultas salvas. Uma tabela que outro arquivo também cria recebe aqui só as
 -- colunas que faltam.
 
 ALTER TABLE CPA_PARAMETRO ADD COLUMN IF NOT EXISTS CodEmpresa VARCHAR(10);

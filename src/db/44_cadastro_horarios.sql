@@ -1,4 +1,4 @@
--- Schedule registers (issue 14): the columns the schedule screen writes.
+-- Schedule registers: the columns the schedule screen writes.
 -- RegRevezamento holds the description of the shift-rotation regime.
 ALTER TABLE RGL_HORARIO ADD COLUMN IF NOT EXISTS RegRevezamento VARCHAR(255), ADD COLUMN IF NOT EXISTS Observacao VARCHAR(255),
   ADD COLUMN IF NOT EXISTS TipoJornada INT, ADD COLUMN IF NOT EXISTS ESTipoJornada INT,
