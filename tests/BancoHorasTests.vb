@@ -232,6 +232,30 @@ Public Class BancoHorasTests
 
     ' ---- Relatórios > Banco de horas ----
 
+    ' Relatórios 5 for 2026/11 with these parameters and these people picked, printed; gives the
+    ' payroll competence the screen proposed.
+    Private Shared Function RelatorioBancoHoras(ByVal valores As Dictionary(Of Integer, String), ByVal ParamArray pessoas As Integer()) As String
+        Dim antes = DefineParametros(valores)
+        Dim folhaCompet As String = Nothing
+        Try
+            Menu("mnuRelatOpc_Click", 5)
+            Dim t = Tela(Of CtrPto.F77RelBancoHorasNew2)()
+            Programa.Ui(Sub()
+                            t.mskCompet.Text = "202611"
+                            folhaCompet = t.mskCompetFolha.Text
+                            t.SSTab.Tab = 4
+                            For i = 0 To t.lstColab.ListCount - 1
+                                t.lstColab.Selected(i) = pessoas.Contains(CInt(Val(Trim(Strings.Right(t.lstColab.List(i), 8)))))
+                            Next
+                        End Sub)
+            Imprime(t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            Restaura(antes)
+        End Try
+        Return folhaCompet
+    End Function
+
     ' Banco de horas (item 5) of 2026/11 for the two people: the balances of sheet 0917 of the
     ' month before (5.50 h = 330 min positive for 17001, 1.25 h = 75 min negative for 17002) and the
     ' realized hours of the competence (17001's 2 h of overtime on 4/11, rubric 1704: 120 min).
@@ -239,27 +263,8 @@ Public Class BancoHorasTests
     Public Sub RelatorioBancoHoras_soma_saldos_da_folha_e_horas_extras_apuradas()
         Apura()
         Folha()
-        Dim antes = DefineParametros(Parametros)
         Dim inicio As Date = Now.AddSeconds(-1)
-        Try
-            Menu("mnuRelatOpc_Click", 5)
-            Dim t = Tela(Of CtrPto.F77RelBancoHorasNew2)()
-            Dim folhaCompet As String = Nothing
-            Programa.Ui(Sub()
-                            t.mskCompet.Text = "202611"
-                            folhaCompet = t.mskCompetFolha.Text
-                            t.SSTab.Tab = 4
-                            For i = 0 To t.lstColab.ListCount - 1
-                                Dim cod = Val(Trim(Strings.Right(t.lstColab.List(i), 8)))
-                                t.lstColab.Selected(i) = (cod = Dia Or cod = Noite)
-                            Next
-                        End Sub)
-            Imprime(t)
-            Programa.Ui(Sub() t.Close())
-            Assert.Equal("202610", folhaCompet)
-        Finally
-            Restaura(antes)
-        End Try
+        Assert.Equal("202610", RelatorioBancoHoras(Parametros, Dia, Noite))
         Dim texto = Registro(inicio)
         Assert.Contains("Fórmula de seleção: {CPA_BANCO_HORAS.NROESTACAO} = " & CtrPto.CR77LibLogin.HSIS.NroEstacao & " and {CPA_BANCO_HORAS.COMPETENCIA} = 202611", texto)
         Assert.Contains("Competencia='2026/11'", texto)
@@ -273,22 +278,7 @@ Public Class BancoHorasTests
         Folha()
         Dim valores = New Dictionary(Of Integer, String)(Parametros)
         valores(37) = "11702"
-        Dim antes = DefineParametros(valores)
-        Try
-            Menu("mnuRelatOpc_Click", 5)
-            Dim t = Tela(Of CtrPto.F77RelBancoHorasNew2)()
-            Programa.Ui(Sub()
-                            t.mskCompet.Text = "202611"
-                            t.SSTab.Tab = 4
-                            For i = 0 To t.lstColab.ListCount - 1
-                                t.lstColab.Selected(i) = (Val(Trim(Strings.Right(t.lstColab.List(i), 8))) = Dia)
-                            Next
-                        End Sub)
-            Imprime(t)
-            Programa.Ui(Sub() t.Close())
-        Finally
-            Restaura(antes)
-        End Try
+        RelatorioBancoHoras(valores, Dia)
         Assert.Equal("17001:0,330", Banco("SaldoNeg, SaldoPos"))
     End Sub
 
