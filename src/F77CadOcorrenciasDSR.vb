@@ -50,6 +50,8 @@ Friend Class F77CadOcorrenciasDSR
 	
 	Private Sub chkProporcional_Click() Handles chkProporcional.Click
         Dim sSQL As String
+        ' sCarregaDSR sets the checkbox from the stored flag, which is no user's click.
+        If fLoading Then Exit Sub
         ' The flag is written to every DSR row of the selected union, not to one occurrence, which
         ' matches the single checkbox per union on screen.
         sSQL = "Update CPA_OCORRENCIA_DSR set Proporcional = " & chkProporcional.Value
@@ -415,6 +417,7 @@ L1:
             .Carrega(VB.Left(cbSindicato.Text, InStr(cbSindicato.Text, "-") - 2))
             ' Resets the checkbox and clears the threshold below, so a union with no DSR records
             ' shows unchecked and empty.
+            fLoading = True
             chkProporcional.Value = 0
 
             For Each gRow As DataGridViewRow In grGrid1.Rows
@@ -447,6 +450,7 @@ L1:
                     Next gRow
                 Next oOcorDSR
             End If
+            fLoading = False
         End With
     End Sub
 	

@@ -221,7 +221,7 @@ L1:
           End If
         End If
       Next
-      For s = 1 To 6
+      For s = 0 To 8
         If optQbr(s).Value = True Then
           .CampoFiltro = "Quebra"
           .CampoIndex = .CampoProxIncl()
@@ -375,7 +375,7 @@ L1:
           chkExportacao.Value = Val(.ConteudoFiltro)
         ElseIf .CampoFiltro = "OpcRelat" Then
           ' The stored number is used directly as the control-array index. It must stay within the
-          ' range the save loops write: OpcRelat 0-1, Ocorrencias 0-2, Quebra 1-6, Abrangencia
+          ' range the save loops write: OpcRelat 0-1, Ocorrencias 0-2, Quebra 0-8, Abrangencia
           ' 0-1.
           optRel(Val(.ConteudoFiltro)).Value = True
         ElseIf .CampoFiltro = "Abrangencia" Then

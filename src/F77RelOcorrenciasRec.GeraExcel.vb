@@ -8,6 +8,7 @@ Partial Class F77RelOcorrenciasRec
     Private Sub sGeraExcel()
 
         Dim vlArquivo As String = ""
+        Dim vlPlanilha As Object = Nothing
 
         Try
 
@@ -29,7 +30,6 @@ Partial Class F77RelOcorrenciasRec
             CrMsgAviso1.Exibe("Aguarde! Buscando informações...")
             VBLibrary.VB6Methods.DoEvents6()
 
-            Dim vlPlanilha As Object = New Object
             Dim vlPastas As Object = New Object
             Dim vlPasta As Object = New Object
 
@@ -59,6 +59,8 @@ Partial Class F77RelOcorrenciasRec
             VBLibrary.VB6Methods.DoEvents6()
 
             If dset.EOF Then
+                CrMsgAviso1.Fecha()
+                vlPlanilha.Quit()
                 MsgBox("Nenhum colaborador selecionado com os filtros informados!", MsgBoxStyle.Information, "AVISO")
                 Exit Sub
             End If
@@ -205,6 +207,8 @@ Partial Class F77RelOcorrenciasRec
 
         Catch ex As Exception
             CR77Lib.oProgresso.CR_Termina()
+            CrMsgAviso1.Fecha()
+            If vlPlanilha IsNot Nothing Then vlPlanilha.Quit()
             MsgBox(ex.Message, MsgBoxStyle.Critical, "AVISO - " & "sGeraExcel")
         End Try
 

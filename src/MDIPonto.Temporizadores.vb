@@ -6,7 +6,7 @@ Partial Friend Class MDIPonto
 	Private Sub Timer1_Timer() Handles Timer1.Timer
 
 		Dim lii As LASTINPUTINFO
-		Dim ISegLastInput As Short
+		Dim ISegLastInput As Integer
 		Dim oForm As VBLibrary.VB6Form
 
 		' cbSize has to be set before calling GetLastInputInfo.
@@ -14,7 +14,7 @@ Partial Friend Class MDIPonto
 		Call GetLastInputInfo(lii)
 		' Idle seconds are the milliseconds since the last input divided by 1000 and rounded, e.g.
 		' 125400 ms gives 125.
-		ISegLastInput = FormatNumber((GetTickCount - lii.dwTime) / 1000, 0)
+		ISegLastInput = Math.Round((GetTickCount - lii.dwTime) / 1000)
 
 		'Verifica se o módulo deve ser bloqueado
 		If Not I_ModBloqInatRestAcesso Then

@@ -23,17 +23,20 @@ Friend Class f77Competencia
                     ' Left(Tag, 6) is the six-digit period taken from the tag built in
                     ' sMostraCompet, e.g. "2024031" gives 202403. Each delete runs on its own, so
                     ' if one fails the handler shows the error and the deletes already run stay
-                    ' done.
+                    ' done. Other companies keep their rows of the same period: the person rows
+                    ' are the company's people (by code or PIS).
+                    Dim sPessoas As String = " AND CodPessoa IN (SELECT mteCodPessoa FROM MATRICULA_EXTERNA WHERE mteCodEmpresa = ?)"
+                    Dim sPIS As String = " AND NroPIS IN (SELECT pfiPISNumeroDigito FROM PESSOA_FISICA, MATRICULA_EXTERNA WHERE pfiCodPessoa = mteCodPessoa AND mteCodEmpresa = ?)"
                     HSIS.BDConexao.Execute("delete from CPA_ACJEF_TR2 WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)))
-                    HSIS.BDConexao.Execute("delete from CPA_ACJEF_TR3 WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)))
-                    HSIS.BDConexao.Execute("delete from cpa_competencia WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)))
-                    HSIS.BDConexao.Execute("delete from CPA_IMAGEM_PONTO WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)))
-                    HSIS.BDConexao.Execute("delete from CPA_OCORRENCIA_PONTO  WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)))
-                    HSIS.BDConexao.Execute("delete from CPA_AFDT_TR2  WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)))
-                    HSIS.BDConexao.Execute("delete from CPA_MOVIMENTO_APURADO WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)))
+                    sBDExecuta(HSIS.BDConexao, "delete from CPA_ACJEF_TR3 WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)) & sPIS, HSIS.CodEmpresa)
+                    sBDExecuta(HSIS.BDConexao, "delete from cpa_competencia WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)) & " AND codempresa = ?", HSIS.CodEmpresa)
+                    sBDExecuta(HSIS.BDConexao, "delete from CPA_IMAGEM_PONTO WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)) & sPessoas, HSIS.CodEmpresa)
+                    sBDExecuta(HSIS.BDConexao, "delete from CPA_OCORRENCIA_PONTO  WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)) & sPessoas, HSIS.CodEmpresa)
+                    sBDExecuta(HSIS.BDConexao, "delete from CPA_AFDT_TR2  WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)) & sPIS, HSIS.CodEmpresa)
+                    sBDExecuta(HSIS.BDConexao, "delete from CPA_MOVIMENTO_APURADO WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)) & sPessoas, HSIS.CodEmpresa)
 
-                    HSIS.BDConexao.Execute("delete from WEB_CPA_IMAGEM_PONTO WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)))
-                    HSIS.BDConexao.Execute("delete from WEB_CPA_AFD_TR3 WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)))
+                    sBDExecuta(HSIS.BDConexao, "delete from WEB_CPA_IMAGEM_PONTO WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)) & sPessoas, HSIS.CodEmpresa)
+                    sBDExecuta(HSIS.BDConexao, "delete from WEB_CPA_AFD_TR3 WHERE Competencia = " & Val(Microsoft.VisualBasic.Left(TWCompet.SelectedItem.Tag, 6)) & sPIS, HSIS.CodEmpresa)
 
                     ' Rebuilds the tree so the deleted period disappears.
                     sMostraCompet()

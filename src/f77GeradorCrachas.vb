@@ -9,7 +9,8 @@ Friend Class f77GeradorCrachas
 	Private oCadPes As New o77CadPessoa
 	Private oCadCrc As New o77CadCracha
 	''' <summary>
-	''' Set only by CriticaIntervalo, which both buttons call before reading them.
+	''' Set by CriticaIntervalo, which both buttons call before reading them, and set to 0 by the
+	''' registration-based generation.
 	''' </summary>
 	Private CrachaInicial As Integer
 	Private CrachaFinal As Integer
@@ -51,6 +52,10 @@ Friend Class f77GeradorCrachas
         Dim i As Long
         Dim fator As Double
         Dim percent As Integer
+        Dim oRs As ADODB.Recordset
+        Dim vMatriculas As List(Of String) = Nothing
+        Dim lPrimeiro As Long
+        Dim lUltimo As Long
         
         On Error GoTo Erro
         
@@ -74,6 +79,8 @@ Friend Class f77GeradorCrachas
                     Exit Sub
                 End If
             End If
+            lPrimeiro = CrachaInicial
+            lUltimo = CrachaFinal
         Else
             ' Numbering after registration numbers runs only when they are global, and the range
             ' check is skipped.
@@ -81,6 +88,28 @@ Friend Class f77GeradorCrachas
                 MsgBox6("Operação impossível pois as Matrículas não são Globais. ", MsgBoxStyle.Critical, "Crítica")
                 Exit Sub
             End If
+            
+            ' This box forces option 0, so the whole register must be empty, and 0 to 0 (the whole
+            ' register) is the range an interrupted generation removes.
+            oCadCrc.Carrega("")
+            If oCadCrc.Crachas.Count > 0 Then
+                oErr.CR_ExibeErros(971, "", 16, "Crítica", 1)
+                Exit Sub
+            End If
+            CrachaInicial = 0
+            CrachaFinal = 0
+            
+            ' One badge for each registration number of the active people (as counted in
+            ' lblNroPessoas); the loop runs over their positions in the list.
+            vMatriculas = New List(Of String)
+            oRs = fBDAbre(oCadCrc.BDConexao, "SELECT DISTINCT mteNroMatrExterno FROM MATRICULA_EXTERNA WHERE mteCodEmpresa = ? AND mteUltSituacao <> '3' ORDER BY LENGTH(mteNroMatrExterno), mteNroMatrExterno", HSIS.CodEmpresa)
+            Do While Not oRs.EOF
+                vMatriculas.Add(Trim("" & oRs.Fields("mteNroMatrExterno").Value))
+                oRs.MoveNext()
+            Loop
+            oRs.Close()
+            lPrimeiro = 1
+            lUltimo = vMatriculas.Count
         End If
         
         With oProgresso
@@ -91,11 +120,11 @@ Friend Class f77GeradorCrachas
         
         ' Progress is the position of i in the range times fator. For 200 badges, fator is 0.5,
         ' so the 100th badge shows 50%.
-        fator = 100 / Val(txNroCrachas.Text)
+        fator = 100 / (lUltimo - lPrimeiro + 1)
         
-        For i = Val(txNroInicial.Text) To CrachaFinal
+        For i = lPrimeiro To lUltimo
             oCache = New o77Cracha
-            oCache.Codigo = CStr(i)
+            oCache.Codigo = If(vMatriculas Is Nothing, CStr(i), vMatriculas(i - 1))
             oCache.Digito = 0
             oCache.Habilitado = 1
             oCache.Via = 1
@@ -103,7 +132,7 @@ Friend Class f77GeradorCrachas
             
             ' Rounding can take the value past 100 before the loop ends, so the value is held
             ' at 100.
-            percent = If((i - Val(txNroInicial.Text) + 1) * fator > 100.0, 100, (i - Val(txNroInicial.Text) + 1) * fator)
+            percent = If((i - lPrimeiro + 1) * fator > 100.0, 100, (i - lPrimeiro + 1) * fator)
             If percent > 100 Then percent = 100
             
             ' A True return is treated as a cancel request. Error 952 is shown and the loop stops.

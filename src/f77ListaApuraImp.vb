@@ -9,8 +9,8 @@ Partial Friend Class f77ListaApuraImp
   Inherits VB6Form
   Private Report1 As New CRRelMgr80.CRGerenciadorRelatorios
   ''' <summary>
-  ''' Filled as {optOpc_001, optOpc_000}, so Item(0) is optOpc_001 and Item(1) is optOpc_000; the
-  ''' index does not follow the name suffix.
+  ''' Indexed by the name suffix, not by fill order: Item(0) is optOpc_000 ("Todos") and Item(1) is
+  ''' optOpc_001 ("Seleção Corrente").
   ''' </summary>
   Public optOpc As VB6ControlArray(Of VB6OptionButton)
   Private mVarCodPessoa As Integer

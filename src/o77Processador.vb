@@ -256,11 +256,15 @@ Partial Class o77Processador : Implements IDisposable
                 vNot7 = L_LIB.oRegParam.HoraNotFim
 
                 ' T1 ends inside the evening part of the window and T2 starts before the window
-                ' closes. The count runs from the T1 entry straight through to the night end,
-                ' ignoring the T2 exit. With entry 1320 and night end 300: 1440 - 1320 + 300 =
-                ' 420.
+                ' closes. The count runs from the T1 entry (clipped to the night start) straight
+                ' through to the T2 exit, capped at the night end, or to the T1 exit when T2 is
+                ' empty. With entry 1320, T2 exit 360 and night end 300: 1440 - 1320 + 300 = 420.
                 If Me.mT1Saida >= vAux And Me.mT2Entrada <= vNot7 Then
-                    fExtraiNoturnasNova = (1440 - Me.mT1Entrada + vNot7)
+                    If Me.mT2Saida = 0 Then
+                        fExtraiNoturnasNova = Me.mT1Saida - If(Me.mT1Entrada >= vAux, Me.mT1Entrada, vAux)
+                    Else
+                        fExtraiNoturnasNova = (1440 - If(Me.mT1Entrada >= vAux, Me.mT1Entrada, vAux) + If(Me.mT2Saida < vNot7, Me.mT2Saida, vNot7))
+                    End If
                     Exit Function
 
                 ElseIf Me.mT1Saida > 0 And Me.mT1Saida < vNot7 And Me.mT2Entrada <= vNot7 Then

@@ -180,9 +180,15 @@ Public Class CadastrosOcorrenciasTests
     Public Sub Cotacao_DSR_marca_e_desmarca_ocorrencia_do_sindicato()
         CriaSindicato()
         Programa.Sql("delete from CPA_OCORRENCIA_DSR where Sindicato = '" & Sindicato & "'")
+        Programa.Sql("insert into CPA_OCORRENCIA_DSR (Sindicato, CodigoOcor, SindicatoOcor, TpPessoaOcor, Quantidade, Proporcional) values ('" & Sindicato & "', 2, 'XXX', 'XX', 30, 1), ('" & Sindicato & "', 3, 'XXX', 'XX', 30, 0)")
+        ' The predefined occurrences, as the occurrence register seeds them when it first opens.
+        Menu("mnuCadOpc_010")
+        Botao(Tela(Of CtrPto.f77CadOcorrenciasNew)(), "Sair")
         Menu("mnuCadOpc_014")
         Dim f = Tela(Of CtrPto.F77CadOcorrenciasDSR)()
         Escolhe(f.cbSindicato, Sindicato & " - ")
+        ' Loading the union's marks keeps each stored proportional flag.
+        Assert.Equal(1, CInt(Valor("select Proporcional from CPA_OCORRENCIA_DSR where Sindicato = '" & Sindicato & "' and CodigoOcor = 2")))
         Programa.Ui(Sub() f.txMinutosDSR.Text = "45")
         Dim descricao As String = CStr(f.grGrid1.Rows.Cast(Of DataGridViewRow)().First(Function(r) "" & r.Cells(0).Value = "0001").Cells(1).Value)
         ClicaLinha(f.grGrid1, "0001", descricao, "", "")
@@ -280,6 +286,11 @@ Public Class CadastrosOcorrenciasTests
         Dim empresa As String = CtrPto.CR77LibLogin.HSIS.CodEmpresa
         Programa.Sql("delete from cpa_competencia where Competencia = 209901")
         Programa.Sql("insert into cpa_competencia (CodEmpresa, Competencia, Sit) values ('" & empresa & "', 209901, 1)")
+        ' The same period of another company, with a punch image of its person.
+        Programa.Sql("insert into cpa_competencia (CodEmpresa, Competencia, Sit) values ('T15', 209901, 0)")
+        Programa.Sql("delete from MATRICULA_EXTERNA where mteCodPessoa = 915001")
+        Programa.Sql("insert into MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa) values ('T15', 915001)")
+        Programa.Sql("insert into CPA_IMAGEM_PONTO (CodPessoa, Competencia, Indice) values (915001, 209901, 1)")
         Assert.True(CtrPto.L_LIB.fVerificaCompetencia(209901))
 
         ' A double click on the open competence closes it for calculation.
@@ -308,8 +319,13 @@ Public Class CadastrosOcorrenciasTests
         Finally
             Programa.Resposta = DialogResult.OK
         End Try
-        Assert.Null(Valor("select Competencia from cpa_competencia where Competencia = 209901"))
+        Assert.Null(Valor("select Competencia from cpa_competencia where Competencia = 209901 and CodEmpresa = '" & empresa & "'"))
+        Assert.NotNull(Valor("select Competencia from cpa_competencia where Competencia = 209901 and CodEmpresa = 'T15'"))
+        Assert.NotNull(Valor("select CodPessoa from CPA_IMAGEM_PONTO where CodPessoa = 915001 and Competencia = 209901"))
         Botao(f, "Sair")
+        Programa.Sql("delete from cpa_competencia where Competencia = 209901")
+        Programa.Sql("delete from CPA_IMAGEM_PONTO where CodPessoa = 915001")
+        Programa.Sql("delete from MATRICULA_EXTERNA where mteCodPessoa = 915001")
     End Sub
 
     <Fact>

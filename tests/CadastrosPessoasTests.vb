@@ -377,6 +377,25 @@ Public Class CadastrosPessoasTests
         Menu("mnuUtilOpc_001")
         Dim f = Tela(Of CtrPto.f77GeradorCrachas)()
         Dim ini As Integer = 1000000000 + Base
+
+        ' Numbered after the registrations, into an empty register (its badges kept aside): one
+        ' badge for each registration of the active people.
+        Dim p = CriaPessoa("Gerador S13", CriaLotacao("Lotação S13 G"))
+        Programa.Sql("create temporary table S13_CRACHA as select * from CPA_CRACHA")
+        Programa.Sql("delete from CPA_CRACHA")
+        Try
+            Programa.Ui(Sub() f.chkCrachaSegueMatricula.Value = 1)
+            Clica(f.cmdGera)
+            Assert.Equal(CInt(Valor("select count(distinct mteNroMatrExterno) from MATRICULA_EXTERNA where mteCodEmpresa = '0001' and mteUltSituacao <> '3'")), Conta("CPA_CRACHA"))
+            Assert.Equal(0, Conta("CPA_CRACHA C where not exists (select 1 from MATRICULA_EXTERNA M where M.mteNroMatrExterno = C.Codigo)"))
+            Assert.Equal(1, Conta("CPA_CRACHA where Codigo = '" & p & "'"))
+        Finally
+            Programa.Sql("delete from CPA_CRACHA")
+            Programa.Sql("insert into CPA_CRACHA select * from S13_CRACHA")
+            Programa.Sql("drop temporary table S13_CRACHA")
+        End Try
+        Programa.Ui(Sub() f.chkCrachaSegueMatricula.Value = 0)
+
         Programa.Ui(Sub()
                         f.optGeracao(1).Value = True
                         f.txNroInicial.Text = CStr(ini)

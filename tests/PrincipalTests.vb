@@ -413,24 +413,28 @@ Public Class PrincipalTests
         Dim visto As New List(Of Object)
         Dim ultima = GetType(CtrPto.CR77Lib).GetField("mUltimaEntrada", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
         Try
-            Responde("Acesso ao Sistema", Sub()
-                                              visto.Add(m.stBar.Panels.Item(4).Text)
-                                              visto.Add(m.mnuCadastros.Enabled)
-                                          End Sub, "ADMIN", "")
-            ' A limit of one minute, and no key or mouse for 61 seconds (the pointer's moves over
-            ' windows that open are input too: the idle time is set again until the lock).
+            ' A limit of one minute, and no key or mouse for 61 seconds, then overnight (40000
+            ' seconds, more than a Short holds); the pointer's moves over windows that open are input
+            ' too: the idle time is set again until the lock.
             Programa.Ui(Sub() CtrPto.CR77Lib.I_TempoMaxInatividade = 1)
-            For i As Integer = 1 To 30
-                Programa.Ui(Sub() ultima.SetValue(Nothing, Environment.TickCount - 61000))
-                Programa.Espera(200)
-                If visto.Count > 0 Then Exit For
+            For Each parado In {61000, 40000000}
+                visto.Clear()
+                Responde("Acesso ao Sistema", Sub()
+                                                  visto.Add(m.stBar.Panels.Item(4).Text)
+                                                  visto.Add(m.mnuCadastros.Enabled)
+                                              End Sub, "ADMIN", "")
+                For i As Integer = 1 To 30
+                    Programa.Ui(Sub() ultima.SetValue(Nothing, Environment.TickCount - parado))
+                    Programa.Espera(200)
+                    If visto.Count > 0 Then Exit For
+                Next
+                Programa.Espera(300)
+                Assert.Equal(New Object() {"BLOQUEADO", False}, visto.ToArray())
+                Programa.Ui(Sub()
+                                Assert.Equal("ATIVO", m.stBar.Panels.Item(4).Text)
+                                Assert.True(m.mnuCadastros.Enabled)
+                            End Sub)
             Next
-            Programa.Espera(300)
-            Assert.Equal(New Object() {"BLOQUEADO", False}, visto.ToArray())
-            Programa.Ui(Sub()
-                            Assert.Equal("ATIVO", m.stBar.Panels.Item(4).Text)
-                            Assert.True(m.mnuCadastros.Enabled)
-                        End Sub)
             Assert.NotNull(Valor("select Evento from SIS_TRILHA_AUDITORIA where Evento = 'Módulo bloqueado por limite do tempo de inatividade'"))
         Finally
             Programa.Ui(Sub() CtrPto.CR77Lib.I_TempoMaxInatividade = 0)

@@ -250,6 +250,21 @@ Public Class ProcessamentoTests
                     End Sub)
         Assert.Equal(1, CInt(Programa.Valor("select count(*)" & Filtros)))
         Programa.Sql("delete" & Filtros)
+        ' Ocorrências saves the break chosen (Centro Custo, 7) with its filter set.
+        Const Rel As String = " from CPA_SALVA_FILTROS where csfNomeTela = 'F77RelOcorrencias' and csfCodConsulta = 9918"
+        Programa.Sql("delete" & Rel)
+        RelatoriosDadosTests.Menu(1)
+        Dim r = RelatoriosDadosTests.Tela(Of CtrPto.F77RelOcorrencias)()
+        Programa.Ui(Sub()
+                        r.optQbr(7).Value = True
+                        r.TxCodigo.Text = "9918"
+                        r.TxNome.Text = "Consulta 18"
+                        r.GetType().GetMethod("CRTBAR2_Clicado", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(r, New Object() {New VBLibrary.VB6Button("SALVA", 5)})
+                        r.Close()
+                    End Sub)
+        Dim quebra = "" & Programa.Valor("select csfConteudoFiltro" & Rel & " and csfCampoFiltro = 'Quebra'")
+        Programa.Sql("delete" & Rel)
+        Assert.Equal("7", quebra)
     End Sub
 
     <Fact>

@@ -389,6 +389,7 @@ Public Class RelatoriosDados3Tests
         Dim incluidas = Ocorrencias(2, 549)
         Dim arquivo = IO.Path.Combine(CtrPto.CR77LibLogin.HSIS.DiretorioTemp, "REC18VAZIO.CSV")
         If IO.File.Exists(arquivo) Then IO.File.Delete(arquivo)
+        Dim aviso As Boolean
         Try
             Menu("mnuRelatOpc", 17)
             Dim t = Tela(Of CtrPto.F77RelOcorrenciasRec)()
@@ -402,12 +403,18 @@ Public Class RelatoriosDados3Tests
                         End Sub)
             SalvaComo(arquivo)
             Imprime(t)
+            ' The same to Excel: the wait message is taken down too.
+            Programa.Ui(Sub() t.optXLS.Checked = True)
+            SalvaComo(arquivo & ".xlsx")
+            Imprime(t)
+            Programa.Ui(Sub() aviso = t.CrMsgAviso1.Visible)
             Programa.Ui(Sub() t.Close())
         Finally
             TiraOcorrencias(incluidas)
         End Try
         Assert.Contains("Nenhum colaborador selecionado com os filtros informados!", Programa.Mensagens)
-        Assert.False(IO.File.Exists(arquivo))
+        Assert.False(IO.File.Exists(arquivo) OrElse IO.File.Exists(arquivo & ".xlsx"))
+        Assert.False(aviso, "a mensagem de espera ficou na tela")
     End Sub
 
 End Class
