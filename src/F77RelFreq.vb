@@ -494,7 +494,8 @@ ErrorHandler:
         CR77Lib.oProgresso.CR_SetProgresso("Fase 2/2", iConta * iPercentual)
 
         ' An update built for one key is appended and run only when a row with a new key arrives.
-        ' The last one pending is run after the loop.
+        ' The last one pending is run after the loop. Further rows of the same key keep the
+        ' update of its first row, the lowest CodOcorrencia.
         sSQLCmd = sSQLCmd & sUpdOcorr
 
         iCodPessoa = rsQRY.Fields("CodPessoa").Value
@@ -511,8 +512,6 @@ ErrorHandler:
         sUpdOcorr = sUpdOcorr & " and CodPessoa = " & iCodPessoa
         sUpdOcorr = sUpdOcorr & " and Competencia = " & iCompetencia
         sUpdOcorr = sUpdOcorr & " and Indice = " & iIndice
-      Else
-        sUpdOcorr = ""
       End If
       iCodPessoa = rsQRY.Fields("CodPessoa").Value
       iCompetencia = rsQRY.Fields("Competencia").Value

@@ -86,7 +86,7 @@ Partial Class F77RelJornada
 10335:              End If
 10340:          Next y
 10345:          sCodFil = Microsoft.VisualBasic.Left(sCodFil, VBLibrary.VB6Methods.Len6(sCodFil) - 1)
-10350:          sSQL = sSQL & " AND PESSOA_FIS_FUNC.pffCodCargo IN (" & sCodFil & ")"
+10350:          sSQL = sSQL & " AND PESSOA_FUNC.pfuCodPessoa IN (SELECT pffCodPessoa FROM PESSOA_FIS_FUNC WHERE pffCodCargo IN (" & sCodFil & "))"
 10355:      End If
 10360:  End If
 10365:  sSQL = sSQL & " group by CPA_IMAGEM_PONTO.CODPESSOA, mtenomeextenso, CPA_IMAGEM_PONTO.cracha, DataMarcada,"
@@ -214,7 +214,7 @@ Partial Class F77RelJornada
 10895:              End If
 10900:          Next y
 10905:          sCodFil = Microsoft.VisualBasic.Left(sCodFil, VBLibrary.VB6Methods.Len6(sCodFil) - 1)
-10910:          sSQL = sSQL & " AND PESSOA_FIS_FUNC.pffCodCargo IN (" & sCodFil & ")"
+10910:          sSQL = sSQL & " AND PESSOA_FUNC.pfuCodPessoa IN (SELECT pffCodPessoa FROM PESSOA_FIS_FUNC WHERE pffCodCargo IN (" & sCodFil & "))"
 10915:      End If
 10920:  End If
 10925:  sSQL = sSQL & " order by CPA_IMAGEM_PONTO.CODPESSOA"

@@ -814,15 +814,16 @@ TrataErro:
             ProgAtual = 0
         End If
 
-        ' The union adds the payroll rows from Fase 2/4 (ValorOcorrencia 0, Natureza '') to the
+        ' The union adds the payroll rows from Fase 2/4 (ValorOcorrencia 0, Natureza 0) to the
         ' point occurrences, so both are walked in one person and date order. Those rows must
-        ' already exist when this query runs.
+        ' already exist when this query runs. Natureza desc puts a date's payroll row after its
+        ' occurrences (2, 1, then 0), where the loop below expects it.
         sSQLOcorExt = "Select CPA_IMAGEM_PONTO.CodPessoa, CPA_IMAGEM_PONTO.DataMarcada, ValorOcorrencia, Quantidade, Natureza, 0 ValorCent, 0 desconto "
-        SQL = " Union All select codpessoa, DataMarcada, 0 ValorOcorrencia, 0  Quantidade, '' Natureza, ValorCent, desconto"
+        SQL = " Union All select codpessoa, DataMarcada, 0 ValorOcorrencia, 0  Quantidade, 0 Natureza, ValorCent, desconto"
         SQL = SQL & " From CPA_VALORIZACAO_HORAS"
         SQL = SQL & " Where NroEstacao = " & CR77LibLogin.HSIS.NroEstacao
         SQL = SQL & " and origem = 1"
-        SQL = SQL & " order by CodPessoa, DataMarcada"
+        SQL = SQL & " order by CodPessoa, DataMarcada, Natureza desc"
         rs = CR77LibLogin.HSIS.BDConexao.Execute(sSQLOcorExt & sSQLImagem & SQL, , 0)
 
         With CR77Lib.oProgresso
@@ -863,7 +864,7 @@ TrataErro:
                 ' Walks one group of rows that share a person and a DataMarcada. The union is
                 ' ordered by person and date, so each group is contiguous. Natureza 1 adds to the
                 ' bank and 2 subtracts from it. Any other value is a payroll row written in the
-                ' Fase 2/4 step, whose Natureza is ''.
+                ' Fase 2/4 step, whose Natureza is 0.
                 Do While nCodPessoa = rs.Fields("CodPessoa").Value And dData = rs.Fields("DataMarcada").Value
                     If rs.Fields("Natureza").Value = 1 Then
                         nVlrBco = nVlrBco + rs.Fields("ValorOcorrencia").Value

@@ -38,27 +38,33 @@ Public Class RelatoriosDados2Tests
     ' Frequência (item 7) for 2026/11, the two people picked in the Colaboradores tab, grouped by
     ' Filial: CPA_REL_FICHAFREQ holds a row for each day of the period and person, with the day's
     ' absence, lateness or user occurrence (codes 1, 2, 6, 22, 23, 50 on). Every day is an absence
-    ' (6) but the day person's late 2/11 (2), overtime 4/11 and worked Sunday 8/11 (0, not
-    ' counted), and the night person's night shift 2/11 and Sunday off 8/11 (0).
+    ' (6) but the day person's late 2/11 (2, the first of its two codes: a 22 is added), overtime
+    ' 4/11 and worked Sunday 8/11 (0, not counted), and the night person's night shift 2/11 and
+    ' Sunday off 8/11 (0).
     <Fact>
     Public Sub FrequenciaDasDuasPessoas()
         RelatoriosDadosTests.Processa()
         Dim antes As Date = Now.AddSeconds(-1)
-        RelatoriosDadosTests.Menu(7)
-        Dim t = RelatoriosDadosTests.Tela(Of CtrPto.F77RelFreq)()
-        Programa.Ui(Sub()
-                        t.mskCompetenciaIni.Text = "202611"
-                        t.mskCompetenciaFim.Text = "202611"
-                        t.SSTab.Tab = 2
-                        For i = 0 To t.lstColab.ListCount - 1
-                            Dim cod = Val(Strings.Right(t.lstColab.List(i), 8))
-                            t.lstColab.Selected(i) = (cod = Dia Or cod = Noite)
-                        Next
-                        Assert.Equal(2, CInt(t.lstColab.SelCount))
-                        t.optQbr(3).Value = True
-                    End Sub)
-        Imprime(t)
-        Programa.Ui(Sub() t.Close())
+        Programa.Sql("insert into CPA_OCORRENCIA_PONTO (CodPessoa, Competencia, Indice, CodOcorrencia, ValorOcorrencia, Sindicato, TpPessoa) values (" & Dia & ", 202611, 2, 22, 10, '017', '01')")
+        Try
+            RelatoriosDadosTests.Menu(7)
+            Dim t = RelatoriosDadosTests.Tela(Of CtrPto.F77RelFreq)()
+            Programa.Ui(Sub()
+                            t.mskCompetenciaIni.Text = "202611"
+                            t.mskCompetenciaFim.Text = "202611"
+                            t.SSTab.Tab = 2
+                            For i = 0 To t.lstColab.ListCount - 1
+                                Dim cod = Val(Strings.Right(t.lstColab.List(i), 8))
+                                t.lstColab.Selected(i) = (cod = Dia Or cod = Noite)
+                            Next
+                            Assert.Equal(2, CInt(t.lstColab.SelCount))
+                            t.optQbr(3).Value = True
+                        End Sub)
+            Imprime(t)
+            Programa.Ui(Sub() t.Close())
+        Finally
+            Programa.Sql("delete from CPA_OCORRENCIA_PONTO where CodPessoa = " & Dia & " and CodOcorrencia = 22")
+        End Try
         Dim texto As String = Registro(antes)
         Assert.Contains("Fórmula de seleção: {CPA_REL_FICHAFREQ.NroEstacao} = " & CtrPto.CR77LibLogin.HSIS.NroEstacao, texto)
         Assert.Contains("Fórmula 0: OptQbr = 3", texto)
@@ -233,7 +239,8 @@ Public Class RelatoriosDados2Tests
     ' Valorização de horas saves them; the payroll of the bank (parameter 36) is open for 2026/11
     ' and holds no balance. The day person gets a row a day: 2/11 20 min out (-0.3333 h), 4/11
     ' 120 min in, 180 with the 50% (the balance 2.6667 h); the closing balance is 2h at 50% less
-    ' 20 min, 2.6667 h.
+    ' 20 min, 2.6667 h. The night person's payroll pays 2h of the bank (rubric 9100), pinned to
+    ' 15/11: -2 h.
     <Fact>
     Public Sub ValorizacaoDeHorasDaPessoaDoDia()
         RelatoriosDadosTests.Processa()
@@ -246,12 +253,14 @@ Public Class RelatoriosDados2Tests
         Programa.Sql("insert into PARAMCALC (pclCodEmpresa, pclCodFolha, pclDataCompetencia, pclReserva) values ('0001', 'BH17', 202611, '1')")
         Programa.Sql("delete from CPA_OCORRENCIA_BH where Sindicato = '017'")
         Programa.Sql("insert into LOTACAO (lotCodEmpresa, lotCodLotacao, lotDenominacao, lotHabilitado, lotTipoLotacao) values ('0001', 'L18', 'Lotação 18', 0, 0)")
+        Programa.Sql("insert into FICHAFINANC_HEADER (fihCodEmpresa, fihCodPessoa, fihDataCompet, fihTipoFolha, fihTipoFolhaSecund, fihCaracFolha, fihDtInicVigencia, fihCodLotacao, fihCodSindicato) values ('0001', " & Noite & ", 202611, '1', 'BH17', '1', '2026-11-01', 'L17', '017')")
+        Programa.Sql("insert into FICHAFINANC_DETALHE (finCodPessoa, finCodigoRubrica, finValorReferencia, finDataCompet, finTipoFolha, finTipoFolhaSecund, finCaracFolha, finDtInicVigencia) values (" & Noite & ", 9100, 2, 202611, '1', 'BH17', '1', '2026-11-01')")
         Try
             ReleParametros()
             Programa.Ui(Sub()
                             Dim cad As New CtrPto.o77CadValorizacaoHoras With {.BDClasse = CtrPto.CR77LibLogin.HSIS.BDClasse}
                             CtrPto.CR77LibLogin.SetaConexao(cad.BDConexao)
-                            cad.Salva(New CtrPto.o77ValorizacaoHoras With {.Sindicato = "017", .Codigo = 8, .SindicatoOcor = "017", .TpPessoa = "01", .Quantidade = 50, .Natureza = 1})
+                            cad.Salva(New CtrPto.o77ValorizacaoHoras With {.Sindicato = "017", .Codigo = 8, .SindicatoOcor = "017", .TpPessoa = "01", .Quantidade = 50, .Natureza = 1, .Pagamento = "9100"})
                             cad.Salva(New CtrPto.o77ValorizacaoHoras With {.Sindicato = "017", .Codigo = 2, .SindicatoOcor = "017", .TpPessoa = "01", .Natureza = 2})
                             ' The station's copy of the occurrences, as the main window builds it.
                             CtrPto.L_LIB.sGeraTabDetalhe(0)
@@ -274,6 +283,8 @@ Public Class RelatoriosDados2Tests
             Programa.Sql("delete from CPA_PARAMETRO where CodEmpresa = '0001' and Codigo in (36, 37, 38)")
             Programa.Sql("delete from PARAMCALC where pclCodEmpresa = '0001' and pclCodFolha = 'BH17'")
             Programa.Sql("delete from CPA_OCORRENCIA_BH where Sindicato = '017'")
+            Programa.Sql("delete from FICHAFINANC_HEADER where fihTipoFolhaSecund = 'BH17'")
+            Programa.Sql("delete from FICHAFINANC_DETALHE where finTipoFolhaSecund = 'BH17'")
             If incluidas.Count > 0 Then Programa.Sql("delete from CPA_OCORRENCIA where Sindicato = 'XXX' and TpPessoa = 'XX' and Codigo in (" & String.Join(", ", incluidas) & ")")
             ReleParametros()
         End Try
@@ -284,8 +295,8 @@ Public Class RelatoriosDados2Tests
                         " and {PESSOA_FUNC.PFUCODLOTACAO} in ['L17']" & Environment.NewLine, texto)
         Assert.Contains("Fórmula 0: Competencia='2026/11 a 2026/11'", texto)
         Dim onde = " where NroEstacao = " & est & " and Origem = 1 and CodPessoa in (" & Dia & ", " & Noite & ")"
-        Assert.Equal("17001:2:0:0:20:-0.3333=0.3333 17001:4:120:180:0:2.6667=0", Linhas("select CodPessoa, day(DataMarcada), HorasOrig, BancoPOS, BancoNEG, round(ValorCent, 4), round(BancoNEGCent, 4) from CPA_VALORIZACAO_HORAS" & onde & " order by DataMarcada"))
-        Assert.Equal("17001=2.6667", Linhas("select CodPessoa, round(SaldoFim, 4) from CPA_VALORIZACAO_HORAS_SALDO" & onde))
+        Assert.Equal("17001:2:0:0:20:-0.3333=0.3333 17001:4:120:180:0:2.6667=0 17002:15:0:0:0:-2=", Linhas("select CodPessoa, day(DataMarcada), HorasOrig, BancoPOS, BancoNEG, round(ValorCent, 4), round(BancoNEGCent, 4) from CPA_VALORIZACAO_HORAS" & onde & " order by DataMarcada"))
+        Assert.Equal("17001=2.6667 17002=-2", Linhas("select CodPessoa, round(SaldoFim, 4) from CPA_VALORIZACAO_HORAS_SALDO" & onde & " order by CodPessoa"))
         Assert.Equal("17001:0=0 17002:0=0", Linhas("select CodPessoa, Compensacao, CompensacaoCent from CPA_VALORIZACAO_HORAS_COMP" & onde & " order by CodPessoa"))
     End Sub
 
@@ -297,13 +308,19 @@ Public Class RelatoriosDados2Tests
     End Function
 
     ' Jornada grouped by lotação with the sub-division picked in its list (PL1's Change): the
-    ' lotação code is cut at the positions of the levels up to the one picked, 2 + 3.
+    ' lotação code is cut at the positions of the levels up to the one picked, 2 + 3. Both people
+    ' hold job position C17, the one chosen of two; as customer CST0046 the day person's 1h of
+    ' occurrence 58 on 4/11 goes to Aux1.
     <Fact>
     Public Sub JornadaPorSubdivisaoDaLotacao()
         RelatoriosDadosTests.Processa()
         Dim apaga = Cadastros()
         Programa.Sql("delete from ESTRUTURA_LOTACAO where eslLotacaoNroSeql in (1, 2)")
         Programa.Sql("insert into ESTRUTURA_LOTACAO (eslLotacaoNroSeql, eslLotacaoDenominacao, eslLotacaoNroPosicoes) values (1, 'Diretoria 17', 2), (2, 'Gerência 17', 3)")
+        Programa.Sql("insert into CES_CARGO (CodEmpresa, CodCargo, Denominacao, Habilitado) values ('0001', 'C17', 'Cargo 17', 0), ('0001', 'C19', 'Cargo 19', 0)")
+        Programa.Sql("update PESSOA_FIS_FUNC set pffCodCargo = 'C17' where pffCodPessoa in (" & Dia & ", " & Noite & ")")
+        Programa.Sql("insert into CPA_OCORRENCIA_PONTO (CodPessoa, Competencia, Indice, CodOcorrencia, ValorOcorrencia, Sindicato, TpPessoa) values (" & Dia & ", 202611, 4, 58, 60, '017', '01')")
+        CtrPto.CR77LibLogin.HSIS.CustomID = "CST0046"
         Dim antes As Date = Now.AddSeconds(-1)
         Try
             RelatoriosDadosTests.Menu(8)
@@ -311,6 +328,9 @@ Public Class RelatoriosDados2Tests
             Programa.Ui(Sub()
                             t.mskCompet.Text = "202611"
                             t.optQbr(3).Value = True
+                            For i = 0 To t.LstCargo.ListCount - 1
+                                t.LstCargo.Selected(i) = t.LstCargo.List(i).StartsWith("C17 ")
+                            Next
                             Dim relogio As New Timer With {.Interval = 50}
                             AddHandler relogio.Tick, Sub()
                                                          Dim lista = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Text = "Estrutura Lotação")
@@ -326,12 +346,17 @@ Public Class RelatoriosDados2Tests
             Imprime(t)
             Programa.Ui(Sub() t.Close())
         Finally
+            CtrPto.CR77LibLogin.HSIS.CustomID = ""
+            Programa.Sql("delete from CPA_OCORRENCIA_PONTO where CodPessoa = " & Dia & " and CodOcorrencia = 58")
+            Programa.Sql("update PESSOA_FIS_FUNC set pffCodCargo = null where pffCodPessoa in (" & Dia & ", " & Noite & ")")
+            Programa.Sql("delete from CES_CARGO where CodCargo in ('C17', 'C19')")
             apaga.ForEach(Sub(c) Programa.Sql(c))
             Programa.Sql("delete from ESTRUTURA_LOTACAO where eslLotacaoNroSeql in (1, 2)")
         End Try
         Dim texto As String = Registro(antes)
         Assert.Contains("Fórmula 0: OptQbr = 3", texto)
         Assert.Contains("Fórmula 2: NroPosLot = 5", texto)
+        Assert.Equal("01:00", Linhas("select Aux1 from CPA_REL_JORNADA where NroEstacao = " & CtrPto.CR77LibLogin.HSIS.NroEstacao & " and CodPessoa = " & Dia))
     End Sub
 
     ' Jornada for a branch, or a job position, that nobody holds is refused with the screen's
