@@ -15,6 +15,7 @@ Partial Class F77RelOcorrenciasRec
 	Public WithEvents optQbr_001 As VBLibrary.VB6OptionButton
 	Public WithEvents optQbr_000 As VBLibrary.VB6OptionButton
 	Public WithEvents optQbr_005 As VBLibrary.VB6OptionButton
+	Public WithEvents optQbr_004 As VBLibrary.VB6OptionButton
 	Public WithEvents Frame7 As VBLibrary.VB6Frame
 	Public WithEvents optAbrangencia_001 As VBLibrary.VB6OptionButton
 	Public WithEvents optAbrangencia_000 As VBLibrary.VB6OptionButton

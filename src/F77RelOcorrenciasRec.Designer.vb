@@ -33,6 +33,7 @@ Private Sub InitializeComponent()
         Me.optQbr_001 = New VBLibrary.VB6OptionButton
         Me.optQbr_000 = New VBLibrary.VB6OptionButton
         Me.optQbr_005 = New VBLibrary.VB6OptionButton
+        Me.optQbr_004 = New VBLibrary.VB6OptionButton
         Me.Frame7 = New VBLibrary.VB6Frame
         Me.optAbrangencia_001 = New VBLibrary.VB6OptionButton
         Me.optAbrangencia_000 = New VBLibrary.VB6OptionButton
@@ -290,6 +291,7 @@ Private Sub InitializeComponent()
         Me.Frame1.Controls.Add(Me.optQbr_001)
         Me.Frame1.Controls.Add(Me.optQbr_000)
         Me.Frame1.Controls.Add(Me.optQbr_005)
+        Me.Frame1.Controls.Add(Me.optQbr_004)
         Me.Frame1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Frame1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Frame1.Location = New System.Drawing.Point(99, 229)
@@ -382,6 +384,12 @@ Private Sub InitializeComponent()
         Me.optQbr_005.TabStop = True
         Me.optQbr_005.Text = "Colaborador Alfabética"
         Me.optQbr_005.UseVisualStyleBackColor = False
+        '
+        'optQbr_004
+        '
+        Me.optQbr_004.Name = "optQbr_004"
+        Me.optQbr_004.Text = "Lotação/Colaborador"
+        Me.optQbr_004.Visible = False
         '
         'Frame7
         '

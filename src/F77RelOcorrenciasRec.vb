@@ -7,7 +7,7 @@ Partial Friend Class F77RelOcorrenciasRec
         MyBase.New()
         InitializeComponents()
         ' This must run after InitializeComponents, which builds the control arrays. Index 0 of
-        ' optQbr is optQbr_008, not optQbr_000, so this checks optQbr_008 by default.
+        ' optQbr is optQbr_000 (Global), checked by default.
         optQbr(0).Checked = True
         ' Index 0 of optAbrangencia is optAbrangencia_001, so that button starts checked.
         optAbrangencia(0).Checked = True
@@ -17,7 +17,7 @@ Partial Friend Class F77RelOcorrenciasRec
         MyBase.ObjectIsInitializing = True
         InitializeComponent()
         cmdPLst = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6CommandButton)(New VBLibrary.VB6CommandButton() {cmdPLst_001})
-        optQbr = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)(New VBLibrary.VB6OptionButton() {optQbr_008, optQbr_002, optQbr_003, optQbr_001, optQbr_000, optQbr_005})
+        optQbr = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)(New VBLibrary.VB6OptionButton() {optQbr_008, optQbr_002, optQbr_003, optQbr_001, optQbr_000, optQbr_005, optQbr_004})
         optAbrangencia = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)(New VBLibrary.VB6OptionButton() {optAbrangencia_001, optAbrangencia_000})
         MyBase.ObjectIsInitializing = False
     End Sub
@@ -29,8 +29,8 @@ Partial Friend Class F77RelOcorrenciasRec
     ''' </summary>
     Public cmdPLst As VBLibrary.VB6ControlArray(Of VBLibrary.VB6CommandButton)
     ''' <summary>
-    ''' Array position does not follow the control suffix. Indexes 0 to 5 map to optQbr_008, _002,
-    ''' _003, _001, _000 and _005, so code that reads the selected index must use this order.
+    ''' Indexed by the control suffix: 0 to 5 and 8. optQbr_004 is hidden, and is there for the
+    ''' exports and the filter save, which read it.
     ''' </summary>
     Public optQbr As VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)
     ''' <summary>

@@ -274,6 +274,7 @@ Public Class RelatoriosDados3Tests
                             For i = 0 To t.lstOcorrencias.ListCount - 1
                                 t.lstOcorrencias.Selected(i) = t.lstOcorrencias.List(i).StartsWith("0002 ") OrElse t.lstOcorrencias.List(i).StartsWith("0018 ")
                             Next
+                            t.optQbr(5).Value = True
                             t.optCSV.Checked = True
                         End Sub)
             SalvaComo(arquivo)
